@@ -1,0 +1,5 @@
+Namespace DataAccess
+Partial Class DsContacts
+
+End Class
+End Namespace

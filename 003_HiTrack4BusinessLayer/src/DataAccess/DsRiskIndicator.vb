@@ -1,0 +1,4 @@
+Namespace DataAccess
+Partial Class DsRiskIndicator
+End Class
+End Namespace

@@ -1,0 +1,2 @@
+Partial Public Class Amplification
+End Class

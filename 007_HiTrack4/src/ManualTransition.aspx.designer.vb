@@ -1,0 +1,51 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class ManualTransition
+
+    '''<summary>
+    '''mainForm control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents mainForm As Global.System.Web.UI.HtmlControls.HtmlForm
+
+    '''<summary>
+    '''mainContext control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents mainContext As Global.HiTrack_4.Controls.Context
+
+    '''<summary>
+    '''FileCabinet1 control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents FileCabinet1 As Global.HiTrack_4.Controls.FileCabinet
+
+    '''<summary>
+    '''babyFileFolder control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents babyFileFolder As Global.HiTrack_4.FileFolder
+
+    '''<summary>
+    '''Transitions1 control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents Transitions1 As Global.HiTrack_4.Controls.Transitions
+End Class
