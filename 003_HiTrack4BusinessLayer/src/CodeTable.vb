@@ -68,7 +68,7 @@ Public Class CodeTable
            Try
                m_codeDataSet.DeleteRow(code, DAC_TABLE_NAME)
                m_codeDataSet.UpdateWithParams(Common.Hash("TableName", TableName), DAC_TABLE_NAME)
-           Catch Sql As SqlException
+           Catch Sql As Exceptions.SQLException
                ' Only a SqlException whose message contains "constraint" becomes
                ' IllegalParameterException; any other SqlException propagates.
                If Sql.Message.Contains("constraint") Then

@@ -7,7 +7,6 @@ Imports System.Data
 Imports System.Data.Sql
 Imports System.Data.SqlClient
 Imports System.Text.RegularExpressions
-Imports System.Text.Encoding
 Imports System.Math
 Imports System.Drawing
 

@@ -76,6 +76,13 @@ Partial Public Class DataTranslator
    Public Event CommitToMergeDBError As CommitToMergeDBErrorEventHandler
    Public Event SourceDataLoaded As SourceDataLoadedEventHandler
 
+   Public Delegate Sub ImportErrorOccurredEventHandler(ByVal strErrorMsg As String, ByVal blnLetterString As Boolean)
+   Public Delegate Sub ImportStartedEventHandler(ByVal strSource As String)
+   Public Delegate Sub ImportFinishedEventHandler(ByVal lngRowsImported As Long)
+   Public Delegate Sub TranslationErrorEventHandler(ByVal strMessage As String, ByRef blnAbort As Boolean)
+   Public Delegate Sub CommitToMergeDBErrorEventHandler(ByVal strMessage As String)
+   Public Delegate Sub SourceDataLoadedEventHandler(ByVal lngTotalRows As Long)
+
    Private mblnLogUCs As Boolean
 
    Private mBatch As ImportBatch

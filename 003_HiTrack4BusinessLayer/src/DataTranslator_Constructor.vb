@@ -167,7 +167,7 @@ Partial Public Class DataTranslator
         If pk Is Nothing Then
             Return Nothing
         End If
-        Dim strQuery As String = pk.GetQueryString
+        Dim strQuery As String = pk.GetQueryString(True)
         Dim drArray As DataRow()
         Try
             drArray = dt.Select(strQuery)

@@ -84,7 +84,7 @@ Public Class Equipment
 
         ClearTables()
         mdsE.EnforceConstraints = False
-        mdsE.Fill()
+        mdsE.Fill(Nothing)
     End Sub
 
     Public Sub LoadData(ByVal user_name As String, _

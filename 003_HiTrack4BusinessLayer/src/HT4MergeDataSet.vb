@@ -1,7 +1,7 @@
 Option Explicit On
 Imports HiTrack_4.BusinessLayer.DataAccess
 Imports HiTrack_4.BusinessLayer.Exceptions
-Imports Merger
+Imports HiTrack_4.BusinessLayer.Merger
 
 ''' <summary>
 ''' Record set for merging or exporting screening batches. The State given to the constructor picks

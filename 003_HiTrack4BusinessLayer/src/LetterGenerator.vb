@@ -1651,7 +1651,7 @@ Public Class LetterGenerator
             table_num = ConvertGroupToTable(CInt(merge_fld("belongs_to_group")))
             pos = CInt(merge_fld("merge_field_position"))
             If query_labels.Length > 1 Then
-                Dim t As New RTFGen.Table(New System.Text.StringBuilder(""), RTFGen.Alignment.fullJust, RTFGen.Alignment.fullJust, 0, query_labels.Length, 1)
+                Dim t As New RTFGen.Table(New System.Text.StringBuilder(""), RTFGen.Alignment.justified, RTFGen.Alignment.justified, 0, query_labels.Length, 1)
                 t.startTable(True)
                 Dim i As Integer
                 For i = 0 To query_labels.Length - 1 'writes the headers for each column
@@ -2032,7 +2032,7 @@ Public Class LetterGenerator
         BabyInfoRow = dsLetter.Tables(2).Rows(0)
 
         BabyInfoCols(0) = New RTFGen.Column(0, WIDTH_HDR_CHILDINFO_COL1, RTFGen.Alignment.right)
-        BabyInfoCols(1) = New RTFGen.Column(1, WIDTH_HDR_CHILDINFO_COL2, RTFGen.Alignment.fullJust)
+        BabyInfoCols(1) = New RTFGen.Column(1, WIDTH_HDR_CHILDINFO_COL2, RTFGen.Alignment.justified)
         BabyInfoCols(2) = New RTFGen.Column(2, WIDTH_HDR_CHILDINFO_COL3, RTFGen.Alignment.left)
 
         BabyInfoValues(0) = New String("Child's Name:")

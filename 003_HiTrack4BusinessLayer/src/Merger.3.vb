@@ -10,8 +10,6 @@ Imports System.ComponentModel
 
 Partial Public Class Merger
 
-    <CLSCompliant(False)>
-    Protected mdsMerge As HT4MergeDataSet
 
 #Region " Merging "
 

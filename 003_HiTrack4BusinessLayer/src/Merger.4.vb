@@ -13,7 +13,6 @@ Partial Public Class Merger
 
        '5/25/10 data access changes
 
-       <CLSCompliant(False)> Protected mdsMerge As HT4MergeDataSet
 
 #End Region
 

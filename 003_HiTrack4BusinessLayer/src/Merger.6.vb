@@ -1,7 +1,6 @@
 Option Explicit On 
 
 Partial Public Class Merger
-  <CLSCompliant(False)> Protected mdsMerge As HT4MergeDataSet
   'Public Method is to be called only from "Merge Explorer" in HiTrack 4 Support 
 
   Public Function UpdateCodeManuallyForView(ByVal gidBatchID As Guid, ByVal strFieldName As String, _

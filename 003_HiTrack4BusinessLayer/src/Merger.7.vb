@@ -9,8 +9,6 @@ Partial Public Class Merger
 #End Region
 #Region "Protected Members"
 
-    <CLSCompliant(False)> _
-    Protected mdsMerge As HT4MergeDataSet
 
 #End Region
 

@@ -17,8 +17,6 @@ Partial Public Class Merger
 
 #Region " Private/Protected Class Variables "
 
-    <CLSCompliant(False)>
-    Protected mdsMerge As HT4MergeDataSet
 
 #End Region
 
@@ -185,7 +183,7 @@ Partial Public Class Merger
             dtHistory = dsHistory.Match_History_Record
 
             ' A history row is written only when both key sets name the same key.
-            If ksMerge.get_KeyNameItem(0) = ksRealMatched.get_KeyNameItem(0) Then 'abort, no loop required.
+            If ksMerge.KeyNameItem(0) = ksRealMatched.KeyNameItem(0) Then 'abort, no loop required.
 
                 drHistory = dtHistory.NewMatch_History_RecordRow()
                 drHistory.facility_id = mgidMergingFacility
@@ -898,7 +896,7 @@ Partial Public Class Merger
             ' result.
             For i = 0 To CType(dr.Table.Columns.Count - 1, Int16)
                 If Not dr.IsNull(i) Then
-                    GetTranslatedCodeValuesForRow(i) = dr(i)
+                    GetTranslatedCodeValuesForRow.SetValue(dr(i), i)
                 End If
             Next i
 

@@ -11,10 +11,10 @@ Public Class RiskIndicators
     ''' a dataset returned earlier is emptied and reloaded by the next call of the same kind.
     ''' SetupRiskGroup and UpdateRiskResults also go through these caches.
     ''' </summary>
-    Private m_RiskGroup As DataAccess.RiskIndicatorGroupDataset
-    Private m_RiskIndicator As DataAccess.RiskIndicatorDataset
-    Private m_RiskEval As DataAccess.RiskEvaluationsDataset
-    Private m_RiskResults As DataAccess.RiskIndicatorResultDataset
+    Private m_RiskGroup As RiskIndicatorGroupDataset
+    Private m_RiskIndicator As RiskIndicatorDataset
+    Private m_RiskEval As RiskEvaluationsDataset
+    Private m_RiskResults As RiskIndicatorResultDataset
     Private m_ConnectionString As String
     Private m_Current_user As String
     Private m_dbtimeout As Short
@@ -94,10 +94,10 @@ Public Class RiskIndicators
     End Function
 
 #Region " RiskEvaluations "
-    Public Function GetRiskEvaluation(ByVal babyId As System.Guid) As DataAccess.RiskEvaluationsDataset
+    Public Function GetRiskEvaluation(ByVal babyId As System.Guid) As RiskEvaluationsDataset
 
         If m_RiskEval Is Nothing Then
-            m_RiskEval = New DataAccess.RiskEvaluationsDataset(m_ConnectionString)
+            m_RiskEval = New RiskEvaluationsDataset(m_ConnectionString)
         Else
             m_RiskEval.Clear()
         End If
@@ -106,7 +106,7 @@ Public Class RiskIndicators
         ' created.
         m_RiskEval.SetSessionVariables(m_Current_user, m_dbtimeout)
 
-        m_RiskEval.Fill(DataAccess.Common.Hash("baby_id", babyId))
+        m_RiskEval.Fill(Common.Hash("baby_id", babyId))
 
         Return m_RiskEval
     End Function
@@ -115,7 +115,7 @@ Public Class RiskIndicators
         Dim strErr As String = String.Empty
 
         If m_RiskEval Is Nothing Then
-            m_RiskEval = New DataAccess.RiskEvaluationsDataset(m_ConnectionString)
+            m_RiskEval = New RiskEvaluationsDataset(m_ConnectionString)
             m_RiskEval.SetSessionVariables(m_Current_user, m_dbtimeout)
         End If
 
@@ -133,7 +133,7 @@ Public Class RiskIndicators
                     ' and written back into flds, so the caller's table gains an "id" key. The
                     ' return value is set before saving, so it is the id of the row being
                     ' inserted.
-                    If Not flds.Contains("id") Then flds("id") = DataAccess.BaseDataSet.GetNextGuid(m_ConnectionString)
+                    If Not flds.Contains("id") Then flds("id") = BaseDataSet.GetNextGuid(m_ConnectionString)
                     AddRiskEvaluation = CType(flds("id"), System.Guid)
                     m_RiskEval.AddRow("Risk_Evaluations", flds)
                     m_RiskEval.Update("Risk_Evaluations")
@@ -204,17 +204,17 @@ Public Class RiskIndicators
 
 #Region " RiskResults "
 
-    Public Function GetRiskResults(ByVal indicatorsId As System.Guid, ByVal groupId As Guid) As DataAccess.RiskIndicatorResultDataset
+    Public Function GetRiskResults(ByVal indicatorsId As System.Guid, ByVal groupId As Guid) As RiskIndicatorResultDataset
 
         If m_RiskResults Is Nothing Then
-            m_RiskResults = New DataAccess.RiskIndicatorResultDataset(m_ConnectionString)
+            m_RiskResults = New RiskIndicatorResultDataset(m_ConnectionString)
         Else
             m_RiskResults.Clear()
         End If
 
         m_RiskResults.SetSessionVariables(m_Current_user, m_dbtimeout)
 
-        m_RiskResults.Fill(DataAccess.Common.Hash("indicators_id", _
+        m_RiskResults.Fill(Common.Hash("indicators_id", _
             indicatorsId, "group_id", groupId))
 
         Return m_RiskResults
@@ -224,7 +224,7 @@ Public Class RiskIndicators
         Dim strErr As String = String.Empty
 
         If m_RiskResults Is Nothing Then
-            m_RiskResults = New DataAccess.RiskIndicatorResultDataset(m_ConnectionString)
+            m_RiskResults = New RiskIndicatorResultDataset(m_ConnectionString)
             m_RiskResults.SetSessionVariables(m_Current_user, m_dbtimeout)
         End If
 
@@ -253,7 +253,7 @@ Public Class RiskIndicators
         Dim strErr As String = String.Empty
 
         If m_RiskResults Is Nothing Then
-            m_RiskResults = New DataAccess.RiskIndicatorResultDataset(m_ConnectionString)
+            m_RiskResults = New RiskIndicatorResultDataset(m_ConnectionString)
             m_RiskResults.SetSessionVariables(m_Current_user, m_dbtimeout)
         End If
 
@@ -330,10 +330,10 @@ Public Class RiskIndicators
 
 #Region " RiskIndicators "
 
-    Public Function GetRiskIndicatorGroups(ByVal facilityId As System.Guid) As DataAccess.RiskIndicatorGroupDataset
+    Public Function GetRiskIndicatorGroups(ByVal facilityId As System.Guid) As RiskIndicatorGroupDataset
 
         If m_RiskGroup Is Nothing Then
-            m_RiskGroup = New DataAccess.RiskIndicatorGroupDataset(m_ConnectionString)
+            m_RiskGroup = New RiskIndicatorGroupDataset(m_ConnectionString)
         Else
             m_RiskGroup.Clear()
         End If
@@ -342,20 +342,20 @@ Public Class RiskIndicators
         ' typed dataset's keys, relations or non-null rules.
         m_RiskGroup.EnforceConstraints = False
 
-        m_RiskGroup.Fill(DataAccess.Common.Hash("facility_id", facilityId))
+        m_RiskGroup.Fill(Common.Hash("facility_id", facilityId))
 
         Return m_RiskGroup
     End Function
 
-    Public Function GetRiskIndicators(ByVal groupId As System.Guid) As DataAccess.RiskIndicatorDataset
+    Public Function GetRiskIndicators(ByVal groupId As System.Guid) As RiskIndicatorDataset
 
         If m_RiskIndicator Is Nothing Then
-            m_RiskIndicator = New DataAccess.RiskIndicatorDataset(m_ConnectionString)
+            m_RiskIndicator = New RiskIndicatorDataset(m_ConnectionString)
         Else
             m_RiskIndicator.Clear()
         End If
 
-        m_RiskIndicator.Fill(DataAccess.Common.Hash("group_id", groupId))
+        m_RiskIndicator.Fill(Common.Hash("group_id", groupId))
 
         Return m_RiskIndicator
     End Function
@@ -386,7 +386,7 @@ Public Class RiskIndicators
 
     Public Function GetRiskEval(ByVal babyId As System.Guid, _
                                 Optional ByVal evalFlds As Collections.Hashtable = Nothing) As System.Guid
-        Dim ds As DataAccess.RiskEvaluationsDataset
+        Dim ds As RiskEvaluationsDataset
         Dim retVal As Guid
         ds = GetRiskEvaluation(babyId)
 
@@ -407,7 +407,7 @@ Public Class RiskIndicators
     Public Function SetupRiskGroup(ByVal groupId As Guid, ByVal evalId As Guid, _
                                            ByVal babyId As Guid) As DataSet
 
-        Dim inds As DataAccess.RiskIndicatorDataset = GetRiskIndicators(groupId)
+        Dim inds As RiskIndicatorDataset = GetRiskIndicators(groupId)
 
         Dim numInds As Integer = inds.Risk_Indicator.Rows.Count
         Dim ds As DataSet = CreateOpenRiskEvalDataset()
@@ -416,7 +416,7 @@ Public Class RiskIndicators
             Return ds
         End If
 
-        Dim results As DataAccess.RiskIndicatorResultDataset = GetRiskResults(evalId, groupId)
+        Dim results As RiskIndicatorResultDataset = GetRiskResults(evalId, groupId)
         Dim numResults As Integer = results.Tables(0).Rows.Count
         Dim newRow As DataRow
 
@@ -470,7 +470,7 @@ Public Class RiskIndicators
         Dim i As Integer
 
         ' Get risk indicators to get row count
-        Dim inds As DataAccess.RiskIndicatorDataset = GetRiskIndicators(groupId)
+        Dim inds As RiskIndicatorDataset = GetRiskIndicators(groupId)
         ' Checked before AddRiskEvaluation so that a group with no indicators never leaves an
         ' evaluation record behind.
         If inds.Risk_Indicator.Rows.Count = 0 Then
@@ -560,7 +560,7 @@ Public Class RiskIndicators
 
         ' Loads the saved results into m_RiskResults. The Select below searches this cache to
         ' choose between insert and update.
-        Dim results As DataAccess.RiskIndicatorResultDataset = GetRiskResults(evalId, groupId)
+        Dim results As RiskIndicatorResultDataset = GetRiskResults(evalId, groupId)
         Dim foundRow() As DataAccess.DsRiskIndicatorResult.Risk_Indicator_ResultRow
 
 

@@ -14,7 +14,7 @@ Public Class SubjectRowMerger
 
         mblnCaptureEvents = CaptureEvents
 
-        mdsReal = New MergeRealDataSet(mMerger(False))
+        mdsReal = New MergeRealDataSet(mMerger.CandidateConnectString(False))
     End Sub
 
     'called when interactive flag is set to true on the given object
@@ -82,7 +82,7 @@ Public Class SubjectRowMerger
         Dim strUpdateStr As String
         ksSubject = New Common.HTKeySet(mv.primary_keys)
         ksSubject.GetValuesFromRow(drwSubject)
-        strUpdateStr = mMerger.GetUpdateStrForMergeStatus(mv, , ksSubject)
+        strUpdateStr = mMerger.GetUpdateStrForMergeStatus(mv, -1, ksSubject)
 
         '--------------------------------------------------
         'Translate foreign keys codes in source to foreign keys in target -------------------------------
@@ -111,7 +111,7 @@ Public Class SubjectRowMerger
 
         'MOD to handle blank key
         'THIS WHOLE thing needs to be done better.  needs aspecial object for identity merges
-        If mv.ID = Merger.MergeViewId.baby Then
+        If mv.ID = Merger.MergeViews.Baby Then
             If BabyDataRowCheck(drwSubject) = Merger.MergeRowStatus.WaitingForManualResolution Then
                 If msCurrentMergeStatus <> Merger.MergeRowStatus.WaitingForManualResolution Then
                     mMerger.UpdateMergeStatus(mv, Merger.MergeRowStatus.WaitingForManualResolution, ksSubject, strUpdateStr)
@@ -162,7 +162,7 @@ Public Class SubjectRowMerger
                         ksCandidateReal.GetValuesFromRow(drwMatchCandidate)
 
                         'assume any merge into the baby table can be used to repopulate the ID number
-                        If mv.ID = Merger.MergeViewId.baby Then
+                        If mv.ID = Merger.MergeViews.Baby Then
                             drwSubject.Item("IDNumber") = DBNull.Value
                         End If
 
@@ -381,7 +381,7 @@ Public Class SubjectRowMerger
                                 match_confidence = matcher.CalcMatchConfidence(SubjectToFind, mdsReal.Tables(0).Rows(lngCurrentFindRow))
                                 If match_confidence >= mv.high_conf_threshold Then
                                     HighConfidenceMatchRow = mdsReal.Tables(0).Rows(lngCurrentFindRow)
-                                    If (mv.ID = Merger.MergeViewId.baby OrElse mv.ID = Merger.MergeViewId.baby_at_visit) Then
+                                    If (mv.ID = Merger.MergeViews.Baby OrElse mv.ID = Merger.MergeViews.Baby) Then
                                         matcher.RecordRowCountForFilterMatchFound(drwMatchFilter.ID, lngRowCount)
                                     End If
                                     Return SearchResult.HighConfMatchFound
@@ -408,16 +408,16 @@ Public Class SubjectRowMerger
 
     Private Function FacilityFilterSQL(ByVal ViewID As Short, ByVal level As Merger.MergeLevel) As String
 
-        If ViewID = Merger.MergeViewId.baby OrElse _
-                ViewID = Merger.MergeViewId.patient OrElse _
-                ViewID = Merger.MergeViewId.baby_at_visit Then
+        If ViewID = Merger.MergeViews.Baby OrElse _
+                ViewID = Merger.MergeViews.Person OrElse _
+                ViewID = Merger.MergeViews.Baby Then
 
             Select Case level
-                Case Merger.MergeLevel.Local, _
-                     Merger.MergeLevel.Facility, _
-                     Merger.MergeLevel.Regional, _
-                     Merger.MergeLevel.Server
-                    If ViewID = Merger.MergeViewId.baby Then
+                Case Merger.MergeLevel.Hospital_Data_Source, Merger.MergeLevel.Hospital_Data_Source_Overwriting_Merge, _
+                     Merger.MergeLevel.Clinic_Data, _
+                     Merger.MergeLevel.HT3X_Upstream_Transfer_Data, _
+                     Merger.MergeLevel.HT4X_Upstream_Transfer_Data
+                    If ViewID = Merger.MergeViews.Baby Then
                         Return " baby.id in (select dbo.Party_known_to_facility.party_id from dbo.Party_known_to_facility where dbo.Party_known_to_facility.facility_id = '" & _
                              mMerger.Facility.ToString & "')"
 
@@ -661,7 +661,7 @@ Public Class SubjectRowMerger
             Dim ksKeyValuesForSubject As New Common.HTKeySet(drwCandidateOTB.primary_keys)
             ksKeyValuesForSubject.GetValuesFromRow(drwSubject)
             Dim strUpdateStr As String
-            strUpdateStr = mMerger.GetUpdateStrForMergeStatus(drwCandidateOTB, , ksKeyValuesForSubject)
+            strUpdateStr = mMerger.GetUpdateStrForMergeStatus(drwCandidateOTB, -1, ksKeyValuesForSubject)
 
 
             Select Case mMerger.TranslateCodeValuesForRow(drwSubject, drwCandidateOTB.ID, True, False)
@@ -680,7 +680,7 @@ Public Class SubjectRowMerger
 
 
             'only assumes no UI action is given to the agency over this data change event
-            If drwCandidateOTB.ID = Merger.MergeViewId.baby Then
+            If drwCandidateOTB.ID = Merger.MergeViews.Baby Then
                 ' ADD special processing for IDNumber in baby table.
                 strIDNumber = Common.NonNullDataItemString(drwCandidateGroupReal, "IDNumber")
                 ' make server priority hold for this field if a server is consulted.
@@ -712,7 +712,7 @@ Public Class SubjectRowMerger
 
 
             ' Fix the problem with the identity column assignments from the TEMP used to accomodate data in the past
-            If drwCandidateOTB.ID = Merger.MergeViewId.baby AndAlso UserSpecifiedOverwriteFields IsNot Nothing AndAlso _
+            If drwCandidateOTB.ID = Merger.MergeViews.Baby AndAlso UserSpecifiedOverwriteFields IsNot Nothing AndAlso _
                 UserSpecifiedOverwriteFields.Contains("birthing_facility_id") AndAlso _
                 Not UserSpecifiedOverwriteFields.Contains("IDNumber") Then
 
@@ -726,7 +726,7 @@ Public Class SubjectRowMerger
             End If
             mMerger.UpdateMergeStatus(drwCandidateOTB, msoutcome, ksKeyValuesForSubject, strUpdateStr)
 
-            mMerger.ExecuteSQLQueue()
+            mMerger.ExecuteSQLQueue(0)
 
             If msoutcome = Merger.MergeRowStatus.Matched Then
                 ' Find all rows in DependantData that have pointers to the row that was merged manually.
@@ -743,17 +743,17 @@ Public Class SubjectRowMerger
                 If mrsOutcome <> msoutcome Then
                     msoutcome = mrsOutcome
                     mMerger.UpdateMergeStatus(drwCandidateOTB, msoutcome, ksKeyValuesForSubject, Nothing)
-                    mMerger.ExecuteSQLQueue()
+                    mMerger.ExecuteSQLQueue(0)
                 End If
 
                 ' Do this only when match is found
                 mMerger.IncrementCounts(intMergeViewID, True)
-                If Not mMerger.ClearObjectCandidates(guidTargetObject, intMergeViewID) Then
+                If Not mMerger.ClearObjectCandidates(guidTargetObject, intMergeViewID, False) Then
                     ' update batch with comments.
                     strMessage = "Could not clear candidate objects"
                     Return Merger.MergeRowStatus.MergerErrorOccurred
                 End If
-                mMerger.ExecuteSQLQueue()
+                mMerger.ExecuteSQLQueue(0)
                 Return msoutcome
             Else
                 strMessage = "Candidate Row was not updated merge_status =" & msoutcome.ToString

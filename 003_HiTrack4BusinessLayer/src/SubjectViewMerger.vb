@@ -287,7 +287,7 @@ Public Class SubjectViewMerger
             mMerger.ClearCachedRowsForParent(primarykeys, drwMV)
         Loop
         If Independant_View AndAlso count_tried <> 0 Then
-            mMerger.ClearCachedRows(mMerger.GetBaseDataBaseTableName(drwMV), "")
+            mMerger.ClearCachedRows(mMerger.GetBaseDataBaseTableName(drwMV, True), "")
             ' Search statistics are logged only for views 3 and 38.
             If drwMV.ID = 3 OrElse drwMV.ID = 38 Then
                 Dim m As New MergeMatcher(mMerger.Matchers(drwMV.view_name))

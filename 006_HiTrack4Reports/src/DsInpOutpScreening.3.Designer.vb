@@ -9,7 +9,7 @@ Partial Public Class DsInpOutpScreening
         Implements Global.System.Collections.IEnumerable
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function AddBabyInfoRow( _
+        Public Overloads Function AddBabyInfoRow( _
                     ByVal id As System.Guid,  _
                     ByVal baby_name As String,  _
                     ByVal birth_date As String,  _

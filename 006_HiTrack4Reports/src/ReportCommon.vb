@@ -162,7 +162,7 @@ Public Module ReportCommon
     ''' <remarks></remarks>
 
     Public Function ArrayStdDev( _
-     ByVal arr,  _
+     ByVal arr As Object,  _
      Optional ByVal SampleStdDev As Boolean = True,  _
      Optional ByVal IgnoreEmpty As Boolean = True _
      ) As Double

@@ -6,7 +6,7 @@ Imports System.Data.SqlClient
 
 Namespace DataAccess
 Public Class DacInsurance
-    Inherits HiTrack_4.BusinessLayer.DataAccess.DataAccessor
+    Inherits HiTrack_4.BusinessLayer.DataAccessor
 
     Friend WithEvents SqlDataAdapter1 As System.Data.SqlClient.SqlDataAdapter
     Friend WithEvents SqlSelectCommand1 As System.Data.SqlClient.SqlCommand

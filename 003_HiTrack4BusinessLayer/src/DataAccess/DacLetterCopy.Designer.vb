@@ -6,7 +6,7 @@ Imports System.Data.SqlClient
 
 Namespace DataAccess
 Public Class DacLetterCopy
-    Inherits HiTrack_4.BusinessLayer.DataAccess.DataAccessor
+    Inherits HiTrack_4.BusinessLayer.DataAccessor
 
     Private SqlDataAdapter1 As System.Data.SqlClient.SqlDataAdapter
     Private SqlSelectCommand1 As System.Data.SqlClient.SqlCommand

@@ -13,7 +13,7 @@ Namespace DataAccess
  Global.System.Xml.Serialization.XmlRootAttribute("DsAmplification"),  _
  Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.DataSet")>  _
 Public Class DsAmplification
-    Inherits HiTrack_4.BusinessLayer.DataAccess.BaseDataSet
+    Inherits HiTrack_4.BusinessLayer.BaseDataSet
 
     Private tableAmplification As AmplificationDataTable
 

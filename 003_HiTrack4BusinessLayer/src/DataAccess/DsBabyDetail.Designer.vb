@@ -13,7 +13,7 @@ Namespace DataAccess
  Global.System.Xml.Serialization.XmlRootAttribute("DsBabyDetail"),  _
  Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.DataSet")>  _
 Partial Public Class DsBabyDetail
-    Inherits Global.BaseDataSet
+    Inherits Global.HiTrack_4.BusinessLayer.BaseDataSet
 
     Private tableprocBabyDetailSelect As procBabyDetailSelectDataTable
     

@@ -13,7 +13,7 @@ Namespace DataAccess
  Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.DataSet"),  _
  Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _
 Public Class DsMergeFieldsForLetterTemplates
-    Inherits Global.HiTrack_4.BusinessLayer.DataAccess.BaseDataSet
+    Inherits Global.HiTrack_4.BusinessLayer.BaseDataSet
     
     Private tableMerge_Fields_for_Letter_Templates_Custom As Merge_Fields_for_Letter_Templates_CustomDataTable
     

@@ -12,7 +12,7 @@ Namespace DataAccess
  Global.System.Xml.Serialization.XmlRootAttribute("DsRecomAction"),  _
  Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.DataSet")>  _
 Public Class DsRecomAction
-    Inherits HiTrack_4.BusinessLayer.DataAccess.BaseDataSet
+    Inherits HiTrack_4.BusinessLayer.BaseDataSet
     
     Private tableprocRecomActionSelect As procRecomActionSelectDataTable
     

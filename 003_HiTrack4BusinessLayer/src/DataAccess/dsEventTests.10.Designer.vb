@@ -38,7 +38,6 @@ Partial Public Class dsEventTests
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _
     Partial Public Class vwPersonFullRowChangeEvent
         Inherits System.EventArgs
         

@@ -1,6 +1,6 @@
 Namespace DataAccess
 Partial Public Class dsEventTests
-    Inherits HiTrack_4.BusinessLayer.DataAccess.BaseDataSet
+    Inherits HiTrack_4.BusinessLayer.BaseDataSet
     
     Partial Public Class EventTestsDataTable
         Inherits Global.System.Data.DataTable

@@ -13,7 +13,7 @@ Namespace DataAccess
  Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.DataSet"),  _
  Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _
 Partial Public Class dsEventTests
-    Inherits HiTrack_4.BusinessLayer.DataAccess.BaseDataSet
+    Inherits HiTrack_4.BusinessLayer.BaseDataSet
     
     Private tableprocEventListAllForBaby As procEventListAllForBabyDataTable
     

@@ -10,7 +10,7 @@ Namespace DataAccess
  Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.DataSet"),  _
  Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _
 Public Class dsFacilityGroup
-    Inherits Global.BaseDataSet
+    Inherits Global.HiTrack_4.BusinessLayer.BaseDataSet
     
     Private tableFacility_Group As Facility_GroupDataTable
     

@@ -3,7 +3,7 @@ Option Explicit On
 
 Namespace DataAccess
 Partial Public Class dsHT4Merge
-    Inherits Global.HiTrack_4.BusinessLayer.DataAccess.BaseDataSet
+    Inherits Global.HiTrack_4.BusinessLayer.BaseDataSet
     
     Partial Public Class Exporting_FacilityDataTable
         Inherits Global.System.Data.TypedTableBase(Of Exporting_FacilityRow)
