@@ -1,0 +1,51 @@
+#!/usr/bin/env bash
+# Serves the web parts on http://127.0.0.1:${HT4_WEB_PORT:-8080} through nginx and Debian's
+# fastcgi-mono-server4 (one FastCGI server hosting every application):
+#   /HiTrack_4/HiTrack_4_Web_PL/  007 web application
+#   /HiTrack_4/WebServices/       009 web services (WSMerger, ...)
+#   /ExceptionReporterWS/         001 crash report service
+# Build first (bash .ci/test or dotnet build HiTrack4.sln). Stop with: scripts/start-web.sh stop
+set -u
+root=$(cd "$(dirname "$0")/.." && pwd)
+port=${HT4_WEB_PORT:-8080}
+run=/tmp/HiTrack4-web
+if [ "${1:-}" = stop ]; then
+  [ -f $run/nginx.pid ] && kill "$(cat $run/nginx.pid)" 2>/dev/null
+  pkill -f "fastcgi-mono-server4.*$run" 2>/dev/null
+  exit 0
+fi
+mkdir -p $run
+apps="/ExceptionReporterWS:$root/001_ExceptionReporterWS/src"
+[ -f "$root/007_HiTrack4/src/bin/HiTrack_4_Web_PL.dll" ] && apps="$apps,/HiTrack_4/HiTrack_4_Web_PL:$root/007_HiTrack4/src"
+[ -f "$root/009_HiTrack4/src/bin/HiTrack_4_WebServices.dll" ] && apps="$apps,/HiTrack_4/WebServices:$root/009_HiTrack4/src"
+cat > $run/nginx.conf <<CONF
+pid $run/nginx.pid;
+error_log $run/nginx-error.log;
+events {}
+http {
+  access_log $run/nginx-access.log;
+  client_max_body_size 100m;
+  client_body_temp_path $run/body;
+  fastcgi_temp_path $run/fastcgi;
+  proxy_temp_path $run/proxy;
+  uwsgi_temp_path $run/uwsgi;
+  scgi_temp_path $run/scgi;
+  server {
+    listen 127.0.0.1:$port;
+    location / {
+      fastcgi_pass unix:$run/fastcgi.sock;
+      include /etc/nginx/fastcgi_params;
+      fastcgi_param PATH_INFO "";
+      fastcgi_param SCRIPT_FILENAME \$document_root\$fastcgi_script_name;
+      fastcgi_read_timeout 600;
+    }
+  }
+}
+CONF
+pkill -f "fastcgi-mono-server4.*$run" 2>/dev/null
+[ -f $run/nginx.pid ] && kill "$(cat $run/nginx.pid)" 2>/dev/null && sleep 1
+MONO_IOMAP=all nohup fastcgi-mono-server4 /applications="$apps" /socket=unix:$run/fastcgi.sock /logfile=$run/fastcgi.log /loglevels=Standard > $run/fastcgi.out 2>&1 &
+for i in $(seq 1 50); do [ -S $run/fastcgi.sock ] && break; sleep 0.2; done
+chmod 777 $run/fastcgi.sock 2>/dev/null
+nginx -c $run/nginx.conf || exit 1
+echo "web parts on http://127.0.0.1:$port/"
