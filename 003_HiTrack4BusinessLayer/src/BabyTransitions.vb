@@ -99,6 +99,25 @@ Partial Public Class BabyTransitions
             Me.mblnLoadRATs = Value
         End Set
     End Property
+    ''' <summary>
+    ''' Reads the current baby's tracking status from its baby row, for callers that passed
+    ''' Guid.Empty. A baby without a row or a status keeps Guid.Empty.
+    ''' </summary>
+    Private Sub DetermineTrackingStatus()
+        Using cmd As New System.Data.SqlClient.SqlCommand("select tracking_status from baby with (NOLOCK) where id = @baby_id", New System.Data.SqlClient.SqlConnection(mstrConnectString))
+            cmd.Parameters.AddWithValue("@baby_id", mguidForBabyid)
+            cmd.Connection.Open()
+            Try
+                Dim o As Object = cmd.ExecuteScalar()
+                If o IsNot Nothing AndAlso Not o Is DBNull.Value Then
+                    mgidCurrentTrackingStatus = New Guid(o.ToString)
+                End If
+            Finally
+                cmd.Connection.Close()
+            End Try
+        End Using
+    End Sub
+
     Public Function SetCurrentBaby(ByVal gidForBabyID As Guid, ByVal gidCurrentBabyState As Guid, ByVal gidCurrentTrackingStatus As Guid) As Boolean
         If Not mguidForBabyid.Equals(gidForBabyID) Then
             lngTransitionsTaken = 0
@@ -839,8 +858,16 @@ Partial Public Class BabyTransitions
 
     End Function
 
-    Private Function GetErrorCorrectionTransitions() As System.Data.DataSet
-
+    Public Function GetErrorCorrectionTransitions() As System.Data.DataSet
+        ' The transitions that correct the current baby's state, as table ErrorCorrectionTs with
+        ' TransitionCode, to_state_code, description and change_tstatus_to.
+        Dim adp As New SqlClient.SqlDataAdapter("[procGetErrorCorrectionTransitions]", mstrConnectString)
+        adp.SelectCommand.CommandType = CommandType.StoredProcedure
+        adp.SelectCommand.Parameters.Add("@baby_id", SqlDbType.UniqueIdentifier).Value = mguidForBabyid
+        adp.SelectCommand.Parameters.Add("@from_state_code", SqlDbType.UniqueIdentifier).Value = mguidCurrentBabyState
+        Dim ds As New System.Data.DataSet
+        adp.Fill(ds, "ErrorCorrectionTs")
+        Return ds
     End Function
 
     Public Function UpdateClassificationsMultiBaby(ByVal strSQLBabyWhereCriteria As String, ByVal gidCurrentfacility As Guid, ByVal refresh_record_change_dates As Boolean) As Boolean

@@ -334,14 +334,14 @@ Partial Public Class DataTranslator
         ' These values are set after the copy, so they override whatever came from the source
         ' row.
         BabyRow.visibility = 1
-        BabyRow.merge_status = BaseDataSet.MergeStatus.Imported
+        BabyRow.merge_status = Merger.MergeRowStatus.Imported
         ds.Baby.AddBabyRow(BabyRow)
 
         Dim MedID As dsHT4Merge.Person_Assigned_Medical_IDRow = ds.Person_Assigned_Medical_ID.NewPerson_Assigned_Medical_IDRow()
 
         ' A medical id row is added only when the source baby has an IDNumber.
         If (CheckRow.IsNull("IDNumber") = False) Then
-            MedID.merge_status = BaseDataSet.MergeStatus.Imported
+            MedID.merge_status = Merger.MergeRowStatus.Imported
             MedID.IDNumber = CStr(CheckRow.Item("IDNumber"))
             MedID.birth_id = id
             MedID.person_id = id
@@ -357,7 +357,7 @@ Partial Public Class DataTranslator
         MatchCandidate = ds.Match_Candidate.NewMatch_CandidateRow()
         MatchCandidate.batch_id = ibNewBatch.GetBatchID
         MatchCandidate.Candidate_ID1 = to_match.ToString
-        MatchCandidate.view_id = MergeViews.DB_Specific_Candidates
+        MatchCandidate.view_id = Merger.MergeViews.Baby
         MatchCandidate.human_clue = "Click Merge with Candidate"
         MatchCandidate.Object_ID = id
         MatchCandidate.id = BaseDataSet.GetNextGuid(mstrConnectMergeDB)

@@ -279,12 +279,12 @@ Partial Public Class DataTranslator
         Select Case msMaybeNew
             Case Merger.MergeRowStatus.WaitingForManualResolution
                 Return msMaybeNew
-            Case Merger.MergeRowStatus.PreviouslyMerged
+            Case Merger.MergeRowStatus.Matched
                 Select Case msCurrent
-                    Case Merger.MergeRowStatus.MergerErrorOccurred, Merger.MergeRowStatus.WaitingForManualResolution, Merger.MergeRowStatus.CodeNotFound
+                    Case Merger.MergeRowStatus.MergerErrorOccurred, Merger.MergeRowStatus.WaitingForManualResolution, Merger.MergeRowStatus.UnknownCodes
                         Return msCurrent
                 End Select
-            Case Merger.MergeRowStatus.CodeNotFound
+            Case Merger.MergeRowStatus.UnknownCodes
                 Select Case msCurrent
                     Case Merger.MergeRowStatus.MergerErrorOccurred, Merger.MergeRowStatus.WaitingForManualResolution
                         Return msCurrent

@@ -1,3 +1,4 @@
+Imports HiTrack_4.BusinessLayer.DataAccess
 Imports System.Data.SqlClient
 Imports System.Data.Common
 

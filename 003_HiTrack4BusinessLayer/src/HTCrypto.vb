@@ -459,6 +459,36 @@ Public Class HTCrypto
     End Function
 
     ''' <summary>
+    ''' Sets the public-key method with the public key (hex text, from the settings or the key
+    ''' file as PublicKeySource says). A missing key gives False.
+    ''' </summary>
+    Private Function PrepareForEncrypt(ByRef oCryptor As XceedEncryptionLib.XceedEncryption) As Boolean
+        Dim oMethod As New XceedEncryptionLib.XceedRSAEncryptionMethod
+        Try
+            oMethod.PublicKey = HexToBinary(GetPublicKey())
+        Catch ex As HiTrackException
+            Return False
+        End Try
+        oCryptor.EncryptionMethod = oMethod
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Sets the public-key method with the private key read from the Merge folder key file. A
+    ''' missing key file gives False.
+    ''' </summary>
+    Private Function PrepareForDecrypt(ByRef oCryptor As XceedEncryptionLib.XceedEncryption) As Boolean
+        Dim oMethod As New XceedEncryptionLib.XceedRSAEncryptionMethod
+        Try
+            oMethod.PrivateKey = HexToBinary(GetPrivateKey())
+        Catch ex As HiTrackException
+            Return False
+        End Try
+        oCryptor.EncryptionMethod = oMethod
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Lines are joined with no separator and the result is trimmed. For example, lines "AB" and
     ''' "CD" give "ABCD". A missing file throws and points to the Decryption Key Set.
     ''' </summary>

@@ -7,6 +7,33 @@ Public Class MedicalPersons
     Dim screener_id As System.Guid
     Dim audiologist_id As System.Guid
 
+    ''' <summary>
+    ''' Builds the two commands the class keeps: the check whether a system person is known only to
+    ''' the given facility or group, and the merge of one system item into another. Both run with
+    ''' the given timeout on their own connection.
+    ''' </summary>
+    Public Sub New(ByVal strConnectString As String, ByVal intTimeout As Integer)
+        cnnStr = strConnectString
+        cmdKnownEx = New SqlClient.SqlCommand("procSystemPersonKnownExclusively", New SqlClient.SqlConnection(cnnStr))
+        With cmdKnownEx
+            .CommandType = CommandType.StoredProcedure
+            .CommandTimeout = intTimeout
+            .Parameters.Add(New SqlClient.SqlParameter("@party_Id", SqlDbType.UniqueIdentifier, 16))
+            .Parameters.Add(New SqlClient.SqlParameter("@g_or_f_id", SqlDbType.UniqueIdentifier, 16))
+            .Parameters.Add(New SqlClient.SqlParameter("@is_facility_group", SqlDbType.Char, 1))
+            .Parameters.Add(New SqlClient.SqlParameter("@known_exclusively", SqlDbType.Char, 1)).Direction = ParameterDirection.Output
+            .Parameters.Add(New SqlClient.SqlParameter("@usage_info", SqlDbType.VarChar, 500)).Direction = ParameterDirection.Output
+        End With
+        cmdMergeTogether = New SqlClient.SqlCommand("procSystemPersonMergeTogether", New SqlClient.SqlConnection(cnnStr))
+        With cmdMergeTogether
+            .CommandType = CommandType.StoredProcedure
+            .CommandTimeout = intTimeout
+            .Parameters.Add(New SqlClient.SqlParameter("@view_id", SqlDbType.SmallInt, 2))
+            .Parameters.Add(New SqlClient.SqlParameter("@from_id", SqlDbType.UniqueIdentifier, 16))
+            .Parameters.Add(New SqlClient.SqlParameter("@target_id", SqlDbType.UniqueIdentifier, 16))
+        End With
+    End Sub
+
     Public Function getMedicalPersons(ByVal sysUse As System.Guid, ByVal facility_id As System.Guid) As System.Data.DataSet
         Dim cmd As New Data.SqlClient.SqlCommand
         With cmd
@@ -134,9 +161,9 @@ Public Class MedicalPersons
         Next
 
         ' The Contact Role check always runs when quick_method is False. In quick mode it runs
-        ' only when no dependant was found and the subject view is Audiologist, Person, 1 or
+        ' only when no dependant was found and the subject view is System_Person, Person, 1 or
         ' Facility.
-        If Not quick_method OrElse (Not retVal AndAlso (subject_view_id = Merger.MergeViews.Audiologist OrElse subject_view_id = Merger.MergeViews.Person OrElse subject_view_id = 1 OrElse subject_view_id = Merger.MergeViews.Facility)) Then
+        If Not quick_method OrElse (Not retVal AndAlso (subject_view_id = Merger.MergeViews.System_Person OrElse subject_view_id = Merger.MergeViews.Person OrElse subject_view_id = 1 OrElse subject_view_id = Merger.MergeViews.Facility)) Then
             'Next, we need to check the Contact Role table.
             'No way this is the best way to do this.  
             'Best way probably is to run a lookup of whether 
@@ -179,15 +206,15 @@ Public Class MedicalPersons
         Select Case subject_view_id
             Case Merger.MergeViews.Baby
                 Return "isnull(' ' + last_name,'') + isnull(', '+first_name,'') + ' '+ convert(varchar(12),birth_datetime) as used_item"
-            Case Merger.MergeViews.Person, Merger.MergeViews.Audiologist
+            Case Merger.MergeViews.Person, Merger.MergeViews.System_Person
                 Return " isnull(' '+last_name,'') + isnull(','+first_name,'') as used_item"
-            Case Merger.MergeViews.Event
+            Case Merger.MergeViews.Event_
                 Return " 'Type:' +event_type + ' ' + convert(varchar(12),event_date) as used_item "
             Case Merger.MergeViews.Contact_Role
                 Return " convert(varchar(12),role_start) as used_item "
-            Case Merger.MergeViews.Medical_Dev_Test
+            Case Merger.MergeViews.Test
                 Return " convert(varchar(12),test_date) as used_item "
-            Case Merger.MergeViews.Medical_Dev_Transfer
+            Case Merger.MergeViews.Transfer
                 Return " isnull(' '+convert(varchar(12),transfered_date),'') as used_item "
             ' Views without their own case fall back to change_datetime.
             Case Else

@@ -93,7 +93,7 @@ Partial Public Class Merger
 
            Try
                Dim strCascadeKeyValue As String = CascadingKeyValueForView(drwMV.ID, ksM)
-               mdsMerge.CascadeUpMergeStatusForView(drwMV.ID, mgidMergingFacility, MergeRowStatus.WaitingOnRows, strCascadeKeyValue, (CInt(HTOperations.HTDetailsOperationCode) & " ," & _
+               mdsMerge.CascadeUpMergeStatusForView(drwMV.ID, mgidMergingFacility, MergeRowStatus.WaitingForDependants, strCascadeKeyValue, (CInt(HTOperations.HTDetailsOperationCode) & " ," & _
                                                    CInt(HTOperations.HTChangeLogOperationCode) & "," & CInt(HTOperations.HTHistoryOperationCode) & "," & _
                                                     CInt(HTOperations.MergeViewErrorsOperationCode) & "," & CInt(HTOperations.ImportErrorsOperationCode)), _
                                                      mBatch.GetBatchID)

@@ -23,12 +23,12 @@ Partial Public Class Merger
              , ByVal intMergeLevel As Short _
              , ByRef strMessage As String) As MergeRowStatus
 
-        ' A promote in progress skips the row without error. Only ReadyToMerge lets the merge go
-        ' on, and any other status fails before any row work starts.
+        ' A merge already running for the facility skips the row without error. Only MergeInProgress
+        ' lets the merge go on, and any other status fails before any row work starts.
         Select Case PrepareForMergeProcess(gidBatchId, intMergeLevel, strMessage)
-            Case BatchStatus.PromoteInProgress
+            Case BatchStatus.FacilityAlreadyMerging
                 Return MergeRowStatus.RowSkipped
-            Case BatchStatus.ReadyToMerge
+            Case BatchStatus.MergeInProgress
             Case Else
                 Return MergeRowStatus.MergerErrorOccurred
         End Select
@@ -294,9 +294,9 @@ Partial Public Class Merger
               , ByVal UserSpecifiedOverwriteFields As Hashtable) As MergeRowStatus
 
         Select Case PrepareForMergeProcess(gidBatchId, intMergeLevel, strMessage)
-            Case BatchStatus.PromoteInProgress
+            Case BatchStatus.FacilityAlreadyMerging
                 Return MergeRowStatus.RowSkipped
-            Case BatchStatus.ReadyToMerge
+            Case BatchStatus.MergeInProgress
             Case Else
                 Return MergeRowStatus.MergerErrorOccurred
         End Select

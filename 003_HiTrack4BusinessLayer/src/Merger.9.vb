@@ -80,6 +80,7 @@ Partial Public Class Merger
     Public Delegate Sub MergeErrorEventHandler(ByVal strErrorMsg As String, ByVal strMoreInfo As String, ByRef blnAbort As Boolean)
     Public Delegate Sub MergeRowProcessedEventHandler(ByVal ViewName As String, ByVal Index As Long, ByVal Total As Long)
     Public Delegate Sub RowMergedEventHandler(ByVal strViewName As String)
+    Public Delegate Sub LetterGenerationRequestEventHandler(ByVal FacilityID As Guid, ByVal BabyID As Guid, ByVal LetterIDs As String, ByVal transitionType As LetterGenerator.TransitionType)
 
 #End Region
 
@@ -155,6 +156,7 @@ Partial Public Class Merger
         Person_Medical_ID = 40
         Change_log = 44
         Hearing_Disposition = 17
+        Transfer = 18
     End Enum
 
     Public Enum System_User_Person_Association_Method As Integer

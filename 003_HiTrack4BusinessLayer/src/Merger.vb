@@ -83,6 +83,23 @@ Partial Public Class Merger
     Public Event MergeAborted As MergeAbortedEventHandler
     Public Event BabyTransitionProcessed As BabyTransitionProcessedEventHandler
     Public Event MergeRowProcessed As MergeRowProcessedEventHandler
+    Public Event LetterGenerationRequest As LetterGenerationRequestEventHandler
+
+    ''' <summary>
+    ''' Candidate (main) and merge database connections, the facility and protocol being merged,
+    ''' the log file and the merge level, whose views and matchers are loaded here. An empty merge
+    ''' connection is taken from the main one.
+    ''' </summary>
+    Public Sub New(ByVal strCandidateConnect As String, ByVal strMergeConnect As String, ByVal gidMergingFacility As Guid, _
+                   ByVal gidProtocol As Guid, ByVal strLogFilePath As String, ByVal intMergeLevel As Short, ByVal strCurrentUserName As String)
+        mstrCandidateConnect = strCandidateConnect
+        If strMergeConnect = "" Then strMergeConnect = Common.MergeConnectionStringFromMain(strCandidateConnect)
+        mstrMergeConnect = strMergeConnect
+        mstrLogFilePath = strLogFilePath
+        SetFacility(gidMergingFacility, gidMergingFacility, gidProtocol, False, strCurrentUserName)
+        MergingLevel = CType(intMergeLevel, MergeLevel)
+    End Sub
+
     Private mblnCaptureEvents As Boolean
     ' {} around a guid in think is a control character for translate!    
     Private Sub SetupMergingFacilityIDVar()

@@ -27,6 +27,30 @@ Public Class MostConclusiveResults
     Private OP As Guid
     Private HTBLSettings As Settings
 
+    ''' <summary>
+    ''' Reads the MCR window and method preset from the settings, loads the result computation
+    ''' methods and ranking rules of that preset, and looks up the inpatient and outpatient methods
+    ''' once. A baby is chosen afterwards with SetCurrentBaby.
+    ''' </summary>
+    Public Sub New(ByVal strConnectString As String, ByVal gidFacilityID As System.Guid, ByRef HTSettings As Settings, ByVal strCurrentUserName As String, ByVal intDBTimeout As Short)
+        mstrConnectString = strConnectString
+        mgidFacilityID = gidFacilityID
+        HTBLSettings = HTSettings
+        IP = New System.Guid(HiTrack_4.StaticData.EHDIStage.Inpatient)
+        OP = New System.Guid(HiTrack_4.StaticData.EHDIStage.Outpatient)
+        mintMCRWindow = GetMCRCalculationRange()
+        mgidMethodPresetID = GetMCRMethodPreset()
+        mdsMCRs = New MostCResutDataSet(strConnectString)
+        mdsMCRs.SetSessionVariables(strCurrentUserName, intDBTimeout)
+        mdsMCRs.Fill(Common.Hash("preset_id", mgidMethodPresetID), "Result_Computation_Method", "Test_Result_Ranking_Rule")
+        gidIPHeadResultMethod = GetMethodID("B", IP)
+        gidIPLeftResultMethod = CleanGuid(GetMethodID("L", IP).ToString)
+        gidIPRightResultMethod = CleanGuid(GetMethodID("R", IP).ToString)
+        gidOPHeadResultMethod = GetMethodID("B", OP)
+        gidOPLeftResultMethod = CleanGuid(GetMethodID("L", OP).ToString)
+        gidOPRightResultMethod = CleanGuid(GetMethodID("R", OP).ToString)
+    End Sub
+
     'functions just to be able to read and display MCR Calculation Range settings without modifying them
     Public Function GetMCRCalculationRange() As Short
 

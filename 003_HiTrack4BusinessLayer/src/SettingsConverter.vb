@@ -566,6 +566,35 @@ Partial Public Class SettingsConverter
         Return ds_ht35
     End Function
     ''' <summary>
+    ''' The HT4 required-field parameter for each slot of HT35ReqFieldNames, looked up by its
+    ''' parameter name. Slots with no HT4 counterpart, or a parameter not found, stay Guid.Empty.
+    ''' </summary>
+    Private Function HT4ReqFieldParameters() As Guid()
+        Dim ht4names() As String = {"Baby_Firstname_Required", "Baby_Birthtime_Required", "Baby_Birth_Order_Required", _
+            "Baby_Birthweight_Required", "Baby_Gender_Required", "Baby_Race_Required", "Baby_Physician_Required", "", _
+            "Screening_Facility_Required", "Baby_Nursery_Required", "Contact_Lastname_Required", "Contact_Firstname_Required", "", _
+            "Contact_Address_Required", "Contact_City_Required", "Contact_State_Required", "Contact_Zip_Required", _
+            "Contact_Phone_Required", "", "", "", "", "Baby_ICU_Days_Required", "Screener_Name_Required", "Baby_MedicalID_Required"}
+        Dim ht4parameters(ht4names.Length - 1) As Guid
+        Using cmd As New SqlClient.SqlCommand("select code from vwParameters where nice_param_name = @nice_param_name", New SqlClient.SqlConnection(cnnHT4.ConnectionString))
+            cmd.Parameters.Add("@nice_param_name", SqlDbType.VarChar, 100)
+            cmd.Connection.Open()
+            Try
+                For i As Integer = 0 To ht4names.Length - 1
+                    If ht4names(i) <> "" Then
+                        cmd.Parameters("@nice_param_name").Value = ht4names(i).Replace("_", " ")
+                        Dim o As Object = cmd.ExecuteScalar()
+                        If o IsNot Nothing AndAlso Not o Is DBNull.Value Then ht4parameters(i) = New Guid(o.ToString)
+                    End If
+                Next
+            Finally
+                cmd.Connection.Close()
+            End Try
+        End Using
+        Return ht4parameters
+    End Function
+
+    ''' <summary>
     ''' Slot order must match HT4ReqFieldParameters. Slot 25 stays Nothing and is skipped by the
     ''' caller.
     ''' </summary>

@@ -381,7 +381,7 @@ Public Class SubjectRowMerger
                                 match_confidence = matcher.CalcMatchConfidence(SubjectToFind, mdsReal.Tables(0).Rows(lngCurrentFindRow))
                                 If match_confidence >= mv.high_conf_threshold Then
                                     HighConfidenceMatchRow = mdsReal.Tables(0).Rows(lngCurrentFindRow)
-                                    If (mv.ID = Merger.MergeViews.Baby OrElse mv.ID = Merger.MergeViews.Baby) Then
+                                    If (mv.ID = Merger.MergeViews.Baby) Then
                                         matcher.RecordRowCountForFilterMatchFound(drwMatchFilter.ID, lngRowCount)
                                     End If
                                     Return SearchResult.HighConfMatchFound
@@ -409,8 +409,7 @@ Public Class SubjectRowMerger
     Private Function FacilityFilterSQL(ByVal ViewID As Short, ByVal level As Merger.MergeLevel) As String
 
         If ViewID = Merger.MergeViews.Baby OrElse _
-                ViewID = Merger.MergeViews.Person OrElse _
-                ViewID = Merger.MergeViews.Baby Then
+                ViewID = Merger.MergeViews.Person Then
 
             Select Case level
                 Case Merger.MergeLevel.Hospital_Data_Source, Merger.MergeLevel.Hospital_Data_Source_Overwriting_Merge, _

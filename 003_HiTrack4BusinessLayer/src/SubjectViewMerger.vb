@@ -184,7 +184,7 @@ Public Class SubjectViewMerger
             primarykeys.GetValuesFromRow(dtrRow)
 
             ' An ApplicationException from one row is swallowed and the loop moves on. The plain
-            ' Exception thrown for InProcess is not caught here and ends the whole view.
+            ' Exception thrown for a row left Imported (in process) is not caught here and ends the whole view.
             Try
                 If Independant_View Then
                     mMerger.FillMergeDataSetDependencies(primarykeys, drwMV)
@@ -192,24 +192,24 @@ Public Class SubjectViewMerger
                 subjectMatch = Nothing
                 rstatus = mRowMerger.ExecuteMergeForRow(drwMV, dtrRow, subjectMatch, parentmatch)
                 Select Case rstatus
-                    Case Merger.MergeRowStatus.InProcess
+                    Case Merger.MergeRowStatus.Imported
                         Throw New Exception("Calling Execute Row Merge with row status of InProcess")
-                    Case Merger.MergeRowStatus.SourceAndDestinationRowsAreEqual, Merger.MergeRowStatus.ManualMerge
+                    Case Merger.MergeRowStatus.RowSkipped
 
                     ' Despite the counter's name, this is the outcome that counts toward
                     ' MergeSuccessfulNoProblems at the end.
-                    Case Merger.MergeRowStatus.SourceAndDestinationRowsHaveBeenMerged
+                    Case Merger.MergeRowStatus.Matched, Merger.MergeRowStatus.NoMatchFoundAdded
                         count_failures += 1
 
-                    Case Merger.MergeRowStatus.ErrorOccured
+                    Case Merger.MergeRowStatus.MergerErrorOccurred
                         status = Merger.BatchStatus.ErrorOccured
-                    Case Merger.MergeRowStatus.SomeUnknownCodesExist
+                    Case Merger.MergeRowStatus.UnknownCodes
                         If status = Merger.BatchStatus.MergeInProgress Or _
                             status = Merger.BatchStatus.WaitingForManualResolution Then
                             status = Merger.BatchStatus.UnknownCodesExist
                         End If
-                    Case Merger.MergeRowStatus.SourceAndDestinationRowHasBeenModfied, _
-                        Merger.MergeRowStatus.SourceAddedDestinationMissing
+                    Case Merger.MergeRowStatus.WaitingForManualResolution, _
+                        Merger.MergeRowStatus.WaitingForDependants
                         If status = Merger.BatchStatus.MergeInProgress Then
                             status = Merger.BatchStatus.WaitingForManualResolution
                         End If

@@ -200,6 +200,45 @@ Public Class UserMaintainence
 
 	End Sub
 
+	''' <summary>
+	''' Saves an edited user: user name, account expiration, and the facilities he may work in.
+	''' Facilities in facilities_checked are granted when he lacks them; those in
+	''' facilities_unchecked are revoked when he has them.
+	''' </summary>
+	Public Sub EditUser(ByVal id As Guid, ByVal Username As String, ByVal PasswordExpiration As DateTime, ByVal chgUser As String, ByVal facilities_checked() As Guid, ByVal facilities_unchecked() As Guid)
+		ChangeUserUsername(id, Username)
+		ChangeUserAccountExpiration(id, PasswordExpiration)
+
+		Dim current As New List(Of Guid)
+		For Each dr As DataRow In New Login(m_ConnectionString).GetUserFacilities(id).Tables(0).Rows
+			current.Add(New Guid(dr.Item("related_party_id").ToString))
+		Next
+		Dim toAdd As New List(Of Guid)
+		For Each f As Guid In facilities_checked
+			If Not current.Contains(f) Then toAdd.Add(f)
+		Next
+		If toAdd.Count > 0 AndAlso Not AddFacilityRightForUser(id, toAdd.ToArray, chgUser) Then
+			Throw New HiTrack_4.BusinessLayer.Exceptions.HiTrackException("The facilities could not be granted to the user - " & id.ToString)
+		End If
+
+		Using cmd As New SqlClient.SqlCommand("delete from contact_role where contact_id = @contact_id and for_party_id = @for_party_id and contact_role_type = @contact_role_type", New SqlClient.SqlConnection(m_ConnectionString))
+			cmd.Parameters.Add("@contact_id", SqlDbType.UniqueIdentifier).Value = id
+			cmd.Parameters.Add("@for_party_id", SqlDbType.UniqueIdentifier)
+			cmd.Parameters.Add("@contact_role_type", SqlDbType.UniqueIdentifier).Value = New Guid("CAAABBBB-FA1C-4398-9230-045D3CE59655")
+			cmd.Connection.Open()
+			Try
+				For Each f As Guid In facilities_unchecked
+					If current.Contains(f) Then
+						cmd.Parameters("@for_party_id").Value = f
+						cmd.ExecuteNonQuery()
+					End If
+				Next
+			Finally
+				cmd.Connection.Close()
+			End Try
+		End Using
+	End Sub
+
 	Public Sub DeleteUser(ByVal id As Guid)
 		Dim da As New HTUserDataSet(m_ConnectionString)
 		da.SetSessionVariables(m_current_user, m_dbtimeout)

@@ -264,6 +264,16 @@ Partial Public Class DsLabTestingReport
 
         Private columnbaby_tracking_status As Global.System.Data.DataColumn
 
+        Private columnbaby_name As Global.System.Data.DataColumn
+
+        Private columnbirth_date As Global.System.Data.DataColumn
+
+        Private columnmedical_id As Global.System.Data.DataColumn
+
+        Private columnbirth_facility As Global.System.Data.DataColumn
+
+        Private columnHeadResultIn As Global.System.Data.DataColumn
+
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Sub New()
             MyBase.New
@@ -471,6 +481,41 @@ Partial Public Class DsLabTestingReport
             End Get
         End Property
 
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property baby_nameColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnbaby_name
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property birth_dateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnbirth_date
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property medical_idColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnmedical_id
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property birth_facilityColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnbirth_facility
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property HeadResultInColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnHeadResultIn
+            End Get
+        End Property
+
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.ComponentModel.Browsable(false)>  _
         Public ReadOnly Property Count() As Integer
@@ -500,9 +545,9 @@ Partial Public Class DsLabTestingReport
         End Sub
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Overloads Function AddBabyInfoRow(ByVal InDate As Date, ByVal HeadResultOut As String, ByVal OutDate As Date, ByVal contact_baby_id As System.Guid, ByVal PC_id As System.Guid, ByVal PC_last_name As String, ByVal PC_first_name As String, ByVal PC_ph_number As String, ByVal PC_line_1 As String, ByVal PC_line_2 As String, ByVal PC_line_3 As String, ByVal PC_city As String, ByVal PC_state As String, ByVal PC_zip As String, ByVal PC_language As String, ByVal Age_in_weeks As Integer, ByVal Physician_id As System.Guid, ByVal Physician_last_name As String, ByVal Physician_first_name As String, ByVal birth_facility_name As String, ByVal nursery As String, ByVal facility_id As System.Guid, ByVal max_test_datetime As Date, ByVal min_test_datetime As Date, ByVal baby_tracking_status As String) As BabyInfoRow
+        Public Overloads Function AddBabyInfoRow(ByVal InDate As Date, ByVal HeadResultOut As String, ByVal OutDate As Date, ByVal contact_baby_id As System.Guid, ByVal PC_id As System.Guid, ByVal PC_last_name As String, ByVal PC_first_name As String, ByVal PC_ph_number As String, ByVal PC_line_1 As String, ByVal PC_line_2 As String, ByVal PC_line_3 As String, ByVal PC_city As String, ByVal PC_state As String, ByVal PC_zip As String, ByVal PC_language As String, ByVal Age_in_weeks As Integer, ByVal Physician_id As System.Guid, ByVal Physician_last_name As String, ByVal Physician_first_name As String, ByVal birth_facility_name As String, ByVal nursery As String, ByVal facility_id As System.Guid, ByVal max_test_datetime As Date, ByVal min_test_datetime As Date, ByVal baby_tracking_status As String, ByVal baby_name As String, ByVal birth_date As String, ByVal medical_id As String, ByVal birth_facility As String, ByVal HeadResultIn As String) As BabyInfoRow
             Dim rowBabyInfoRow As BabyInfoRow = CType(Me.NewRow,BabyInfoRow)
-            Dim columnValuesArray() As Object = New Object() {InDate, HeadResultOut, OutDate, contact_baby_id, PC_id, PC_last_name, PC_first_name, PC_ph_number, PC_line_1, PC_line_2, PC_line_3, PC_city, PC_state, PC_zip, PC_language, Age_in_weeks, Physician_id, Physician_last_name, Physician_first_name, birth_facility_name, nursery, facility_id, max_test_datetime, min_test_datetime, baby_tracking_status}
+            Dim columnValuesArray() As Object = New Object() {InDate, HeadResultOut, OutDate, contact_baby_id, PC_id, PC_last_name, PC_first_name, PC_ph_number, PC_line_1, PC_line_2, PC_line_3, PC_city, PC_state, PC_zip, PC_language, Age_in_weeks, Physician_id, Physician_last_name, Physician_first_name, birth_facility_name, nursery, facility_id, max_test_datetime, min_test_datetime, baby_tracking_status, baby_name, birth_date, medical_id, birth_facility, HeadResultIn}
             rowBabyInfoRow.ItemArray = columnValuesArray
             Me.Rows.Add(rowBabyInfoRow)
             Return rowBabyInfoRow
@@ -577,6 +622,16 @@ Partial Public Class DsLabTestingReport
             Me.columnmin_test_datetime = MyBase.Columns("min_test_datetime")
 
             Me.columnbaby_tracking_status = MyBase.Columns("baby_tracking_status")
+
+            Me.columnbaby_name = MyBase.Columns("baby_name")
+
+            Me.columnbirth_date = MyBase.Columns("birth_date")
+
+            Me.columnmedical_id = MyBase.Columns("medical_id")
+
+            Me.columnbirth_facility = MyBase.Columns("birth_facility")
+
+            Me.columnHeadResultIn = MyBase.Columns("HeadResultIn")
 
         End Sub
 
@@ -683,6 +738,26 @@ Partial Public Class DsLabTestingReport
 
             MyBase.Columns.Add(Me.columnbaby_tracking_status)
 
+            Me.columnbaby_name = New Global.System.Data.DataColumn("baby_name", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+
+            MyBase.Columns.Add(Me.columnbaby_name)
+
+            Me.columnbirth_date = New Global.System.Data.DataColumn("birth_date", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+
+            MyBase.Columns.Add(Me.columnbirth_date)
+
+            Me.columnmedical_id = New Global.System.Data.DataColumn("medical_id", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+
+            MyBase.Columns.Add(Me.columnmedical_id)
+
+            Me.columnbirth_facility = New Global.System.Data.DataColumn("birth_facility", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+
+            MyBase.Columns.Add(Me.columnbirth_facility)
+
+            Me.columnHeadResultIn = New Global.System.Data.DataColumn("HeadResultIn", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+
+            MyBase.Columns.Add(Me.columnHeadResultIn)
+
         End Sub
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -775,6 +850,76 @@ Partial Public Class DsLabTestingReport
             MyBase.New(rb)
             Me.tableBabyInfo = CType(Me.Table,BabyInfoDataTable)
         End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property baby_name() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableBabyInfo.baby_nameColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'baby_name' in table 'BabyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableBabyInfo.baby_nameColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property birth_date() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableBabyInfo.birth_dateColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'birth_date' in table 'BabyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableBabyInfo.birth_dateColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property medical_id() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableBabyInfo.medical_idColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'medical_id' in table 'BabyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableBabyInfo.medical_idColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property birth_facility() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableBabyInfo.birth_facilityColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'birth_facility' in table 'BabyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableBabyInfo.birth_facilityColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property HeadResultIn() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableBabyInfo.HeadResultInColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'HeadResultIn' in table 'BabyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableBabyInfo.HeadResultInColumn) = value
+            End Set
+        End Property
     End Class
 
     '''<summary>

@@ -1,11 +1,12 @@
 ''' <summary>
 ''' Defines ALL Exceptions for HiTrack, which should
 ''' be thrown by the Business Layer.
+''' They derive from the business layer's own, so a catch of the business layer's type catches these too.
 ''' </summary>
-Public Class Exceptions
+Namespace Exceptions
 
     Public Class HiTrackException
-        Inherits Exception
+        Inherits HiTrack_4.BusinessLayer.Exceptions.HiTrackException
 
         Private m_name As String
 
@@ -30,12 +31,12 @@ Public Class Exceptions
     End Class
 
     Public Class QueryTooComplex
-        Inherits HiTrackException
+        Inherits HiTrack_4.BusinessLayer.Exceptions.QueryTooComplex
 
         Public Sub New()
-            MyBase.New("Query Too Complex")
+            MyBase.New()
             Me.Name = "QueryTooComplex"
         End Sub
     End Class
 
-End Class
+End Namespace

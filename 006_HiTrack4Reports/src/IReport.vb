@@ -15,6 +15,13 @@ Imports HiTrack_4_Reports.Reports
     Dim m_protocol As Guid
     Dim m_facility As Guid
 
+    ''' <summary>
+    ''' Every report is made for one database: the connection string its queries and filter lists use.
+    ''' </summary>
+    Protected Sub New(ByVal ConnectionString As String)
+        m_ConnectionString = ConnectionString
+    End Sub
+
     MustOverride Sub SetExplanationText(ByRef ExplanationSection As CrystalDecisions.CrystalReports.Engine.Section)
     ''' <summary>
     ''' The collection is only created in SetUpCriteria, so reading this before that call throws.
@@ -70,7 +77,7 @@ Imports HiTrack_4_Reports.Reports
     ''' callers see through FilterElement, so inserting or moving one entry shifts every later
     ''' index. Custom fields always follow the fixed elements.
     ''' </summary>
-    Public Sub SetUpCriteria(ByVal facility_id As Guid, ByVal user_id As Guid, ByVal doc_dataset As DataSet)
+    Public Sub SetUpCriteria(ByVal facility_id As Guid, ByVal user_id As Guid, Optional ByVal doc_dataset As DataSet = Nothing)
         Dim row As DataRow
         Dim objectPossibleValue As String
         Dim i As Integer

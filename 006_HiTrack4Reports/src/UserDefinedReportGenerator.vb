@@ -454,14 +454,11 @@ Public Class UserDefinedReportGenerator
     End Property
 
 End Class
-Public Enum FilterType
-    DateFilter = 0
-    NumericFilter = 1
-    StringFilter = 2
-    ChoiceFilter = 3
-End Enum
 Public Enum GROUP_BY_OPTION
     NO_GROUP = 0
     BIRTH_GROUP = 1
     SCREENING_GROUP = 2
+    GROUP_BY_NONE = NO_GROUP
+    GROUP_BY_FACILITY = BIRTH_GROUP
+    GROUP_BY_IP_SCR_SITE = SCREENING_GROUP
 End Enum

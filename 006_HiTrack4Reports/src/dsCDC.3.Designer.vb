@@ -359,6 +359,16 @@ Partial Public Class dsCDC
         Inherits Global.System.Data.DataTable
         Implements Global.System.Collections.IEnumerable
 
+        Private columnear As Global.System.Data.DataColumn
+
+        Private columnlaterality As Global.System.Data.DataColumn
+
+        Private columntype As Global.System.Data.DataColumn
+
+        Private columndegree As Global.System.Data.DataColumn
+
+        Private columnn As Global.System.Data.DataColumn
+
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Sub New()
             MyBase.New
@@ -391,6 +401,41 @@ Partial Public Class dsCDC
             Me.InitVars
         End Sub
 
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property earColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnear
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property lateralityColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnlaterality
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property typeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columntype
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property degreeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columndegree
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property nColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnn
+            End Get
+        End Property
+
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.ComponentModel.Browsable(false)>  _
         Public ReadOnly Property Count() As Integer
@@ -420,6 +465,15 @@ Partial Public Class dsCDC
         End Sub
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Function AddHearing_Loss_CountsRow(ByVal ear As String, ByVal laterality As String, ByVal type As String, ByVal degree As String, ByVal n As Integer) As Hearing_Loss_CountsRow
+            Dim rowHearing_Loss_CountsRow As Hearing_Loss_CountsRow = CType(Me.NewRow,Hearing_Loss_CountsRow)
+            Dim columnValuesArray() As Object = New Object() {ear, laterality, type, degree, n}
+            rowHearing_Loss_CountsRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowHearing_Loss_CountsRow)
+            Return rowHearing_Loss_CountsRow
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Overridable Function GetEnumerator() As Global.System.Collections.IEnumerator Implements Global.System.Collections.IEnumerable.GetEnumerator
             Return Me.Rows.GetEnumerator
         End Function
@@ -439,10 +493,40 @@ Partial Public Class dsCDC
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Friend Sub InitVars()
 
+            Me.columnear = MyBase.Columns("ear")
+
+            Me.columnlaterality = MyBase.Columns("laterality")
+
+            Me.columntype = MyBase.Columns("type")
+
+            Me.columndegree = MyBase.Columns("degree")
+
+            Me.columnn = MyBase.Columns("n")
+
         End Sub
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Private Sub InitClass()
+
+            Me.columnear = New Global.System.Data.DataColumn("ear", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+
+            MyBase.Columns.Add(Me.columnear)
+
+            Me.columnlaterality = New Global.System.Data.DataColumn("laterality", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+
+            MyBase.Columns.Add(Me.columnlaterality)
+
+            Me.columntype = New Global.System.Data.DataColumn("type", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+
+            MyBase.Columns.Add(Me.columntype)
+
+            Me.columndegree = New Global.System.Data.DataColumn("degree", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+
+            MyBase.Columns.Add(Me.columndegree)
+
+            Me.columnn = New Global.System.Data.DataColumn("n", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+
+            MyBase.Columns.Add(Me.columnn)
 
         End Sub
 
@@ -536,6 +620,76 @@ Partial Public Class dsCDC
             MyBase.New(rb)
             Me.tableHearing_Loss_Counts = CType(Me.Table,Hearing_Loss_CountsDataTable)
         End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property ear() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableHearing_Loss_Counts.earColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ear' in table 'Hearing_Loss_Counts' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableHearing_Loss_Counts.earColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property laterality() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableHearing_Loss_Counts.lateralityColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'laterality' in table 'Hearing_Loss_Counts' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableHearing_Loss_Counts.lateralityColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property type() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableHearing_Loss_Counts.typeColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'type' in table 'Hearing_Loss_Counts' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableHearing_Loss_Counts.typeColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property degree() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableHearing_Loss_Counts.degreeColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'degree' in table 'Hearing_Loss_Counts' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableHearing_Loss_Counts.degreeColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property n() As Integer
+            Get
+                Try
+                    Return CType(Me(Me.tableHearing_Loss_Counts.nColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'n' in table 'Hearing_Loss_Counts' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableHearing_Loss_Counts.nColumn) = value
+            End Set
+        End Property
     End Class
 
     '''<summary>

@@ -1,5 +1,5 @@
 // Stand-in for Aspose.Words, not the vendor's code: a small RTF document model with the members
-// HiTrack's LetterGenerator calls. A document is the RTF header (font/colour/style tables) and a
+// the business layer's LetterGenerator calls. A document is the RTF header (font/colour/style tables) and a
 // list of sections (the body text between \sect marks). MailMerge fills MERGEFIELD fields.
 using System;
 using System.Collections;
@@ -46,13 +46,13 @@ namespace Aspose.Words
             using (var ms = new MemoryStream())
             {
                 stream.CopyTo(ms);
-                Load(Encoding.Default.GetString(ms.ToArray()));
+                Load(Rtf.Ansi.GetString(ms.ToArray()));
             }
         }
 
         public Document(string fileName)
         {
-            Load(Encoding.Default.GetString(File.ReadAllBytes(fileName)));
+            Load(Rtf.Ansi.GetString(File.ReadAllBytes(fileName)));
         }
 
         private Document() { }
@@ -125,14 +125,14 @@ namespace Aspose.Words
         public void Save(Stream stream, SaveFormat saveFormat)
         {
             CheckFormat(saveFormat);
-            byte[] bytes = Encoding.Default.GetBytes(ToRtf());
+            byte[] bytes = Rtf.Ansi.GetBytes(ToRtf());
             stream.Write(bytes, 0, bytes.Length);
         }
 
         public void Save(string fileName, SaveFormat saveFormat)
         {
             CheckFormat(saveFormat);
-            File.WriteAllBytes(fileName, Encoding.Default.GetBytes(ToRtf()));
+            File.WriteAllBytes(fileName, Rtf.Ansi.GetBytes(ToRtf()));
         }
 
         private static void CheckFormat(SaveFormat saveFormat)

@@ -48,6 +48,15 @@ namespace Aspose.Words
     /// <summary>RTF text helpers of the stand-in.</summary>
     internal static class Rtf
     {
+        // RTF text is 8-bit ANSI (\ansi, code page 1252); \'xx escapes are read in it too.
+        internal static readonly Encoding Ansi = GetAnsi();
+
+        private static Encoding GetAnsi()
+        {
+            try { return Encoding.GetEncoding(1252); }
+            catch (Exception) { return Encoding.GetEncoding(28591); }
+        }
+
         private static readonly string[] HeaderGroups = { "fonttbl", "colortbl", "stylesheet", "info", "*", "listtable", "listoverridetable", "rsidtbl", "generator" };
 
         internal static int MatchingBrace(string s, int open)
@@ -217,7 +226,7 @@ namespace Aspose.Words
                     if (i + 1 < rtf.Length && rtf[i + 1] == '\'')
                     {
                         if (!skipping && i + 3 < rtf.Length)
-                            sb.Append(Encoding.Default.GetString(new[] { Convert.ToByte(rtf.Substring(i + 2, 2), 16) }));
+                            sb.Append(Ansi.GetString(new[] { Convert.ToByte(rtf.Substring(i + 2, 2), 16) }));
                         i += 3;
                         continue;
                     }

@@ -110,14 +110,9 @@ namespace CrystalDecisions.CrystalReports.Engine
             get
             {
                 if (index < 0) throw new ArgumentOutOfRangeException("index");
-                while (items.Count <= index) items.Add(new Section("Section" + (items.Count + 1)));
+                while (items.Count <= index) items.Add(new Section());
                 return items[index];
             }
-        }
-
-        public int Count
-        {
-            get { return items.Count; }
         }
 
         public IEnumerator<Section> GetEnumerator()
@@ -135,13 +130,6 @@ namespace CrystalDecisions.CrystalReports.Engine
     {
         private readonly SectionFormat format = new SectionFormat();
         private readonly ReportObjects reportObjects = new ReportObjects();
-
-        public Section(string name)
-        {
-            Name = name;
-        }
-
-        public string Name { get; private set; }
 
         public SectionFormat SectionFormat
         {
@@ -176,11 +164,6 @@ namespace CrystalDecisions.CrystalReports.Engine
             }
         }
 
-        public int Count
-        {
-            get { return items.Count; }
-        }
-
         public IEnumerator<ReportObject> GetEnumerator()
         {
             return items.GetEnumerator();
@@ -211,13 +194,25 @@ namespace CrystalDecisions.CrystalReports.Engine
         public string Text { get; set; }
     }
 
-    /// <summary>Writes text lines as a plain PDF: Courier, 60 lines a page.</summary>
+    /// <summary>Writes text lines as a plain PDF: Courier, 60 lines of 110 characters a page.</summary>
     internal static class SimplePdf
     {
         private const int LinesPerPage = 60;
+        private const int CharsPerLine = 110;
 
-        public static byte[] Write(IList<string> lines)
+        public static byte[] Write(IList<string> text)
         {
+            var lines = new List<string>();
+            foreach (string line in text)
+            {
+                string rest = line ?? "";
+                while (rest.Length > CharsPerLine)
+                {
+                    lines.Add(rest.Substring(0, CharsPerLine));
+                    rest = rest.Substring(CharsPerLine);
+                }
+                lines.Add(rest);
+            }
             var pages = new List<string>();
             for (int start = 0; start < Math.Max(lines.Count, 1); start += LinesPerPage)
             {

@@ -1,4 +1,6 @@
 // A stand-in for the Crystal Reports renderer: CrystalDecisions.Shared, the members the project calls.
+[assembly: System.CLSCompliant(true)]
+
 namespace CrystalDecisions.Shared
 {
     /// <summary>Formats ExportToDisk writes.</summary>

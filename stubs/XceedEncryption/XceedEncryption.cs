@@ -1,5 +1,5 @@
 // Stand-in for the Xceed Encryption COM library (XceedEncryptionLib), not the vendor's code.
-// It holds only the members HiTrack's HTCrypto calls. Files are encrypted for real: a fresh AES
+// It holds only the members the business layer's HTCrypto calls. Files are encrypted for real: a fresh AES
 // key is made for each file, the file is encrypted with it, and the AES key is sealed with the
 // RSA public key (a CSP key blob, as the key files hold it in hex); decryption opens the AES key
 // with the RSA private key blob.

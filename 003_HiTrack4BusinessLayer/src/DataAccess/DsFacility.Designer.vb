@@ -760,7 +760,7 @@ Partial Public Class DsFacility
             MyBase.Columns.Add(Me.columnprotocol_id)
             Me.columnprotocol_name = New Global.System.Data.DataColumn("protocol_name", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnprotocol_name)
-            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnfacility_id, Me.columnprotocol_id}, true))
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Protocol_used_by_FacilityPK", New Global.System.Data.DataColumn() {Me.columnfacility_id, Me.columnprotocol_id}, true))
             Me.columnfacility_id.AllowDBNull = false
             Me.columnprotocol_id.AllowDBNull = false
         End Sub

@@ -613,7 +613,7 @@ Partial Public Class DsMergeViews
             MyBase.Columns.Add(Me.columnbase_table)
             Me.columnalias_for = New Global.System.Data.DataColumn("alias_for", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnalias_for)
-            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnID}, true))
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Merge_ViewPK", New Global.System.Data.DataColumn() {Me.columnID}, true))
             Me.columnID.AllowDBNull = false
             Me.columnID.Unique = true
         End Sub
@@ -923,7 +923,7 @@ Partial Public Class DsMergeViews
             MyBase.Columns.Add(Me.columnprim_key)
             Me.columndep_type = New Global.System.Data.DataColumn("dep_type", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columndep_type)
-            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnid}, true))
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Merge_View_DependencyPK", New Global.System.Data.DataColumn() {Me.columnid}, true))
             Me.columnid.AllowDBNull = false
             Me.columnid.Unique = true
         End Sub
@@ -1247,7 +1247,7 @@ Partial Public Class DsMergeViews
             MyBase.Columns.Add(Me.columnUI_usage)
             Me.columnUI_sequence = New Global.System.Data.DataColumn("UI_sequence", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnUI_sequence)
-            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnID}, true))
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Merge_View_FieldPK", New Global.System.Data.DataColumn() {Me.columnID}, true))
             Me.columnID.AllowDBNull = false
             Me.columnID.Unique = true
         End Sub
@@ -1557,7 +1557,7 @@ Partial Public Class DsMergeViews
             MyBase.Columns.Add(Me.columnfail_ok)
             Me.columnreal_command_text = New Global.System.Data.DataColumn("real_command_text", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnreal_command_text)
-            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnID}, true))
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Merge_View_SQLCommandPK", New Global.System.Data.DataColumn() {Me.columnID}, true))
             Me.columnID.AllowDBNull = false
             Me.columnID.Unique = true
         End Sub

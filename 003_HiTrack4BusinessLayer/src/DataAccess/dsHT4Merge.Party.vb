@@ -289,7 +289,7 @@ Partial Public Class dsHT4Merge
             MyBase.Columns.Add(Me.columnchange_user_id)
             Me.columnmerge_status = New Global.System.Data.DataColumn("merge_status", GetType(Byte), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnmerge_status)
-            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnid}, true))
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("PartyPK", New Global.System.Data.DataColumn() {Me.columnid}, true))
             Me.columnid.AllowDBNull = false
             Me.columnid.Unique = true
         End Sub

@@ -611,7 +611,7 @@ Partial Public Class dsHT4Merge
             MyBase.Columns.Add(Me.columnht35_pkey)
             Me.columneducation_level = New Global.System.Data.DataColumn("education_level", GetType(Global.System.Guid), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columneducation_level)
-            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnid}, true))
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("PersonPK", New Global.System.Data.DataColumn() {Me.columnid}, true))
             Me.columnid.AllowDBNull = false
             Me.columnid.Unique = true
         End Sub

@@ -2791,13 +2791,13 @@ Partial Public Class dsHT4Merge
         Public Property scale() As String
             Get
                 Try 
-                    Return CType(Me(Me.tableTest.scaleColumn),String)
+                    Return CType(Me(Me.tableTest.scale),String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("The value for column 'scale' in table 'Test' is DBNull.", e)
                 End Try
             End Get
             Set
-                Me(Me.tableTest.scaleColumn) = value
+                Me(Me.tableTest.scale) = value
             End Set
         End Property
         

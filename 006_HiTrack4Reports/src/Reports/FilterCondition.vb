@@ -189,7 +189,7 @@ Namespace Reports
                 Else
                     Select Case Type
                         Case FilterType.String
-                            sSQL = ValueName & " " & OperatorValue & " '" & Value2.ToString.Replace("'", "''") & "'"
+                            sSQL = ValueName & " " & OperatorValue & " '" & Value1.ToString.Replace("'", "''") & "'"
                         Case FilterType.Date
                             If OperatorValue = "Between" Then
                                 If Not Value1 Is Nothing And Not Value2 Is Nothing Then
@@ -223,7 +223,7 @@ Namespace Reports
                                 sSQL = ValueName & " >= '" & CStr(Value1).Replace("'", "''") & "' AND "
                                 sSQL &= ValueName & " <= '" & CStr(Value2).Replace("'", "''") & "'"
                             Else
-                                sSQL = ValueName & " " & OperatorValue & " '" & CStr(Value1).Replace("'", "''") & "'"
+                                sSQL = ValueName & " " & OperatorValue & " '" & CStr(Value2).Replace("'", "''") & "'"
                             End If
 
                         Case Else

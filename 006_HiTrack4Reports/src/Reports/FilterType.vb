@@ -5,5 +5,10 @@ Namespace Reports
         StringFilter = 2
         ChoiceFilter = 3
         ExistsInSubqueryFilter = 4
+        [Date] = DateFilter
+        Number = NumericFilter
+        [String] = StringFilter
+        Choice = ChoiceFilter
+        [Boolean] = ExistsInSubqueryFilter
     End Enum
 End Namespace

@@ -1,0 +1,130 @@
+Imports HiTrack_4.BusinessLayer
+
+' Jobs of the business layer that run without the database.
+Public Class BusinessLayerTests
+
+    ' A connection string that is never opened by these tests.
+    Private Const NoDatabase As String = "Data Source=127.0.0.1,1433;Initial Catalog=HiTrack_4;User ID=none;Password=none"
+
+    Private Shared Function NewTempFolder() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "bltest_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder & Path.DirectorySeparatorChar
+    End Function
+
+    ' Login compares the stored password with encryptPassword of the typed one, so the same
+    ' password must always give the same text, another password another text, and never the
+    ' plain text. DES works in 8-byte blocks with padding: 7 characters give 8, 8 give 16.
+    <Fact>
+    Public Sub EncryptPassword_IsRepeatableAndHidesThePassword()
+        Dim once As String = Common.encryptPassword("admin12")
+        Assert.Equal(once, Common.encryptPassword("admin12"))
+        Assert.NotEqual(once, Common.encryptPassword("admin13"))
+        Assert.NotEqual("admin12", once)
+        Assert.Equal(8, once.Length)
+        Assert.Equal(16, Common.encryptPassword("admin123").Length)
+    End Sub
+
+    ' A letter template in another language: accented letters become RTF escapes and line
+    ' breaks paragraphs; written out as a letter file it reads back as the original text.
+    <Fact>
+    Public Sub LetterTemplate_BuildsRtfThatReadsBackAsTheText()
+        Dim lg As New LetterGenerator(NoDatabase, Guid.Empty, "test", 30, New Hashtable)
+        Dim spanish As New Guid("CCCCBBBB-FA1C-4398-9230-045D3CE59601")
+        Dim body As String = lg.ConvertTextToRTF("Estimada mamá," & vbCrLf & "Su bebé", spanish)
+        Assert.Equal("Estimada mam\'e1,\par" & vbLf & "Su beb\'e9", body)
+
+        Dim file As String = NewTempFolder() & "letter.rtf"
+        lg.WriteTemplateToFile(System.Text.Encoding.Default.GetBytes("{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0 " & body & "}"), file)
+        Assert.Equal("Estimada mamá," & vbCrLf & "Su bebé", lg.GetTemplateTextOnly(file))
+    End Sub
+
+    ' An export for transfer is zipped, encrypted with the state's public key (taken from the
+    ' Encryption Key setting) and zipped again under its ETF4 name in the transfer location.
+    ' (Reading it back is left out: the code's "\" paths do not resolve under Mono on Linux.)
+    <Fact>
+    Public Sub TransferFile_IsEncryptedIntoEtf4()
+        Dim root As String = NewTempFolder()
+        Dim publicKey As String
+        Using rsa As New System.Security.Cryptography.RSACryptoServiceProvider(1024)
+            publicKey = BitConverter.ToString(rsa.ExportCspBlob(False)).Replace("-", "")
+        End Using
+
+        Dim s As New Settings(NoDatabase, "test", 30)
+        Dim ds As DataAccess.SettingsDataSet = s.GetAllSettingsDataSet()
+        Dim r As DataAccess.DsSettings.vwParametersRow = ds.vwParameters.NewvwParametersRow()
+        r.code = Guid.NewGuid()
+        r.nice_param_name = "Encryption Key"
+        r.nice_task_area = "Merge"
+        r.system_wide_default = publicKey
+        ds.vwParameters.AddvwParametersRow(r)
+
+        Dim export As New DataSet("dsHT4Merge")
+        export.Tables.Add("Exporting_Facility").Columns.Add("id")
+        export.Tables(0).Columns.Add("protocol_used")
+        export.Tables(0).Rows.Add("11111111-2222-3333-4444-555555555555", "66666666-2222-3333-4444-555555555555")
+
+        Dim crypto As New HTCrypto(NoDatabase, root, s)
+        Dim destination As String = NewTempFolder()
+        Dim etf As String = crypto.EncryptHT4TransferFile(export, "General Hospital", destination, ExportFileNameConstants.STANDARD_DATA_TRANSFER, Guid.NewGuid(), Guid.NewGuid())
+        Assert.True(System.IO.File.Exists(etf))
+        Assert.EndsWith("-STD.ETF4", etf)
+        Assert.Equal("False", crypto.IsZipPasswordProtected(etf))
+    End Sub
+
+    ' An export file zipped with a password is marked as protected and comes back unchanged
+    ' only with that password.
+    <Fact>
+    Public Sub ExportFile_ZipsWithPasswordAndUnzips()
+        Dim folder As String = NewTempFolder()
+        Dim crypto As New HTCrypto(NoDatabase, folder)
+        Dim source As String = folder & HTCrypto.FILENAME_TO_EXPORT
+        System.IO.File.WriteAllText(source, "<Export><Baby id=""1"" /></Export>")
+        Dim message As String = ""
+
+        Assert.True(crypto.ZipIndividualFile(source, folder & HTCrypto.ZIPPED_TEMPORARY_FILE_NAME, "Secret1", message), message)
+        Assert.Equal("True", crypto.IsZipPasswordProtected(folder & HTCrypto.ZIPPED_TEMPORARY_FILE_NAME))
+
+        Dim target As String = NewTempFolder()
+        Assert.False(crypto.UnZip(target, folder & HTCrypto.ZIPPED_TEMPORARY_FILE_NAME, "wrong", message))
+        Assert.True(crypto.UnZip(target, folder & HTCrypto.ZIPPED_TEMPORARY_FILE_NAME, "Secret1", message), message)
+        Assert.Equal("<Export><Baby id=""1"" /></Export>", System.IO.File.ReadAllText(target & HTCrypto.FILENAME_TO_EXPORT))
+    End Sub
+
+    ' Required fields of a task area: a field set as required ("Y") and not entered is listed;
+    ' once entered, or when the parameter is not required, it is not.
+    <Fact>
+    Public Sub FieldValidator_ListsRequiredFieldsNotEntered()
+        Dim s As New Settings(NoDatabase, "test", 30)
+        Dim ds As DataAccess.SettingsDataSet = s.GetAllSettingsDataSet()
+        AddParameter(ds, "Baby Lastname Required", "Y")
+        AddParameter(ds, "Baby Gender Required", "Y")
+        AddParameter(ds, "Baby Race Required", "N")
+        Dim fv As New FieldValidator(NoDatabase, s)
+
+        Dim flds As New Hashtable
+        flds("Baby_Lastname_Required") = "Smith"
+        flds("Baby_Gender_Required") = ""
+        Assert.Equal("Baby_Gender_Required", fv.checkRequiredFields("Baby_Demographics", Guid.Empty, Guid.Empty, Guid.Empty, Guid.Empty, flds))
+
+        flds("Baby_Gender_Required") = "F"
+        Assert.Equal("", fv.checkRequiredFields("Baby_Demographics", Guid.Empty, Guid.Empty, Guid.Empty, Guid.Empty, flds))
+    End Sub
+
+    Private Shared Sub AddParameter(ByVal ds As DataAccess.SettingsDataSet, ByVal name As String, ByVal system_default As String)
+        Dim r As DataAccess.DsSettings.vwParametersRow = ds.vwParameters.NewvwParametersRow()
+        r.code = Guid.NewGuid()
+        r.nice_param_name = name
+        r.nice_task_area = "Baby Demographics"
+        r.UIentry_type = "R"
+        r.system_wide_default = system_default
+        r.data_domain = "YN"
+        r.description = name
+        r.facility_settable = "Y"
+        r.group_settable = "Y"
+        r.site_settable = "Y"
+        r.user_settable = "N"
+        ds.vwParameters.AddvwParametersRow(r)
+    End Sub
+
+End Class
