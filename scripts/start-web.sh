@@ -5,10 +5,11 @@
 #   /HiTrack_4/WebServices/       009 web services (WSMerger, ...)
 #   /ExceptionReporterWS/         001 crash report service
 # Build first (bash .ci/test or dotnet build HiTrack4.sln). Stop with: scripts/start-web.sh stop
+# (HT4_WEB_RUN sets the folder of its pid, socket and logs, /tmp/HiTrack4-web unless set).
 set -u
 root=$(cd "$(dirname "$0")/.." && pwd)
 port=${HT4_WEB_PORT:-8080}
-run=/tmp/HiTrack4-web
+run=${HT4_WEB_RUN:-/tmp/HiTrack4-web}
 if [ "${1:-}" = stop ]; then
   [ -f $run/nginx.pid ] && kill "$(cat $run/nginx.pid)" 2>/dev/null
   pkill -f "fastcgi-mono-server4.*$run" 2>/dev/null

@@ -282,7 +282,7 @@ Public Class WSMerger
         Setup()
         Dim dr As DataRow = dsMergeRowDataSet.Tables(strSourceTableName).Rows(0)
         Dim o(dr.Table.Columns.Count - 1) As Object
-        If mMerger.TranslateCodeValuesForRow(dr, intMergeViewID, blnResetMergeViewTranslations, blnGetEnglish, strProblemFields) <> Merger.MergeRowStatus.StageOneCodeIssues Then
+        If mMerger.TranslateCodeValuesForRow(dr, intMergeViewID, blnResetMergeViewTranslations, blnGetEnglish, strProblemFields) <> Merger.MergeRowStatus.UnknownCodes Then
             For i As Short = 0 To CShort(dr.Table.Columns.Count - 1)
                 If Not dr.IsNull(i) Then o(i) = dr.Item(i)
             Next i
