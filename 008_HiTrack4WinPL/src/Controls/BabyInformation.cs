@@ -66,7 +66,7 @@ namespace HiTrack_4_Win_PL.Controls
 
         private DateTimePicker dtTmPkerBirthDate;
         private babyDetail babyDetail;
-        private RiskIndicators HTRiskIndicators;
+        private HiTrack_4.BusinessLayer.RiskIndicators HTRiskIndicators;
         private DataSet dsBaby;
         private SAVE_MODE mode;
         
@@ -130,7 +130,7 @@ namespace HiTrack_4_Win_PL.Controls
             babyDetail = new babyDetail(MainForm.Session.DataConnection.ConnectString, MainForm.Session.User.Name, MainForm.Session.DatabaseTimeout);
             babycontact = new Contacts(MainForm.Session.DataConnection.ConnectString, MainForm.Session.Baby.Id, "B", "A");
             babycontact.SetSessionVariables(MainForm.Session.User.Name, MainForm.Session.DatabaseTimeout);
-            HTRiskIndicators = new RiskIndicators(MainForm.Session.DataConnection.ConnectString
+            HTRiskIndicators = new HiTrack_4.BusinessLayer.RiskIndicators(MainForm.Session.DataConnection.ConnectString
                 , MainForm.Session.User.Name, MainForm.Session.DatabaseTimeout);
 
             SetupDDLs();

@@ -7,9 +7,9 @@ using System.Data;
 using Microsoft.VisualBasic;
 
 using HiTrack_4.BusinessLayer;
-using HiTrack_4.BusinessLayer.Common;
 using HiTrack_4.BusinessLayer.Exceptions;
 using HiTrack_4.BusinessLayer.DataAccess;
+using HTKeySet = HiTrack_4.BusinessLayer.Common.HTKeySet;
 using HiTrack_4_Win_PL.Common;
 using HiTrack_4_Win_PL.Forms;
 
@@ -1530,7 +1530,7 @@ namespace HiTrack_4_Win_PL.Controls
 					// moved outside node Expanded event due to strange behavior,
 					// preferance/search lag
 					// MUST BE AFTER RESET PARAMTERS
-					if(current_merge_level == (int)Merger.MergeLevel.Conversion)
+					if(current_merge_level == (int)Merger.MergeLevel.Conversion_into_Blank_HT4_DB)
 					{
 						// Conversion batches always use the flat view. Unchecking the box fires
 						// CheckedChanged, which reloads through this method with the flag cleared,
@@ -2028,11 +2028,11 @@ namespace HiTrack_4_Win_PL.Controls
 
 						switch(m.TranslateCodeValuesForField(merge_field , batchdata[i][merge_field] ,ref buff ,(int)MergeView["id"],true,true))
 						{
-							case Merger.MergeRowStatus.Resolved:
+							case Merger.MergeRowStatus.Matched:
 								// good value...
 								decode += buff;
 								break;
-							case Merger.MergeRowStatus.ReadyToMerge:
+							case Merger.MergeRowStatus.Imported:
 								// use the item in the row...
 								decode += batchdata[i][merge_field].ToString().Replace("12:00:00 AM","");
 								break;
@@ -2141,39 +2141,28 @@ namespace HiTrack_4_Win_PL.Controls
 		{
 			switch(ms)
 			{
-				case Merger.MergeRowStatus.ReadyToMerge:
+				case Merger.MergeRowStatus.Imported:
 					q.ForeColor = Color.Black;
 					break;
-				case Merger.MergeRowStatus.Resolved:
+				case Merger.MergeRowStatus.Matched:
 					q.ForeColor = Color.Green;
 					break;
-				case Merger.MergeRowStatus.PossibleMatchesFound :
+				case Merger.MergeRowStatus.WaitingForManualResolution :
 					q.ForeColor = Color.Red;
 					NodeNeedsAttention = true;
 					break;
-				case Merger.MergeRowStatus.NoMatchFound:
+				case Merger.MergeRowStatus.NoMatchFoundAdded:
 					q.ForeColor = Color.Green;
 					break;
-				case Merger.MergeRowStatus.CRUDLocked:
-					q.ForeColor = Color.Goldenrod;
-					break;
 
-				case Merger.MergeRowStatus.FixBadCode:
+				case Merger.MergeRowStatus.UnknownCodes:
 					// Unknown-code rows are colored and expanded for attention only outside manual
 					// merge level.
-					if(current_merge_level != (int)Merger.MergeLevel.Manual)
+					if(current_merge_level != (int)Merger.MergeLevel.ManualMatching)
 					{
 						q.ForeColor = Color.Chocolate;
 						NodeNeedsAttention = true;
 					}
-					break;
-				case Merger.MergeRowStatus.CRUDLockedStale:
-					q.ForeColor = Color.Gray;
-					break;
-
-				case Merger.MergeRowStatus.MultipleMatchesFound:
-					q.ForeColor = Color.DarkViolet;
-					NodeNeedsAttention = true;
 					break;
 			}
 		}
@@ -2243,11 +2232,11 @@ namespace HiTrack_4_Win_PL.Controls
 				{
 					switch(m.TranslateCodeValuesForField(merge_field , row[merge_field] ,ref decode ,(int)drwMV["ID"],true , true))
 					{
-						case Merger.MergeRowStatus.Resolved:
+						case Merger.MergeRowStatus.Matched:
 							// good value...
 							buff = buff +decode;
 							break;
-						case Merger.MergeRowStatus.ReadyToMerge:
+						case Merger.MergeRowStatus.Imported:
 							// use the item in the row...
 							buff = buff + row[merge_field].ToString().Replace("12:00:00 AM","");
 							break;
@@ -2385,12 +2374,12 @@ namespace HiTrack_4_Win_PL.Controls
 			UpdateSideBySideView();
 	
 			// display appropriate next steps...
-			if(MergeStatus == Merger.MergeRowStatus.FixBadCode) this.btnForceNew.Visible = false;
+			if(MergeStatus == Merger.MergeRowStatus.UnknownCodes) this.btnForceNew.Visible = false;
 			else
 			{
 				// Add-as-new and discard appear only for multiple matches with a usable row, and
 				// never in combine mode.
-				if(MergeStatus == Merger.MergeRowStatus.MultipleMatchesFound && show_selected_tab_detail_ui!= false && !MergeTogetherMode)
+				if(MergeStatus == Merger.MergeRowStatus.WaitingForManualResolution && show_selected_tab_detail_ui!= false && !MergeTogetherMode)
 				{
 					btnForceNew.Visible = true;
 					this.btnDiscardIncAvd.Visible = true;
@@ -2480,7 +2469,7 @@ namespace HiTrack_4_Win_PL.Controls
 								&& SubqueryRowCount == 0) 
 							{
 								// Mark row as ready to merge...
-								MergeRow["merge_status"] = Merger.MergeRowStatus.ReadyToMerge;
+								MergeRow["merge_status"] = Merger.MergeRowStatus.Imported;
 							}
 						}
 					}
@@ -2616,12 +2605,12 @@ namespace HiTrack_4_Win_PL.Controls
 						{
 							switch(m.TranslateCodeValuesForField(merge_field , mv_data.Rows[CandidateRowIndex][(string)flds[r]["dest_field"]] , ref decoded , mvid,true,true))
 							{
-								case Merger.MergeRowStatus.Resolved:
+								case Merger.MergeRowStatus.Matched:
 									// good value...
 									if(decoded.Trim() != "") newrow["field_value"] = decoded;
 									break;
-								case Merger.MergeRowStatus.ReadyToMerge :
-								case Merger.MergeRowStatus.FixBadCode :
+								case Merger.MergeRowStatus.Imported :
+								case Merger.MergeRowStatus.UnknownCodes :
 									// use the item in the row...
 									newrow["field_value"] = mv_data.Rows[CandidateRowIndex][merge_field];
 									break;
@@ -2814,7 +2803,7 @@ namespace HiTrack_4_Win_PL.Controls
 			string [] uc  = new string[1];
 			FillCurrentMergeFieldValues(MergeStatus, uc);
 
-			if(MergeStatus == Merger.MergeRowStatus.MultipleMatchesFound)
+			if(MergeStatus == Merger.MergeRowStatus.WaitingForManualResolution)
 			{
 				// compare or multiple ones.
 				// REFACTOR:  SET QUERY SEQUENCE
@@ -3060,7 +3049,7 @@ namespace HiTrack_4_Win_PL.Controls
 			else baby_hack = m.GetBaseDataBaseTableName(ref drwMV,true);
 			if(((dsHT4Merge)dsMergeData).Tables[baby_hack]!=null)
 			{
-				if(hack.GetRowsToMergeForView(ref drwDataRows , drwMV , independant_view , dependantfilter, false,false) == Merger.BatchStatus.Open)
+				if(hack.GetRowsToMergeForView(ref drwDataRows , drwMV , independant_view , dependantfilter, false,false) == Merger.BatchStatus.MergeInProgress)
 				{
 					this_row_count = drwDataRows.Length;
 
@@ -3234,8 +3223,7 @@ namespace HiTrack_4_Win_PL.Controls
 			ResetRowEditInfo();
 			switch(action)
 			{
-				case Merger.MergeRowStatus.MultipleMatchesFound:
-				case Merger.MergeRowStatus.PossibleMatchesFound:
+				case Merger.MergeRowStatus.WaitingForManualResolution:
 					StartCandidateSelectUI();
 
 					// Get multiple candidates for editing and presentation
@@ -3255,11 +3243,11 @@ namespace HiTrack_4_Win_PL.Controls
 					if(intCandidateCount>1) lblCandidateCount.Text = intCandidateCount.ToString()+ " Possible Candidates";
 					else lblCandidateCount.Text = "";
 					break;
-				case Merger.MergeRowStatus.FixBadCode:
+				case Merger.MergeRowStatus.UnknownCodes:
 					// button control
 					StartUnknownCodeFixUI();
 					break;
-				case Merger.MergeRowStatus.NoMatchFound:
+				case Merger.MergeRowStatus.NoMatchFoundAdded:
 				default:
 					StartViewOnlyRowUI();
 					break;
