@@ -158,7 +158,18 @@ namespace SqlServerStandIn
             return sb.ToString();
         }
         // a backslash is plain text in T-SQL but an escape in MariaDB strings
-        static string Unmask(string s, List<string> lits) => Regex.Replace(s, "\u0001(\\d+)\u0001", m => lits[int.Parse(m.Groups[1].Value)].Replace("\\", "\\\\"));
+        static string Unmask(string s, List<string> lits) => Regex.Replace(s, "\u0001(\\d+)\u0001", m => Literal(lits[int.Parse(m.Groups[1].Value)]).Replace("\\", "\\\\"));
+
+        /// <summary>SQL Server reads '{guid}' as a uniqueidentifier and 'm/d/yyyy [time]' as a datetime; MariaDB reads neither, so they are written as it does.</summary>
+        static string Literal(string l)
+        {
+            var g = Regex.Match(l, @"^N?'\{([0-9A-Fa-f]{8}-[0-9A-Fa-f]{4}-[0-9A-Fa-f]{4}-[0-9A-Fa-f]{4}-[0-9A-Fa-f]{12})\}'$");
+            if (g.Success) return "'" + g.Groups[1].Value + "'";
+            var d = Regex.Match(l, @"^N?'(\d{1,2}/\d{1,2}/\d{4}(?:\s+\d{1,2}:\d{2}(?::\d{2})?(?:\s*[AaPp][Mm])?)?)'$");
+            if (d.Success && System.DateTime.TryParse(d.Groups[1].Value, System.Globalization.CultureInfo.GetCultureInfo("en-US"), System.Globalization.DateTimeStyles.None, out var dt))
+                return "'" + dt.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) + "'";
+            return l;
+        }
         /// <summary>The text of a MariaDB string literal's body written by the translator.</summary>
         public static string Text(string body) => body.Replace("''", "'").Replace("\\\\", "\\");
 

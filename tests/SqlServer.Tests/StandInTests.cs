@@ -100,6 +100,9 @@ namespace SqlServer.Tests
                 var cmd = Proc(c, "procItemFind");
                 cmd.Parameters.Add("@whereClause", SqlDbType.VarChar, 500).Value = "[qty] > 4 AND ISNULL(dbo.item.name, '') <> ''";
                 Assert.Equal("ink", cmd.ExecuteScalar());
+                // the list filters send GUIDs in braces and dates as ToShortDateString writes them
+                cmd.Parameters["@whereClause"].Value = "id = '{" + Pen + "}' AND NOW() > '3/1/2020 12:00:00 AM'";
+                Assert.Equal("pen", cmd.ExecuteScalar());
             }
         }
 

@@ -240,7 +240,7 @@ namespace HiTrack_4_Win_PL.Forms
     {
       Boolean settingFound = false;
       string requiredFieldColor = MainForm.Session.Facility.Settings.RequestSettingValue
-        ("Required_Field_Color", MainForm.Session.Site.Id, MainForm.Session.Baby.ResponsibleFacility.Id, Guid.Empty, MainForm.Session.User.Id, out settingFound);
+        ("Required_Field_Color", MainForm.Session.Site.Id, MainForm.Session.Baby.ResponsibleFacility.Id, Guid.Empty, MainForm.Session.User.Id, ref settingFound);
 
       Color backColor = HiTrack_4.BusinessLayer.Common.DecodeColorFromParameterValue(requiredFieldColor);
 
@@ -262,7 +262,7 @@ namespace HiTrack_4_Win_PL.Forms
     private int HDCount()
     {
       // This queries the history each time it is called; only the row count is used.
-      DataSet HDData = hd.get_HearingDispositionHistory(MainForm.Session.Baby.Id);
+      DataSet HDData = hd[MainForm.Session.Baby.Id];
       return HDData.Tables[0].Rows.Count;
     }
 
@@ -435,7 +435,7 @@ namespace HiTrack_4_Win_PL.Forms
           atLeastOneSaved = true;
           etf.insertEventTest
             (DxABRGuid, (Guid)this.lckFacility.SelectedValue, this.lckFacility.Text, (Guid)this.ddlStage.SelectedValue, this.ddlStage.Text,
-             MainForm.Session.Baby.NurseryLevel, "D", "DxABR", out tempGuid, new Guid(DxABRID), "DxABR",
+             MainForm.Session.Baby.NurseryLevel, "D", "DxABR", ref tempGuid, new Guid(DxABRID), "DxABR",
              (Guid)lckAudiologist.SelectedValue, lckAudiologist.Text, DxEntryArray[x].ddlEar.SelectedValue.ToString(), DxEntryArray[x].ddlEar.Text,
              Guid.Empty, string.Empty, string.Empty, string.Empty,
              DxEntryArray[x].ddlStimulus.SelectedValue.ToString(), DxEntryArray[x].ddlStimulus.Text,
@@ -601,7 +601,7 @@ namespace HiTrack_4_Win_PL.Forms
 
           etf.insertEventTest
             (DPOAEGuid, (Guid)this.lckFacility.SelectedValue, this.lckFacility.Text, (Guid)this.ddlStage.SelectedValue, this.ddlStage.Text,
-             MainForm.Session.Baby.NurseryLevel, "D", "DPOAE", out tempGuid, (Guid)OAEEntryArray[x].ddlType.SelectedValue, OAEEntryArray[x].ddlType.Text,
+             MainForm.Session.Baby.NurseryLevel, "D", "DPOAE", ref tempGuid, (Guid)OAEEntryArray[x].ddlType.SelectedValue, OAEEntryArray[x].ddlType.Text,
              (Guid)lckAudiologist.SelectedValue, lckAudiologist.Text, OAEEntryArray[x].ddlEar.SelectedValue.ToString(), OAEEntryArray[x].ddlEar.Text,
              (Guid)OAEEntryArray[x].ddlResult.SelectedValue, OAEEntryArray[x].ddlResult.Text, string.Empty, string.Empty, string.Empty, string.Empty,
              string.Empty, string.Empty,
@@ -631,7 +631,7 @@ namespace HiTrack_4_Win_PL.Forms
 
           etf.insertEventTest
             (TympGuid, (Guid)this.lckFacility.SelectedValue, this.lckFacility.Text, (Guid)this.ddlStage.SelectedValue, this.ddlStage.Text,
-             MainForm.Session.Baby.NurseryLevel, "D", "Tymp", out tempGuid, new Guid("DAF0BBBB-FA1C-4398-9230-045D3CE59605"), "Tympanometry",
+             MainForm.Session.Baby.NurseryLevel, "D", "Tymp", ref tempGuid, new Guid("DAF0BBBB-FA1C-4398-9230-045D3CE59605"), "Tympanometry",
              (Guid)lckAudiologist.SelectedValue, lckAudiologist.Text, TympEntryArray[x].ddlEar.SelectedValue.ToString(), TympEntryArray[x].ddlEar.Text,
              (Guid)TympEntryArray[x].ddlResult.SelectedValue, TympEntryArray[x].ddlResult.Text, string.Empty, string.Empty, string.Empty, string.Empty,
              string.Empty, string.Empty, Convert.ToInt16(TympEntryArray[x].ddlType.SelectedValue), string.Empty,
@@ -664,7 +664,7 @@ namespace HiTrack_4_Win_PL.Forms
             //basic test information
             (BehavGuid, (Guid)this.lckFacility.SelectedValue, this.lckFacility.Text, (Guid)this.ddlStage.SelectedValue, this.ddlStage.Text,
             //source of data
-             MainForm.Session.Baby.NurseryLevel, "D", "Behavioral", out tempGuid,
+             MainForm.Session.Baby.NurseryLevel, "D", "Behavioral", ref tempGuid,
              //what did you do and what was the result
              (Guid)BehavEntryArray[x].ddlType.SelectedValue, BehavEntryArray[x].ddlType.Text,
              //where what and who
@@ -739,7 +739,7 @@ namespace HiTrack_4_Win_PL.Forms
       for (int x = 0; x < OAEEntryArray.Length; x++)
       {
         string errors = string.Empty;
-        if (!OAEEntryArray[x].IsReadyToSave(out errors))
+        if (!OAEEntryArray[x].IsReadyToSave(ref errors))
         {
           problemList += "OAE " + OAEEntryArray[x].Ear() + " Ear:" + errors + "\n\n";
         }
@@ -747,7 +747,7 @@ namespace HiTrack_4_Win_PL.Forms
       for (int x = 0; x < TympEntryArray.Length; x++)
       {
         string errors = string.Empty;
-        if (!TympEntryArray[x].IsReadyToSave(out errors))
+        if (!TympEntryArray[x].IsReadyToSave(ref errors))
         {
           problemList += "Tympanometry " + TympEntryArray[x].Ear() + " Ear:" + errors + "\n\n";
         }
