@@ -16,6 +16,7 @@ Public Class MostCResutDataSet
 
     Public Sub New(ByVal ConnectionString As String)
         m_DacMCRs = New DacMostCResults(ConnectionString)
+        Me.EnforceConstraints = False
 
     End Sub
     Public Sub SetSessionVariables(ByVal current_user_name As String, ByVal database_timeout As Int16)

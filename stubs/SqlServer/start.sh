@@ -14,11 +14,11 @@ PASSWORD="${SQL_PASSWORD:-HiTrack4}"
 SOCK="$DATA/mariadb.sock"
 OPTS=(--no-defaults --user=root --datadir="$DATA/db" --socket="$SOCK" --port="$MPORT" --bind-address=127.0.0.1
       --lower-case-table-names=1 --character-set-server=utf8mb4 --collation-server=utf8mb4_general_ci
-      --skip-name-resolve --log-bin-trust-function-creators=1 --max-allowed-packet=256M)
+      --tmpdir="$DATA/tmp" --skip-name-resolve --log-bin-trust-function-creators=1 --max-allowed-packet=256M)
 SQL() { mariadb --no-defaults --socket="$SOCK" -uroot "$@"; }
 up() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
 
-mkdir -p "$DATA"
+mkdir -p "$DATA/tmp"
 if [ ! -d "$DATA/db/mysql" ]; then
   mariadb-install-db --no-defaults --user=root --datadir="$DATA/db" --lower-case-table-names=1 \
     --auth-root-authentication-method=socket >"$DATA/install.log" 2>&1 || { cat "$DATA/install.log"; exit 1; }
