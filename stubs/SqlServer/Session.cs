@@ -394,19 +394,20 @@ namespace SqlServerStandIn
                 if (iso > 0 && iso < Isolation.Length) Run("SET TRANSACTION ISOLATION LEVEL " + Isolation[iso]);
                 Run("START TRANSACTION"); BeginEnv(w);
             }
+            // a transaction name's length byte counts bytes, as Mono's SqlClient sends it
             switch (req)
             {
-                case 5: { int iso = r.U8(); tranName = r.BVarChar(); Begin(iso); break; }
+                case 5: { int iso = r.U8(); tranName = r.UStr(r.U8() / 2); Begin(iso); break; }
                 case 7: case 8:
                     {
-                        var name = r.BVarChar(); int flags = r.More ? r.U8() : 0;
+                        var name = r.UStr(r.U8() / 2); int flags = r.More ? r.U8() : 0;
                         if (req == 8 && name != "" && name != tranName) { Run("ROLLBACK TO SAVEPOINT `" + name.Replace("`", "") + "`"); break; }
                         Run(req == 7 ? "COMMIT" : "ROLLBACK");
                         if (inTran) EndEnv(w, req == 7 ? 9 : 10);
-                        if ((flags & 1) != 0) { int iso = r.U8(); r.BVarChar(); Begin(iso); }
+                        if ((flags & 1) != 0) { int iso = r.U8(); r.UStr(r.U8() / 2); Begin(iso); }
                         break;
                     }
-                case 9: { var name = r.BVarChar(); Run("SAVEPOINT `" + name.Replace("`", "") + "`"); break; }
+                case 9: { var name = r.UStr(r.U8() / 2); Run("SAVEPOINT `" + name.Replace("`", "") + "`"); break; }
                 default: throw new SqlError(50000, "Unsupported transaction manager request " + req);
             }
             w.Done(0xFD, TranStatus, 0, 0);

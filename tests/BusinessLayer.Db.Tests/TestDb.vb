@@ -1,3 +1,6 @@
+' The tests share one database, so they run one at a time.
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
 ' The databases as stubs/SqlServer/start.sh serves them (the SQL Server stand-in over MariaDB).
 ' HT4_TEST_SERVER overrides the server ("127.0.0.1,1433").
 Public Module TestDb

@@ -111,7 +111,7 @@ namespace SqlServer.Tests
         {
             using (var c = Open())
             {
-                var tx = c.BeginTransaction(IsolationLevel.ReadUncommitted);
+                var tx = c.BeginTransaction(IsolationLevel.ReadUncommitted, "UserKnownToFacility");
                 new SqlCommand("insert into item (id, name, qty) values (NEWID(), 'tmp', 1)", c, tx).ExecuteNonQuery();
                 Assert.Equal(1L, Convert.ToInt64(new SqlCommand("select count(*) from item where name = 'tmp'", c, tx).ExecuteScalar()));
                 tx.Rollback();
