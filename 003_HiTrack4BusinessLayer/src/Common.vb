@@ -15,6 +15,15 @@ Imports System.Drawing
 Public Module Common
     Public Const DATE_NULL As Date = #1/1/1900#
 
+    ''' <summary>
+    ''' Items the fix tools (MedicalPersons.SystemItemIsBeingUsed and ReplaceItem) look up and
+    ''' replace, each as the id of the merge view over the item's table. ObjPropo is a custom field
+    ''' (Object_Property_Name); its Merge_View row must carry this id.
+    ''' </summary>
+    Public Enum HiTrackItemType As Short
+        ObjPropo = 45
+    End Enum
+
     Public Sub getNurseryTable(ByVal ds As DataSet, ByVal connectionString As String, ByVal tableName As String)
         Dim cmd As SqlCommand
         Dim conn As SqlConnection

@@ -554,9 +554,8 @@ Partial Public Class Merger
         dt.Columns.Add(New DataColumn("Matched", bytype))
         ds.Tables.Add(dt)
 
-        ' The flags are indexed by view ID, not by row position, so every view ID must be below
-        ' twice the row count plus one. For example, 20 views allow IDs 0 to 40.
-        Dim aryDelete() As Boolean = New Boolean(((dt.Rows.Count * 2) + 1) - 1) {}
+        ' The flags are indexed by view ID, not by row position, like the count arrays.
+        Dim aryDelete() As Boolean = New Boolean(lngViewAddedCount.Length - 1) {}
         For i As Integer = 0 To dt.Rows.Count - 1
             If lngViewAddedCount(CInt(dt.Rows(i).Item("id"))) > 0 Or lngViewMatchedCount(CInt(dt.Rows(i).Item("id"))) > 0 Then
                 dt.Rows(i).Item("Added") = lngViewAddedCount(CInt(dt.Rows(i).Item("id")))

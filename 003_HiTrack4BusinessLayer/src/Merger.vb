@@ -337,6 +337,23 @@ Partial Public Class Merger
             strMessage = strMessage & "Cannot InitDBObjects:" & ex.Message
             Return False
         End Try
+        If HTBLSettings Is Nothing Then HTBLSettings = New Settings(mstrCandidateConnect, mstrCurrentUserName, intCandidateConnectionTimeout)
+        ' The code value lookups and the match history the merge reads, made once like the objects above.
+        If mcmdFindCodeValue Is Nothing Then
+            mcmdFindCodeValue = New SqlClient.SqlCommand
+            mcmdFindCodeValue.CommandTimeout = intCandidateConnectionTimeout
+            mdaFindCodeValue = New SqlClient.SqlDataAdapter
+        End If
+        If mdsRules Is Nothing Then
+            mdsRules = New TranslatorRulesDataSet(mstrCandidateConnect, MergeConnectString(False), False)
+            mdsRules.SetSessionVariables(mstrCurrentUserName, intMergeConnectionTimeout)
+            mdsRules.EnforceConstraints = False
+            mdsRules.Fill(New Hashtable, New String() {"Code_Value_Mapping"})
+        End If
+        If mdsMatchHistory Is Nothing Then
+            mdsMatchHistory = New MatchHistoryDataSet(mstrCandidateConnect)
+            mdsMatchHistory.SetSessionVariables(mstrCurrentUserName, intMergeConnectionTimeout)
+        End If
         mblnCentralizedDatabase = Common.GetCentralized_DatabaseParameter(HTBLSettings)
         Return True
     End Function

@@ -16,6 +16,15 @@ Public Class ScreenerProfileReport
 
         Dim ResultsPresentInDataSet As Boolean = False
 
+        ''' <summary>
+        ''' Screening technology whose results winRun counts, sent as @INCLUDE_MODE.
+        ''' </summary>
+        Public Enum IncludeMode As Short
+                OAE = 1
+                ABR = 2
+                BOTH = 3
+        End Enum
+
         Public Sub New(ByVal conn As String)
                 MyBase.New(conn)
         End Sub

@@ -84,9 +84,9 @@ Public Class AddEditEIServices
         Dim objFacility As New BusinessLayer.Facility(ConnectionString, sc.User.Name, sc.DatabaseTimeout)
         Dim ctCodes As New BusinessLayer.CodeTable(ConnectionString, sc.User.Name, sc.DatabaseTimeout)
 
-        Me.lckEnrolledWith.DisplayMember = "FullName"
+        Me.lckEnrolledWith.DisplayMember = "name"
         Me.lckEnrolledWith.ValueMember = "id"
-        lckEnrolledWith.DataSource = objFacility.getPersonList(sc.Facility.Id)
+        lckEnrolledWith.DataSource = New BusinessLayer.PersonList().getPersonList(ConnectionString, sc.Facility.Id, "", "", "", False).Tables(0)
         ' Locking is turned off so the user can pick any person from the facility list.
         lckEnrolledWith.Locked = False
         lckEnrolledWith.LockingAvailable = False

@@ -41,6 +41,9 @@ Public Class AddEditEquipmentPage
             Exit Sub
         End If
 
+        ' The facility whose equipment is edited comes in the query string on every request.
+        If Not IsNothing(Request.QueryString("fid")) Then equip.FacilityId = New Guid(Request.QueryString("fid"))
+
         If Not Me.IsPostBack Then
             ' The fn value is HTML-encoded so query text shows as plain text. It is appended only
             ' on first load, since the label keeps its text across postbacks.
@@ -52,7 +55,7 @@ Public Class AddEditEquipmentPage
 
     End Sub
 
-    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click, btnCancel.Click
         Common.CloseWindow(Response)
     End Sub
 End Class

@@ -31,7 +31,7 @@ Public Class AddEditProperties
         If Not Common.ValidateSessionForPopUp(False, SessionContext, Response) Then Exit Sub
         If Not IsPostBack Then
             lblTitle.Text = "Notes" & IIf(SessionContext.Baby.Name = "", "", " for " & SessionContext.Baby.Name)
-            If SessionContext.Log_User_Views() Then
+            If SessionContext.Log_User_Views Then
                 Try
                     SessionContext.Facility.ProtocolEngine.LogUserView(SessionContext.Baby.Id, "Notes", SessionContext.User.Name)
                 Catch ex As Exception

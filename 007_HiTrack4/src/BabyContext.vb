@@ -63,7 +63,7 @@ Public Class BabyContext
         ' THIS FUNCTION IS CALLED BY THE MODAL DIALOG UPON RETURN. IN SHORT, IF THE DIALOG
         ' COMMITS ANY CHANGES TO STATE/ TRACKING STATUS/EHDI STAGE THIS IS THE FUNCTION
         ' THAT VALIDATES THOSE CHANGES AND PUSHES THEM INTO THE DATABASE.
-        Dim setSuccess As Boolean = PE.SetCurrentBaby(Me.Id, Me.ProtocolState.StateId, Me.TrackingStatus.TrackingStatusCode, current_facility)
+        Dim setSuccess As Boolean = PE.SetCurrentBaby(Me.Id, Me.ProtocolState.StateId, Me.TrackingStatus.TrackingStatusCode)
         If setSuccess = False Then
             strErrorMessage = PE.Messages
             Return False
@@ -84,12 +84,10 @@ Public Class BabyContext
             End If
         End If
 
-        ' Classifications and then pending letters are refreshed on every successful path, whether
-        ' or not transitions ran.
+        ' Classifications are refreshed on every successful path, whether or not transitions ran.
+        ' Pending letters need no refresh: LetterGenerator.PendingLetters lists them from the
+        ' baby's current state each time they are read.
         PE.UpdateBabyClassifications(Me.Id, Me.ProtocolUsed.Id)
-
-        ' AND CLEAR AND REFRESH ANY PENDING LETTERS.
-        PE.RefreshPendingLettersForCurrentBaby()
 
         Return True
     End Function
@@ -114,7 +112,7 @@ Public Class BabyContext
         ' CLEAR AND REFRESH ANY PENDING LETTERS.
 
 
-        Dim setSuccess As Boolean = PE.SetCurrentBaby(Me.Id, Me.ProtocolState.StateId, Me.TrackingStatus.TrackingStatusCode, current_facility)
+        Dim setSuccess As Boolean = PE.SetCurrentBaby(Me.Id, Me.ProtocolState.StateId, Me.TrackingStatus.TrackingStatusCode)
         If setSuccess = False Then
             strErrorMessage = PE.Messages
             Return False
@@ -126,8 +124,6 @@ Public Class BabyContext
         m_TrackingStatus = Nothing
         m_TrackingStatus = gidNewTrackingStatus
         PE.UpdateBabyClassifications(Me.Id, Me.ProtocolUsed.Id)
-
-        PE.RefreshPendingLettersForCurrentBaby()
 
         Return True
     End Function

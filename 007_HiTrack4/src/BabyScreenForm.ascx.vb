@@ -263,7 +263,7 @@ Public Class BabyScreenForm
                     "R", "Right", BabyScreeningResultsEntry1.RightTestResult, _
                     BabyScreeningResultsEntry1.RightResultDesc, "N", "", "", "", "", "", _
                     -1, BabyScreeningResultsEntry1.RightTestID, BabyScreeningResultsEntry1.Equipment, BabyScreeningResultsEntry1.EquipmentName, _
-                    BabyScreeningResultsEntry1.EventDate, sc.User.Name)
+                    BabyScreeningResultsEntry1.EventDate, sc.User.Name, " "c)
                     ' If the right ear fails, the left ear is not attempted, and the Session
                     ' write-back and reset below are skipped.
                     If Not ok Then
@@ -282,7 +282,7 @@ Public Class BabyScreenForm
                     "L", "Left", BabyScreeningResultsEntry1.LeftTestResult, _
                     BabyScreeningResultsEntry1.LeftResultDesc, "N", "", "", "", "", "", _
                     -1, BabyScreeningResultsEntry1.LeftTestID, BabyScreeningResultsEntry1.Equipment, BabyScreeningResultsEntry1.EquipmentName, _
-                    BabyScreeningResultsEntry1.EventDate, sc.User.Name) Then
+                    BabyScreeningResultsEntry1.EventDate, sc.User.Name, " "c) Then
                         lblErrorsDesc.Visible = True
                         txtErrors.Visible = True
                         txtErrors.Text &= .GetErrorMessages
@@ -307,7 +307,7 @@ Public Class BabyScreenForm
                     "R", "Right", BabyScreeningResultsEntry1.RightTestResult, _
                     BabyScreeningResultsEntry1.RightResultDesc, "N", "", "", "", "", "", _
                     -1, BabyScreeningResultsEntry1.RightTestID, BabyScreeningResultsEntry1.Equipment, BabyScreeningResultsEntry1.EquipmentName, _
-                    BabyScreeningResultsEntry1.EventDate, sc.User.Name) Then
+                    BabyScreeningResultsEntry1.EventDate, sc.User.Name, " "c) Then
                         ' Update failures only show the messages. Flow continues to the Session
                         ' write-back and the reset to add mode.
                         txtErrors.Text &= .GetErrorMessages
@@ -323,7 +323,7 @@ Public Class BabyScreenForm
                     "L", "Left", BabyScreeningResultsEntry1.LeftTestResult, _
                     BabyScreeningResultsEntry1.LeftResultDesc, "N", "", "", "", "", "", _
                     -1, BabyScreeningResultsEntry1.LeftTestID, BabyScreeningResultsEntry1.Equipment, BabyScreeningResultsEntry1.EquipmentName, _
-                    BabyScreeningResultsEntry1.EventDate, sc.User.Name) Then
+                    BabyScreeningResultsEntry1.EventDate, sc.User.Name, " "c) Then
                         txtErrors.Text &= .GetErrorMessages
                         txtErrors.Visible = True
                         lblErrorsDesc.Visible = True

@@ -9,7 +9,6 @@ Partial Public Class BabyScreeningHistoryList
     Protected guidTestID As System.Guid
 
     Public Sub New()
-        AddHandler dgdResults.SelectedIndexChanged, AddressOf dgdResults_SelectedIndexChanged
     End Sub
 
 
@@ -136,5 +135,20 @@ Partial Public Class BabyScreeningHistoryList
 
 #End Region
 
+
+    ''' <summary>
+    ''' The selected row's test becomes the current one; the host gets the row and the number of
+    ''' tests listed for the same event.
+    ''' </summary>
+    Private Sub dgdResults_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgdResults.SelectedIndexChanged
+        If dgdResults.SelectedIndex < 0 Then Exit Sub
+        Dim dst As DataSet = CType(Session("EventTestFreq").getCurrentEventTestFreqDataSet(), DataSet)
+        Dim rows() As DataRow = dst.Tables("procTestListForBaby").Select("test_id = '" & dgdResults.DataKeys(dgdResults.SelectedIndex).ToString() & "'")
+        If rows.Length = 0 Then Exit Sub
+        Me.guidTestID = CType(rows(0)("test_id"), Guid)
+        Me.guidEventID = CType(rows(0)("event_id"), Guid)
+        Dim tests_for_event As Long = dst.Tables("procTestListForBaby").Select("event_id = '" & Me.guidEventID.ToString() & "'").Length
+        RaiseEvent EventTestSelected(rows(0), tests_for_event)
+    End Sub
 
 End Class

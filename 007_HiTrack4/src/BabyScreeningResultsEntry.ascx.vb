@@ -609,7 +609,7 @@ Public Class BabyScreeningResultsEntry
 #End Region
 #End Region
 
-    Public Sub ResetDataEntry(ByVal ResetScreenerAndType As Boolean)
+    Public Sub ResetDataEntry(Optional ByVal ResetScreenerAndType As Boolean = True)
         ' Unlocks both screener lists before they are reset or changed.
         If lckRScreener.LockingAvailable Then lckRScreener.LockingAvailable = False
         If lckLScreener.LockingAvailable Then lckLScreener.LockingAvailable = False

@@ -43,5 +43,5 @@ Partial Public Class EIServices
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents babyFileFolder As Global.FileFolder
+    Protected WithEvents babyFileFolder As Global.HiTrack_4.FileFolder
 End Class

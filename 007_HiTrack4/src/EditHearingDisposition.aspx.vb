@@ -32,6 +32,44 @@ Partial Public Class EditHearingDisposition
 
 #End Region
 
+    ''' <summary>
+    ''' HDID in the query string edits that record; without it a new one is entered for each ear.
+    ''' The lists are bound and the record loaded on the first request only.
+    ''' </summary>
+    Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        sc = CType(Session("sessionContext"), SessionContext)
+        If Not Common.ValidateSessionForPopUp(False, sc, Response) Then Exit Sub
+
+        m_CodeTable = CType(Common.GetBLObject("CodeTable", Session), BusinessLayer.CodeTable)
+        m_Facility = CType(Common.GetBLObject("Facility", Session), BusinessLayer.Facility)
+        m_HearingDisposition = CType(Common.GetBLObject("HearingDisposition", Session), BusinessLayer.HearingDisposition)
+        m_Baby = sc.Baby.Id
+        If Request.QueryString("HDID") Is Nothing OrElse Request.QueryString("HDID") = "" Then
+            m_HDID = Guid.Empty
+        Else
+            m_HDID = New Guid(Request.QueryString("HDID"))
+        End If
+        bEditMode = Not m_HDID.Equals(Guid.Empty)
+
+        If Not IsPostBack Then
+            lblBaby.Text = Server.HtmlEncode(sc.Baby.Name)
+            lblHeader.Text = If(bEditMode, "Edit Hearing Disposition", "Add Hearing Disposition")
+            EditHearingDispositionRightEar.Ear = "R"
+            EditHearingDispositionLeftEar.Ear = "L"
+            EditHearingDispositionSoundField.Ear = "S"
+            SetTempCtl(EditHearingDispositionRightEar)
+            EditHearingDispositionRightEar.SetDateParameters()
+            If Not bEditMode Then
+                SetTempCtl(EditHearingDispositionLeftEar)
+                SetTempCtl(EditHearingDispositionSoundField)
+                EditHearingDispositionLeftEar.SetDateParameters()
+                EditHearingDispositionSoundField.SetDateParameters()
+            End If
+        ElseIf bEditMode AndAlso Session("m_changedatetime") IsNot Nothing Then
+            m_changedatetime = CDate(Session("m_changedatetime"))
+        End If
+    End Sub
+
 #Region "  Setup controls"
 
     ''' <summary>

@@ -55,6 +55,19 @@ Partial Public Class Equipment
         Next
     End Sub
 
+    ''' <summary>
+    ''' The facility comes from the host (FacilityId), kept per control in the session across
+    ''' postbacks; the selection and page come back from view state before the grid is loaded.
+    ''' </summary>
+    Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        sc = CType(Session("sessionContext"), SessionContext)
+        If m_FacilityId.Equals(Guid.Empty) AndAlso Session("m_FacilityId_" & Me.ID) IsNot Nothing Then
+            m_FacilityId = CType(Session("m_FacilityId_" & Me.ID), Guid)
+        End If
+        GetViewState("current_page", "m_DataSetIdx", "m_EquipId", "m_GridIdx")
+        LoadGrid(Not IsPostBack)
+    End Sub
+
     Public Sub LoadGrid(ByVal first_time As Boolean)
         Try
             Dim myDataSet As DataSet

@@ -323,6 +323,68 @@ Partial Public Class FacilityGroup
 	End Function
 
 
+    ''' <summary>
+    ''' Add mode creates the group named in the name box; edit mode saves the selected group and its
+    ''' obsolete date. Then its facilities, users and primary contact are saved; with "assign
+    ''' facility rights" ticked every ticked user gets rights to the group's facilities. The saved
+    ''' group is shown afterwards.
+    ''' </summary>
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        Dim gdGroupId As Guid
+        Dim groupName As String = Trim(txtBoxGroupName.Value)
+        Try
+            If CStr(Session("FacilityGroupAction")) = "Add" Then
+                If groupName = "" Then
+                    Common.PopupMessage(Response, "Please enter the group name!")
+                    blnSaveErr = True
+                    Exit Sub
+                End If
+                If CheckIfNameExists_Add() Then
+                    Common.PopupMessage(Response, "Group description '" & groupName & "' already exists!\n\nPlease try another name.")
+                    blnSaveErr = True
+                    Exit Sub
+                End If
+                gdGroupId = m_FacilityGroup.CreateFacilityGroup(groupName, GetObsoletedDate())
+            Else
+                gdGroupId = GetCurrentSelectedGroup()
+                If gdGroupId.Equals(Guid.Empty) Then Exit Sub
+                groupName = DropDownList1.SelectedItem.Text
+                SaveExpirationDate(gdGroupId)
+            End If
+
+            SaveFacilities(gdGroupId)
+            SaveUsers(gdGroupId)
+            SaveContact(gdGroupId)
+
+            If cbAssignFacilityRights.Checked Then
+                Dim dtInTable As DataTable = Nothing
+                Dim dtOutTable As DataTable = Nothing
+                gbFacilityGroup.RetrieveData(dtInTable, dtOutTable)
+                Dim facilities As New List(Of Guid)
+                For Each dr As DataRow In dtInTable.Rows
+                    facilities.Add(CType(dr("id"), Guid))
+                Next
+                For Each dgItem As System.Web.UI.WebControls.DataGridItem In dgUserGrid.Items
+                    If CType(dgItem.Cells(cbCol).FindControl("chkBoxUsers"), CheckBox).Checked Then
+                        If Not m_User.AddFacilityRightForUser(New Guid(dgItem.Cells(idCol).Text), facilities.ToArray(), sc.User.Name) Then
+                            Common.PopupMessage(Response, "An error occurred when assigning facilities to users.\n\nPlease log out of HI*TRACK, log back in, and try this operation again.")
+                            blnSaveErr = True
+                            Exit Sub
+                        End If
+                    End If
+                Next
+            End If
+
+            BindDSForFacilityGroupDD(True)
+            DropDownList1.SelectedValue = gdGroupId.ToString()
+            ShowGroup()
+            Common.PopupMessage(Response, "Settings for group '" & groupName & "' have been saved successfully!")
+        Catch ex As Exception
+            blnSaveErr = True
+            Common.PopupMessage(Response, "Error occured in SetUp.FacilityGroup.Save: " & ex.Message)
+        End Try
+    End Sub
+
     Private Sub SaveFacilities(ByVal gdGroupId As Guid)
 
         Dim dtInTable As DataTable = Nothing

@@ -62,7 +62,7 @@ Public Class FixUC
                     ' require it.
                     Session("fix_uc_list") = Nothing
 
-                    Dim ds As DataSet = mpObj.SystemItemList(sessionContext.Facility.Id, sessionContext.User.Id, False, sessionContext.Facility.InstanceRepresentsAGroup)
+                    Dim ds As DataSet = mpObj.SystemItemList(sessionContext.Facility.Id, sessionContext.User.Id, False, sessionContext.Facility.InstanceRepresentsAGroup, 0)
 
                     If Not ds Is Nothing AndAlso Not ds.Tables("SPL") Is Nothing Then
                         ' The full list stays in session, and only the copy sent back has the
@@ -138,9 +138,10 @@ Public Class FixUC
                             Response.Write(CreateMessageXml("error", "This item cannot be changed because it is the current facility. Please change the current facility to resolve this item."))
                         Else
 
-                            ' Sharing with other facilities is looked up only for the physician
-                            ' and audiologist views, and is reported only when the item is in use.
-                            If merge_view = Merger.MergeViews.Physician OrElse merge_view = Merger.MergeViews.Audiologist Then
+                            ' Sharing with other facilities is looked up only for the system person
+                            ' view (physicians, audiologists and other medical people), and is
+                            ' reported only when the item is in use.
+                            If merge_view = Merger.MergeViews.System_Person Then
                                 [shared] = mpObj.SystemPersonKnownToOtherFacilities(system_use_id, sessionContext.Facility.Id, sessionContext.Facility.InstanceRepresentsAGroup, shared_where)
                             End If
 
@@ -191,7 +192,7 @@ Public Class FixUC
 
                         If merge_view = 5 Then sessionContext.RemoveFacility(id_to_be_changed)
 
-                        If merge_view = Merger.MergeViews.PrimaryCareProviders Then
+                        If merge_view = Merger.MergeViews.System_Person Then
                             Dim facility As facility = CType(GetBLObject("Facility", Session), Facility)
                             sessionContext.Facility.FacilityDoctors = facility.PrimaryCareProviders(sessionContext.Facility.Id)
                         End If

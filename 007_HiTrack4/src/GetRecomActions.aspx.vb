@@ -30,7 +30,9 @@ Public Class GetRecomActions
             transBL = CType(GetBLObject("BabyRecomAction", Session), BabyTransitions)
             If Not IsNothing(transBL) Then
 
-                strXML = transBL.getRecomActionXml(New Guid(Request.QueryString("babyID").ToString))
+                Dim letters As LetterGenerator = CType(Session("sessionContext"), SessionContext).Facility.LetterGen
+                strXML = transBL.getRecomActionXml(New Guid(Request.QueryString("babyID").ToString), CType(Session("sessionContext"), SessionContext).Facility.Id, _
+                    letters.AllowRegenerationOfOtherFacilityLetters, letters.GenerateForIPBabies)
 
                 Response.ContentType = "text/xml"
                 Response.Write("<?xml version='1.0' ?>" & strXML)

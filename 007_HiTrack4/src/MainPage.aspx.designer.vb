@@ -43,7 +43,7 @@ Partial Public Class MainPage
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents babyFileFolder As Global.FileFolder
+    Protected WithEvents babyFileFolder As Global.HiTrack_4.FileFolder
 
     '''<summary>
     '''ddlCodeTable control.

@@ -76,10 +76,10 @@ Public Class ManualMerge
     Private mdrwCurrentMergeRow As DataRow
     Private mdrwCurrentFieldValueRow As DataRow
     Private mgidBatchID As Guid
-    Private mintBatchML As Common.MergeLevel
+    Private mintBatchML As BusinessLayer.Merger.MergeLevel
     Private mintRealRowIndex As Integer
     Private mdrwMergeView As DataRow
-    Private mmsCurrentMergeStatus As Common.MergeRowStatus
+    Private mmsCurrentMergeStatus As BusinessLayer.Merger.MergeRowStatus
     Private mdvStatusCounts As DataView
     Private mstrBatchTitle As String
     Dim mDependancyLoader As BusinessLayer.Merger
@@ -194,7 +194,7 @@ Public Class ManualMerge
             ' Each batch value is copied only when its key exists, otherwise it keeps its default,
             ' such as Guid.Empty for the batch ID.
             If .Item("merger_mgidBatchID") Is Nothing = False Then mgidBatchID = CType(.Item("merger_mgidBatchID"), System.Guid)
-            If .Item("merger_mintBatchML") Is Nothing = False Then mintBatchML = CType(.Item("merger_mintBatchML"), Common.MergeLevel)
+            If .Item("merger_mintBatchML") Is Nothing = False Then mintBatchML = CType(.Item("merger_mintBatchML"), BusinessLayer.Merger.MergeLevel)
             If .Item("merger_mstrBatchTitle") Is Nothing = False Then mstrBatchTitle = CType(.Item("merger_mstrBatchTitle"), String)
         End With
 
@@ -353,13 +353,13 @@ Public Class ManualMerge
             mdrwCurrentMergeRow = CType(.Item("mm_mdrwCurrentMergeRow"), DataRow)
             mdrwCurrentFieldValueRow = CType(.Item("mm_mdrwCurrentFieldValueRow"), DataRow)
             mdsCounts = CType(.Item("mm_mdsCounts"), DataSet)
-            mmsCurrentMergeStatus = CType(.Item("mmp_mintMergeTaskCode"), Common.MergeRowStatus)
+            mmsCurrentMergeStatus = CType(.Item("mmp_mintMergeTaskCode"), BusinessLayer.Merger.MergeRowStatus)
             mintRealRowIndex = CType(.Item("mm_mintRealRowIndex"), Int32)
             mdrwMergeView = CType(.Item("mm_mdrwMergeView"), DataRow)
             mdsObjectPreview = CType(.Item("mm_mdsObjectPreview"), DataSet)
             mdvStatusCounts = CType(.Item("mm_mdvStatusCounts"), DataView)
             mgidBatchID = CType(.Item("merger_mgidBatchID"), System.Guid)
-            mintBatchML = CType(.Item("merger_mintBatchML"), Common.MergeLevel)
+            mintBatchML = CType(.Item("merger_mintBatchML"), BusinessLayer.Merger.MergeLevel)
             mstrBatchTitle = CType(.Item("merger_mstrBatchTitle"), String)
             mDependancyLoader = CType(.Item("mm_DepLoader"), BusinessLayer.Merger)
         End With
@@ -371,7 +371,7 @@ Public Class ManualMerge
 
     ' Gets merge data for current merge data view and status of selected object in status counts grid.
     ' Data will be placed in variable, as well as bound to 'merge data' grid.
-    Private Sub GetMergeData(ByVal MergeStatus As Common.MergeRowStatus)
+    Private Sub GetMergeData(ByVal MergeStatus As BusinessLayer.Merger.MergeRowStatus)
         Dim strError As String = String.Empty
 
         ' Clear out merge data table, if exists
@@ -426,14 +426,10 @@ Public Class ManualMerge
         End If
     End Sub
 
-    Private Sub PrepareMergeObjectsDataGrid(ByVal mv As Common.MergeViews)
+    Private Sub PrepareMergeObjectsDataGrid(ByVal mv As BusinessLayer.Merger.MergeViews)
         With dgdMergeData.Columns
             Dim dgcRow As DataGridColumn = Nothing
             Select Case mv
-                Case Common.MergeViews.Accession
-                Case Common.MergeViews.work_list
-                Case Common.MergeViews.master_list
-                Case Common.MergeViews.Protocol
             End Select
         End With
     End Sub
@@ -574,7 +570,7 @@ Public Class ManualMerge
                     If intMergeRowCount = 1 AndAlso intMergeCandidatesCount = 0 Then
                         ' This has the funky state this row of data is missing from match candidate.
                         ' Rewrite merge status to 'imported'
-                        mdrwCurrentMergeRow("merge_status") = Common.MergeRowStatus.Imported
+                        mdrwCurrentMergeRow("merge_status") = BusinessLayer.Merger.MergeRowStatus.Imported
                         strMessage = "Missing Candidates, Re-merge!"
                         fCandidatesLoaded = False
                     ElseIf intMergeRowCount <> intMergeCandidatesCount Then
@@ -623,7 +619,7 @@ Public Class ManualMerge
         ' The current merge row will already be selected.
 
         ' Get match candidate and candidate data
-        If mmsCurrentMergeStatus = Common.MergeRowStatus.WaitingForManualResolution Then
+        If mmsCurrentMergeStatus = BusinessLayer.Merger.MergeRowStatus.WaitingForManualResolution Then
             GetRealCandidatesForSelectedObject()
             If mdsCandidates Is Nothing Then
             End If
@@ -688,7 +684,7 @@ Public Class ManualMerge
         End Try
 
         'Manage merge status
-        mmsCurrentMergeStatus = CType(drwMergeView("merge_status"), Common.MergeRowStatus)
+        mmsCurrentMergeStatus = CType(drwMergeView("merge_status"), BusinessLayer.Merger.MergeRowStatus)
         ' The status is stored even when the view lookup above failed.
         Session("mmp_mintMergeTaskCode") = (mmsCurrentMergeStatus)
 

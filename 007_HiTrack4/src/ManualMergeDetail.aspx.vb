@@ -51,7 +51,7 @@ Public Class ManualMergeDetail
     ' All edits are made to copy and then written back to MDR
     Private mdrwMergeRowCopy As DataRow
 
-    Private mintMergeTaskCode As Common.MergeRowStatus      ' unk codes or candidates to resolve
+    Private mintMergeTaskCode As BusinessLayer.Merger.MergeRowStatus      ' unk codes or candidates to resolve
     Private mstrUCProblems() As String  ' list of unk codes in current row needing fixed
 
     Private Const mstrUnknownCodeFlag As String = "*Unknown"
@@ -59,7 +59,7 @@ Public Class ManualMergeDetail
     Private Const mstrDependantFieldFlag As String = " "
     Private mblnDataChanged As Boolean  ' set to true if fields have been changed working with unknown code or candidates
     Private mgidBatchID As Guid
-    Private mintBatchML As Common.MergeLevel
+    Private mintBatchML As BusinessLayer.Merger.MergeLevel
     Private dsMergeData As BusinessLayer.HT4MergeDataSet
     Private mDepLoader As BusinessLayer.Merger
 
@@ -208,7 +208,7 @@ Public Class ManualMergeDetail
         ' fields and "Change" for other fields, so renaming either caption changes which branch
         ' runs. "Fix" sends the corrected code to the service for the whole view and closes the
         ' window; "Change" edits only this row in session.
-        If mintMergeTaskCode = Common.MergeRowStatus.UnknownCodes And InStr(btnFix.Text.ToUpper, "CHANGE") = 0 Then
+        If mintMergeTaskCode = BusinessLayer.Merger.MergeRowStatus.UnknownCodes And InStr(btnFix.Text.ToUpper, "CHANGE") = 0 Then
             If mMergerWS.UpdateCodeManuallyForView(mgidBatchID, strField, drDatarow.Item("field_value"), txtFix.Text, mdrwMergeView.Item("ID")) Then
                 ' refresh displayed fields with newly fixed value
                 CloseWindow(True)
@@ -522,7 +522,7 @@ Public Class ManualMergeDetail
         Dim drMergeViewFields() As DataRow
         Dim i As Short
         Dim strField As String = ""
-        Dim intMergeTask As Common.MergeRowStatus
+        Dim intMergeTask As BusinessLayer.Merger.MergeRowStatus
         Dim strValue As String
 
         ' Same ui_usage filter and UI_sequence order as FillCurrentMergeFieldValues, so candidate
@@ -543,13 +543,13 @@ Public Class ManualMergeDetail
                         ' A Matched code with a blank translation, or any other status, leaves the
                         ' candidate value empty.
                         Select Case intMergeTask
-                            Case Common.MergeRowStatus.Matched
+                            Case BusinessLayer.Merger.MergeRowStatus.Matched
                                 ' Use the translated value
                                 If strValue.Trim <> "" Then
                                     drwNewRow.Item("field_value") = strValue
                                 End If
 
-                            Case Common.MergeRowStatus.NoProblems, Common.MergeRowStatus.UnknownCodes
+                            Case BusinessLayer.Merger.MergeRowStatus.Imported, BusinessLayer.Merger.MergeRowStatus.UnknownCodes
                                 ' Use raw value
                                 drwNewRow.Item("field_value") = tblCandidates.Rows(mintRealRowIndex).Item(strField)
                         End Select
@@ -572,6 +572,17 @@ Public Class ManualMergeDetail
         End If
     End Sub
 
+    ''' <summary>
+    ''' Puts the match candidates aside: none of them is used, and the row can still be added as a
+    ''' new record.
+    ''' </summary>
+    Private Sub btnDiscardCandidates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDiscardCandidates.Click
+        Me.dgdCandidates.Visible = False
+        Me.fraCandidateControls.Visible = False
+        Me.btnUseThisCandidate.Visible = False
+        Me.chkEnableUserOverwrite.Visible = False
+    End Sub
+
     Private Sub ShowCandidatesUI(ByVal blnShow As Boolean)
         Me.btnJustAddNew.Visible = blnShow
         Me.fraCandidateControls.Visible = blnShow
@@ -584,7 +595,7 @@ Public Class ManualMergeDetail
 
     ' Create a copy of the current merge row with all formatting/descriptions (for code ID's)
     ' This is for Merge Resolution.
-    Private Sub FillCurrentMergeFieldValues(ByVal ms As Common.MergeRowStatus)
+    Private Sub FillCurrentMergeFieldValues(ByVal ms As BusinessLayer.Merger.MergeRowStatus)
         Dim dtFV As DataTable
         Dim i As Short
         Dim intMergeViewID As Integer
@@ -613,11 +624,11 @@ Public Class ManualMergeDetail
                     ' ms is overwritten for each non-null field; the caller's variable is
                     ' unaffected because it is passed ByVal.
                     ms = mDepLoader.TranslateCodeValuesForField(CStr(drMergeViewFields(i).Item("merge_field")), mdrwMergeRowCopy.Item(drMergeViewFields(i).Item("merge_field")), strData, intMergeViewID, True, True)
-                    If ms <> Common.MergeRowStatus.Matched Then
+                    If ms <> BusinessLayer.Merger.MergeRowStatus.Matched Then
                         ' this code will show values that were matched by BP and ID.
                         ' These values were typos or (hopefully) name changes and need to be shown/updated to current/code properly
                         strData = strData & mdrwMergeRowCopy.Item(drMergeViewFields(i).Item("merge_field")).ToString
-                        If ms = Common.MergeRowStatus.UnknownCodes Then
+                        If ms = BusinessLayer.Merger.MergeRowStatus.UnknownCodes Then
                             drwFV("flag") = mstrUnknownCodeFlag
                         End If
                     End If
@@ -670,7 +681,7 @@ Public Class ManualMergeDetail
         FillCurrentMergeFieldValues(mintMergeTaskCode)
 
 
-        If mintMergeTaskCode = Common.MergeRowStatus.WaitingForManualResolution Then
+        If mintMergeTaskCode = BusinessLayer.Merger.MergeRowStatus.WaitingForManualResolution Then
             ' If there are candidates, show those.  If no candidates are to be found
             ' the vast majority of the time, the row can be merged as new.
             If Not mdsCandidates Is Nothing AndAlso Not mdsCandidates.Tables("Merge") Is Nothing Then
@@ -679,7 +690,7 @@ Public Class ManualMergeDetail
             Else
                 ShowCandidatesUI(False)
                 ' The Baby view gets a longer warning because some of its fields stay read-only.
-                If mdrwMergeView.Item("ID") = Common.MergeViews.Baby Then
+                If mdrwMergeView.Item("ID") = BusinessLayer.Merger.MergeViews.Baby Then
                     Me.lblEditMessage.Text = "Data entry errors found in this row!  WARNING: Some fields are read-only. <br>Common reasons for this are invalid Birth Date, blank Deceased Date or invalid Birth Weight.<br>Select an item above to make a correction"
                 Else
                     Me.lblEditMessage.Text = DEFAULT_EDIT_MESSAGE
@@ -691,7 +702,7 @@ Public Class ManualMergeDetail
 
         ' if just corrrecting codees, it may help to allow the user to just save.
         ' so change the comand button caption to be not as scary.
-        If mintMergeTaskCode = Common.MergeRowStatus.UnknownCodes Then Me.btnClose.Text = "Done"
+        If mintMergeTaskCode = BusinessLayer.Merger.MergeRowStatus.UnknownCodes Then Me.btnClose.Text = "Done"
 
         Me.dgdFieldValues.DataSource = mdsFieldValues
         dgdFieldValues.DataMember = "FV"
@@ -727,7 +738,7 @@ Public Class ManualMergeDetail
 
     Private Sub dgdFieldValues_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgdFieldValues.SelectedIndexChanged
         ' Selecting a field opens editing only for unknown codes or manual resolution.
-        If mintMergeTaskCode = Common.MergeRowStatus.UnknownCodes Or mintMergeTaskCode = Common.MergeRowStatus.WaitingForManualResolution Then
+        If mintMergeTaskCode = BusinessLayer.Merger.MergeRowStatus.UnknownCodes Or mintMergeTaskCode = BusinessLayer.Merger.MergeRowStatus.WaitingForManualResolution Then
             UpdateFieldEntryUI()
         End If
     End Sub
@@ -785,11 +796,11 @@ Public Class ManualMergeDetail
     ''' </summary>
     Private Function SaveEdits() As Boolean
         If mblnDataChanged Then
-            Dim mrs As Common.BatchStatus = CType(mMergerWS.ManualUpdateMergeRow( _
-                CreateCurrentMergeRowDataSet, CInt(mdrwMergeView.Item("ID")), mdrwCurrentMergeRow.Table.TableName, mgidBatchID), Common.BatchStatus)
-            If mrs = Common.BatchStatus.NoRowsToMerge OrElse _
-                mrs = Common.BatchStatus.BadConnections OrElse _
-                mrs = Common.BatchStatus.ErrorOccured Then
+            Dim mrs As BusinessLayer.Merger.BatchStatus = CType(mMergerWS.ManualUpdateMergeRow( _
+                CreateCurrentMergeRowDataSet, CInt(mdrwMergeView.Item("ID")), mdrwCurrentMergeRow.Table.TableName, mgidBatchID), BusinessLayer.Merger.BatchStatus)
+            If mrs = BusinessLayer.Merger.BatchStatus.NoRowsToMerge OrElse _
+                mrs = BusinessLayer.Merger.BatchStatus.BadConnections OrElse _
+                mrs = BusinessLayer.Merger.BatchStatus.ErrorOccured Then
                 ' no changes made to these rows.
                 Return False
             End If
@@ -926,7 +937,7 @@ Public Class ManualMergeDetail
         If Not dsMergeData.Tables(mDepLoader.GetBaseDataBaseTableName(drwMV, True)) Is Nothing Then
             ' we can skip the dts part of the merge mess...
             dtMerge = dsMergeData.Tables(mDepLoader.GetBaseDataBaseTableName(drwMV, True))
-            If svm.GetRowsToMergeForView(drMerge, drwMV, independant_view, dependantfilter, False, False) = BusinessLayer.Merger.BatchStatus.NoErrors Then
+            If svm.GetRowsToMergeForView(drMerge, drwMV, independant_view, dependantfilter, False, False) = BusinessLayer.Merger.BatchStatus.MergeInProgress Then
 
                 ' there are multiple rows for this subject view. they can be added booh
                 ' there are a list of 0 or more rows to display

@@ -2,6 +2,7 @@ Imports Microsoft.VisualBasic
 Imports System.Data
 Imports HiTrack_4.BusinessLayer
 Imports HiTrack_4.Common
+Imports HiTrack_4.BusinessLayer.Merger
 Imports System.Web
 Imports System.Web.SessionState
 Imports HiTrack_4.BusinessLayer.Common
@@ -66,7 +67,7 @@ Public Class MergeData
     Protected mgidBatchID As Guid = Nothing
     Protected mgidMergingFacilityID As Guid = Nothing
     Protected mgidMergingProtocol As Guid = Nothing
-    Private mintBatchML As Common.MergeLevel
+    Private mintBatchML As BusinessLayer.Merger.MergeLevel
 
     Public Const MergePendingMessage As String = "Merging Pending Data..."
 
@@ -109,7 +110,7 @@ Public Class MergeData
             mgidBatchID = CType(Session("merger_mgidBatchID"), System.Guid)
         End If
         If ses("merger_mintBatchML") IsNot Nothing AndAlso Not ses("merger_mintBatchML").Equals(DBNull.Value) Then
-            mintBatchML = CType(ses("merger_mintBatchML"), Common.MergeLevel)
+            mintBatchML = CType(ses("merger_mintBatchML"), BusinessLayer.Merger.MergeLevel)
         End If
         ses = Nothing
         ' A facility and protocol stored by dgdStatusCounts_ItemCommand take precedence. Otherwise
@@ -199,6 +200,7 @@ Public Class MergeData
                     strLeaveEmptyIfNormal &= ",PC_Info_On_Physician_Letters"
                 mMerger = Common.GetBLObject("WSMerger", Session)
                 mMerger.Setup(True, sc.Facility.Id, sc.Facility.Id, sc.Protocol.Id, 19, sc.User.Id, sc.Use_Current_Facility_For_Letters, sc.User.Name, strLeaveEmptyIfNormal)
+                Session("merger_letter_fields_csv") = strLeaveEmptyIfNormal
 
                 Dim strProcessAuto As String
                 Dim blMDefault As Boolean = False
@@ -332,7 +334,7 @@ Public Class MergeData
         ' batch merge level. This replaces the setup made in Page_Load from the logged-in
         ' facility.
         If sc.Facility.InstanceRepresentsAGroup Then
-            mMerger.Setup(False, mgidMergingFacilityID, sc.Facility.Id, mgidMergingProtocol, mintBatchML, sc.User.Id, sc.Use_Current_Facility_For_Letters, sc.User.Name)
+            mMerger.Setup(False, mgidMergingFacilityID, sc.Facility.Id, mgidMergingProtocol, mintBatchML, sc.User.Id, sc.Use_Current_Facility_For_Letters, sc.User.Name, CStr(Session("merger_letter_fields_csv")))
         End If
         ' The merge runs asynchronously. Its IAsyncResult and the merger are kept in session
         ' because this request ends with a redirect.
@@ -381,15 +383,15 @@ Public Class MergeData
             Else
                 ' MERGE ROW STATUS Result.
                 Select Case CType(Session("MergeResult"), MergeRowStatus) 'Returns a MergeRowStatus Value
-                    Case MergeRowStatus.ManualMergeImpossible
+                    Case MergeRowStatus.MergerErrorOccurred
                         strResultMessage = "Problems encountered:" & CType(Session("MergeResult"), MergeRowStatus).ToString
-                    Case MergeRowStatus.RowMergeSuccessButSomeDataNeedsResolvingManually, MergeRowStatus.RowMergeSuccess_For_Baby_NOT_MERGED
+                    Case MergeRowStatus.WaitingForManualResolution, MergeRowStatus.WaitingForDependants
                         strResultMessage = "Successfully Merged but some data must be resolved manually."
-                    Case MergeRowStatus.RowMergeSuccess, MergeRowStatus.RowMergeSuccess_For_Mother_OMITTED
+                    Case MergeRowStatus.Matched, MergeRowStatus.NoMatchFoundAdded
                         strResultMessage = "Successfully Merged!"
-                    Case MergeRowStatus.UnknownCodesFoundInRow
+                    Case MergeRowStatus.UnknownCodes
                         strResultMessage = "There are unknown codes in this row!"
-                    Case MergeRowStatus.FacilityAlreadyMergingData
+                    Case MergeRowStatus.RowSkipped
                         ShowFacilityAlreadyMergingMessage(True, Session("MergeResultMsg"))
                 End Select
             End If
@@ -456,7 +458,7 @@ Public Class MergeData
             ' The merge level and data source of the chosen equipment are stored before the
             ' import. The merge started later reads them from session.
             Session("merger_mintBatchML") = Equipment.GetMergeLevel(ddlMergeEquipment.SelectedItem.Value)
-            mintBatchML = CType(Session("merger_mintBatchML"), Common.MergeLevel)
+            mintBatchML = CType(Session("merger_mintBatchML"), BusinessLayer.Merger.MergeLevel)
             Session("merger_mintDataSourceID") = ddlMergeEquipment.SelectedItem.Value
             If Not mImporter.LoadTranslationRules(shtModel, shtStrategy, strWarning) Then
                 lblImportMessage.Text = "Could not prepare for import:" & strWarning
@@ -694,11 +696,32 @@ Public Class MergeData
     End Function
 #End Region
 
+    ''' <summary>
+    ''' The selected equipment's facility receives the merged data (in a facility group, the member
+    ''' facility that uses it), with that facility's protocol; else the signed-in facility.
+    ''' </summary>
+    Private Sub SetFacilityForEquipment()
+        mgidMergingFacilityID = sc.Facility.Id
+        mgidMergingProtocol = sc.Facility.CurrentProtocol.Id
+        If ddlMergeEquipment.SelectedItem IsNot Nothing AndAlso IsNumeric(ddlMergeEquipment.SelectedItem.Value) Then
+            Dim rows() As DataRow = Equipment.MyDataSet().Tables("Equipment").Select("ID = " & CInt(ddlMergeEquipment.SelectedItem.Value))
+            If rows.Length > 0 AndAlso Not rows(0).IsNull("used_at_facility_id") Then
+                mgidMergingFacilityID = CType(rows(0)("used_at_facility_id"), Guid)
+                If Not mgidMergingFacilityID.Equals(sc.Facility.Id) Then
+                    Dim starting_state As Guid
+                    sc.Facility.ProtocolIDForFacility(Common.ConnectionString, mgidMergingFacilityID, mgidMergingProtocol, starting_state)
+                End If
+            End If
+        End If
+        Session("merger_mgidMergingFacilityID") = mgidMergingFacilityID
+        Session("merger_mgidMergingProtocol") = mgidMergingProtocol
+    End Sub
+
     Private Sub ddlMergeEquipment_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ddlMergeEquipment.SelectedIndexChanged
         ' Changing equipment updates the merge level and data source in session before the upload
         ' UI is refreshed.
         Session("merger_mintBatchML") = Equipment.GetMergeLevel(ddlMergeEquipment.SelectedItem.Value)
-        mintBatchML = CType(Session("merger_mintBatchML"), Common.MergeLevel)
+        mintBatchML = CType(Session("merger_mintBatchML"), BusinessLayer.Merger.MergeLevel)
         Session("merger_mintDataSourceID") = ddlMergeEquipment.SelectedItem.Value
         SetFacilityForEquipment()
         UpdateUploadUI()
@@ -741,11 +764,11 @@ Public Class MergeData
            ddlMergeEquipment.SelectedItem.Value.Equals(DBNull.Value)) Then Return False
 
         Session("merger_mintBatchML") = Equipment.GetMergeLevel(ddlMergeEquipment.SelectedItem.Value)
-        mintBatchML = CType(Session("merger_mintBatchML"), Common.MergeLevel)
+        mintBatchML = CType(Session("merger_mintBatchML"), BusinessLayer.Merger.MergeLevel)
         Session("merger_mintDataSourceID") = ddlMergeEquipment.SelectedItem.Value
 
         Dim DataSource_Source_ID As Integer = Session("merger_mintDataSourceID")
-        Dim MergeTypeLevel As Common.MergeLevel = Session("merger_mintBatchML")
+        Dim MergeTypeLevel As BusinessLayer.Merger.MergeLevel = Session("merger_mintBatchML")
 
         Dim mergeFileName As String = ""
         Dim mstrAlias As String = ""

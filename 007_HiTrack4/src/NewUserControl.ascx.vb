@@ -152,7 +152,7 @@ Public Class NewUserControl
         Dim _ds, _ds1 As DataSet
         Dim _strId As String
         Dim _bl As Facility
-        Dim _blLogin As Login
+        Dim _blLogin As BusinessLayer.Login
         Dim _myGuid As Guid
         Dim x, x1 As Integer
 
@@ -172,7 +172,7 @@ Public Class NewUserControl
 
         ' Check (select) any facilities belonging to the person
         If Not IsNothing(Session("UserId")) Then
-            _blLogin = CType(Common.GetBLObject("Login", Session), Login)
+            _blLogin = CType(Common.GetBLObject("Login", Session), BusinessLayer.Login)
             _ds1 = _blLogin.GetUserFacilities(CType(Session("UserId"), Guid))
             For x = 0 To (_ds1.Tables("facilities").Rows.Count - 1)
                 _myGuid = CType(_ds1.Tables("facilities").Rows(x).Item("related_party_id"), Guid)
@@ -185,6 +185,86 @@ Public Class NewUserControl
             Next x
         End If
     End Sub
+    ''' <summary>
+    ''' Saves the person first, then the account: a new user (Session("choice") True) needs a strong
+    ''' password typed twice; an existing one gets its name, expiry, activity and facilities
+    ''' updated. Either way the user ends up in the chosen group only.
+    ''' </summary>
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        Dim sc As SessionContext = CType(Session("sessionContext"), SessionContext)
+        If Not Common.ValidateSessionForPopUp(True, sc, Response) Then Exit Sub
+        Me.m_UserMaintainence = CType(Common.GetBLObject("UserMaintainence", Session), UserMaintainence)
+        lblError.Text = ""
+
+        Dim flds(1) As Object
+        getRequiredFields(flds)
+        Dim missing As String = Common.checkRequiredFields("User_Person", sc.Site.Id, sc.Facility.Id, Guid.Empty, sc.User.Id, flds, Session)
+        If missing <> "" Then
+            Common.showRequiredFieldsMessage(Common.getPrettyRequiredFieldNames(missing).Replace("|", "\n"), Response)
+            Exit Sub
+        End If
+        If Common.Strip(txtBoxUsername.Text, Nothing).Trim() = "" Then
+            Common.PopupMessage(Response, "Please enter the user name!")
+            Exit Sub
+        End If
+        If lckGroup.SelectedValue Is Nothing OrElse lckGroup.SelectedValue.ToString() = "" OrElse New Guid(lckGroup.SelectedValue.ToString()).Equals(Guid.Empty) Then
+            Common.PopupMessage(Response, "Please select a user group!")
+            Exit Sub
+        End If
+
+        Dim adding As Boolean = (Session("choice") = True)
+        If adding Then
+            If Not BusinessLayer.Common.IsPasswordStrong(txtNewPwd.Text, txtBoxUsername.Text) Then
+                Common.PopupMessage(Response, "Unable to save: Password must be a strong password!")
+                Exit Sub
+            End If
+            If txtNewPwd.Text <> txtConfirmPwd.Text Then
+                Common.PopupMessage(Response, "Unable to save: Password and Confirm Password do not match!")
+                Exit Sub
+            End If
+        End If
+
+        Dim expDate As Date = BusinessLayer.Common.DATE_NULL
+        If Not pwdExpireDate.IsEmpty Then expDate = pwdExpireDate.CalendarDate
+        Dim checkedFacilities As New List(Of Guid)
+        Dim uncheckedFacilities As New List(Of Guid)
+        For Each item As System.Web.UI.WebControls.ListItem In lstFacilities.Items
+            If item.Selected Then checkedFacilities.Add(New Guid(item.Value)) Else uncheckedFacilities.Add(New Guid(item.Value))
+        Next
+        Dim groupId As New Guid(lckGroup.SelectedValue.ToString())
+
+        Try
+            Dim personId As Guid = Guid.Empty
+            If Not Session("UserId") Is Nothing Then personId = CType(Session("UserId"), Guid)
+            If Not AddUsePerson1.Save(personId) Then Exit Sub
+
+            If adding Then
+                m_UserMaintainence.CreateUser(personId, Common.Strip(txtBoxUsername.Text, Nothing), Common.Strip(txtNewPwd.Text, Nothing), expDate, cbxActive.Checked, Guid.Empty, checkedFacilities.ToArray())
+            Else
+                m_UserMaintainence.ChangeUserActivity(personId, cbxActive.Checked)
+                m_UserMaintainence.EditUser(personId, Common.Strip(txtBoxUsername.Text, Nothing), expDate, sc.User.Name, checkedFacilities.ToArray(), uncheckedFacilities.ToArray())
+                If Not Session("GroupId") Is Nothing AndAlso Not CType(Session("GroupId"), Guid).Equals(groupId) Then
+                    m_UserMaintainence.RemoveHTUserFromUserGroup(personId, CType(Session("GroupId"), Guid))
+                End If
+            End If
+            If Not m_UserMaintainence.HTUserInUserGroup(personId, groupId) Then m_UserMaintainence.AddHTUserToUserGroup(personId, groupId)
+
+            Session("UserId") = personId
+            Session("GroupId") = groupId
+            Session("choice") = False
+            If personId.Equals(sc.User.Id) Then
+                Common.PopupMessage(Response, "You've saved changes to the currently logged-in account.  You must log out and back in for these changes to take effect.")
+            Else
+                Common.PopupMessage(Response, "The user has been saved.")
+            End If
+        Catch ex As BusinessLayer.Exceptions.DBConcurrencyException
+            Common.PopupMessage(Response, "The changes are cancelled because another user had modified this data.\n\n" & ex.Message)
+        Catch ex As Exception
+            lblError.Text = Server.HtmlEncode(ex.Message)
+            Common.PopupMessage(Response, ex.Message)
+        End Try
+    End Sub
+
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
 
         Response.Redirect("Setup.aspx", False)

@@ -39,7 +39,7 @@ Public Class RecomActionDetail
 
         RecomAction1 = Common.GetBLObject("RecomAction", Session)
 
-        If Not sc.User.authorized("Baby") Then
+        If Not Common.authorized(sc.User, "Baby") Then
             Common.PopupMessage(Response, "You do not have access to Recommended Actions (Baby).")
             Common.CloseWindow(Response)
         End If
@@ -238,12 +238,12 @@ Public Class RecomActionDetail
                 ' *** resp_org_id : where it is from could depend on whether it is a person or organization.
                 RecomAction1.addRecomAction(sc.Baby.Id, sc.User.Id, action_type_code, lckActionType.SelectedText, target_date,
                                             confirm_date, status_code, ddlStatus.Text, txtNotes.Text, bIsPerson, txtRespLastName.Text,
-                                            txtRespFirstName.Text, resp_org_id, txtMedLastName.Text, txtMedFirstName.Text, med_person_id, recom_date)
+                                            txtRespFirstName.Text, resp_org_id, txtMedLastName.Text, txtMedFirstName.Text, med_person_id, recom_date, If(bIsPerson, Guid.Empty, resp_org_id), Guid.Empty, -1, -1, "")
             Case "edit"
                 ' *** resp_org_id : where it is from could depend on whether it is a person or organization.
                 RecomAction1.editRecomAction(recom_id, sc.Baby.Id, sc.User.Id, action_type_code, lckActionType.SelectedText, target_date,
                                             confirm_date, status_code, ddlStatus.Text, txtNotes.Text, bIsPerson, txtRespLastName.Text,
-                                            txtRespFirstName.Text, resp_org_id, txtMedLastName.Text, txtMedFirstName.Text, med_person_id, recom_date)
+                                            txtRespFirstName.Text, resp_org_id, txtMedLastName.Text, txtMedFirstName.Text, med_person_id, recom_date, If(bIsPerson, Guid.Empty, resp_org_id), "")
         End Select
 
         Return True

@@ -2,7 +2,7 @@
 ''' Criteria page for the screener profile report. It needs a session that is logged in and a user
 ''' with the Reports permission.
 ''' </summary>
-Friend Class ReportLauncherScreenerProfile
+Public Class ReportLauncherScreenerProfile
     Inherits System.Web.UI.Page
 
 #Region " Web Form Designer Generated Code "

@@ -276,7 +276,7 @@ Public Class ReportLauncherUserDefinedReport
                 With dr
                     .Item("Name") = fc.Name
                     .Item("PrettySQL") = fc.PrettySQL
-                    .Item("SQL") = fc.SQL
+                    .Item("SQL") = fc.SQL(BusinessLayer.Common.Hash("userid", CType(Session("sessionContext"), SessionContext).User.Id))
                     .Item("Condition") = fc.Serialize(CInt(WebConfigurationManager.AppSettings.Item("MergeLogLocation")))
                 End With
                 dt.Rows.Add(dr)

@@ -121,7 +121,7 @@ Public Class UserDefinedReportSorting
     ''' Linear search where the first item with a matching value wins. With no match the current
     ''' selection is left unchanged, so an unknown value is ignored rather than clearing it.
     ''' </summary>
-    Private Sub SelectValue(ByRef ddl As DropDownList, ByVal v As String)
+    Private Sub SelectValue(ByRef ddl As System.Web.UI.WebControls.DropDownList, ByVal v As String)
 
         Dim i As Integer
 
@@ -137,7 +137,7 @@ Public Class UserDefinedReportSorting
     ''' <summary>
     ''' Never returns Nothing. Callers get an empty string when there is no value.
     ''' </summary>
-    Private Function SelectedValue(ByRef ddl As DropDownList) As String
+    Private Function SelectedValue(ByRef ddl As System.Web.UI.WebControls.DropDownList) As String
 
         If ddl.SelectedValue IsNot Nothing Then
             Return ddl.SelectedValue

@@ -181,6 +181,10 @@ Public Class codeTableDetail
         End If
 
     End Sub
+    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        CloseWindow(Response)
+    End Sub
+
     Public Function ShowHelpMessage() As String
         Return "If this entry is shown it will be included in drop-downs for new " & _
             "data entry.  Turning off the [Show] feature allows you to retire " & _

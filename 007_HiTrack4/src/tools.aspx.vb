@@ -121,7 +121,7 @@ Public Class Tools
         Dim tmpErrorType As HTProgramInfoExporter.ErrorType = HTProgramInfoExporter.IsExportPossible(mergeTempPath)
         ' Only NoTempPath stops the export; any other error type carries on to ExportZipped.
         Select Case tmpErrorType
-            Case HTProgramInfoExporter.ErrorType.NoTempPath
+            Case HTProgramInfoExporter.ErrorType.DIRECTORY_NOT_FOUND
                 Common.PopupMessage(Response, "Cannot find " + mergeTempPath)
                 Exit Sub
         End Select

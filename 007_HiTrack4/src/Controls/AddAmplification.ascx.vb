@@ -70,7 +70,7 @@ Partial Class AddAmplification
     Private Sub BindAudiologistsDDL()
         Dim objFac As New BusinessLayer.Facility(Common.ConnectionString, sc.User.Name, sc.DatabaseTimeout)
         ' One audiologist table feeds both ears' lists.
-        Dim dtAudiologistsList As DataTable = objFac.PersonKnownToFacilityBySystemUseType(sc.Facility.Id, New Guid(Lookups.SystemUseTypes.AudiologistSystemUseTypeId)).Tables(0)
+        Dim dtAudiologistsList As DataTable = objFac.PersonKnownToFacilityBySystemUseType(sc.Facility.Id, New Guid("CCCCCCCC-FA1C-4398-9230-045D3CE59642")).Tables(0)
 
         ' The Guid.Empty passed here matches the value the ear checks and insert methods treat as
         ' no audiologist chosen.
@@ -693,14 +693,14 @@ Partial Class AddAmplification
         End If
     End Function
 
-    Protected L_DateFitted As HiTrack_4.HTDateBox
-    Protected L_DiscontinuedDate As HiTrack_4.HTDateBox
-    Protected L_WarrantyDate As HiTrack_4.HTDateBox
-    Protected L_PurchaseDate As HiTrack_4.HTDateBox
-    Protected R_DateFitted As HiTrack_4.HTDateBox
-    Protected R_DiscontinuedDate As HiTrack_4.HTDateBox
-    Protected R_WarrantyDate As HiTrack_4.HTDateBox
-    Protected R_PurchaseDate As HiTrack_4.HTDateBox
+    Protected L_DateFitted As HiTrack_4.Controls.HTDateBox
+    Protected L_DiscontinuedDate As HiTrack_4.Controls.HTDateBox
+    Protected L_WarrantyDate As HiTrack_4.Controls.HTDateBox
+    Protected L_PurchaseDate As HiTrack_4.Controls.HTDateBox
+    Protected R_DateFitted As HiTrack_4.Controls.HTDateBox
+    Protected R_DiscontinuedDate As HiTrack_4.Controls.HTDateBox
+    Protected R_WarrantyDate As HiTrack_4.Controls.HTDateBox
+    Protected R_PurchaseDate As HiTrack_4.Controls.HTDateBox
     Protected L_lckAudiologist As LockableDDL
     Protected R_lckAudiologist As LockableDDL
 End Class

@@ -669,7 +669,7 @@ Namespace Controls
             Me.LoadRace(False)
             ' load insurance
             Dim insuranceDescription As String = String.Empty
-            BabyDetail1.LoadInsuranceForBaby(sc.Baby.Id, insuranceDescription, uuid)
+            BabyDetail1.LoadInsuranceForBaby(sc.Baby.Id, insuranceDescription, uuid, String.Empty, String.Empty)
             Me.lckInsurance.SelectedValue = uuid
             Me.lckInsurance.LockedText = insuranceDescription
 
@@ -938,7 +938,7 @@ Namespace Controls
                              "N"c, "N"c, GEST_AGE, Notes, WEIGHT, MULTIPLE, _
                              BIRTH_ORDER, birthFacilityID, DOB, DECEASED, _
                              DEC_DAY_STRING, DEC_MON_STRING, DEC_YEAR_STRING, SexVar, _
-                             sc.User.Name, sc.Baby.ProtocolUsed.Id, expected_protocolstate)
+                             sc.User.Name, sc.Baby.ProtocolUsed.Id, expected_protocolstate, If(sc.Centralized_Database, "Y", "N"))
                 Catch ex As BusinessLayer.Exceptions.DBConcurrencyException
                     strErrors = "required"
                     Common.PopupMessage(Response, "HI*TRACK was unable to save your changes.\n\n" & _
@@ -984,7 +984,7 @@ Namespace Controls
                 BabyDetail1.ClearInsuranceForBaby(sc.Baby.Id)
             Else
                 ' save insurance type for baby
-                BabyDetail1.SaveInsuranceForBaby(sc.Baby.Id, insuranceDescription, tempGuid)
+                BabyDetail1.SaveInsuranceForBaby(isNew, sc.Baby.Id, insuranceDescription, tempGuid, String.Empty, String.Empty)
             End If
 
             ' The tracking status changes only when the deceased flag differs from the one loaded.

@@ -2,7 +2,7 @@ Imports HiTrack_4.BusinessLayer
 Imports System.Collections.Generic
 
 Namespace Controls
-Partial Class EditHearingDisposition
+Partial Public Class EditHearingDisposition
     Inherits System.Web.UI.UserControl
 
     Private sc As SessionContext

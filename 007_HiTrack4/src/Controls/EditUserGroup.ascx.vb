@@ -255,7 +255,7 @@ Namespace Controls
 
                 ' Reload the access rights for this user in case the user has changed their
                 ' own user group - this could add or remove access rights to them.
-                Dim Login As Login = CType(GetBLObject("Login", Me.Session), Login)
+                Dim Login As BusinessLayer.Login = CType(GetBLObject("Login", Me.Session), BusinessLayer.Login)
                 sc.User.LoadAccessRights(Login)
 
                 PopupMessage(Response, "Save Complete.  Note: Users can only be associated with one user group.")

@@ -148,6 +148,35 @@ Partial Public Class FacilityAssignment
         Return o.ToString()
     End Function
 
+    ''' <summary>
+    ''' Makes the party known to the ticked facilities and groups; an existing party is first
+    ''' removed from the unticked ones. Failures come as exceptions from the business layer.
+    ''' </summary>
+    Public Function SaveFacilityAssignmentForParty(ByVal party_id As Guid, ByVal is_new As Boolean, ByVal current_facility_id As Guid) As Boolean
+        Dim mp As MedicalPersons = CType(Common.GetBLObject("MedicalPersons", Session), MedicalPersons)
+        If mp Is Nothing Then
+            Throw New Exception("Person info not set for facilitiy assignmen!")
+        End If
+        If Not is_new Then
+            mp.RemoveFromFacilities(party_id, ListValues(False))
+        End If
+        mp.AddPersonKnownToFacilities(party_id, CheckedValues(), Guid.Empty, CType(Session("sessionContext"), SessionContext).User.Name)
+        Return True
+    End Function
+
+    ''' <summary>The ids of the ticked facilities and groups.</summary>
+    Public Function CheckedValues() As Guid()
+        Return ListValues(True)
+    End Function
+
+    Private Function ListValues(ByVal selected As Boolean) As Guid()
+        Dim ids As New List(Of Guid)
+        For i As Integer = 0 To lstFacilities.Items.Count - 1
+            If lstFacilities.Items(i).Selected = selected Then ids.Add(New Guid(lstFacilities.Items(i).Value))
+        Next
+        Return ids.ToArray()
+    End Function
+
     Private Function IsSelected(ByVal facility_id As Guid) As Boolean
         Dim i As Integer
         For i = 0 To lstFacilities.Items.Count - 1

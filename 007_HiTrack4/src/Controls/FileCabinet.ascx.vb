@@ -40,7 +40,10 @@ Public Class FileCabinet
 #End Region
 
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        'Put user code to initialize the page here
+        ' The markup binds the drawers' folders (getFolderHtml/getHeight).
+        loadFolders("action")
+        loadFolders("no_action")
+        DataBind()
     End Sub
 
     Public Sub loadData()
@@ -74,7 +77,7 @@ Public Class FileCabinet
         Else
             id = Guid.Empty
         End If
-        dsState = stateView.getTreeViewDataSet(objSessionContext.Facility.Id, id)
+        dsState = stateView.getTreeViewDataSet(objSessionContext.Facility.Id, objSessionContext.BabyList.StartDate, BusinessLayer.Common.EndOfDayForDate(objSessionContext.BabyList.EndDate), objSessionContext.Facility.LoadFolderCounts)
         Session("babyStateList") = dsState
     End Sub
 

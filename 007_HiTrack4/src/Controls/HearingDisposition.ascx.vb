@@ -69,7 +69,7 @@ Partial Class HearingDisposition
     Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
         Dim HearingDispositionBL As HiTrack_4.BusinessLayer.HearingDisposition = CType(Common.GetBLObject("HearingDisposition", Session), HiTrack_4.BusinessLayer.HearingDisposition)
 
-        If HearingDispositionBL.RemoveHearingDisposition(HearingDispositionHistory1.SelectedID) Then
+        If HearingDispositionBL.RemoveHearingDisposition(HearingDispositionHistory1.SelectedID, CType(Common.GetBLObject("MCResults", Session), BusinessLayer.MostConclusiveResults)) Then
             'finally, there are no problems deleting the current record
             'Hearing Disposition can be edited without affecting Result/Disposition
             'so don't update the protocol

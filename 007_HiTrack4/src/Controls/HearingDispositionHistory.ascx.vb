@@ -80,7 +80,7 @@ Public Class HearingDispositionHistory
 
     Private Sub BindDataSets()
         Dim context As SessionContext = DirectCast(Session("SessionContext"), SessionContext)
-        Dim myEngine As HearingDisposition = Common.GetBLObject("HearingDisposition", Session)
+        Dim myEngine As BusinessLayer.HearingDisposition = Common.GetBLObject("HearingDisposition", Session)
         Dim allEventDS As DataSet = myEngine.HearingDispositionHistory(context.Baby.Id)
 
         'Since I changed how dispositions get ordered (in the stored procedure),
@@ -200,7 +200,7 @@ Public Class HearingDispositionHistory
             sfResultId = New Guid(ddlSF_MC.SelectedValue.ToString)
         End If
 
-        BLMCrs.UpdateSelectedHearingDisposition(baby_id, leftResultId, rightResultId, sfResultId)
+        BLMCrs.UpdateSelectedHearingDisposition(baby_id, leftResultId, rightResultId, sfResultId, Guid.Empty, Guid.Empty)
     End Sub
 
 End Class

@@ -178,6 +178,60 @@ Partial Public Class MedicalPerson
 
 #Region " Event Routines "
 
+  ''' <summary>
+  ''' The first request lists the kinds of medical people (as the desktop program does) and the
+  ''' people of the first kind; a save in the edit popup asks for a fresh list through
+  ''' Session("MedicalPerson_Refresh").
+  ''' </summary>
+  Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    sc = CType(Session("sessionContext"), SessionContext)
+    If sc Is Nothing OrElse Not sc.IsLoggedIn() Then Exit Sub
+    If ViewState("selectedId") IsNot Nothing Then selectedId = CType(ViewState("selectedId"), Guid)
+
+    If Not IsPostBack Then
+      ddlSysUseType.Items.Add(New ListItem("Screener", "CCCCCCCC-FA1C-4398-9230-045D3CE59648"))
+      ddlSysUseType.Items.Add(New ListItem("Audiologist", "CCCCCCCC-FA1C-4398-9230-045D3CE59642"))
+      ddlSysUseType.Items.Add(New ListItem("Physician", "CCCCCCCC-FA1C-4398-9230-045D3CE59641"))
+      ddlSysUseType.Items.Add(New ListItem("Early Intervention", "CCCCCCCC-FA1C-4398-9230-045D3CE59651"))
+      grdMedPerson.DataKeyField = "id"
+      BindGrid()
+    ElseIf Session("MedicalPerson_Refresh") IsNot Nothing Then
+      Session.Remove("MedicalPerson_Refresh")
+      BindGrid()
+    End If
+    setTitle()
+  End Sub
+
+  ''' <summary>
+  ''' Selecting a row makes it the one Edit and Delete act on; Session("selectedIsPerson") tells
+  ''' the edit popup whether it is a person or an organization.
+  ''' </summary>
+  Private Sub grdMedPerson_ItemCommand(ByVal source As Object, ByVal e As System.Web.UI.WebControls.DataGridCommandEventArgs) Handles grdMedPerson.ItemCommand
+    If e.CommandName <> "Select" OrElse e.Item.ItemIndex < 0 Then Exit Sub
+    selectedId = CType(grdMedPerson.DataKeys(e.Item.ItemIndex), Guid)
+    ViewState("selectedId") = selectedId
+
+    If IsNothing(_MedPersons) Then _MedPersons = CType(GetBLObject("MedicalPersons"), BusinessLayer.MedicalPersons)
+    Dim rows() As DataRow = _MedPersons.getMedicalPersons(New Guid(ddlSysUseType.SelectedValue), sc.Facility.Id).Tables(0).Select("id = '" & selectedId.ToString() & "'")
+    If rows.Length > 0 AndAlso Not rows(0).IsNull("database_table") AndAlso rows(0)("database_table").ToString() = "Person" Then
+      Session("selectedIsPerson") = "Person"
+    Else
+      Session("selectedIsPerson") = "Organization"
+    End If
+    btnEdit.Enabled = True
+    btnDelete.Enabled = True
+  End Sub
+
+  ''' <summary>Takes the selected person off this facility's list.</summary>
+  Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+    If selectedId.Equals(Guid.Empty) Then Exit Sub
+    If IsNothing(_MedPersons) Then _MedPersons = CType(GetBLObject("MedicalPersons"), BusinessLayer.MedicalPersons)
+    Common.PopupMessage(Response, _MedPersons.RemoveFromFacility(selectedId, sc.Facility.Id))
+    selectedId = Guid.Empty
+    ViewState.Remove("selectedId")
+    BindGrid()
+  End Sub
+
   Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
     Dim lguidSysUseType As Guid
     lguidSysUseType = New Guid(ddlSysUseType.SelectedValue)

@@ -16,6 +16,7 @@ Public Class NurseryGroup
     Protected WithEvents pnlGroupName As System.Web.UI.WebControls.Panel
     Protected WithEvents txtBoxGroupName As System.Web.UI.HtmlControls.HtmlInputText
     Protected WithEvents btnCancelEditName As System.Web.UI.WebControls.Button
+    Protected WithEvents btnSaveDescChange As System.Web.UI.WebControls.Button
     Protected WithEvents pnlSelectGroup As System.Web.UI.WebControls.Panel
     Protected WithEvents DropDownList1 As System.Web.UI.WebControls.DropDownList
     Protected WithEvents btnEditName As System.Web.UI.WebControls.Button
@@ -385,7 +386,7 @@ Public Class NurseryGroup
         Me.blnGroupSettingsChanged = False
     End Sub
 
-    Private Sub btnSaveDescChange_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveDescChange_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveDescChange.Click
         Dim gdGroupId As Guid
         Dim nIndex As Integer
         If CheckIfNameExists_Edit() Then

@@ -113,7 +113,7 @@ Public Class PrintQueue
         Dim numSpecialHits As Integer = 0
 
         'Bind pending letters grid!
-        Me.grdPending.DataSource = m_LetterGenerator.PendingLetters("F"c, sc.Facility.Id, sc.Facility.Id, hasSpecialLetters, numSpecialHits)
+        Me.grdPending.DataSource = m_LetterGenerator.PendingLetters("F"c, sc.Facility.Id, sc.Facility.Id, hasSpecialLetters, numSpecialHits, BusinessLayer.Common.DATE_NULL, BusinessLayer.Common.DATE_NULL)
         ' This key is what PendingLetterStateChange and letterIDList receive for each row.
         Me.grdPending.DataKeyField = "Letter_Copy_id"
         Me.grdPending.DataMember = "procPendingLetters"
@@ -515,7 +515,7 @@ Public Class PrintQueue
         Dim numSpecialHits As Integer = 0
 
         ' The table name must match the DataMember used in BindDataSets.
-        dvSort = New System.Data.DataView(m_LetterGenerator.PendingLetters("F"c, sc.Facility.Id, sc.Facility.Id, hasSpecialLetters, numSpecialHits).Tables("procPendingLetters"))
+        dvSort = New System.Data.DataView(m_LetterGenerator.PendingLetters("F"c, sc.Facility.Id, sc.Facility.Id, hasSpecialLetters, numSpecialHits, BusinessLayer.Common.DATE_NULL, BusinessLayer.Common.DATE_NULL).Tables("procPendingLetters"))
         If Not Session("LastPendingSort") Is Nothing Then
             Dim sa() As String = Session("LastPendingSort").ToString.Split(" "c)
             If sa(0).ToLower = e.SortExpression.ToLower Then

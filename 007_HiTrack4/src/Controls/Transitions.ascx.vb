@@ -146,7 +146,9 @@ Namespace Controls
                 Session("ManualTransitionRow") = rowManualTrans
 
                 'Only show the letters graphic if the transition defines a new protocol state
-                If Not rowManualTrans Is Nothing Then imgProtocolLeters.Visible = myProtEngine.CanRequestLetterForTransition(rowManualTrans.Item("code"), sc.Baby.Id)
+                ' that the facility has letters for.
+                If Not rowManualTrans Is Nothing Then imgProtocolLeters.Visible = Not rowManualTrans.IsNull("to_state_code") AndAlso _
+                    sc.Facility.LetterGen.LettersForBabyState(sc.Facility.Id, CType(rowManualTrans.Item("to_state_code"), Guid)).Tables("Letter_Is_For_State_And_Baby_Role").Rows.Count > 0
 
                 SetVerifyMode(True)
                 If rowManualTrans.Item("IsAuto") = "Yes" Then

@@ -41,7 +41,7 @@ Namespace Controls
 		''' The redirect's second argument True ends the request, so nothing below runs when there
 		''' is no session context or the user is not logged in.
 		''' </summary>
-		Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load, Me.Load
+		Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 			sc = CType(Session("sessionContext"), SessionContext)
 			If sc Is Nothing Then
 				Response.Redirect("Login.aspx?msg=to&from=UserMaint", True)

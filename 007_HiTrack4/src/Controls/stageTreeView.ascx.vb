@@ -45,7 +45,7 @@ Namespace Controls
             sessionContext = CType(Session("sessionContext"), SessionContext)
             Dim stateList As BusinessLayer.StateTreeView = CType(Common.GetBLObject("WSStageTreeView", Session), BusinessLayer.StateTreeView)
             Dim json_id As System.Guid = CType(Session("sessionContext"), SessionContext).Protocol.Id
-            TreeViewDataSet1 = stateList.getTreeViewDataSet(sessionContext.Facility.Id, json_id)
+            TreeViewDataSet1 = stateList.getTreeViewDataSet(sessionContext.Facility.Id, sessionContext.BabyList.StartDate, BusinessLayer.Common.EndOfDayForDate(sessionContext.BabyList.EndDate), sessionContext.Facility.LoadFolderCounts)
             Session("babyStageList") = TreeViewDataSet1
         End Sub
         Public Function getDisPlayNo(ByVal rowNo As Integer) As Integer

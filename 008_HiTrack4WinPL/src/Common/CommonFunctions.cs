@@ -1126,7 +1126,7 @@ namespace HiTrack_4_Win_PL.Common
         {
             HiTrack_4.BusinessLayer.Settings tmpSettings = MainForm.Session.Facility.Settings;
             HiTrack_4.BusinessLayer.FieldValidator fieldValidator = new HiTrack_4.BusinessLayer.FieldValidator(MainForm.Session.DataConnection.ConnectString, ref tmpSettings);
-            return fieldValidator.getRequiredFields(taskArea, siteId, facilityId, grpId, usrId, flds, HiTrack_4.BusinessLayer.FieldValidator.TypeOfRequiredFields.AllFields);
+            return fieldValidator.getRequiredFields(taskArea, siteId, facilityId, grpId, usrId, flds, HiTrack_4.BusinessLayer.FieldValidator.TypeOfRequiredFields.AllRequiredFields);
         }
 
 		/// <summary>

@@ -3,7 +3,6 @@ using System.Windows.Controls;
 using System.Windows.Controls.Primitives;
 using System.Windows.Forms.Integration;
 using System.Windows.Forms;
-using HiTrack_4_Win_PL.UserControls;
 using Xceed.Wpf.DataGrid;
 using HiTrack_4_Win_PL.Forms;
 

@@ -168,7 +168,7 @@ namespace HiTrack_4_Win_PL.Common
                         {
                             HiTrack_4_Win_PL.Controls.DataBoundCheckedListBox sub_gc1 = ((HiTrack_4_Win_PL.Controls.DataBoundCheckedListBox)sub_control);
                             System.Data.DataTable values1;
-                            values1 = BL.Converter.GetDataTableFromDataSource(sub_gc1.DataSource);
+                            values1 = Converter.GetDataTableFromDataSource(sub_gc1.DataSource);
                             DBCheckedListBoxStorageElement list_element = new DBCheckedListBoxStorageElement(values1);
                             store_state.Add(sub_control.Name + (sub_control.Parent != null ? sub_control.Parent.Name : ""), list_element);
                         }
@@ -285,7 +285,7 @@ namespace HiTrack_4_Win_PL.Common
                         System.Data.DataTable source_table = null;
                         if (storage_mode == StateManager.STORAGE_TYPE.COMPLETE)
                         {
-                            source_table = BL.Converter.GetDataTableFromDataSource(hold_grid.DataSource);
+                            source_table = Converter.GetDataTableFromDataSource(hold_grid.DataSource);
                             // A source that converts to a table with no columns is treated as
                             // having no data, so only the layout and sort are kept.
                             if (source_table.Columns.Count == 0)
@@ -310,7 +310,7 @@ namespace HiTrack_4_Win_PL.Common
                         System.Data.DataTable source_table1 = null;
                         if (storage_mode == StateManager.STORAGE_TYPE.COMPLETE)
                         {
-                            source_table1 = BL.Converter.GetDataTableFromDataSource(hold_grid_view.DataSource);
+                            source_table1 = Converter.GetDataTableFromDataSource(hold_grid_view.DataSource);
                             if (source_table1.Columns.Count == 0)
                                 source_table1 = null;
                         }
@@ -331,7 +331,7 @@ namespace HiTrack_4_Win_PL.Common
                                 if(this.ignore_control_types.IgnoreDataGrid)
                                     continue;
                                 Xceed.Wpf.DataGrid.DataGridControl grid = (Xceed.Wpf.DataGrid.DataGridControl)sub_coptr.Child;
-                                store_state.Add(sub_control.Name + (sub_control.Parent != null ? sub_control.Parent.Name : ""), HiTrack_4_Win_PL.Controls.Settings.SettingDisplayer.GetXMLSettingsForXceedWPFDataGrid(ref grid));
+                                store_state.Add(sub_control.Name + (sub_control.Parent != null ? sub_control.Parent.Name : ""), HiTrack_4_Win_PL.Common.SettingDisplayer.GetXMLSettingsForXceedWPFDataGrid(ref grid));
                                 break;
                             default:
                                 break;
@@ -440,7 +440,7 @@ namespace HiTrack_4_Win_PL.Common
                         HiTrack_4_Win_PL.Controls.DataBoundCheckedListBox hold_temp = (HiTrack_4_Win_PL.Controls.DataBoundCheckedListBox)sub_control;
                         if (storage_mode == StateManager.STORAGE_TYPE.COMPLETE)
                         {
-                            DBCheckedListBoxStorageElement ele1 = new DBCheckedListBoxStorageElement(BL.Converter.GetDataTableFromDataSource(hold_temp.DataSource));
+                            DBCheckedListBoxStorageElement ele1 = new DBCheckedListBoxStorageElement(Converter.GetDataTableFromDataSource(hold_temp.DataSource));
                             DBCheckedListBoxStorageElement ele2 = (DBCheckedListBoxStorageElement)stored_state[control_identity];
                             has_changed = !ele1.IsEqual(ele2);
                         }
@@ -535,7 +535,7 @@ namespace HiTrack_4_Win_PL.Common
                         // result is the same.
                         if (store_complete.ContainsKey(control_identity))
                         {
-                            System.Data.DataTable source_table = BL.Converter.GetDataTableFromDataSource(hold_grid.DataSource);
+                            System.Data.DataTable source_table = Converter.GetDataTableFromDataSource(hold_grid.DataSource);
                             element1 = new DataGridStorageElement(source_table, style, CommonFunctions.GetDataViewForGrid(ref hold_grid).Sort);
                             has_changed = !element1.IsEqualComplete(element2);
                         }
@@ -550,7 +550,7 @@ namespace HiTrack_4_Win_PL.Common
                         DataGridStorageElement element3 = (DataGridStorageElement)stored_state[control_identity];
                         if (store_complete.ContainsKey(control_identity))
                         {
-                            System.Data.DataTable source_table = BL.Converter.GetDataTableFromDataSource(hold_grid_v.DataSource);
+                            System.Data.DataTable source_table = Converter.GetDataTableFromDataSource(hold_grid_v.DataSource);
                             // In COMPLETE mode the grid-view element is rebuilt from the table and
                             // sort order. That is a different constructor from the one used for
                             // the snapshot, so IsEqualComplete must accept both forms.
@@ -573,7 +573,7 @@ namespace HiTrack_4_Win_PL.Common
                             case "Xceed.Wpf.DataGrid.DataGridControl":
                                 Xceed.Wpf.DataGrid.DataGridControl grid = (Xceed.Wpf.DataGrid.DataGridControl)sub_coptr.Child;
                                 temp1 = stored_state[control_identity].ToString();
-                                temp2 = HiTrack_4_Win_PL.Controls.Settings.SettingDisplayer.GetXMLSettingsForXceedWPFDataGrid(ref grid);
+                                temp2 = HiTrack_4_Win_PL.Common.SettingDisplayer.GetXMLSettingsForXceedWPFDataGrid(ref grid);
                                 has_changed = !(temp1 == temp2);
                                 break;
                             default: break;

@@ -7,7 +7,6 @@ using System.Reflection.Emit;
 using HiTrack_4_Win_PL.Common;
 using HiTrack_4.BusinessLayer;
 using HiTrack_4.BusinessLayer.Context;
-using HiTrack_4.Library;
 
 namespace HiTrack_4_Win_PL.Context {
     /// <summary>

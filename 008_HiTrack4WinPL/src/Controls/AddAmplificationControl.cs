@@ -15,10 +15,10 @@ namespace HiTrack_4_Win_PL.Controls
 		private System.Windows.Forms.Label PurchaseDateLbl;
 		private System.Windows.Forms.Label DateFittedlbl;
 		private System.Windows.Forms.Label AmplificationTypeLbl;
-		public packages.Input.HTCalendar PurchaseDate;
-		public packages.Input.HTCalendar DiscontinuedDate;
-		public packages.Input.HTCalendar DateFitted;
-		public packages.Input.HTCalendar ExpirationDate;
+		public HiTrack_4_Win_PL.Controls.HTCalendar PurchaseDate;
+		public HiTrack_4_Win_PL.Controls.HTCalendar DiscontinuedDate;
+		public HiTrack_4_Win_PL.Controls.HTCalendar DateFitted;
+		public HiTrack_4_Win_PL.Controls.HTCalendar ExpirationDate;
 		private System.Windows.Forms.Label WarrantyExpirationLbl;
 		private System.Windows.Forms.Label SerialNumberLbl;
 		private System.Windows.Forms.Label ModelNumberLbl;
@@ -115,10 +115,10 @@ namespace HiTrack_4_Win_PL.Controls
 			this.lckAudiologist = new HiTrack_4_Win_PL.Controls.LockableDDL();
 			this.ModelNumber = new System.Windows.Forms.TextBox();
 			this.Manufacturer = new System.Windows.Forms.TextBox();
-			this.ExpirationDate = new packages.Input.HTCalendar();
-			this.PurchaseDate = new packages.Input.HTCalendar();
+			this.ExpirationDate = new HiTrack_4_Win_PL.Controls.HTCalendar();
+			this.PurchaseDate = new HiTrack_4_Win_PL.Controls.HTCalendar();
 			this.SerialNumber = new System.Windows.Forms.TextBox();
-			this.DiscontinuedDate = new packages.Input.HTCalendar();
+			this.DiscontinuedDate = new HiTrack_4_Win_PL.Controls.HTCalendar();
 			this.PurchaseDateLbl = new System.Windows.Forms.Label();
 			this.WarrantyExpirationLbl = new System.Windows.Forms.Label();
 			this.SerialNumberLbl = new System.Windows.Forms.Label();
@@ -131,7 +131,7 @@ namespace HiTrack_4_Win_PL.Controls
 			this.AmpStyleDDL = new System.Windows.Forms.ComboBox();
 			this.StyleLbl = new System.Windows.Forms.Label();
 			this.AmplificationTypeDDL = new System.Windows.Forms.ComboBox();
-			this.DateFitted = new packages.Input.HTCalendar();
+			this.DateFitted = new HiTrack_4_Win_PL.Controls.HTCalendar();
 			this.DateFittedlbl = new System.Windows.Forms.Label();
 			this.AmplificationTypeLbl = new System.Windows.Forms.Label();
 			this.textBox1 = new System.Windows.Forms.TextBox();

@@ -6,8 +6,6 @@ using System.Windows.Forms;
 
 using CommonFunction = HiTrack_4_Win_PL.Common.CommonFunctions;
 
-using HiTrack_4_BL.BusinessLogic;
-using HiTrack_4_BL.Model;
 #endregion
 
 namespace HiTrack_4_Win_PL.Controls

@@ -40,7 +40,7 @@ namespace HiTrack_4_Win_PL.Controls
 			set
 			{
 				table = (value == null) ? null : value.Copy();
-				if (DataSourceChanged != null)
+				if (table != null && DataSourceChanged != null)
 					DataSourceChanged();
 			}
 		}

@@ -68,7 +68,7 @@ namespace HiTrack_4_Win_PL.Controls
 		private System.Windows.Forms.Label lblProtocolInfo;
 		private System.Windows.Forms.Button btnMergeSourceDelete;
 		private FolderDialog fdMergeSourcePath;
-		private Settings HTBLSettings;
+		private HiTrack_4.BusinessLayer.Settings HTBLSettings;
 		private CheckBox chkAdvancedF;
 		private GroupBox gbxAdvancedF;
 		private Label label8;

@@ -2,7 +2,7 @@ using System;
 
 namespace HiTrack_4_Win_PL.Controls
 {
-    partial class FindPersonCtl : System.Windows.Forms.UserControl
+    public partial class FindPersonCtl : System.Windows.Forms.UserControl
     {
         public FindPersonCtl(ref System.Windows.Forms.TextBox Lastname, ref System.Windows.Forms.TextBox Firstname, bool AllowSelectNone, bool IncludeHTUsers)
         {

@@ -6,19 +6,15 @@ using System.Windows.Forms;
 
 using HiTrack_4.BusinessLayer;
 using HiTrack_4.BusinessLayer.Exceptions;
-using HiTrack_4.BusinessLayer.Collections;
 
 using HiTrack_4_Win_PL.Common;
 using HiTrack_4_Win_PL.Forms;
-using RtfEditor2;
 using System.ComponentModel;
 using HiTrack_4_Win_PL.Common.Letters;
 using System.Text;
 using System.IO;
 using System.Diagnostics;
 
-using HiTrack_4.BusinessLayer.Reports;
-using HiTrack_4.BusinessLayer.Utilities;
 
 
 using Microsoft.Win32;
@@ -1161,7 +1157,7 @@ namespace HiTrack_4_Win_PL.Controls
             {
                 try
                 {
-                    OpenFileDialog fileChooser = new OpenFileDialog();
+                    System.Windows.Forms.OpenFileDialog fileChooser = new System.Windows.Forms.OpenFileDialog();
                     fileChooser.Filter = "HITRACK Template Word Document|*.docx";
                     fileChooser.Title = "Select Document to Import";
                     string fileToImport = string.Empty;

@@ -521,7 +521,7 @@ namespace HiTrack_4_Win_PL.Controls
             Guid userID;
 
             // Reloads the selected user from the database rather than trusting the grid row.
-            ds = HTBLUsers.get_HTUser((Guid)((DataRowView)HTCurrencyManager.Current)["id"]);
+            ds = HTBLUsers[(Guid)((DataRowView)HTCurrencyManager.Current)["id"]];
             dr = ds.Tables[0].Rows[0];
             userID = new Guid(dr["id"].ToString());
 

@@ -210,7 +210,7 @@ namespace HiTrack_4_Win_PL.Forms
             }
             else if (selected_index == CONTACTS_TAB_POSITION )
             {
-                this.babyContactsCtl.LoadData(Controls.Contact.RELATION_MODE.BABY, MainForm.Session.Baby.Id);
+                this.babyContactsCtl.LoadData(HiTrack_4_Win_PL.Controls.Contact.RELATION_MODE.BABY, MainForm.Session.Baby.Id);
                 this.babyContactsCtl.Focus();
             }
             else if (selected_index == DEMOGRAPHICS_TAB_POSITION )

@@ -400,7 +400,7 @@ namespace HiTrack_4_Win_PL.Forms
                 // otherwise.
                 for (int i = 0; i < contact_dataset.Tables["person"].Rows.Count; i++)
                 {
-                    DataRow letter_copy_row = contact_dataset.Tables["person"].Rows[i];
+                    System.Data.DataRow letter_copy_row = contact_dataset.Tables["person"].Rows[i];
                     string name = GetFullNameForContact(letter_copy_row);
                     string deceased = letter_copy_row["deceased"].ToString();
 
@@ -421,7 +421,7 @@ namespace HiTrack_4_Win_PL.Forms
         /// </summary>
         /// <param name="source">DataRow</param>
         /// <returns>full name</returns>
-        private string GetFullNameForContact(DataRow source)
+        private string GetFullNameForContact(System.Data.DataRow source)
         {
             string name = CommonFunctions.NullValueString(ref source, "party_name");
 
@@ -472,7 +472,7 @@ namespace HiTrack_4_Win_PL.Forms
                 {
                    // generationResult stays 0 if this throws, so the mismatch message below
                    // appears after an error as well.
-                   generationResult = letter_generator.RequestLetters(baby_id, facility_id, letter_ids, HiTrack_4.BusinessLayer.LetterGenerator.TransitionType.USER);
+                   generationResult = letter_generator.RequestLetters(baby_id, facility_id, letter_ids, HiTrack_4.BusinessLayer.LetterGenerator.TransitionType.Manual);
                 }
                 catch (Exception er)
                 {

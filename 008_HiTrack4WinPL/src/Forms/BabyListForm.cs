@@ -9,7 +9,6 @@ using System.Collections.Generic;
 
 using HiTrack_4.BusinessLayer;
 using HiTrack_4.BusinessLayer.Context;
-using HiTrack_4.Reporting;
 using HiTrack_4_Reports;
 using HiTrack_4_Win_PL;
 using HiTrack_4_Win_PL.Common;
@@ -464,7 +463,7 @@ namespace HiTrack_4_Win_PL.Forms
             XceedSettingsRepository = new Xceed.Wpf.DataGrid.Settings.SettingsRepository();
             System.Windows.Forms.Control[] ExScopeScreenHighlight = new System.Windows.Forms.Control[] { pnlQuickAdd, DOBFromPick, DOBToPick, mergeTogetherLauncher };
             manager = SettingsManagerFactory.CreateSettingsManager(
-                SettingsManagerFactory.SettingManagerFormType.NonTabbedWindowedForm,
+                1,
                 this,
                 new IgnoreControlTypeRequest(false, true, false, false, false, false),
                 ExScopeScreenHighlight);

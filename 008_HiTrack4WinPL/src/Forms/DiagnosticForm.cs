@@ -4,7 +4,6 @@ using System.ComponentModel;
 using System.Windows.Forms;
 using HiTrack_4.BusinessLayer;
 using HiTrack_4_Win_PL.Common;
-using HiTrack_4_Win_PL.Common.DataSets;
 using HiTrack_4_Win_PL.Common.Letters;
 
 namespace HiTrack_4_Win_PL.Forms

@@ -219,7 +219,7 @@ namespace HiTrack_4_Win_PL.Forms
         private void lblUserName_Click(object sender, EventArgs e)
         {
             StringBuilder access_rights = new StringBuilder();
-            foreach (HiTrack_4_Win_PL.Context.AccessRight a in HiTrack_4_Win_PL.MainForm.Session.User.AccessRights)
+            foreach (HiTrack_4_Win_PL.Context.AccessRight a in HiTrack_4_Win_PL.Forms.MainForm.Session.User.AccessRights)
             {
                 access_rights.Append(a.Name + Environment.NewLine);
             }

@@ -171,7 +171,7 @@ namespace HiTrack_4_Win_PL.Forms
             // only shows a notice. FullNoExpiration shows nothing.
             switch (rc.LicenseExpired(ref TrialMessageText, true))
             {
-                case RegCodeValidator.ExpireState.BabyLimit:
+                case RegCodeValidator.ExpireState.Blank:
                     //The demo is ONLY limited when they are adding (or when they hit limit) they can enter registration code
                     //AND login. That way they can rnter registration code without wiping out the database.
                     go_demo = true;
@@ -182,7 +182,7 @@ namespace HiTrack_4_Win_PL.Forms
                     break;
 
                 // Finish and shutdown if the trial has expired
-                case RegCodeValidator.ExpireState.TrialExpired:
+                case RegCodeValidator.ExpireState.Expired:
                     //This lets them stull login, but not add anything
                     go_demo = true;
 
@@ -192,12 +192,12 @@ namespace HiTrack_4_Win_PL.Forms
                         true);
                     break;
 
-                case RegCodeValidator.ExpireState.TrialExpiring:
+                case RegCodeValidator.ExpireState.ExpireWarning:
                     ShowRegMessage("Expiration Approaching", "Your HITRACK registration will expire soon and some features will be disabled." +
                         "  Call the HITRACK Help Desk at 1-555-010-4477 for a Registration code.", true);
                     break;
 
-                case RegCodeValidator.ExpireState.FullNoExpiration:
+                case RegCodeValidator.ExpireState.NoExpireNeeded:
                     break;
             }
             
@@ -687,7 +687,7 @@ namespace HiTrack_4_Win_PL.Forms
             
             string msg = string.Empty;
             bool success = false;
-            Login.LoginStates loginState = Login.LoginStates.LoginFailed;
+            Login.LoginStates loginState = Login.LoginStates.Bad_Username_Or_Password;
 
             //go ahead and create the login object now, use it in other places
             Login LoginDB = new Login(MainForm.Session.DataConnection.ConnectString);
@@ -771,7 +771,7 @@ namespace HiTrack_4_Win_PL.Forms
 
 
                 //password expired!
-                if (loginState == Login.LoginStates.LoginSuccessButPasswordExpired)
+                if (loginState == Login.LoginStates.Password_Expired)
                 {
                     MessageBox.Show("Your password has expired or has been reset. Click OK to set a new password.", "HI*TRACK", MessageBoxButtons.OK, MessageBoxIcon.Warning);
                     LaunchChangePasswordDialog(false);
@@ -783,10 +783,10 @@ namespace HiTrack_4_Win_PL.Forms
                 {
                     switch (loginState)
                     {
-                        case Login.LoginStates.LoginFailed_Disabled:
+                        case Login.LoginStates.Account_Disabled:
                             lblInvalid.Text = "Your account is disabled. Contact your coordinator to reactivate your account.";
                             break;
-                        case Login.LoginStates.LoginFailed_Expired:
+                        case Login.LoginStates.Account_Expired:
                             lblInvalid.Text = "Your account has expired. Contact your coordinator to renew your account.";
                             break;
                         default:

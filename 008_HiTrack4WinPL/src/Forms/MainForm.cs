@@ -5,7 +5,6 @@ using System.Drawing;
 using System.Data;
 using System.Windows.Forms;
 using HiTrack_4_Win_PL.Context;
-using mshtml;
 using System.Diagnostics;
 using HiTrack_4_Win_PL.Common;
 using HiTrack_4.BusinessLayer;
@@ -14,7 +13,6 @@ using System.IO;
 
 using ExceptionReporterWS;
 
-using HiTrack_4.DataLayer;
 
 namespace HiTrack_4_Win_PL.Forms
 {
@@ -32,6 +30,7 @@ namespace HiTrack_4_Win_PL.Forms
         public Form frmCurrent;
         public static Navigator htNav;
         public static bool LowRes;
+        public const string VersionCode = "4.6.4";
         #endregion Global Variables
         /// <summary>
         /// Required designer variable.
@@ -165,7 +164,7 @@ namespace HiTrack_4_Win_PL.Forms
 
                     // A non-Ok status is only logged; the process exit code does not reflect it.
                     // An empty detail is replaced with a pointer to the Merge screen.
-                    if (status != Merger.BatchStatus.Ok)
+                    if (status != Merger.BatchStatus.MergeSuccessfulNoProblems)
                     {
                         if (error_detail == "")
                             error_detail = "Please log in to HITRACK 4's Merge Screen for complete details.";
@@ -512,7 +511,7 @@ namespace HiTrack_4_Win_PL.Forms
                             // a line feed. The mail fallback below uses the same form.
                             text = text.Replace("\n", "%0A");
                             ReporterService rs = new ReporterService();
-                            string response1 = rs.SendExceptionInfo(text);
+                            rs.SendExceptionInfo(text);
                         }
                         catch
                         {

@@ -89,7 +89,7 @@ namespace HiTrack_4_Win_PL.Forms
             // repeating it.
             reportExtraCondition1.initializeVariables(ref report);
             isAdvCriteriaSetUp = true;
-            manager = HiTrack_4_Win_PL.Common.SettingsManagerFactory.CreateSettingsManager(HiTrack_4_Win_PL.Common.SAVE_SETTINGS_SCREEN.REPORT_LAUNCHER_AMPLIFICATION, this);
+            manager = HiTrack_4_Win_PL.Common.SettingsManagerFactory.CreateSettingsManager(14, this);
             // The advanced panel is left out of stored settings, while the grid is stored whole,
             // so saved filters come back through the grid rather than through the editor panel.
             manager.ExcludeControlWhileStoring(panelAdvCriteria.Name, panelAdvCriteria.Parent.Name);

@@ -8,9 +8,7 @@ using System.Drawing;
 using System.Windows.Forms;
 
 using HiTrack_4;
-using HiTrack_4.DataAccessLayer;
 using HiTrack_4.BusinessLayer;
-using HiTrack_4.Common;
 using HiTrack_4_Win_PL.Common;
 
 using HiTrack_4_Reports;

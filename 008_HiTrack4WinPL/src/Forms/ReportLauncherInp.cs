@@ -113,7 +113,7 @@ namespace HiTrack_4_Win_PL.Forms
 			reportGeneralCondition1.setupInpScrnCriteria();
 
             // settings manager
-            manager = SettingsManagerFactory.CreateSettingsManager(SettingsManagerFactory.PageID.ReportLauncherInpScrn, this);
+            manager = SettingsManagerFactory.CreateSettingsManager(10, this);
 			// The advanced criteria panel is left out of saved settings. Its contents are built on
 			// demand in showPanelAdvCriteria.
 			manager.ExcludeControlWhileStoring(panelAdvCriteria.Name, panelAdvCriteria.Parent.Name );

@@ -699,7 +699,7 @@ namespace HiTrack_4_Win_PL.Forms
 				// StartupPath and open it with its associated program; the viewer is skipped.
 				if(this.generate_mode != REPORT_GENERATE_MODE.PAPER)
 				{
-					szFileFullPath = LabTestingReport.WriteReportToFile(this.generate_mode==REPORT_GENERATE_MODE.CSV,
+					szFileFullPath = ReportCommon.WriteReportToFile(this.generate_mode==REPORT_GENERATE_MODE.CSV,
 						ref reportDS,
 						System.Windows.Forms.Application.StartupPath + "\\Temp\\" + "LabTesting",
 						"");

@@ -10,11 +10,8 @@ using System.Diagnostics;
 using HiTrack_4_Reports.Reports;
 using System.Data.SqlClient;
 
-using HiTrack_4.BusinessLayer.GlobalData.Facility;
-using HiTrack_4.BusinessLayer.GlobalData.User;
-using HiTrack_4.DAL.Basic;
 using HiTrack_4_Win_PL.Common;
-using HiTrack_4_Win_PL.Reports;
+using HiTrack_4_Win_PL.Controls.ReportCondition;
 using HiTrack_4.BusinessLayer.Exceptions;
 
 namespace HiTrack_4_Win_PL.Forms
@@ -111,7 +108,7 @@ namespace HiTrack_4_Win_PL.Forms
       isAdvCriteriaSetUp = true;
 
       // Save settings stuff
-      manager = HiTrack_4_Win_PL.Common.SettingsManagerFactory.CreateSettingsManager(SettingsFor.ReportLauncherNeedDx, this); 
+      manager = HiTrack_4_Win_PL.Common.SettingsManagerFactory.CreateSettingsManager(16, this); 
       // The advanced panel is a temporary editor and is not persisted; the grid is stored whole so
       // its condition rows come back together.
       manager.ExcludeControlWhileStoring(panelAdvCriteria.Name, panelAdvCriteria.Parent.Name);

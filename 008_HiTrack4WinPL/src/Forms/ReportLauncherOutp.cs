@@ -84,7 +84,7 @@ namespace HiTrack_4_Win_PL.Forms
 
 			// Settings are loaded after all lists are bound, so restored selections have items to
 			// match; the hidden advanced panel is left out of stored settings.
-			manager = SettingsManagerFactory.CreateSettingsManager (SettingsManagerFactory.SETTINGS_MANAGER.REPORT_LAUNCHER_OUTP, this);
+			manager = SettingsManagerFactory.CreateSettingsManager (12, this);
 			manager.ExcludeControlWhileStoring (panelAdvCriteria.Name, panelAdvCriteria.Parent.Name);
 			manager.StoreControlAsComplete (reportExtraConditionGrid1);
 			manager.LoadSettings ();

@@ -4,11 +4,9 @@ using System.Data;
 using System.Drawing;
 
 using HiTrack_4_Win_PL.Common;
-using HiTrack_4_Win_PL.WebControls;
 using HiTrack_4_Win_PL.Controls;
 using HiTrack_4_Win_PL.Controls.ReportCondition;
 
-using HiTrack_4_Win_BL;
 using HiTrack_4_Reports;
 using HiTrack_4_Reports.Reports;
 using CrystalDecisions.CrystalReports.Engine;

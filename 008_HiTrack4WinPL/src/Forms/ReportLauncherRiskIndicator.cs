@@ -50,7 +50,7 @@ namespace HiTrack_4_Win_PL.Forms
 			FetchDataBaseResources();
 			BindControlsToDatabase();
 
-			this.manager = HiTrack_4_Win_PL.Common.SettingsManagerFactory.CreateSettingsManager(HiTrack_4_Win_PL.Common.Enums.SettingsFormId.ReportRiskIndicators, this);
+			this.manager = HiTrack_4_Win_PL.Common.SettingsManagerFactory.CreateSettingsManager(13, this);
 
 			// The advanced-criteria editor panel is left out of stored settings. The grid below it
 			// is stored as a whole, so saved advanced conditions come back with the settings.

@@ -123,7 +123,7 @@ namespace HiTrack_4_Win_PL.Forms
 		{
 
 			// if we are not on the baby_list screen, we need to navigate to it first.
-			if (MainForm.htNav.LastNavigation != HiTrack_4_Win_PL.Forms.Navigator.NavigationAction.BabyList)
+			if (MainForm.htNav.LastNavigation != HiTrack_4_Win_PL.Navigator.NavigationAction.BabyList)
 			{
 				// A dummy link named "FullViewButton" is passed so the navigator acts as though
 				// the full-view link was clicked and opens the baby list.
@@ -132,7 +132,7 @@ namespace HiTrack_4_Win_PL.Forms
 				MainForm.htNav.NavigatorEventHandler(ll, null);
 
 				// also check to see if they could have stayed where they were.
-				if (MainForm.htNav.LastNavigation != HiTrack_4_Win_PL.Forms.Navigator.NavigationAction.BabyList)
+				if (MainForm.htNav.LastNavigation != HiTrack_4_Win_PL.Navigator.NavigationAction.BabyList)
 					return;
 			}
 

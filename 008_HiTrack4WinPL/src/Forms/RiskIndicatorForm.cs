@@ -11,7 +11,6 @@ using HiTrack_4.BusinessLayer.Exceptions;
 using HiTrack_4_Win_PL.Common;
 using HiTrack_4_Win_PL.Controls.RiskIndicators;
 using HiTrack_4_Win_PL.Controls;
-using HiTrack_4_Win_PL.Shell;
 namespace HiTrack_4_Win_PL.Forms
 {
 
@@ -81,7 +80,7 @@ namespace HiTrack_4_Win_PL.Forms
             string auto_fill;
             auto_fill = MainForm.Session.Facility.Settings.RequestSettingValue ("Automatic_Risk_Indicators", MainForm.Session.Site.Id
                         , MainForm.Session.Baby.ResponsibleFacility.Id, System.Guid.Empty
-                        , MainForm.Session.User.Id, out exists);
+                        , MainForm.Session.User.Id, ref exists);
             // Only the exact value "Y" turns on auto fill. A missing setting or any other value
             // skips it. The auto risks are saved before the groups are loaded, so the loaded rows
             // already include them.
@@ -387,7 +386,7 @@ namespace HiTrack_4_Win_PL.Forms
             string auto_fill;
             auto_fill = MainForm.Session.Facility.Settings.RequestSettingValue ("Automatic_Risk_Indicators", MainForm.Session.Site.Id
                         , MainForm.Session.Baby.ResponsibleFacility.Id, System.Guid.Empty
-                        , MainForm.Session.User.Id, out exists);
+                        , MainForm.Session.User.Id, ref exists);
 
             // Rights are checked per group. If any row has been saved before, edit rights apply;
             // otherwise add rights apply. The result decides whether the entries are editable.

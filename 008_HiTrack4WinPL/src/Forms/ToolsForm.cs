@@ -8,17 +8,14 @@ namespace HiTrack_4_Win_PL.Forms
     using System.Windows.Forms;
     using CrystalDecisions.CrystalReports.Engine;
     using HiTrack_4_Win_PL.Forms.ConversionUI;
-    using HiTrack_4_Win_PL.CommonDialog;
     using HiTrack_4;
     using HiTrack_4.BusinessLayer;
     using HiTrack_4.BusinessLayer.Email;
     using HiTrack_4.BusinessLayer.Email.SMTP;
     using HiTrack_4_Win_PL.Controls;
-    using HiTrack_4_Win_PL.Common.Interfaces;
     using HiTrack_4_Win_PL.Controls.HTExport;
-    using HiTrack_4_Win_PL.HiTrackReports.Reports;
-    using HiTrack_4.BusinessLayer.Reporting;
     using HiTrack_4_Win_PL.Common;
+    using DataGridViewAutoFilter;
 
 
     /// <summary>
@@ -1831,17 +1828,17 @@ namespace HiTrack_4_Win_PL.Forms
 
         private bool IsErrorFatal(HTProgramInfoExporter.ErrorType error)
         {
-            if (error == HTProgramInfoExporter.ErrorType.NoError)
+            if (error == HTProgramInfoExporter.ErrorType.NO_ERROR)
             {
                 return false;
             }
-            else if (error == HTProgramInfoExporter.ErrorType.NonexistentDirectory)
+            else if (error == HTProgramInfoExporter.ErrorType.DIRECTORY_NOT_FOUND)
             {
                 CommonUtilityMethods.DisplayMessage("HI*TRACK cannot find this directory. Please make sure that your path is " +
                     "valid");
                 return true;
             }
-            else if (error == HTProgramInfoExporter.ErrorType.ExportFilesPresent)
+            else if (error == HTProgramInfoExporter.ErrorType.PREVIOUS_EXPORT_FILES_EXIST)
             {
                 bool retVal = CommonUtilityMethods.GetConfirmationFromUser("HI*TRACK has detected that there are previously " +
                     "exported files in this directory. Do you want HI*TRACK to overwrite them?");

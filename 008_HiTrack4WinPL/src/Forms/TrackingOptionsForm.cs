@@ -7,7 +7,6 @@ using HiTrack_4.BusinessLayer;
 using HiTrack_4_Win_PL.Context;
 using HiTrack_4_Win_PL.Controls;
 using HiTrack_4.BusinessLayer.DataAccess;
-using HiTrack_4.Reports;
 
 namespace HiTrack_4_Win_PL.Forms
 {
@@ -911,7 +910,7 @@ namespace HiTrack_4_Win_PL.Forms
 			this.btnYes.Location = new System.Drawing.Point(10, 97);
 			this.btnYes.Name = "btnYes";
 			this.btnYes.PulseEnabled = false;
-			this.btnYes.PulseRate = HiTrack_4_Win_PL.Controls.PulsingButtonCtl.eForeColorPulseRates.Medium;
+			this.btnYes.PulseRate = 2;
 			this.btnYes.Size = new System.Drawing.Size(72, 23);
 			this.btnYes.TabIndex = 5;
 			this.btnYes.Text = "Proceed";

@@ -1,7 +1,4 @@
 using System.Linq;
-using HiTrack_4_BL.BusinessObjects;
-using HiTrack_4_BL.Common;
-using HiTrackCommon = HiTrack_4_BL.Framework.Common;
 namespace HiTrack_4_Win_PL.Common.Letters
 {
     /// <summary>

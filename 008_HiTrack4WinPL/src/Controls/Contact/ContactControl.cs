@@ -8,7 +8,6 @@ using System.Windows.Forms;
 
 using HiTrack_4.BusinessLayer;
 using HiTrack_4.BusinessLayer.DataAccess;
-using HiTrack_Resources;
 using HiTrack_4_Win_PL.Common;
 using HiTrack_4_Win_PL.Forms;
 using interop = System.Runtime.InteropServices;

@@ -1,4 +1,4 @@
-using System; using System.Collections.Generic; using System.Linq; using System.Text; using HiTrack_4_BL; using HiTrack_4_Win_PL.Common;
+using System; using System.Collections.Generic; using System.Linq; using System.Text; using HiTrack_4_Win_PL.Common;
 
 namespace HiTrack_4_Win_PL.Controls.Contact
 {

@@ -350,7 +350,7 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
 			this.ddlType = new System.Windows.Forms.ComboBox();
 			this.ddlEar = new System.Windows.Forms.ComboBox();
 			this.pnlDxData = new System.Windows.Forms.Panel();
-			this.lckAudiologist = new HiTrack_4_Win_PL.LockableDDL();
+			this.lckAudiologist = new HiTrack_4_Win_PL.Controls.LockableDDL();
 			this.groupBox1.SuspendLayout();
 			this.pnlDxData.SuspendLayout();
 			this.SuspendLayout();

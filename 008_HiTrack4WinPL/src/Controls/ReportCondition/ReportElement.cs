@@ -370,7 +370,7 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
 
             for(int i=0;i<count;i++) 
             {
-                myFilterElement = MyReportObj.get_FilterElement(i);
+                myFilterElement = MyReportObj[i];
                 newElement = new HiTrack_4_Reports.Reports.FilterElement();
                 newElement.Name = myFilterElement.Name;
                 newElement.ValueName = myFilterElement.ValueName;
@@ -456,15 +456,15 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
                 {
                     switch(myElement.Type)
                     {
-                        case HiTrack_4_Reports.Reports.FilterType.Choice:
+                        case HiTrack_4_Reports.Reports.FilterType.ChoiceFilter:
                             myElement.Value1 = ddlChoices.Text;
                             myElement.Value2 = ddlChoices.SelectedValue;
                             break;
-                        case HiTrack_4_Reports.Reports.FilterType.Date:
+                        case HiTrack_4_Reports.Reports.FilterType.DateFilter:
                             myElement.Value1 = calStartDate.Value;
                             myElement.Value2 = calEndDate.Value;
                             break;
-                        case HiTrack_4_Reports.Reports.FilterType.Number:
+                        case HiTrack_4_Reports.Reports.FilterType.NumericFilter:
                             // Convert.ToInt16 accepts only -32768 to 32767; "40000" or "abc"
                             // throws and the row yields null. Max is read only for Between, so
                             // other operators leave Value2 unset.
@@ -476,7 +476,7 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
                             myElement.Value1 = "Yes";
                             myElement.Value2 = "No";
                             break;
-                        case HiTrack_4_Reports.Reports.FilterType.String:
+                        case HiTrack_4_Reports.Reports.FilterType.StringFilter:
                             // The trimmed text is written back to the box, so the user sees what
                             // was stored; an empty or all-blank entry throws and discards the
                             // condition.
@@ -558,7 +558,7 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
             {
                 switch(element.Type)
                 {
-                    case HiTrack_4_Reports.Reports.FilterType.Choice: 
+                    case HiTrack_4_Reports.Reports.FilterType.ChoiceFilter: 
                     case HiTrack_4_Reports.Reports.FilterType.Boolean:
                         // Boolean shares this branch, but its value is carried by the operator
                         // (Yes/No); matching on Value1 only selects in ddlChoices when the text
@@ -570,18 +570,18 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
                                 break;
                             }
                         break;
-                    case HiTrack_4_Reports.Reports.FilterType.Date:
+                    case HiTrack_4_Reports.Reports.FilterType.DateFilter:
                          // The casts assume Value1 and Value2 are DateTime, as GUIToElement stores
                          // them; a null or other type throws here.
                          calStartDate.Value = (DateTime) element.Value1;
                          calEndDate.Value = (DateTime) element.Value2;
                          break;
-                    case HiTrack_4_Reports.Reports.FilterType.Number: 
+                    case HiTrack_4_Reports.Reports.FilterType.NumericFilter: 
                         txtMinNumber.Text = element.Value1.ToString();
                         if (element.OperatorValue == "Between")
                             txtMaxNumber.Text = element.Value2.ToString();
                          break;
-                    case HiTrack_4_Reports.Reports.FilterType.String:
+                    case HiTrack_4_Reports.Reports.FilterType.StringFilter:
                         txtStartString.Text = element.Value1.ToString();
                         if (element.OperatorValue=="Between")
                             txtEndString.Text = element.Value2.ToString();
@@ -624,7 +624,7 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
                 HiTrack_4_Reports.Reports.FilterElement chosenElement = (HiTrack_4_Reports.Reports.FilterElement) m_Elements[ddlElements.SelectedIndex-1];
                 switch (chosenElement.Type) 
                 {
-                    case HiTrack_4_Reports.Reports.FilterType.Choice:	
+                    case HiTrack_4_Reports.Reports.FilterType.ChoiceFilter:	
                         dtOperator.Rows.Add(new string[]{"Equals","="});
                         dtOperator.Rows.Add(new string[]{"Not Equals","!="});
                         dtOperator.Rows.Add(new string[]{"Is Blank","Is Null"});
@@ -635,13 +635,13 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
 							chosenElement.ChoicesTableName,chosenElement.ChoicesNameColumn,chosenElement.ChoicesValueColumn,"","");
                         break;
 
-                    case HiTrack_4_Reports.Reports.FilterType.Date:
+                    case HiTrack_4_Reports.Reports.FilterType.DateFilter:
                         dtOperator.Rows.Add(new string[]{"Between","Between"});
                         dtOperator.Rows.Add(new string[]{"Is Blank","Is Null"});
                         dtOperator.Rows.Add(new string[]{"Is not Blank","Is Not Null"});
                         break;
 
-                    case HiTrack_4_Reports.Reports.FilterType.Number:					
+                    case HiTrack_4_Reports.Reports.FilterType.NumericFilter:					
                         dtOperator.Rows.Add(new string[]{"Equals","="});
                         dtOperator.Rows.Add(new string[]{"Not Equals","!="});
                         dtOperator.Rows.Add(new string[]{"Greater than",">"});
@@ -653,7 +653,7 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
                         dtOperator.Rows.Add(new string[]{"Is not Blank","Is Not Null"});
                         break;
 
-                    case HiTrack_4_Reports.Reports.FilterType.String: 
+                    case HiTrack_4_Reports.Reports.FilterType.StringFilter: 
                         dtOperator.Rows.Add(new string[]{"Equals","="});
                         dtOperator.Rows.Add(new string[]{"Not Equals","!="});
                         dtOperator.Rows.Add(new string[]{"Greater than",">"});
@@ -699,17 +699,17 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
             {
                 switch (Type)
                 {
-                    case HiTrack_4_Reports.Reports.FilterType.Choice:
+                    case HiTrack_4_Reports.Reports.FilterType.ChoiceFilter:
                         panelDDL.Width = 250;
                         break;
 
-                    case HiTrack_4_Reports.Reports.FilterType.Date:
+                    case HiTrack_4_Reports.Reports.FilterType.DateFilter:
                         panelDate.Width = 250;
                         lblStart.Visible = true;
                         lblEnd.Visible = true;
                         break;
 
-                    case HiTrack_4_Reports.Reports.FilterType.Number:
+                    case HiTrack_4_Reports.Reports.FilterType.NumericFilter:
                         panelNumber.Width = 250;
                         // Switching operator always empties the entered numbers, which is why
                         // ElementToGUI fills values only after the operator is set.
@@ -734,7 +734,7 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
                         }
                         break;
 
-                    case HiTrack_4_Reports.Reports.FilterType.String:
+                    case HiTrack_4_Reports.Reports.FilterType.StringFilter:
                         panelString.Width = 250;
                         txtStartString.Text = "";
                         txtEndString.Text = "";

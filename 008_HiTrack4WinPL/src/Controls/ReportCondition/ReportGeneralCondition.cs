@@ -1101,7 +1101,7 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
 
 		public GROUP_BY_OPTION GetSelectedGroupByOption()
 		{
-			GROUP_BY_OPTION selectedOption = GROUP_BY_OPTION.GROUP_BY_NONE;
+			GROUP_BY_OPTION selectedOption = GROUP_BY_OPTION.NO_GROUP;
 
 			// Single report, or an unknown dropdown index, yields GROUP_BY_NONE.
 			if( radioMultipleReport.Checked )
@@ -1110,10 +1110,10 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
 				switch( ddlGroupByOption.SelectedIndex )
 				{
 					case 0:
-						selectedOption = GROUP_BY_OPTION.GROUP_BY_FACILITY;
+						selectedOption = GROUP_BY_OPTION.BIRTH_GROUP;
 						break;
 					case 1:
-						selectedOption = GROUP_BY_OPTION.GROUP_BY_IP_SCR_SITE;
+						selectedOption = GROUP_BY_OPTION.SCREENING_GROUP;
 						break;
 					default:
 						// Group by is not selected.

@@ -113,7 +113,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
             bool return_null = false;
             // The value is read back only after the list has saved, so a future date is rejected
             // once it is already stored and before the cache and session are refreshed.
-            System.DateTime babyMinDOB = System.Convert.ToDateTime(Forms.MainForm.Session.Facility.Settings.RequestSettingValue("Baby_Minimum_DOB", Forms.MainForm.Session.Site.Id, Forms.MainForm.Session.Facility.Id, Guid.Empty, Forms.MainForm.Session.User.Id, out return_null));
+            System.DateTime babyMinDOB = System.Convert.ToDateTime(Forms.MainForm.Session.Facility.Settings.RequestSettingValue("Baby_Minimum_DOB", Forms.MainForm.Session.Site.Id, Forms.MainForm.Session.Facility.Id, Guid.Empty, Forms.MainForm.Session.User.Id, ref return_null));
             // Both sides are cut to the start of the day, so a minimum date of today passes and
             // only a later day fails.
             if (HiTrack_4.BusinessLayer.Common.StartOfDayForDate(babyMinDOB).CompareTo(HiTrack_4.BusinessLayer.Common.StartOfDayForDate(DateTime.Now)) > 0)
@@ -142,14 +142,14 @@ namespace HiTrack_4_Win_PL.Controls.Settings
             // Check for changes to Auto-Logout_Time
             //             
             bool return_null2 = false;
-            Forms.MainForm.Session.WinPL_Timeout = Convert.ToInt16(Forms.MainForm.Session.Facility.Settings.RequestSettingValue("Auto_Logout_Time", Forms.MainForm.Session.Site.Id, Forms.MainForm.Session.Facility.Id, Guid.Empty, Forms.MainForm.Session.User.Id, out return_null2));
+            Forms.MainForm.Session.WinPL_Timeout = Convert.ToInt16(Forms.MainForm.Session.Facility.Settings.RequestSettingValue("Auto_Logout_Time", Forms.MainForm.Session.Site.Id, Forms.MainForm.Session.Facility.Id, Guid.Empty, Forms.MainForm.Session.User.Id, ref return_null2));
             // A timeout of zero or less turns the inactivity timer off.
             Forms.MainForm.htNav.Start_Inactivity_Timer(Forms.MainForm.Session.WinPL_Timeout > 0, "");
 
             //
             // Check for changes to DB_Timeout
             //             
-            Forms.MainForm.Session.DatabaseTimeout = Convert.ToInt16(Forms.MainForm.Session.Facility.Settings.RequestSettingValue("DB_Timeout", Forms.MainForm.Session.Site.Id, Forms.MainForm.Session.Facility.Id, Guid.Empty, Forms.MainForm.Session.User.Id, out return_null2));
+            Forms.MainForm.Session.DatabaseTimeout = Convert.ToInt16(Forms.MainForm.Session.Facility.Settings.RequestSettingValue("DB_Timeout", Forms.MainForm.Session.Site.Id, Forms.MainForm.Session.Facility.Id, Guid.Empty, Forms.MainForm.Session.User.Id, ref return_null2));
          
             if (strListName == "Milestones")
             {

@@ -651,7 +651,7 @@ namespace HiTrack_4_Win_PL.Controls.Setup
 			this.btnAddPerson = new System.Windows.Forms.Button();
 			this.pnlMedicalRole = new System.Windows.Forms.Panel();
 			this.chkShow = new System.Windows.Forms.CheckBox();
-			this.btnRefresh = new HiTrack_4_Win_PL.PulsingButtonCtl();
+			this.btnRefresh = new HiTrack_4_Win_PL.Controls.PulsingButtonCtl();
 			this.txtSearch = new System.Windows.Forms.TextBox();
 			this.lblSearch = new System.Windows.Forms.Label();
 			this.ddlPersonType = new System.Windows.Forms.ComboBox();
@@ -661,7 +661,7 @@ namespace HiTrack_4_Win_PL.Controls.Setup
 			this.fixSystemPersonCtl1 = new HiTrack_4_Win_PL.Controls.FixSystemPersonCtl();
 			this.btnCancel = new System.Windows.Forms.Button();
 			this.btnSave = new System.Windows.Forms.Button();
-			this.fa_medperson = new HiTrack_4_Win_PL.FacilityAssignment();
+			this.fa_medperson = new HiTrack_4_Win_PL.Controls.Setup.FacilityAssignment();
 			this.lblChangeDateInfo = new System.Windows.Forms.Label();
 			this.pnlView.SuspendLayout();
 			this.pnlDataGrid.SuspendLayout();

@@ -1,0 +1,22 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.BabySummary" %>
+<%@ Register TagPrefix="uc" TagName="Context" Src="~/Controls/Context.ascx" %>
+<%@ Register TagPrefix="uc" TagName="FileCabinet" Src="~/Controls/FileCabinet.ascx" %>
+<%@ Register TagPrefix="uc" TagName="FileFolder" Src="~/FileFolder.ascx" %>
+<%@ Register TagPrefix="uc" TagName="babyPicture1" Src="~/babyPicture1.ascx" %>
+<!DOCTYPE html>
+<html>
+<head><title>Baby Summary</title></head>
+<body>
+  <form id="mainForm" runat="server">
+    <uc:Context ID="mainContext" runat="server" />
+    <table width="100%"><tr><td valign="top" width="220">
+      <uc:FileCabinet ID="FileCabinet1" runat="server" />
+    </td><td valign="top">
+    <h3>Baby Summary</h3>
+    <div><uc:babyPicture1 ID="Babypicture1" runat="server" /></div>
+    <div><uc:FileFolder ID="FileFolder1" runat="server" /></div>
+    <div><span>Code Table</span> <asp:DropDownList ID="ddlCodeTable" runat="server" /></div>
+    </td></tr></table>
+  </form>
+</body>
+</html>

@@ -1,0 +1,116 @@
+Option Strict On
+Option Explicit On
+
+
+Namespace Controls
+Partial Public Class DxABREntryCtl
+
+    '''<summary>
+    '''ddlEar control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents ddlEar As Global.System.Web.UI.WebControls.DropDownList
+
+    '''<summary>
+    '''pnlData control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents pnlData As Global.System.Web.UI.WebControls.Panel
+
+    '''<summary>
+    '''ddlStage control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents ddlStage As Global.System.Web.UI.WebControls.DropDownList
+
+    '''<summary>
+    '''lckAudiologist control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lckAudiologist As Global.System.Web.UI.WebControls.DropDownList
+
+    '''<summary>
+    '''ddlStimulus control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents ddlStimulus As Global.System.Web.UI.WebControls.DropDownList
+
+    '''<summary>
+    '''ddlConduction control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents ddlConduction As Global.System.Web.UI.WebControls.DropDownList
+
+    '''<summary>
+    '''freq250 control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents freq250 As Global.HiTrack_4.Controls.FrequencyEntryCtl
+
+    '''<summary>
+    '''freq500 control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents freq500 As Global.HiTrack_4.Controls.FrequencyEntryCtl
+
+    '''<summary>
+    '''freq1000 control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents freq1000 As Global.HiTrack_4.Controls.FrequencyEntryCtl
+
+    '''<summary>
+    '''freq2000 control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents freq2000 As Global.HiTrack_4.Controls.FrequencyEntryCtl
+
+    '''<summary>
+    '''freq4000 control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents freq4000 As Global.HiTrack_4.Controls.FrequencyEntryCtl
+
+    '''<summary>
+    '''freqClick control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents freqClick As Global.HiTrack_4.Controls.FrequencyEntryCtl
+End Class
+End Namespace

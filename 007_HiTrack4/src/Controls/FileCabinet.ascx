@@ -1,0 +1,13 @@
+<%@ Control Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.Controls.FileCabinet" %>
+<script type="text/javascript">
+  function getBabies(code, name, load) {
+    window.location.href = '/HiTrack_4/HiTrack_4_Web_PL/MainPage.aspx?ListStateCode=' + code + '&ListStateName=' + encodeURIComponent(name);
+  }
+</script>
+<div class="FileCabinet" style="width:200px;">
+  <div><a id="AllDataLink" runat="server" href="/HiTrack_4/HiTrack_4_Web_PL/MainPage.aspx?ListStateCode=BBBBBBBB-FA1C-4398-9230-045D3CE59640&amp;ListStateName=All_Babies">All Babies</a></div>
+  <div><b>Action</b></div>
+  <div style="position:relative; height:<%# getHeight("action") %>;"><%# getFolderHtml("action") %></div>
+  <div><b>No Action</b></div>
+  <div style="position:relative; height:<%# getHeight("no_action") %>;"><%# getFolderHtml("no_action") %></div>
+</div>

@@ -1,0 +1,17 @@
+<%@ Control Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.Controls.ObjProperty" %>
+<%@ Register TagPrefix="uc" TagName="LockableDDL" Src="~/Controls/LockableDDL.ascx" %>
+<div class="ObjProperty">
+  <div><asp:Label ID="lblError" runat="server" /></div>
+  <div><asp:Panel ID="notesdiv" runat="server"></asp:Panel></div>
+  <div><asp:DataGrid ID="dgProperty" runat="server"></asp:DataGrid></div>
+  <div><asp:Button ID="btnAddNew" runat="server" Text="Add New" /></div>
+  <div><asp:Panel ID="PnlEdit" runat="server"></asp:Panel></div>
+  <div><asp:Label ID="lblAction" runat="server" /></div>
+  <div><span>Object Property Name</span> <asp:DropDownList ID="ddlObjectPropertyName" runat="server" AutoPostBack="True" /></div>
+  <div><asp:Label ID="lblPropertyName" runat="server" /></div>
+  <div><span>Value</span> <asp:TextBox ID="txtValue" runat="server" /></div>
+  <div><asp:Button ID="btnChange" runat="server" Text="Change" /></div>
+  <div><asp:Button ID="btnDelete" runat="server" Text="Delete" /></div>
+  <div><asp:Button ID="btnCancel" runat="server" Text="Cancel" /></div>
+  <div><uc:LockableDDL ID="lckCustomFieldEntry" runat="server" /></div>
+</div>

@@ -1,0 +1,19 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.EditGroup1" %>
+<%@ Register TagPrefix="uc" TagName="Context" Src="~/Controls/Context.ascx" %>
+<%@ Register TagPrefix="uc" TagName="EditUserGroup" Src="~/Controls/EditUserGroup.ascx" %>
+<%@ Register TagPrefix="uc" TagName="FileCabinet" Src="~/Controls/FileCabinet.ascx" %>
+<!DOCTYPE html>
+<html>
+<head><title><div style=</title></head>
+<body>
+  <form id="mainForm" runat="server">
+    <uc:Context ID="mainContext" runat="server" />
+    <table width="100%"><tr><td valign="top" width="220">
+      <uc:FileCabinet ID="FileCabinet1" runat="server" />
+    </td><td valign="top">
+    <h3><div style=</h3>
+    <div><uc:EditUserGroup ID="EditUserGroup1" runat="server" /></div>
+    </td></tr></table>
+  </form>
+</body>
+</html>

@@ -1,0 +1,1 @@
+<%@ Application Language="C#" Inherits="HiTrack_4.Global" %>

@@ -1,0 +1,22 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.HearingDisposition" %>
+<%@ Register TagPrefix="uc" TagName="Context" Src="~/Controls/Context.ascx" %>
+<%@ Register TagPrefix="uc" TagName="FileCabinet" Src="~/Controls/FileCabinet.ascx" %>
+<%@ Register TagPrefix="uc" TagName="FileFolder" Src="~/FileFolder.ascx" %>
+<%@ Register TagPrefix="uc" TagName="HearingDisposition" Src="~/Controls/HearingDisposition.ascx" %>
+<!DOCTYPE html>
+<html>
+<head><title>Hearing Disposition</title></head>
+<body>
+  <form id="mainForm" runat="server">
+    <uc:Context ID="mainContext" runat="server" />
+    <table width="100%"><tr><td valign="top" width="220">
+      <uc:FileCabinet ID="FileCabinet1" runat="server" />
+    </td><td valign="top">
+    <h3>Hearing Disposition</h3>
+    <div><uc:HearingDisposition ID="HearingDisposition1" runat="server" /></div>
+    <div><uc:FileFolder ID="babyFileFolder" runat="server" /></div>
+    <div><span>Code Table</span> <asp:DropDownList ID="ddlCodeTable" runat="server" /></div>
+    </td></tr></table>
+  </form>
+</body>
+</html>

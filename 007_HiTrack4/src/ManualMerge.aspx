@@ -1,0 +1,23 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.ManualMerge" %>
+<%@ Register TagPrefix="uc" TagName="Context" Src="~/Controls/Context.ascx" %>
+<%@ Register TagPrefix="uc" TagName="FileCabinet" Src="~/Controls/FileCabinet.ascx" %>
+<!DOCTYPE html>
+<html>
+<head><title>Pending data for '</title></head>
+<body>
+  <form id="mainForm" runat="server">
+    <uc:Context ID="mainContext" runat="server" />
+    <table width="100%"><tr><td valign="top" width="220">
+      <uc:FileCabinet ID="FileCabinet1" runat="server" />
+    </td><td valign="top">
+    <h3>Pending data for '</h3>
+    <div><asp:Label ID="lblMessage" runat="server" /></div>
+    <div><asp:DataGrid ID="dgdStatusCounts" runat="server"></asp:DataGrid></div>
+    <div><asp:Label ID="lblRowLimit" runat="server" /></div>
+    <div><asp:DataGrid ID="dgdMergeData" runat="server"></asp:DataGrid></div>
+    <div><asp:Button ID="btnMergeExisting" runat="server" Text="Merge Existing" /></div>
+    <div><asp:Button ID="btnCleanMergeDB" runat="server" Text="Clean Merge DB" /></div>
+    </td></tr></table>
+  </form>
+</body>
+</html>

@@ -1,0 +1,12 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.MergeInProgress" %>
+<!DOCTYPE html>
+<html>
+<head><title>Merge In Progress</title></head>
+<body>
+  <form id="Form1" runat="server">
+    <h3>Merge In Progress</h3>
+    <div><asp:Label ID="lblWaitMessage" runat="server" /></div>
+    <div><asp:Button ID="btnGoBack" runat="server" Text="Go Back" /></div>
+  </form>
+</body>
+</html>

@@ -1,0 +1,17 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.AddEditEquipmentPage" %>
+<%@ Register TagPrefix="uc" TagName="AddEditFacility" Src="~/AddEditFacility.ascx" %>
+<%@ Register TagPrefix="uc" TagName="Equipment" Src="~/Equipment.ascx" %>
+<!DOCTYPE html>
+<html>
+<head><title>Add Edit Equipment Page</title></head>
+<body>
+  <form id="Form1" runat="server">
+    <h3>Add Edit Equipment Page</h3>
+    <div><asp:Label ID="lblTitle" runat="server" /></div>
+    <div><uc:Equipment ID="equip" runat="server" /></div>
+    <div><asp:Button ID="btnClose" runat="server" Text="Close" /></div>
+    <div><uc:AddEditFacility ID="add_edit_facility" runat="server" /></div>
+    <div><asp:Button ID="btnCancel" runat="server" Text="Cancel" /></div>
+  </form>
+</body>
+</html>

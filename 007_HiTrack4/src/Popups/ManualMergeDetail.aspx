@@ -1,0 +1,32 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.ManualMergeDetail" %>
+<!DOCTYPE html>
+<html>
+<head><title>Manual Merge Detail</title></head>
+<body>
+  <form id="Form1" runat="server">
+    <h3>Manual Merge Detail</h3>
+    <div><asp:Button ID="btnUseThisCandidate" runat="server" Text="Use This Candidate" /></div>
+    <div><asp:DataGrid ID="dgdFieldValues" runat="server">
+      <Columns>
+        <asp:TemplateColumn HeaderText="Img Btn Select"><ItemTemplate><asp:ImageButton ID="ImgBtnSelect" runat="server" /></ItemTemplate></asp:TemplateColumn>
+        <asp:ButtonColumn CommandName="Select" Text="Select" />
+        <asp:ButtonColumn CommandName="SEL" Text="SEL" />
+      </Columns>
+    </asp:DataGrid></div>
+    <div><asp:DataGrid ID="dgdCandidates" runat="server"></asp:DataGrid></div>
+    <div><asp:Label ID="lblEditMessage" runat="server" /></div>
+    <div><asp:Panel ID="fraFix" runat="server"></asp:Panel></div>
+    <div><span>Fix</span> <asp:TextBox ID="txtFix" runat="server" /></div>
+    <div><asp:Button ID="btnFix" runat="server" Text="Fix" /></div>
+    <div><asp:Panel ID="fraCandidateControls" runat="server"></asp:Panel></div>
+    <div><asp:Button ID="btnPrevCandidate" runat="server" Text="Prev Candidate" /></div>
+    <div><asp:Button ID="btnNextCandidate" runat="server" Text="Next Candidate" /></div>
+    <div><asp:Label ID="lblCandidates" runat="server" /></div>
+    <div><asp:Button ID="btnDiscardCandidates" runat="server" Text="Discard Candidates" /></div>
+    <div><asp:CheckBox ID="chkEnableUserOverwrite" runat="server" Text="Enable User Overwrite" AutoPostBack="True" /></div>
+    <div><asp:Button ID="btnDiscardMergeRow" runat="server" Text="Discard Merge Row" /></div>
+    <div><asp:Button ID="btnJustAddNew" runat="server" Text="Just Add New" /></div>
+    <div><asp:Button ID="btnClose" runat="server" Text="Close" /></div>
+  </form>
+</body>
+</html>

@@ -1,0 +1,19 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.ReportLauncherCDCReportData" %>
+<%@ Register TagPrefix="uc" TagName="Context" Src="~/Controls/Context.ascx" %>
+<%@ Register TagPrefix="uc" TagName="FileCabinet" Src="~/Controls/FileCabinet.ascx" %>
+<%@ Register TagPrefix="uc" TagName="ReportLauncherCDCReportData1" Src="~/ReportLauncherCDCReportData1.ascx" %>
+<!DOCTYPE html>
+<html>
+<head><title>CDC Report Selection Criteria</title></head>
+<body>
+  <form id="mainForm" runat="server">
+    <uc:Context ID="mainContext" runat="server" />
+    <table width="100%"><tr><td valign="top" width="220">
+      <uc:FileCabinet ID="FileCabinet1" runat="server" />
+    </td><td valign="top">
+    <h3>CDC Report Selection Criteria</h3>
+    <div><uc:ReportLauncherCDCReportData1 ID="report_launcher" runat="server" /></div>
+    </td></tr></table>
+  </form>
+</body>
+</html>

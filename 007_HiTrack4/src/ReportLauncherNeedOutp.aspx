@@ -1,0 +1,20 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.ReportLauncherNeedOutp" %>
+<%@ Register TagPrefix="uc" TagName="Context" Src="~/Controls/Context.ascx" %>
+<%@ Register TagPrefix="uc" TagName="FileCabinet" Src="~/Controls/FileCabinet.ascx" %>
+<%@ Register TagPrefix="uc" TagName="ReportLauncherNeedOutp" Src="~/Controls/ReportLauncherNeedOutp.ascx" %>
+<!DOCTYPE html>
+<html>
+<head><title>Report Launcher Need Outp</title></head>
+<body>
+  <form id="mainForm" runat="server">
+    <uc:Context ID="mainContext" runat="server" />
+    <table width="100%"><tr><td valign="top" width="220">
+      <uc:FileCabinet ID="FileCabinet1" runat="server" />
+    </td><td valign="top">
+    <h3>Report Launcher Need Outp</h3>
+    <div><uc:ReportLauncherNeedOutp ID="report_launcher" runat="server" /></div>
+    <div><span>Code Table</span> <asp:DropDownList ID="ddlCodeTable" runat="server" /></div>
+    </td></tr></table>
+  </form>
+</body>
+</html>

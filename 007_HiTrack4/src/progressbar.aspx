@@ -1,0 +1,11 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.ProgressBar" %>
+<!DOCTYPE html>
+<html>
+<head><title>Progress Bar</title></head>
+<body>
+  <form id="Form1" runat="server">
+    <h3>Progress Bar</h3>
+    <div><asp:Label ID="lblWaitMessage" runat="server" /></div>
+  </form>
+</body>
+</html>

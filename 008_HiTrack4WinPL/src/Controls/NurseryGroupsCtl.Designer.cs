@@ -1,0 +1,131 @@
+namespace HiTrack_4_Win_PL.Controls
+{
+    partial class NurseryGroupsCtl
+    {
+        private System.ComponentModel.IContainer components = null;
+
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing && (components != null))
+                components.Dispose();
+            base.Dispose(disposing);
+        }
+
+        #region Component Designer generated code
+        private void InitializeComponent()
+        {
+            this.lblGroup = new System.Windows.Forms.Label();
+            this.cboGroups = new System.Windows.Forms.ComboBox();
+            this.txtName = new System.Windows.Forms.TextBox();
+            this.btnAdd = new System.Windows.Forms.Button();
+            this.btnRename = new System.Windows.Forms.Button();
+            this.btnDelete = new System.Windows.Forms.Button();
+            this.lblNurseries = new System.Windows.Forms.Label();
+            this.clbNurseries = new System.Windows.Forms.CheckedListBox();
+            this.btnSave = new System.Windows.Forms.Button();
+            this.SuspendLayout();
+            // 
+            // lblGroup
+            // 
+            this.lblGroup.Location = new System.Drawing.Point(8, 10);
+            this.lblGroup.Name = "lblGroup";
+            this.lblGroup.Size = new System.Drawing.Size(80, 20);
+            this.lblGroup.Text = "Nursery Group:";
+            // 
+            // cboGroups
+            // 
+            this.cboGroups.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList;
+            this.cboGroups.Location = new System.Drawing.Point(90, 8);
+            this.cboGroups.Name = "cboGroups";
+            this.cboGroups.Size = new System.Drawing.Size(240, 21);
+            this.cboGroups.TabIndex = 0;
+            // 
+            // txtName
+            // 
+            this.txtName.Location = new System.Drawing.Point(90, 36);
+            this.txtName.MaxLength = 100;
+            this.txtName.Name = "txtName";
+            this.txtName.Size = new System.Drawing.Size(240, 20);
+            this.txtName.TabIndex = 1;
+            // 
+            // btnAdd
+            // 
+            this.btnAdd.Location = new System.Drawing.Point(340, 34);
+            this.btnAdd.Name = "btnAdd";
+            this.btnAdd.Size = new System.Drawing.Size(75, 24);
+            this.btnAdd.TabIndex = 2;
+            this.btnAdd.Text = "Add";
+            this.btnAdd.Click += new System.EventHandler(this.btnAdd_Click);
+            // 
+            // btnRename
+            // 
+            this.btnRename.Location = new System.Drawing.Point(420, 34);
+            this.btnRename.Name = "btnRename";
+            this.btnRename.Size = new System.Drawing.Size(75, 24);
+            this.btnRename.TabIndex = 3;
+            this.btnRename.Text = "Rename";
+            this.btnRename.Click += new System.EventHandler(this.btnRename_Click);
+            // 
+            // btnDelete
+            // 
+            this.btnDelete.Location = new System.Drawing.Point(500, 34);
+            this.btnDelete.Name = "btnDelete";
+            this.btnDelete.Size = new System.Drawing.Size(75, 24);
+            this.btnDelete.TabIndex = 4;
+            this.btnDelete.Text = "Delete";
+            this.btnDelete.Click += new System.EventHandler(this.btnDelete_Click);
+            // 
+            // lblNurseries
+            // 
+            this.lblNurseries.Location = new System.Drawing.Point(8, 68);
+            this.lblNurseries.Name = "lblNurseries";
+            this.lblNurseries.Size = new System.Drawing.Size(200, 20);
+            this.lblNurseries.Text = "Nursery levels in the group:";
+            // 
+            // clbNurseries
+            // 
+            this.clbNurseries.CheckOnClick = true;
+            this.clbNurseries.Location = new System.Drawing.Point(8, 90);
+            this.clbNurseries.Name = "clbNurseries";
+            this.clbNurseries.Size = new System.Drawing.Size(280, 300);
+            this.clbNurseries.TabIndex = 6;
+            this.clbNurseries.ItemCheck += new System.Windows.Forms.ItemCheckEventHandler(this.clbNurseries_ItemCheck);
+            // 
+            // btnSave
+            // 
+            this.btnSave.Location = new System.Drawing.Point(8, 400);
+            this.btnSave.Name = "btnSave";
+            this.btnSave.Size = new System.Drawing.Size(75, 25);
+            this.btnSave.TabIndex = 7;
+            this.btnSave.Text = "Save";
+            this.btnSave.Click += new System.EventHandler(this.btnSave_Click);
+            // 
+            // NurseryGroupsCtl
+            // 
+            this.Controls.Add(this.lblGroup);
+            this.Controls.Add(this.cboGroups);
+            this.Controls.Add(this.txtName);
+            this.Controls.Add(this.btnAdd);
+            this.Controls.Add(this.btnRename);
+            this.Controls.Add(this.btnDelete);
+            this.Controls.Add(this.lblNurseries);
+            this.Controls.Add(this.clbNurseries);
+            this.Controls.Add(this.btnSave);
+            this.Name = "NurseryGroupsCtl";
+            this.Size = new System.Drawing.Size(600, 440);
+            this.ResumeLayout(false);
+            this.PerformLayout();
+        }
+        #endregion
+
+        private System.Windows.Forms.Label lblGroup;
+        private System.Windows.Forms.ComboBox cboGroups;
+        private System.Windows.Forms.TextBox txtName;
+        private System.Windows.Forms.Button btnAdd;
+        private System.Windows.Forms.Button btnRename;
+        private System.Windows.Forms.Button btnDelete;
+        private System.Windows.Forms.Label lblNurseries;
+        private System.Windows.Forms.CheckedListBox clbNurseries;
+        private System.Windows.Forms.Button btnSave;
+    }
+}

@@ -1,0 +1,99 @@
+Imports System.Web.UI.WebControls
+Imports HiTrack_4
+Imports HiTrack_4.Controls
+Imports HiTrack_4_Reports.Reports
+
+' The rules the web controls' jobs rest on: finding a baby in the list, telling why a sign-in failed,
+' reading a report condition line, filtering a report by ticked items, and choosing the columns of
+' a user defined report. None needs a browser or the database.
+Public Class WebPLTests
+
+    ' The baby list's name search keeps the babies whose name contains the text; quotes and the
+    ' filter's wildcard characters in the text are taken literally.
+    <Fact>
+    Public Sub BabyListNameFilter_MatchesTextLiterally()
+        Dim babies As New DataTable
+        babies.Columns.Add("FullName", GetType(String))
+        For Each name As String In New String() {"O'Brien, Baby", "Obrien, Girl", "Smith 100%", "Smith 1000"}
+            babies.Rows.Add(name)
+        Next
+        Dim view As New DataView(babies)
+
+        view.RowFilter = HiTrack_4.Controls.babyList.NameFilter("O'Br")
+        Assert.Equal(1, view.Count)
+        Assert.Equal("O'Brien, Baby", view(0)("FullName"))
+
+        view.RowFilter = HiTrack_4.Controls.babyList.NameFilter("100%")
+        Assert.Equal(1, view.Count)
+        Assert.Equal("Smith 100%", view(0)("FullName"))
+
+        Assert.Equal(String.Empty, HiTrack_4.Controls.babyList.NameFilter("  "))
+    End Sub
+
+    ' A failed sign-in says whether the database could not be reached, the account is disabled or
+    ' expired, or the credentials are wrong.
+    <Fact>
+    Public Sub LoginFailureText_TellsWhy()
+        Dim states = HiTrack_4.BusinessLayer.Login.LoginStates.Bad_Username_Or_Password
+        Assert.StartsWith("HI*TRACK was unable to connect", HiTrack_4.Controls.Login.FailureText(False, states, "timeout"))
+        Assert.Equal("The Username and Password are not associated with an active user.", HiTrack_4.Controls.Login.FailureText(True, states, ""))
+        Assert.StartsWith("Your account has expired", HiTrack_4.Controls.Login.FailureText(True, HiTrack_4.BusinessLayer.Login.LoginStates.Account_Expired, ""))
+        Assert.StartsWith("Your account is disabled", HiTrack_4.Controls.Login.FailureText(True, HiTrack_4.BusinessLayer.Login.LoginStates.Account_Disabled, ""))
+    End Sub
+
+    ' A condition line becomes a filter element only when its values fit the field: a number range
+    ' gives the range's SQL, a range with a missing bound or a date that is not a date gives none,
+    ' and a blank test needs no value.
+    <Fact>
+    Public Sub ReportElement_ReadsCompleteLinesOnly()
+        Dim weight As New FilterElement("Birth Weight", "vwBabyFullForFacility.birth_weight", FilterType.NumericFilter)
+        Dim range As FilterElement = ReportElement.ReadElement(weight, "Between", "Between", "", "", "1000", "2500")
+        Assert.Equal("vwBabyFullForFacility.birth_weight >= 1000 AND vwBabyFullForFacility.birth_weight <= 2500", range.SQL(Nothing))
+        Assert.Null(ReportElement.ReadElement(weight, "Between", "Between", "", "", "1000", ""))
+
+        Dim born As New FilterElement("Birth Date", "vwBabyFullForFacility.birth_datetime", FilterType.DateFilter)
+        Assert.Null(ReportElement.ReadElement(born, "Between", "Between", "", "", "yesterday", "1/1/2020"))
+        Dim blank As FilterElement = ReportElement.ReadElement(born, "Is Blank", "Is Null", "", "", "", "")
+        Assert.Equal("vwBabyFullForFacility.birth_datetime is null", blank.SQL(Nothing))
+    End Sub
+
+    ' A report's list filter adds nothing when every item (or none) is ticked, else keeps the
+    ' ticked values.
+    <Fact>
+    Public Sub CheckedInClause_FiltersOnlyOnAPartialChoice()
+        Dim a As Guid = Guid.NewGuid, b As Guid = Guid.NewGuid
+        Dim statuses As New CheckBoxList
+        statuses.Items.Add(New ListItem("Passed", a.ToString))
+        statuses.Items.Add(New ListItem("Referred", b.ToString))
+        Assert.Equal(String.Empty, ReportLauncherBase.CheckedInClause(statuses, "classf_code"))
+        statuses.Items(1).Selected = True
+        Assert.Equal("classf_code in ('" & b.ToString & "')", ReportLauncherBase.CheckedInClause(statuses, "classf_code"))
+        statuses.Items(0).Selected = True
+        Assert.Equal(String.Empty, ReportLauncherBase.CheckedInClause(statuses, "classf_code"))
+    End Sub
+
+    ' A user defined report takes at most eight columns; a column with several values per baby is
+    ' marked with the rule that picks one.
+    <Fact>
+    Public Sub UserDefinedReportColumns_MarkRuleAndStopAtEight()
+        Dim available As New DataTable
+        available.Columns.Add("id", GetType(String))
+        available.Columns.Add("description", GetType(String))
+        available.Columns.Add("requires_selection_rule", GetType(String))
+        available.Rows.Add("test_date", "Test Date", "*")
+        For i As Integer = 1 To 9
+            available.Rows.Add("c" & i, "Column " & i, DBNull.Value)
+        Next
+        Dim selected As DataTable = available.Clone
+        selected.Columns.Remove("requires_selection_rule")
+
+        Assert.True(UserDefinedReportColumnDefinitions.AddColumn(available, selected, "test_date", "ASC"))
+        Assert.Equal("Test Date (First)", selected.Rows(0)("description"))
+        For i As Integer = 1 To 7
+            Assert.True(UserDefinedReportColumnDefinitions.AddColumn(available, selected, "c" & i, "DESC"))
+        Next
+        Assert.Equal("Column 1", selected.Rows(1)("description"))
+        Assert.False(UserDefinedReportColumnDefinitions.AddColumn(available, selected, "c8", "DESC"))
+        Assert.Equal(8, selected.Rows.Count)
+    End Sub
+End Class
