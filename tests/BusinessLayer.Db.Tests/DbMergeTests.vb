@@ -1,0 +1,170 @@
+Imports System.Data.SqlClient
+Imports System.Linq
+Imports HiTrack_4.BusinessLayer
+
+' Import, merge and export through the 003 classes the program calls: a screening equipment's XML
+' file (data model 30) goes into a batch of the merge database, the batch merges into HiTrack_4,
+' and the facility's babies go out to a transfer file.
+Public Class DbMergeTests
+    Private Shared ReadOnly AdminId As New Guid("B7CC33E8-1D38-53AB-8357-F456BE15A8C6")
+    Private Shared ReadOnly MainFacility As New Guid("115A570F-AA48-547A-B5AE-B920032BB189")
+    Private Shared ReadOnly Default2Stage As New Guid("ABABABAB-FA1C-4398-9230-045D31321600")
+    Private Const ScreeningXml As Short = 30
+    Private Const Level As Short = Merger.MergeLevel.Screening_Equipment_Merge
+    Private Shared ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "ht4-merge-tests") & "/"
+    ' The merger hands its open connection's string on (SqlConnection.ConnectionString), which keeps
+    ' the password only with Persist Security Info, as the program's saved connections have it.
+    Private Shared ReadOnly Main As String = ConnectionString & ";Persist Security Info=True"
+    Private Shared ReadOnly Merge As String = MergeConnectionString & ";Persist Security Info=True"
+
+    ' One <Screening> per test, as the equipment writes them: the baby's fields and the test's.
+    Private Shared Function ScreeningFile(ParamArray screenings As String()()) As String
+        Directory.CreateDirectory(Folder)
+        Dim name As String = "screen" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".xml"
+        Dim xml As New Text.StringBuilder("<Screenings>")
+        For Each s As String() In screenings
+            xml.Append("<Screening><MRN>" & s(0) & "</MRN><LastName>" & s(1) & "</LastName><FirstName>" & s(2) & "</FirstName>" &
+                       "<Gender>F</Gender><BirthDate>" & s(3) & "</BirthDate><TestType>TEOAE</TestType><Ear>" & s(4) & "</Ear>" &
+                       "<Result>" & s(5) & "</Result><TestDate>" & s(6) & "</TestDate><TestID>" & s(4) & "1</TestID></Screening>")
+        Next
+        xml.Append("</Screenings>")
+        File.WriteAllText(Folder & name, xml.ToString)
+        Return name
+    End Function
+
+    Private Shared Function Import(file_name As String) As Guid
+        Dim msg As String = ""
+        Dim importer As New DataTranslator(Main, Merge, MainFacility, Folder & "import.log", MainFacility)
+        importer.SetSessionVariables(AdminId, "admin", 60)
+        Assert.True(importer.LoadTranslationRules(ScreeningXml, CShort(importer.GetCurrentStrategyForDataModel(ScreeningXml)), msg), msg)
+        Dim batch As Guid
+        Assert.True(importer.ImportData(Folder, file_name, 0, Level, msg, batch, file_name), msg)
+        Return batch
+    End Function
+
+    Private Shared Function NewMerger() As Merger
+        Dim m As New Merger(Main, Merge, MainFacility, Default2Stage, Folder & "merge.log", Level, "admin")
+        Dim msg As String = ""
+        Assert.True(m.InitDBObjects(msg), msg)
+        m.CurrentUser = AdminId
+        ' A merge an earlier failed run left open would hold the facility (the merge page's reset).
+        m.ClearCurrentMergeProcess()
+        Return m
+    End Function
+
+    Private Shared Function Scalar(sql As String, ParamArray values As Object()) As Object
+        Using cn As New SqlConnection(ConnectionString), cmd As New SqlCommand(sql, cn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            cn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function TestsOfBaby(last_name As String, first_name As String) As Integer
+        Return CInt(Scalar("select count(*) from Test t inner join Event e on e.id = t.event_id inner join Baby b on b.id = e.baby_id " &
+                           "where b.last_name = @p0 and b.first_name = @p1", last_name, first_name))
+    End Function
+
+    Private Shared Function UniqueName() As String
+        Return "M" & Guid.NewGuid().ToString("N").Substring(0, 10)
+    End Function
+
+    <Fact>
+    Public Sub ImportedBabiesWithTheirTestsMergeIntoHiTrack4()
+        Dim last As String = UniqueName()
+        Dim batch As Guid = Import(ScreeningFile(
+            {last & "1", last, "Ann", "2026-11-01T08:30:00", "L", "Pass", "2026-11-02T09:00:00"},
+            {last & "1", last, "Ann", "2026-11-01T08:30:00", "R", "Refer", "2026-11-02T09:05:00"},
+            {last & "2", last, "Beth", "2026-11-03T10:00:00", "L", "Pass", "2026-11-04T09:00:00"}))
+        Dim msg As String = ""
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(batch, False, False, Level, msg))
+
+        Assert.Equal(2, TestsOfBaby(last, "Ann"))
+        Assert.Equal(1, TestsOfBaby(last, "Beth"))
+        Assert.Equal("FAD0BBBB-FA1C-4398-9230-045D3CE59602", Scalar("select t.result from Test t inner join Event e on e.id = t.event_id inner join Baby b on b.id = e.baby_id " &
+                                                                      "where b.last_name = @p0 and t.ear = 'R'", last).ToString.ToUpper)
+        Assert.Equal(MainFacility.ToString, Scalar("select responsible_facility from Baby where last_name = @p0 and first_name = 'Ann'", last).ToString.ToLower)
+    End Sub
+
+    <Fact>
+    Public Sub ABabyImportedAgainMatchesAndItsNewTestJoinsTheBabyWithAMatchHistoryEntry()
+        Dim last As String = UniqueName()
+        Dim msg As String = ""
+        Dim first As Guid = Import(ScreeningFile({last & "1", last, "Cara", "2026-10-01T08:30:00", "L", "Refer", "2026-10-02T09:00:00"}))
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(first, False, False, Level, msg))
+        Dim baby As String = Scalar("select id from Baby where last_name = @p0", last).ToString
+
+        Dim rescreen As Guid = Import(ScreeningFile({last & "1", last, "Cara", "2026-10-01T08:30:00", "L", "Pass", "2026-10-20T09:00:00"}))
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(rescreen, False, False, Level, msg))
+
+        Assert.Equal(1, CInt(Scalar("select count(*) from Baby where last_name = @p0", last)))
+        Assert.Equal(2, TestsOfBaby(last, "Cara"))
+        Assert.Equal(baby, Scalar("select primary_key from Match_History_Record where batch_id = @p0 and merge_view_id = 3", rescreen.ToString).ToString)
+    End Sub
+
+    ' A baby with another's last name and birth date but another first name is only a possible
+    ' match (80 of 100): the batch waits, and the merge staff add it as a baby of its own.
+    <Fact>
+    Public Sub APossibleMatchWaitsForManualMergeAndIsAddedAsANewBaby()
+        Dim last As String = UniqueName()
+        Dim msg As String = ""
+        Dim first As Guid = Import(ScreeningFile({last & "1", last, "Dana", "2026-09-01T08:30:00", "L", "Pass", "2026-09-02T09:00:00"}))
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(first, False, False, Level, msg))
+
+        Dim twin As Guid = Import(ScreeningFile({last & "2", last, "Ella", "2026-09-01T08:30:00", "R", "Pass", "2026-09-02T09:30:00"}))
+        Dim staff As Merger = NewMerger()
+        Assert.Equal(Merger.BatchStatus.WaitingForManualResolution, staff.ExecuteBatchMerge(twin, False, False, Level, msg))
+        Assert.Equal(0, CInt(Scalar("select count(*) from Baby where last_name = @p0 and first_name = 'Ella'", last)))
+
+        Dim waiting As HT4MergeDataSet = staff.GetMergeDataSetByStatus(twin, Merger.MergeRowStatus.WaitingForManualResolution, 0, msg, False, "Baby")
+        Assert.Equal(1, waiting.Tables("Baby").Rows.Count)
+        ' added; the batch still waits with the baby's screening, which the next merge of the batch takes
+        Assert.Equal(Merger.MergeRowStatus.WaitingForManualResolution,
+                     staff.ManualMergeSingleRowIntoView(twin, waiting.Tables("Baby").Rows(0), Merger.MergeViews.Baby, True, Level, msg))
+        Assert.Equal(1, CInt(Scalar("select count(*) from Baby where last_name = @p0 and first_name = 'Ella'", last)))
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(twin, False, False, Level, msg))
+        Assert.Equal(1, TestsOfBaby(last, "Ella"))
+    End Sub
+
+    ' A facility's babies born on a day go to a transfer file (the plain XML of HT4MergeDataSet)
+    ' that reads back, as the importer reads it, with the babies and their tests; the transfer is in
+    ' the facility's export history.
+    <Fact>
+    Public Sub AFacilitysBabiesExportToATransferFileThatReadsBack()
+        Dim last As String = UniqueName()
+        Dim msg As String = ""
+        ' a birth day of its own, so the export holds this test's baby alone
+        Dim born As DateTime = New DateTime(2000, 1, 1).AddDays(New Random().Next(0, 7000))
+        Dim dob As String = born.ToString("yyyy-MM-dd") & "T08:30:00", tested As String = born.AddDays(1).ToString("yyyy-MM-dd")
+        Dim batch As Guid = Import(ScreeningFile({last & "1", last, "Fay", dob, "L", "Pass", tested & "T09:00:00"},
+                                                 {last & "1", last, "Fay", dob, "R", "Pass", tested & "T09:05:00"}))
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(batch, False, False, Level, msg))
+
+        Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
+        exporter.PlainXMLFormat = True
+        Dim transfer As String = exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder)
+
+        Dim back As New HT4MergeDataSet("", HT4MergeDataSet.State.Merge, 0)
+        back.ReadXml(transfer, XmlReadMode.IgnoreSchema)
+        Dim babies As DataRow() = back.Tables("Baby").Select("last_name = '" & last & "'")
+        Assert.Single(babies)
+        Dim tests As Integer = 0
+        For Each ev As DataRow In back.Tables("Event").Select("baby_id = '" & babies(0)("id").ToString & "'")
+            tests += back.Tables("Test").Select("event_id = '" & ev("id").ToString & "'").Length
+        Next
+        Assert.Equal(2, tests)
+        Dim history As DataTable = exporter.GetExportHistoryForFacility().Tables(0)
+        Assert.Contains(history.Rows.Cast(Of DataRow), Function(r) r("export_desc").ToString = "Birth date Transfer" AndAlso CDate(r("start_date_criteria")) = born.Date)
+        Assert.True(New HTExportHistoryManager(Main, MainFacility, "admin").GetLastTransferDateForFacilityFromDatabase() >= born.Date.AddDays(1).AddSeconds(-1))
+    End Sub
+
+    ' The program's set-up a facility sends along (its dBase files need OleDb, which Mono lacks).
+    <Fact>
+    Public Sub AFacilitysProgramInfoHoldsItsCodeListsAndTheFacility()
+        Dim info As ProgramInfoDataSet = New HTProgramInfoExporter(Main, MainFacility, "Main Facility", AdminId, 60).GetProgramInfoFromDatabase(True)
+        Assert.Equal("Main Facility", info.Tables("Facility").Rows(0)("party_name"))
+        Assert.Single(info.Tables("Test_Type").Select("description = 'TEOAE'"))
+    End Sub
+End Class
