@@ -20,6 +20,16 @@ SELECT p.code, p.task_area AS nice_task_area, p.param_name AS nice_param_name, p
        p.system_wide_default, p.data_domain, p.UIentry_type
   FROM HT_Parameter p$$
 
+-- vwScreeningTestTypes: the code list of the settings of data domain VWSCREENINGTESTTYPES (the
+-- settings screens read it through procCodeTableSelect): the test types of the screening stages
+-- (EHDI stages Inpatient and Outpatient).
+CREATE OR REPLACE VIEW vwScreeningTestTypes AS
+SELECT t.code, t.alt_code, t.description, t.date_obsoleted, t.visibility, t.list_order,
+       t.change_datetime, t.change_user_id
+  FROM Test_Type t
+ WHERE t.code IN (SELECT s.test_type_code FROM Test_Type_Is_For_Stage s
+                   WHERE s.stage_code IN ('BBBBBBBB-FA1C-4398-9230-045D3CE59643', 'BBBBBBBB-FA1C-4398-9230-045D3CE59652'))$$
+
 DROP PROCEDURE IF EXISTS procParametersList$$
 CREATE PROCEDURE procParametersList()
 BEGIN
