@@ -610,5 +610,21 @@ namespace HiTrack_4_Database_Toolkit
 			}
 		}
 
+		/// <summary>
+		///     Rebuilds the indexes of the HITRACK_4 database through its procRebuildDatabaseIndexes
+		///     procedure (run by the business layer), which holds the server-side commands.
+		/// </summary>
+		/// <param name="ConnectionString"> a server connection string; the catalog is set to HITRACK_4 </param>
+		/// <param name="IsSql2000"> server type of the caller; the procedure itself suits the server it is on </param>
+		/// <returns> the error text, or an empty string on success </returns>
+		public static string RebuildIndexes(string ConnectionString, bool IsSql2000)
+		{
+			string ErrorMessage = string.Empty;
+
+			HiTrack_4.BusinessLayer.Common.RebuildDatabaseIndexes(GetHiTrack_4DBSpecificStringFromAnyConnectionString(ConnectionString), ref ErrorMessage);
+
+			return ErrorMessage;
+		}
+
 	}
 }

@@ -12,6 +12,7 @@ using System.Management;
 using System.Drawing;
 using System.Text.RegularExpressions;
 using System.Diagnostics;
+using System.Configuration;
 using HiTrack_4.BusinessLayer;
 
 namespace HiTrack_4_Database_Manager
@@ -113,7 +114,7 @@ namespace HiTrack_4_Database_Manager
         private const string CstrInvalidParameters = "Invalid command line parameters!\n\nAccepted Parameters:\n/C  Complete operation (used by installer) - Install SQL Server and restore the default blank database files.\n/p:<path>  Default path to use in backup and restore operations.";
         private const string CstrUnrecognizedDBVersion = "HI*TRACK does not recognize your version of SQL Server. Execution will continue, but you should contact the HI*TRACK Help Desk to obtain a newer version of the HI*TRACK Database Manager.";
         private const string CstrDataFolderLocation = "\\Data";
-        private const string CstrDefaultActiveDBPath = CstrDataFolderLocation + "\\HiTrack4.mdf";
+        private const string CstrDefaultActiveDBPath = CstrDataFolderLocation + "\\HiTrack_4.mdf";
         private const string CstrDefaultMergeDBPath = CstrDataFolderLocation + "\\HT4Merge.mdf";
         private const string CstrStockBlankDBPath = "\\Utilities\\HT4_Blank_DB.zip";
         private const string CstrStockDemoDBPath = "\\Utilities\\HT4_Demo_DB.zip";
@@ -449,6 +450,9 @@ namespace HiTrack_4_Database_Manager
         /// </summary>
         private void btnClose_Click(object sender, System.EventArgs e)
         {
+            // The progress bar's thread ends first: closing the forms while it still runs
+            // waits on it from inside the close, which never finishes on Mono
+            ShowProgressBar(false);
             Application.ExitThread();
             Application.Exit();
         }
@@ -606,13 +610,13 @@ namespace HiTrack_4_Database_Manager
                 }
             }
 
-            if (!AttachFile(strActiveDB, "HiTrack_4", ref strMessage))
+            if (!AttachFile(strActiveDB, HiTrack_4_Database_Toolkit.Common.DatabaseNames[0], ref strMessage))
             {
                 MessageBox.Show("The Database Manager was unable to attach the HiTrack_4 database file.\n\nDetails: " + strMessage, MainForm.CstrWindowName, MessageBoxButtons.OK, MessageBoxIcon.Error);
             }
             else
             {
-                if (!AttachFile(strMergeDB, "HT4Merge", ref strMessage))
+                if (!AttachFile(strMergeDB, HiTrack_4_Database_Toolkit.Common.DatabaseNames[1], ref strMessage))
                 {
                     MessageBox.Show("The Database Manager was unable to attach the HT4Merge database file.\n\nDetails: " + strMessage, MainForm.CstrWindowName, MessageBoxButtons.OK, MessageBoxIcon.Error);
                 }
@@ -700,6 +704,17 @@ namespace HiTrack_4_Database_Manager
                 this.dtInstances.Rows.Add(oNewRow);
             }
 
+            // A server named by the DatabaseServer setting is the default instance when no
+            // instance service was found (service control is not available on every platform)
+            //
+            if ((this.dtInstances.Rows.Count == 0) && (ConfigurationManager.AppSettings["DatabaseServer"] ?? string.Empty) != string.Empty)
+            {
+                DataRow oNewRow = this.dtInstances.NewRow();
+                oNewRow["ServerType"] = string.Empty;
+                oNewRow["InstanceName"] = CstrBlankInstanceUIName;
+                this.dtInstances.Rows.Add(oNewRow);
+            }
+
             #endregion
             #region Look for a previously installed database instance
 
@@ -778,6 +793,15 @@ namespace HiTrack_4_Database_Manager
         }
 
         /// <summary>
+        /// Helper function that gives the database server: the DatabaseServer setting, or this computer's name
+        /// </summary>
+        private static string ServerName()
+        {
+            string strServer = ConfigurationManager.AppSettings["DatabaseServer"];
+            return (strServer == null || strServer == string.Empty) ? System.Net.Dns.GetHostName() : strServer;
+        }
+
+        /// <summary>
         /// Updates booleans for loggin status and database attached statuses..
         /// </summary>
         private void UpdateFilesAttachedStatus()
@@ -801,7 +825,8 @@ namespace HiTrack_4_Database_Manager
 
                 // Check if we have our databases ready to rock
                 //
-                if (HiTrack_4_Database_Toolkit.Common.AreHiTrackDatabasesPresentOnServer(ref this.dcConnection))
+                bool bHadToDetachExisting = false;
+                if (HiTrack_4_Database_Toolkit.Common.AreHiTrackDatabasesPresentOnServer(ref this.dcConnection, false, ref bHadToDetachExisting))
                 {
                     // Yep databases are attached
                     //
@@ -924,9 +949,9 @@ namespace HiTrack_4_Database_Manager
             try
             {
                 if (!dtInstances.Rows[iSelectedInstance]["InstanceName"].Equals(CstrBlankInstanceUIName))
-                    this.ConnectionString = "Integrated Security=SSPI;Server=" + System.Net.Dns.GetHostName() + "\\" + dtInstances.Rows[iSelectedInstance]["InstanceName"].ToString() + ";";
+                    this.ConnectionString = "Integrated Security=SSPI;Server=" + ServerName() + "\\" + dtInstances.Rows[iSelectedInstance]["InstanceName"].ToString() + ";";
                 else
-                    this.ConnectionString = "Integrated Security=SSPI;Server=" + System.Net.Dns.GetHostName() + ";";
+                    this.ConnectionString = "Integrated Security=SSPI;Server=" + ServerName() + ";";
 
                 try
                 {
@@ -1271,15 +1296,15 @@ namespace HiTrack_4_Database_Manager
 
             ServiceController scSQLServerInfo = new ServiceController();
 
-            // iSelectedInstance must be > -1 if bLocalServerInstalled == true
-            //
-            if (this.dtInstances.Rows[this.iSelectedInstance]["InstanceName"].ToString() != CstrBlankInstanceUIName)
-                scSQLServerInfo.ServiceName = "MSSQL$" + dtInstances.Rows[this.iSelectedInstance]["InstanceName"];
-            else
-                scSQLServerInfo.ServiceName = "MSSQLServer";
-
             try
             {
+                // iSelectedInstance must be > -1 if bLocalServerInstalled == true
+                //
+                if (this.dtInstances.Rows[this.iSelectedInstance]["InstanceName"].ToString() != CstrBlankInstanceUIName)
+                    scSQLServerInfo.ServiceName = "MSSQL$" + dtInstances.Rows[this.iSelectedInstance]["InstanceName"];
+                else
+                    scSQLServerInfo.ServiceName = "MSSQLServer";
+
                 if (scSQLServerInfo.Status == ServiceControllerStatus.Stopped)
                 {
                     scSQLServerInfo.Start();
@@ -1300,6 +1325,11 @@ namespace HiTrack_4_Database_Manager
                         return;
                     }
                 }
+            }
+            catch (NotImplementedException)
+            {
+                // Service control is not available on this platform: there is no service to start
+                return;
             }
             catch (Exception e)
             {
@@ -1447,7 +1477,9 @@ namespace HiTrack_4_Database_Manager
                 frmPB.Icon = this.Icon;
                 frmPB.Controls.Add(this.HTProgBar);
                 frmPB.Height = this.HTProgBar.Height + 32;
-                frmPB.ShowDialog();
+                // The bar runs its own thread's message loop; as a modal dialog it would also
+                // disable the main form, which lives on another thread
+                Application.Run(frmPB);
             }
             catch (ThreadAbortException) { }
             catch (Exception e)
@@ -2167,7 +2199,7 @@ namespace HiTrack_4_Database_Manager
             try
             {
                 bool bServerTypeIs2000 = (this.dtInstances.Rows[this.iSelectedInstance]["ServerType"].ToString() == "SQL Server 2000") ? true : false;
-                oUpdater = new HiTrack_4_Database_Toolkit.Database_Updater(ref this.dcConnection, Application.StartupPath + "\\Temp", Application.StartupPath + "\\Logs", bServerTypeIs2000, this.dtInstances.Rows[this.iSelectedInstance]["InstanceName"].ToString());
+                oUpdater = new HiTrack_4_Database_Toolkit.Database_Updater(ref this.dcConnection, Application.StartupPath + "\\Temp", Application.StartupPath + "\\Logs", new string[0], bServerTypeIs2000, false, this.dtInstances.Rows[this.iSelectedInstance]["InstanceName"].ToString());
             }
             catch (Exception Ex)
             {

@@ -45,7 +45,7 @@ namespace HiTrack_4_MergeCompanion.Properties {
         
         [global::System.Configuration.UserScopedSettingAttribute()]
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        [global::System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1/HiTrack_4/WSMergeCompanion.asmx")]
+        [global::System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8080/HiTrack_4/WebServices/WSMergeCompanion.asmx")]
         public string MCWSUrl {
             get {
                 return ((string)(this["MCWSUrl"]));

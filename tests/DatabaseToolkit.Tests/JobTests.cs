@@ -1,0 +1,116 @@
+using System;
+using System.Collections.Specialized;
+using System.Data.SqlClient;
+using System.IO;
+using HiTrack_4_Database_Toolkit;
+using Xunit;
+
+namespace DatabaseToolkit.Tests
+{
+    /// <summary>
+    /// The manager's jobs through the toolkit, against the SQL Server stand-in (stubs/SqlServer/start.sh)
+    /// on 127.0.0.1; TDS_PORT, SQL_LOGIN and SQL_PASSWORD as start.sh takes them. Run under Mono
+    /// with MONO_IOMAP=all: the toolkit joins its paths with '\'.
+    /// </summary>
+    public class JobTests : IDisposable
+    {
+        private readonly string folder = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"));
+        private DatabaseConnection dc;
+
+        private static string Env(string name, string fallback)
+        {
+            string value = Environment.GetEnvironmentVariable(name);
+            return string.IsNullOrEmpty(value) ? fallback : value;
+        }
+
+        private static readonly string Server = "Server=127.0.0.1," + Env("TDS_PORT", "1433") + ";User ID=" + Env("SQL_LOGIN", "sa") + ";Password=" + Env("SQL_PASSWORD", "HiTrack4");
+
+        public JobTests()
+        {
+            Directory.CreateDirectory(Path.Combine(folder, "Data"));
+            dc = new DatabaseConnection(Server);
+        }
+
+        public void Dispose()
+        {
+            dc.Dispose();
+            Directory.Delete(folder, true);
+        }
+
+        private bool DatabasesPresent()
+        {
+            bool detached = false;
+            return Common.AreHiTrackDatabasesPresentOnServer(ref dc, false, ref detached);
+        }
+
+        private string Backup(string password)
+        {
+            DatabaseBackupAndRestore stack = new DatabaseBackupAndRestore(ref dc, Path.Combine(folder, "Data"), Path.Combine(folder, "Temp"));
+            Assert.True(stack.Backup(folder, password), stack.Messages);
+            return Directory.GetFiles(folder, "HT4Backup_*.zip")[0];
+        }
+
+        [Fact]
+        public void Backup_ZipsBothDatabases()
+        {
+            string zip = Backup("Secret-1");
+
+            string message = string.Empty;
+            StringCollection names = Common.ListZipFiles(zip, ref message);
+            Assert.True(names.Contains("HITRACK_4.bak"));
+            Assert.True(names.Contains("HT4MERGE.bak"));
+        }
+
+        [Fact]
+        public void Restore_PutsTheBackedUpDatabasesBack()
+        {
+            string zip = Backup("Secret-1");
+            DatabaseBackupAndRestore stack = new DatabaseBackupAndRestore(ref dc, Path.Combine(folder, "Data"), Path.Combine(folder, "Temp"));
+
+            Assert.True(stack.Restore(zip, "Secret-1"), stack.Messages);
+            Assert.True(DatabasesPresent());
+            Assert.True(Common.AreUsersInHiTrackDatabases(ref dc));
+        }
+
+        private bool Present(string database)
+        {
+            System.Data.DataSet ds = new System.Data.DataSet();
+            dc.Fill("SELECT NAME FROM master.dbo.sysdatabases WHERE NAME = '" + database + "'", ref ds);
+            return ds.Tables[0].Rows.Count == 1;
+        }
+
+        [Fact]
+        public void DetachThenAttach_TakesTheMergeDatabaseOffTheServerAndBackFromItsFile()
+        {
+            string mdf = Common.GetFilePathOfDatabase(ref dc, "HT4MERGE");
+            DatabaseAttachAndDetach dad = new DatabaseAttachAndDetach(ref dc);
+
+            Assert.True(dad.DetachDatabase("HT4MERGE"), dad.Messages);
+            Assert.False(Present("HT4MERGE"));
+            Assert.True(File.Exists(mdf));
+
+            Assert.True(dad.AttachFile(mdf, "HT4Merge"), dad.Messages);
+            Assert.True(DatabasesPresent());
+        }
+
+        [Fact]
+        public void CreateAndRemoveLogin_TheLoginCanSignInBetween()
+        {
+            DatabaseLogin login = new DatabaseLogin(dc.ConnectionString);
+
+            Assert.True(login.RecreateLoginOnHiTrackDBs("hitrack4", "Login-Pw1", false), login.Messages);
+            Assert.True(login.CheckDatabaseLoginExists("hitrack4"));
+            using (SqlConnection asLogin = new SqlConnection("Server=127.0.0.1," + Env("TDS_PORT", "1433") + ";User ID=hitrack4;Password=Login-Pw1;Initial Catalog=HiTrack_4;Pooling=false"))
+                asLogin.Open();
+
+            Assert.True(login.RemoveDatabaseLogin("hitrack4"), login.Messages);
+            Assert.False(login.CheckDatabaseLoginExists("hitrack4"));
+        }
+
+        [Fact]
+        public void RebuildIndexes_RunsWithoutErrors()
+        {
+            Assert.Equal(string.Empty, Common.RebuildIndexes(dc.ConnectionString, false));
+        }
+    }
+}
