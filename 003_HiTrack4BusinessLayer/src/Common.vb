@@ -445,7 +445,7 @@ Public Module Common
 
     Public Function GetFileNameFromPath(ByVal fileWithPath As String) As String
         Dim fileName As String
-        Dim indx As Integer = fileWithPath.LastIndexOf("\")
+        Dim indx As Integer = fileWithPath.LastIndexOf(IO.Path.DirectorySeparatorChar)
         fileName = fileWithPath.Substring(indx + 1)
         Return fileName
     End Function

@@ -329,7 +329,7 @@ Partial Public Class DataTranslator
     End Property
     Public Sub RenameSourceFileAsOld(ByVal strSourceFilePathName As String, Optional ByVal SetAttributes As Boolean = False)
         'check file
-        Dim lngLastSlash As Integer = strSourceFilePathName.LastIndexOf("\")
+        Dim lngLastSlash As Integer = strSourceFilePathName.LastIndexOf(IO.Path.DirectorySeparatorChar)
         Dim strSourcePath As String = strSourceFilePathName.Substring(0, lngLastSlash)
         Dim newFilePathName As String = strSourcePath + strSourceFilePathName.Substring(lngLastSlash).Replace(".", "_") + "_" + Format(System.DateTime.Now, "yyyy-MM-dd-hh-mm-ss") + ".old"
         System.IO.File.Copy(strSourceFilePathName, newFilePathName)

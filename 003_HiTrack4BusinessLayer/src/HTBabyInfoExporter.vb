@@ -267,14 +267,14 @@ Public Class HTBabyInfoExporter
         Return export_name
     End Function
     ''' <summary>
-    ''' A trailing backslash is added, so the folder may be passed with or without one. An
+    ''' A trailing separator is added, so the folder may be passed with or without one. An
     ''' existing archive with the generated name is replaced. Every file goes to the archive
     ''' root with its folder dropped.
     ''' </summary>
     Public Function ZipFiles(ByVal files() As String, ByVal destination_folder As String, ByVal g_or_f_id As Guid, ByVal g_or_f_name As String, ByVal fn_postfix As String) As String
         Try
-            If Not destination_folder.EndsWith("\") Then
-                destination_folder &= "\"
+            If Not destination_folder.EndsWith(IO.Path.DirectorySeparatorChar) Then
+                destination_folder &= IO.Path.DirectorySeparatorChar
             End If
             Dim newfileName As String = destination_folder & GenerateUniqueExportFileName(g_or_f_id, g_or_f_name, "zip", fn_postfix)
             If File.Exists(newfileName) Then

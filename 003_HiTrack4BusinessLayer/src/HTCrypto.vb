@@ -20,12 +20,12 @@ Public Class HTCrypto
     Private PublicKeySource As Short
 
     Public Const FILENAME_TO_EXPORT As String = "Export.xml"
-    Public Const TRANSFER_FOLDER_PATH As String = "\Transfer\"
+    Public Shared ReadOnly TRANSFER_FOLDER_PATH As String = IO.Path.DirectorySeparatorChar & "Transfer" & IO.Path.DirectorySeparatorChar
     Public Const ZIPPED_TEMPORARY_FILE_NAME As String = "temp1.zip"
     Public Const ENCRYPTED_TEMPORARY_FILE_NAME As String = "temp2.enc"
     Public Const TEMP_FOLDER As String = "Temp"
-    Public Const PUBLIC_DECRYPT_KEY As String = "\Merge\StatePublicKey.pbk"
-    Public Const PRIVATE_DECRYPT_KEY As String = "\Merge\HearingLoss.prk"
+    Public Shared ReadOnly PUBLIC_DECRYPT_KEY As String = IO.Path.DirectorySeparatorChar & "Merge" & IO.Path.DirectorySeparatorChar & "StatePublicKey.pbk"
+    Public Shared ReadOnly PRIVATE_DECRYPT_KEY As String = IO.Path.DirectorySeparatorChar & "Merge" & IO.Path.DirectorySeparatorChar & "HearingLoss.prk"
 
     Public Enum PublicKeyDataSource
         Database
@@ -188,20 +188,20 @@ Public Class HTCrypto
 
         Try
             ' An empty path makes Substring throw, and that is reported as an invalid temp path.
-            If strTempFolderPath.Substring(strTempFolderPath.Length - 1) <> "\" Then
-                strTempFolderPath = strTempFolderPath & "\"
+            If strTempFolderPath.Substring(strTempFolderPath.Length - 1) <> IO.Path.DirectorySeparatorChar Then
+                strTempFolderPath = strTempFolderPath & IO.Path.DirectorySeparatorChar
             End If
         Catch innerEx As Exception
             Throw New HiTrack_4.BusinessLayer.Exceptions.IllegalParameterException("Invalid temp path specified")
         End Try
 
         iSourceFileNameLength = Len(strSourceFilePath)
-        ' Only the last backslash is used because the flag blocks later matches. Up to 8
+        ' Only the last separator is used because the flag blocks later matches. Up to 8
         ' characters after it are taken and dots are removed. For example, "C:\In\AB12.ETF" gives
-        ' "AB12ETF" and "C:\In\ABCDEFGH.ETF" gives "ABCDEFGH". With no backslash the name stays
+        ' "AB12ETF" and "C:\In\ABCDEFGH.ETF" gives "ABCDEFGH". With no separator the name stays
         ' empty.
         For i = iSourceFileNameLength To 1 Step -1
-            If Mid(strSourceFilePath, i, 1) = "\" And iSourceFileNameBeginning = -1 Then
+            If Mid(strSourceFilePath, i, 1) = IO.Path.DirectorySeparatorChar And iSourceFileNameBeginning = -1 Then
                 strSourceFileNameNoExt = Mid(strSourceFilePath, i + 1, 8)
                 strSourceFileNameNoExt = Replace(strSourceFileNameNoExt, ".", "")
                 iSourceFileNameBeginning = 1
@@ -564,7 +564,7 @@ Public Class HTCrypto
 
     ''' <summary>
     ''' The folder is &lt;root&gt;\Transfer\&lt;facility guid&gt;\ and is created on demand. It is
-    ''' returned with a trailing backslash because callers append file names directly.
+    ''' returned with a trailing separator because callers append file names directly.
     ''' </summary>
     Public Function GetExportFolderName(ByVal facility_guid As Guid, ByVal strRootPath As String) As String
         Dim strFolderPath As String
@@ -574,7 +574,7 @@ Public Class HTCrypto
             Directory.CreateDirectory(strFolderPath)
         End If
 
-        Return strFolderPath & "\"
+        Return strFolderPath & IO.Path.DirectorySeparatorChar
     End Function
 
 #End Region
@@ -651,7 +651,7 @@ Public Class HTCrypto
     End Sub
 
     ''' <summary>
-    ''' "Temp" is appended directly, so the source path must end with a backslash. For example,
+    ''' "Temp" is appended directly, so the source path must end with a separator. For example,
     ''' "C:\Data\" gives "C:\Data\Temp\".
     ''' </summary>
     Public Function CreateTempFolder(ByVal strSourcePath As String) As String
@@ -663,7 +663,7 @@ Public Class HTCrypto
             Directory.CreateDirectory(strFolderPath)
         End If
 
-        Return strFolderPath & "\"
+        Return strFolderPath & IO.Path.DirectorySeparatorChar
     End Function
 
 End Class

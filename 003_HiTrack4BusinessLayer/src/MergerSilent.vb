@@ -24,8 +24,8 @@ Public Class MergerSilent
     ByVal PLFacilityID As Guid, _
      ByVal AppRootPath As String)
         ' Both folders end with a separator, so file names are appended to them directly.
-        MERGE_TEMP_FOLDER = AppRootPath + "\Merge\"
-        LOG_FOLDER = AppRootPath + "\Logs\"
+        MERGE_TEMP_FOLDER = IO.Path.Combine(AppRootPath, "Merge") + IO.Path.DirectorySeparatorChar
+        LOG_FOLDER = IO.Path.Combine(AppRootPath, "Logs") + IO.Path.DirectorySeparatorChar
         MergeSourceID = SourceID
         Dim bc As Boolean
         Dim loginstate As Login.LoginStates

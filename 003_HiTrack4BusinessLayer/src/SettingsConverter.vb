@@ -179,7 +179,7 @@ Partial Public Class SettingsConverter
                                          ByVal group_or_facility_id As Guid, ByRef using_word_templates As Boolean, _
                                          ByRef central_ht35 As Boolean) As Boolean
 
-        Dim indiv_file As String = ht_35_application_path & "\Data\htprefs.ini"
+        Dim indiv_file As String = IO.Path.Combine(ht_35_application_path, "Data", "htprefs.ini")
 
         Try
             If ht_35_application_path <> String.Empty AndAlso IO.File.Exists(indiv_file) Then
@@ -280,9 +280,9 @@ Partial Public Class SettingsConverter
         End If
         lSaveFailed = False
 
-        If System.IO.File.Exists(ht_35_application_path & "\Data\PublicKey.pbk") Then
+        If System.IO.File.Exists(IO.Path.Combine(ht_35_application_path, "Data", "PublicKey.pbk")) Then
             Dim crPublicKey As New HTCrypto(cnnHT4.ConnectionString, ht_4_application_path, s)
-            Dim publickey_str As String = crPublicKey.ReadKeyFile(ht_35_application_path & "\Data\PublicKey.pbk")
+            Dim publickey_str As String = crPublicKey.ReadKeyFile(IO.Path.Combine(ht_35_application_path, "Data", "PublicKey.pbk"))
             ' The public key is stored once, under object type "P" with an empty id, and not per
             ' facility.
             s.AddorModifySetting(New Guid(PUBLICKEY_PARAM), "P", Guid.Empty, publickey_str, "")
@@ -354,34 +354,34 @@ Partial Public Class SettingsConverter
         s = Nothing
 
         'Copy the HearingLoss.prk and StatePublicKey.pbk files from HT35 to HT4
-        If System.IO.File.Exists(ht_35_application_path & "\Data\HearingLoss.prk") AndAlso System.IO.File.Exists(ht_35_application_path & "\Data\StatePublicKey.pbk") Then
+        If System.IO.File.Exists(IO.Path.Combine(ht_35_application_path, "Data", "HearingLoss.prk")) AndAlso System.IO.File.Exists(IO.Path.Combine(ht_35_application_path, "Data", "StatePublicKey.pbk")) Then
             ' Both key files are copied only when both exist in HT35. Existing HT4 copies are
             ' overwritten, and the overwrite is logged.
-            If System.IO.File.Exists(ht_4_application_path & "\Merge\HearingLoss.prk") Then
+            If System.IO.File.Exists(IO.Path.Combine(ht_4_application_path, "Merge", "HearingLoss.prk")) Then
                 RaiseEvent NeedToLogConversionMessage("Decrypt Key 1 overwritten")
             End If
             Try
-                IO.File.Copy(ht_35_application_path & "\Data\HearingLoss.prk", ht_4_application_path & "\Merge\HearingLoss.prk", True)
+                IO.File.Copy(IO.Path.Combine(ht_35_application_path, "Data", "HearingLoss.prk"), IO.Path.Combine(ht_4_application_path, "Merge", "HearingLoss.prk"), True)
             Catch ex1 As Exception
                 RaiseEvent NeedToLogConversionMessage("Could not copy Decrypt Key 1 :" & ex1.Message)
             End Try
-            If System.IO.File.Exists(ht_4_application_path & "\Merge\StatePublicKey.pbk") Then
+            If System.IO.File.Exists(IO.Path.Combine(ht_4_application_path, "Merge", "StatePublicKey.pbk")) Then
                 RaiseEvent NeedToLogConversionMessage("Decrypt Key 2 overwritten")
             End If
             Try
-                IO.File.Copy(ht_35_application_path & "\Data\StatePublicKey.pbk", ht_4_application_path & "\Merge\StatePublicKey.pbk", True)
+                IO.File.Copy(IO.Path.Combine(ht_35_application_path, "Data", "StatePublicKey.pbk"), IO.Path.Combine(ht_4_application_path, "Merge", "StatePublicKey.pbk"), True)
             Catch ex2 As Exception
                 RaiseEvent NeedToLogConversionMessage("Could not copy Decrypt Key 2 :" & ex2.Message)
             End Try
         End If
 
-        If IO.File.Exists(ht_35_application_path & "\Data\hospital.dat") Then
+        If IO.File.Exists(IO.Path.Combine(ht_35_application_path, "Data", "hospital.dat")) Then
             Dim p As New PersonInfo(cnnHT4.ConnectionString, "35_conv", cnnHT4.ConnectionTimeout)
             Dim nameholder As New MedicalPersons(cnnHT4.ConnectionString, 100)
             Dim converted_hospital_temp(6) As String
             Dim sin As System.IO.StreamReader = Nothing
             Try
-                sin = New System.IO.StreamReader(ht_35_application_path & "\Data\hospital.dat")
+                sin = New System.IO.StreamReader(IO.Path.Combine(ht_35_application_path, "Data", "hospital.dat"))
                 converted_hospital_temp(0) = sin.ReadLine
                 converted_hospital_temp(1) = sin.ReadLine
                 converted_hospital_temp(2) = sin.ReadLine

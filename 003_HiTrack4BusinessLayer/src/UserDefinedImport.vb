@@ -23,9 +23,9 @@ Public Class UserDefinedImport
         mDS.Fill(New Hashtable(), New String() {})
         mImportingFolderPath = importing_folder_path
         ' Every path below is built by plain concatenation, so the folder must end with a
-        ' backslash.
-        If Not mImportingFolderPath.EndsWith("\") Then
-            mImportingFolderPath += "\"
+        ' separator.
+        If Not mImportingFolderPath.EndsWith(IO.Path.DirectorySeparatorChar) Then
+            mImportingFolderPath += IO.Path.DirectorySeparatorChar
         End If
     End Sub
 

@@ -30,12 +30,12 @@ Public Module ReportCommon
         report_path_and_file_prefix = report_path_and_file_prefix & DateTimeStamp()
         BusinessLayer.Common.WriteDataSetToCSV(ds, report_path_and_file_prefix, optional_only_table, True)
         ' With no table named and a DataSet that does not hold exactly one table, the path
-        ' returned is the folder (everything before the last backslash) instead of a single .csv
-        ' file name. The prefix must contain a backslash, or Substring(0, -1) throws.
+        ' returned is the folder (everything before the last separator) instead of a single .csv
+        ' file name. The prefix must contain a separator, or Substring(0, -1) throws.
         If Not (optional_only_table = "" AndAlso ds.Tables.Count <> 1) Then
             Return report_path_and_file_prefix & ".csv"
         End If
-        Dim last_slash As Int32 = report_path_and_file_prefix.LastIndexOf("\")
+        Dim last_slash As Int32 = report_path_and_file_prefix.LastIndexOf(IO.Path.DirectorySeparatorChar)
         Return report_path_and_file_prefix.Substring(0, last_slash)
     End Function
     Private Function WriteReportDataSetToXML(ByRef ds As DataSet, ByVal report_path_and_file_prefix As String, ByVal optional_only_table As String) As String

@@ -202,10 +202,10 @@ Partial Public Class Equipment
         End If
 
         Dim file_location As String = Common.Strip(txtPath.Text, Nothing)
-        ' Ensures a trailing backslash, so "C:\data" becomes "C:\data\". An empty path stays
+        ' Ensures a trailing separator, so "C:\data" becomes "C:\data\". An empty path stays
         ' empty, because LastIndexOf returns -1, which equals Length - 1.
-        If file_location.LastIndexOf("\") <> file_location.Length - 1 Then
-            file_location &= "\"
+        If file_location.LastIndexOf(IO.Path.DirectorySeparatorChar) <> file_location.Length - 1 Then
+            file_location &= IO.Path.DirectorySeparatorChar
         End If
 
         Dim EqType As String = ""

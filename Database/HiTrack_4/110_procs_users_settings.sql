@@ -943,7 +943,7 @@ BEGIN
 END$$
 
 -- procEquipmentList: the equipment used at the facility (by id, or by name), or at the
--- facilities the user works in when no facility is given.
+-- facilities the user works in when no facility is given, or all of it when nothing is given.
 DROP PROCEDURE IF EXISTS procEquipmentList$$
 CREATE PROCEDURE procEquipmentList(IN used_at_facility_id CHAR(36), IN user_name VARCHAR(50), IN facility_name VARCHAR(102))
 BEGIN
@@ -960,6 +960,7 @@ BEGIN
                  SELECT ID, Equip_Type_Name, uses_merge_level, file_name FROM Equipment_Type_Custom) t ON t.ID = e.Equipment_Type
      WHERE (used_at_facility_id IS NOT NULL AND u.facility_id = used_at_facility_id)
         OR (used_at_facility_id IS NULL AND facility_name IS NOT NULL AND f.party_name = facility_name)
+        OR (used_at_facility_id IS NULL AND facility_name IS NULL AND user_name IS NULL)
         OR (used_at_facility_id IS NULL AND facility_name IS NULL
             AND EXISTS (SELECT 1 FROM Contact_Role cr JOIN HT_User h ON h.id = cr.contact_id
                          WHERE h.username = user_name AND cr.for_party_id = u.facility_id AND cr.role_end IS NULL))

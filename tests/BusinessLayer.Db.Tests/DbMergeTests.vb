@@ -128,6 +128,24 @@ Public Class DbMergeTests
         Assert.Equal(1, TestsOfBaby(last, "Ella"))
     End Sub
 
+    ' The silent merge (the client's MERGE command line) copies the merge source's file into the
+    ' program's Merge folder, imports and merges it, and renames both copies .old.
+    <Fact>
+    Public Sub TheSilentMergeMergesTheMergeSourcesFileAndKeepsItAsOld()
+        Dim last As String = UniqueName()
+        Dim source As String = Scalar("select File_Location from Equipment where ID = 1").ToString
+        Directory.CreateDirectory(source)
+        File.Copy(Folder & ScreeningFile({last & "1", last, "Gail", "2026-08-01T08:30:00", "L", "Pass", "2026-08-02T09:00:00"}), source & "screening.xml", True)
+        Dim root As String = Path.Combine(Folder, "app" & last)
+        Directory.CreateDirectory(Path.Combine(root, "Merge"))
+        Directory.CreateDirectory(Path.Combine(root, "Logs"))
+        Dim msg As String = ""
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, New MergerSilent(Main, 1, "admin", "ht4admin", MainFacility, MainFacility, root).MergeFile(msg))
+        Assert.Equal(1, TestsOfBaby(last, "Gail"))
+        Assert.False(File.Exists(source & "screening.xml"))
+        Assert.Single(Directory.GetFiles(Path.Combine(root, "Merge"), "screening_xml_*.old"))
+    End Sub
+
     ' A facility's babies born on a day go to a transfer file (the plain XML of HT4MergeDataSet)
     ' that reads back, as the importer reads it, with the babies and their tests; the transfer is in
     ' the facility's export history.

@@ -40,14 +40,15 @@ Public Class BusinessLayerTests
     End Sub
 
     ' An export for transfer is zipped, encrypted with the state's public key (taken from the
-    ' Encryption Key setting) and zipped again under its ETF4 name in the transfer location.
-    ' (Reading it back is left out: the code's "\" paths do not resolve under Mono on Linux.)
+    ' Encryption Key setting) and zipped again under its ETF4 name in the transfer location;
+    ' with the key set installed in the Merge folder it reads back as the exported data.
     <Fact>
-    Public Sub TransferFile_IsEncryptedIntoEtf4()
+    Public Sub TransferFile_IsEncryptedIntoEtf4AndReadsBack()
         Dim root As String = NewTempFolder()
-        Dim publicKey As String
+        Dim publicKey, privateKey As String
         Using rsa As New System.Security.Cryptography.RSACryptoServiceProvider(1024)
             publicKey = BitConverter.ToString(rsa.ExportCspBlob(False)).Replace("-", "")
+            privateKey = BitConverter.ToString(rsa.ExportCspBlob(True)).Replace("-", "")
         End Using
 
         Dim s As New Settings(NoDatabase, "test", 30)
@@ -59,17 +60,26 @@ Public Class BusinessLayerTests
         r.system_wide_default = publicKey
         ds.vwParameters.AddvwParametersRow(r)
 
-        Dim export As New DataSet("dsHT4Merge")
-        export.Tables.Add("Exporting_Facility").Columns.Add("id")
-        export.Tables(0).Columns.Add("protocol_used")
-        export.Tables(0).Rows.Add("11111111-2222-3333-4444-555555555555", "66666666-2222-3333-4444-555555555555")
+        Dim export As New HT4MergeDataSet("", HT4MergeDataSet.State.Merge, 0)
+        Dim exporting As DataRow = export.Tables("Exporting_Facility").NewRow()
+        exporting("id") = New Guid("11111111-2222-3333-4444-555555555555")
+        exporting("protocol_used") = New Guid("66666666-2222-3333-4444-555555555555")
+        export.Tables("Exporting_Facility").Rows.Add(exporting)
 
         Dim crypto As New HTCrypto(NoDatabase, root, s)
         Dim destination As String = NewTempFolder()
-        Dim etf As String = crypto.EncryptHT4TransferFile(export, "General Hospital", destination, ExportFileNameConstants.STANDARD_DATA_TRANSFER, Guid.NewGuid(), Guid.NewGuid())
+        Dim facility As Guid = Guid.NewGuid()
+        Dim etf As String = crypto.EncryptHT4TransferFile(export, "General Hospital", destination, ExportFileNameConstants.STANDARD_DATA_TRANSFER, facility, Guid.NewGuid())
         Assert.True(System.IO.File.Exists(etf))
         Assert.EndsWith("-STD.ETF4", etf)
         Assert.Equal("False", crypto.IsZipPasswordProtected(etf))
+
+        Directory.CreateDirectory(Path.Combine(root, "Merge"))
+        System.IO.File.WriteAllText(Path.Combine(root, "Merge", "StatePublicKey.pbk"), publicKey)
+        System.IO.File.WriteAllText(Path.Combine(root, "Merge", "HearingLoss.prk"), privateKey)
+        Dim back As HT4MergeDataSet = crypto.DecryptHT4TransferFile(destination, etf, "", 30, True)
+        Assert.Equal("11111111-2222-3333-4444-555555555555", back.Tables("Exporting_Facility").Rows(0)("id").ToString)
+        Assert.True(System.IO.File.Exists(Path.Combine(root, "Transfer", facility.ToString(), Path.GetFileName(etf))))
     End Sub
 
     ' An export file zipped with a password is marked as protected and comes back unchanged

@@ -94,7 +94,7 @@ namespace HiTrack_4_Win_PL.Controls
 
             // There is one fixed temp file path under the startup folder. Each template load
             // overwrites it, and disposal deletes it.
-            this.WordEditingTemplateFile = Application.StartupPath + @"\Letters\" + "Letter_Template_Temporary_File.docx";
+            this.WordEditingTemplateFile = System.IO.Path.Combine(Application.StartupPath, "Letters", "Letter_Template_Temporary_File.docx");
 
             InitializeRTFeditor();
             this.LoadData();

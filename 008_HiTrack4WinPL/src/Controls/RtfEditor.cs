@@ -163,8 +163,8 @@ namespace HiTrack_4_Win_PL.Controls
 
             // Both paths sit under the startup folder and are overwritten on every save or
             // preview.
-            rtfPath = Application.StartupPath + @"\Letters\temp.rtf";  // put file in the Letters folder beside the executable
-            rtfPreviewPath = Application.StartupPath + @"\Letters\Preview.rtf";
+            rtfPath = System.IO.Path.Combine(Application.StartupPath, "Letters", "temp.rtf");  // put file in the Letters folder beside the executable
+            rtfPreviewPath = System.IO.Path.Combine(Application.StartupPath, "Letters", "Preview.rtf");
         }
 
         #endregion 

@@ -27,7 +27,7 @@ namespace HiTrack_4_Win_PL.Forms
 		private System.Windows.Forms.Button btnCancel;
 		private System.Windows.Forms.Button btnSave;
 		
-		public static string strConnectProfilesPath = @"\cp.ht4";
+		public static string strConnectProfilesPath = System.IO.Path.DirectorySeparatorChar + "cp.ht4";
 		private System.Windows.Forms.TextBox txtName;
 		private enum MODE {Add, Edit};
 		private System.ComponentModel.Container components = null;

@@ -570,12 +570,12 @@ namespace HiTrack_4_Win_PL.Forms
 
 			try
 			{
-                if (!System.IO.Directory.Exists(Application.StartupPath + "\\Logs"))
-                    System.IO.Directory.CreateDirectory(Application.StartupPath + "\\Logs");
+                if (!System.IO.Directory.Exists(System.IO.Path.Combine(Application.StartupPath, "Logs")))
+                    System.IO.Directory.CreateDirectory(System.IO.Path.Combine(Application.StartupPath, "Logs"));
 
                 // The file name comes from the current time, so a file is appended to only when
                 // that name already exists. The session line comes first and the message follows.
-                log_file=Application.StartupPath + "\\Logs\\Error" + CommonFunctions.UniqueFilename(DateTime.Now, "txt");
+                log_file=System.IO.Path.Combine(Application.StartupPath, "Logs", "Error") + CommonFunctions.UniqueFilename(DateTime.Now, "txt");
 				if (System.IO.File.Exists(log_file))
 				{
 					w = new System.IO.StreamWriter(log_file,true);

@@ -397,7 +397,7 @@ namespace HiTrack_4_Win_PL.Forms
                 if (generate_mode != REPORT_GENERATE_MODE.PAPER)
                 {
                     string file = HiTrack_4_Reports.ReportCommon.WriteReportToFile((generate_mode == REPORT_GENERATE_MODE.CSV), ref ds,
-                        System.Windows.Forms.Application.StartupPath + @"\Temp\Amplification", "");
+                        System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "Temp", "Amplification"), "");
                     System.Diagnostics.Process.Start(file);
                     MainForm.ShowUserWaitUI(false);
                     return;

@@ -121,7 +121,7 @@ namespace HiTrack_4_Win_PL.Forms
             if (dsReport == null) return;
             DataSet ds = dsReport;
             string file = HiTrack_4_Reports.ReportCommon.WriteReportToFile(true, ref ds,
-                Application.StartupPath + @"\Temp\CDCReportData", "procCDCDataForExport");
+                System.IO.Path.Combine(Application.StartupPath, "Temp", "CDCReportData"), "procCDCDataForExport");
             System.Diagnostics.Process.Start(file);
         }
 

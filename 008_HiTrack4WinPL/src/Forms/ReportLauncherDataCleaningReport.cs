@@ -870,7 +870,7 @@ namespace HiTrack_4_Win_PL.Forms
                         // The flag picks CSV; any other non-paper mode writes the other file
                         // format. The file is then opened with the program associated with its
                         // extension.
-                        string savedFileName = ReportCommon.WriteReportToFile((this.generate_mode == REPORT_GENERATE_MODE.CSV ? true : false), ref ds, Application.StartupPath + "\\Temp\\DupMedID", "");
+                        string savedFileName = ReportCommon.WriteReportToFile((this.generate_mode == REPORT_GENERATE_MODE.CSV ? true : false), ref ds, System.IO.Path.Combine(Application.StartupPath, "Temp", "DupMedID"), "");
 
                         System.Diagnostics.Process.Start(savedFileName);
                         MainForm.ShowUserWaitUI(false);
@@ -917,7 +917,7 @@ namespace HiTrack_4_Win_PL.Forms
                     if ( this.generate_mode != REPORT_GENERATE_MODE.PAPER )
                     {
 
-                        string savedFileName = ReportCommon.WriteReportToFile((this.generate_mode == REPORT_GENERATE_MODE.CSV ? true : false), ref ds, Application.StartupPath + "\\Temp\\ProbableDup", "");
+                        string savedFileName = ReportCommon.WriteReportToFile((this.generate_mode == REPORT_GENERATE_MODE.CSV ? true : false), ref ds, System.IO.Path.Combine(Application.StartupPath, "Temp", "ProbableDup"), "");
                         System.Diagnostics.Process.Start(savedFileName);
                         MainForm.ShowUserWaitUI(false);
                         return;

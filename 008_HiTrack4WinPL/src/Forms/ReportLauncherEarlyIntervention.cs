@@ -156,7 +156,7 @@ namespace HiTrack_4_Win_PL.Forms
                 if (generate_mode != REPORT_GENERATE_MODE.PAPER)
                 {
                     string file = HiTrack_4_Reports.ReportCommon.WriteReportToFile((generate_mode == REPORT_GENERATE_MODE.CSV), ref ds,
-                        Application.StartupPath + @"\Temp\EarlyIntervention", "");
+                        System.IO.Path.Combine(Application.StartupPath, "Temp", "EarlyIntervention"), "");
                     System.Diagnostics.Process.Start(file);
                     MainForm.ShowUserWaitUI(false);
                     return;

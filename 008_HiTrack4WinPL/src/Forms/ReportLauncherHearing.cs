@@ -152,7 +152,7 @@ namespace HiTrack_4_Win_PL.Forms
                 if (generate_mode != REPORT_GENERATE_MODE.PAPER)
                 {
                     string file = HiTrack_4_Reports.ReportCommon.WriteReportToFile((generate_mode == REPORT_GENERATE_MODE.CSV), ref ds,
-                        Application.StartupPath + @"\Temp\HearingStatus", "");
+                        System.IO.Path.Combine(Application.StartupPath, "Temp", "HearingStatus"), "");
                     System.Diagnostics.Process.Start(file);
                     MainForm.ShowUserWaitUI(false);
                     return;

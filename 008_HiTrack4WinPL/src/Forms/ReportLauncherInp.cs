@@ -499,7 +499,7 @@ namespace HiTrack_4_Win_PL.Forms
 					string uniqueFile = ReportCommon.WriteReportToFile(
                             generate_mode == ReportLaucherBaseForm.REPORT_GENERATE_MODE.CSV,
                             ref InpScrnData,
-						System.Windows.Forms.Application.StartupPath + @"\Temp\Screening", "");
+						System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "Temp", "Screening"), "");
 					
 					System.Diagnostics.Process.Start( uniqueFile);
 					MainForm.ShowUserWaitUI( false);

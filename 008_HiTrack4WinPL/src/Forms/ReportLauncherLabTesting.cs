@@ -701,7 +701,7 @@ namespace HiTrack_4_Win_PL.Forms
 				{
 					szFileFullPath = ReportCommon.WriteReportToFile(this.generate_mode==REPORT_GENERATE_MODE.CSV,
 						ref reportDS,
-						System.Windows.Forms.Application.StartupPath + "\\Temp\\" + "LabTesting",
+						System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "Temp", "LabTesting"),
 						"");
 					System.Diagnostics.Process.Start(szFileFullPath);
 					MainForm.ShowUserWaitUI(false);

@@ -704,7 +704,7 @@ namespace HiTrack_4_Win_PL.Forms
       // default program; the Crystal template is not used.
       if (this.generate_mode != REPORT_GENERATE_MODE.PAPER)
       {
-        tempOutputPath = ReportCommon.WriteReportToFile(this.generate_mode == REPORT_GENERATE_MODE.CSV, ref resources, Application.StartupPath + "\\Temp\\NeedingEval","");
+        tempOutputPath = ReportCommon.WriteReportToFile(this.generate_mode == REPORT_GENERATE_MODE.CSV, ref resources, System.IO.Path.Combine(Application.StartupPath, "Temp", "NeedingEval"),"");
         Process.Start(tempOutputPath);
         MainForm.ShowUserWaitUI(false);
         return;

@@ -381,7 +381,7 @@ namespace HiTrack_4_Win_PL.Forms
                     // The first argument chooses CSV when true and Excel otherwise. The file is
                     // opened with its associated application.
                     string filepath = ReportCommon.WriteReportToFile(generate_mode == REPORT_GENERATE_MODE.CSV, ref ds, 
-                        Application.StartupPath + @"\Temp\NeedingOP", "");
+                        System.IO.Path.Combine(Application.StartupPath, "Temp", "NeedingOP"), "");
 					
 					// Open the app for viewing.
 					Process.Start(filepath);

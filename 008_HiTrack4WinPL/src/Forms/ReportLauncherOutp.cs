@@ -431,7 +431,7 @@ namespace HiTrack_4_Win_PL.Forms
 				// program; the Crystal report object is not used for them.
 				if (generate_mode != REPORT_GENERATE_MODE.PAPER)
 				{
-					string strFile = ReportCommon.WriteReportToFile(generate_mode == REPORT_GENERATE_MODE.CSV, ref returnReportData, System.Windows.Forms.Application.StartupPath + @"\Temp\Outpatient", "");
+					string strFile = ReportCommon.WriteReportToFile(generate_mode == REPORT_GENERATE_MODE.CSV, ref returnReportData, System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "Temp", "Outpatient"), "");
 					System.Diagnostics 
 						.Process.Start(strFile);
 					MainForm.ShowUserWaitUI(false);

@@ -512,7 +512,7 @@ namespace HiTrack_4_Win_PL.Forms
 				if (generate_mode != REPORT_GENERATE_MODE.PAPER)
 				{
 					string fileLocation =	ReportCommon.WriteReportToFile((generate_mode == REPORT_GENERATE_MODE.CSV),
-						ref ds, System.Windows.Forms.Application.StartupPath + "\\" + "Temp" + "\\" + "Physician", "");
+						ref ds, System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "Temp", "Physician"), "");
 
 					System.Diagnostics.Process.Start(fileLocation);
 					MainForm.ShowUserWaitUI(false);

@@ -252,7 +252,7 @@ namespace HiTrack_4_Win_PL.Forms
 				// default program. The viewer is not created.
 				if (this.generate_mode != REPORT_GENERATE_MODE.PAPER)
 				{
-					string path = ReportCommon.WriteReportToFile(this.generate_mode == REPORT_GENERATE_MODE.CSV, ref reportData, Application.StartupPath + "\\Temp\\RiskIndicatorRpt", "");
+					string path = ReportCommon.WriteReportToFile(this.generate_mode == REPORT_GENERATE_MODE.CSV, ref reportData, System.IO.Path.Combine(Application.StartupPath, "Temp", "RiskIndicatorRpt"), "");
 					System.Diagnostics.Process.Start(path);
 					MainForm.ShowUserWaitUI(false);
 					return;

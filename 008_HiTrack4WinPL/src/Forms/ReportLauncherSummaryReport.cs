@@ -167,7 +167,7 @@ namespace HiTrack_4_Win_PL.Forms
                 if (generate_mode != REPORT_GENERATE_MODE.PAPER)
                 {
                     string file = ReportCommon.WriteReportToFile((generate_mode == REPORT_GENERATE_MODE.CSV), ref ds,
-                        Application.StartupPath + @"\Temp\" + viewMode.ToString(), "");
+                        System.IO.Path.Combine(Application.StartupPath, "Temp", viewMode.ToString()), "");
                     System.Diagnostics.Process.Start(file);
                     MainForm.ShowUserWaitUI(false);
                     return;

@@ -645,8 +645,8 @@ namespace HiTrack_4_Win_PL.Forms
             try
             {
                 // Make sure the ProgInfo path exists
-                if (!System.IO.Directory.Exists(Application.StartupPath + "\\ProgInfo"))
-                    System.IO.Directory.CreateDirectory(Application.StartupPath + "\\ProgInfo");
+                if (!System.IO.Directory.Exists(System.IO.Path.Combine(Application.StartupPath, "ProgInfo")))
+                    System.IO.Directory.CreateDirectory(System.IO.Path.Combine(Application.StartupPath, "ProgInfo"));
 
                 // Make a exporter
                 HTProgramInfoExporter exp = new HTProgramInfoExporter(
@@ -657,7 +657,7 @@ namespace HiTrack_4_Win_PL.Forms
                                                             MainForm.Session.DatabaseTimeout);
 
                 // run the exporter
-                exp.Export(Application.StartupPath + "\\ProgInfo\\", true);
+                exp.Export(System.IO.Path.Combine(Application.StartupPath, "ProgInfo") + System.IO.Path.DirectorySeparatorChar, true);
             }
             // if a problem, tell what happened.
             catch (Exception ex)

@@ -1795,7 +1795,7 @@ namespace HiTrack_4_Win_PL.Forms
             string exportPath = fdExportProgInfo.Path;
             // The separator is added before the empty check. An empty path stays empty because
             // LastIndexOf returns -1, which equals Length - 1. "C:\Exports" becomes "C:\Exports\".
-            if (exportPath.LastIndexOf( "\\" ) != exportPath.Length - 1) exportPath += "\\";
+            if (exportPath.LastIndexOf( System.IO.Path.DirectorySeparatorChar ) != exportPath.Length - 1) exportPath += System.IO.Path.DirectorySeparatorChar;
             if (exportPath.Trim() == string.Empty)
             {
                 CommonUtilityMethods.DisplayMessage("HI*TRACK requires a directory to be specified for exporting information. Please " +

@@ -48,7 +48,7 @@ namespace HiTrack_4_Win_PL.Common.Letters
 		static LetterUtilities()
 		{
 			string app_dir = Application.StartupPath;
-			Letter_Temp = app_dir + @"\Letters\";
+			Letter_Temp = System.IO.Path.Combine(app_dir, "Letters") + System.IO.Path.DirectorySeparatorChar;
 			VerifyLetterDirectories();
 		}
 		public static void VerifyLetterDirectories()

@@ -302,20 +302,20 @@ namespace HiTrack_4_Win_PL.Controls.Settings
     /// </summary>
     private string GenerateTestDataTransfer()
     {
-      if (System.IO.Directory.Exists(Application.StartupPath + "\\Temp\\EmailTest\\"))
+      if (System.IO.Directory.Exists(System.IO.Path.Combine(Application.StartupPath, "Temp", "EmailTest") + System.IO.Path.DirectorySeparatorChar))
       {
-        string[] files = System.IO.Directory.GetFiles(Application.StartupPath + "\\Temp\\EmailTest\\");
+        string[] files = System.IO.Directory.GetFiles(System.IO.Path.Combine(Application.StartupPath, "Temp", "EmailTest") + System.IO.Path.DirectorySeparatorChar);
         if (files.Length > 0) return files[0];
       }
 
-      System.IO.Directory.CreateDirectory(Application.StartupPath + "\\Temp\\EmailTest\\");
+      System.IO.Directory.CreateDirectory(System.IO.Path.Combine(Application.StartupPath, "Temp", "EmailTest") + System.IO.Path.DirectorySeparatorChar);
 
       try
       {
         HiTrack_4.BusinessLayer.Settings settings = MainForm.Session.Facility.Settings;
 
         HTBabyInfoExporter Exporter = new HTBabyInfoExporter(HiTrack_4_Win_PL.Forms.MainForm.Session.DataConnection.ConnectString, Application.StartupPath, HiTrack_4_Win_PL.Forms.MainForm.Session.Facility.Id, HiTrack_4_Win_PL.Forms.MainForm.Session.Facility.Name, HiTrack_4_Win_PL.Forms.MainForm.Session.User.Id, HiTrack_4_Win_PL.Forms.MainForm.Session.User.Name, ref settings, HiTrack_4_Win_PL.Forms.MainForm.Session.DataConnection.Timeout);
-        string strFileLocation = Exporter.ExportBabyInfoBasedOnBirthDate(DateTime.Now.AddDays(-1), DateTime.Now, Application.StartupPath + "\\Temp\\EmailTest\\");
+        string strFileLocation = Exporter.ExportBabyInfoBasedOnBirthDate(DateTime.Now.AddDays(-1), DateTime.Now, System.IO.Path.Combine(Application.StartupPath, "Temp", "EmailTest") + System.IO.Path.DirectorySeparatorChar);
         if (File.Exists(strFileLocation))
         {
           return strFileLocation;
@@ -336,11 +336,11 @@ namespace HiTrack_4_Win_PL.Controls.Settings
     {
       try
       {
-        if (System.IO.Directory.Exists(Application.StartupPath + "\\Temp\\EmailTest\\"))
+        if (System.IO.Directory.Exists(System.IO.Path.Combine(Application.StartupPath, "Temp", "EmailTest") + System.IO.Path.DirectorySeparatorChar))
         {
-          string[] files = System.IO.Directory.GetFiles(Application.StartupPath + "\\Temp\\EmailTest\\");
+          string[] files = System.IO.Directory.GetFiles(System.IO.Path.Combine(Application.StartupPath, "Temp", "EmailTest") + System.IO.Path.DirectorySeparatorChar);
           foreach (string file in files) File.Delete(file);
-          System.IO.Directory.Delete(Application.StartupPath + "\\Temp\\EmailTest\\");
+          System.IO.Directory.Delete(System.IO.Path.Combine(Application.StartupPath, "Temp", "EmailTest") + System.IO.Path.DirectorySeparatorChar);
         }
       }
       catch
