@@ -66,6 +66,7 @@ namespace HiTrack_4_Win_PL.Controls
                 long rows = mp.ReplaceItem(babyA, babyB, true, (short)Merger.MergeViews.Baby, string.Empty);
                 MessageBox.Show("The records were combined (" + rows.ToString() + " rows changed).", "HI*TRACK");
                 MainForm.Session.BabyList.bReloadBabyList = true;
+                MainForm.htNav.refreshBabyList();
             }
             catch (Exception ex)
             {

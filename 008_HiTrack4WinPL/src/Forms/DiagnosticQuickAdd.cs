@@ -755,7 +755,7 @@ namespace HiTrack_4_Win_PL.Forms
       for (int x = 0; x < BehavEntryArray.Length; x++)
       {
         string errors = string.Empty;
-        if (!BehavEntryArray[x].IsReadyToSave(out errors))
+        if (!BehavEntryArray[x].IsReadyToSave(ref errors))
         {
           problemList += "Behavioral " + BehavEntryArray[x].Ear() + " Ear:" + errors + "\n\n";
         }

@@ -29,6 +29,8 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
         protected DataRowView vwCurrentSelectedRow = null;
         protected Control[] EntryArray;
         protected bool bEditMode = false;
+        private bool bTableStyleGenerated = false;
+        private bool canEdit = false;
         private StateManager HTStateManager = new StateManager();
 
         public DiagnosticTestCtl()
@@ -55,7 +57,7 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
             lckFacility.SetParameters(dtFacility, "party_name", "id");
 
             btnAdd.Visible = MainForm.Session.User.AccessRights.Contains("Add New Records");
-            btnEdit.Visible = btnDelete.Visible = MainForm.Session.User.AccessRights.Contains("Edit Existing Records");
+            canEdit = btnEdit.Visible = btnDelete.Visible = MainForm.Session.User.AccessRights.Contains("Edit Existing Records");
             btnDiagnosticReport.Visible = MainForm.Session.User.AccessRights.Contains("Reports");
             HTStateManager.MakeExceptionForControl(dgMainGrid.Name, dgMainGrid.Parent.Name);
             RefreshDataGrid();
@@ -110,6 +112,19 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
             PrepareTable(tests);
 
             dgMainGrid.DataSource = tests;
+            // The style (and the grid's standard handlers) is applied once, as BehavCtl does.
+            if (!bTableStyleGenerated)
+                SetupTableStyle(tests.TableName);
+            vwCurrentSelectedRow = null;
+            btnEdit.Enabled = btnDelete.Enabled = false;
+
+            TitleHeader = TestName + " Tests for " + MainForm.Session.Baby.Name;
+            TitleHeaderCount = OldTitleHeaderCount = tests.Rows.Count;
+            OnTitleChanged(new TitleChangedArgs(TitleHeader, TitleHeaderCount));
+        }
+
+        private void SetupTableStyle(string mapping_name)
+        {
             DataGridNoActiveCellColumn[] columns = new DataGridNoActiveCellColumn[GridColumns.Length];
             for (int i = 0; i < columns.Length; i++)
             {
@@ -120,13 +135,8 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
                 columns[i].MappingName = GridColumns[i];
                 columns[i].Width = 110;
             }
-            CommonFunctions.ApplyDataGridTemplate(ref dgMainGrid, columns, tests.TableName);
-            vwCurrentSelectedRow = null;
-            btnEdit.Enabled = btnDelete.Enabled = false;
-
-            TitleHeader = TestName + " Tests for " + MainForm.Session.Baby.Name;
-            TitleHeaderCount = OldTitleHeaderCount = tests.Rows.Count;
-            OnTitleChanged(new TitleChangedArgs(TitleHeader, TitleHeaderCount));
+            CommonFunctions.ApplyDataGridTemplate(ref dgMainGrid, columns, mapping_name);
+            bTableStyleGenerated = true;
         }
 
         private void ShowEntries(Control[] entries, string title)
@@ -172,7 +182,7 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
 
         private void btnEdit_Click(object sender, EventArgs e)
         {
-            if (vwCurrentSelectedRow == null) return;
+            if (vwCurrentSelectedRow == null || !canEdit) return;
             bEditMode = true;
             Control entry = NewEntry();
             pnlDataEntry.Controls.Add(entry);
