@@ -15,7 +15,7 @@ if [ "${1:-}" = stop ]; then
   pkill -f "fastcgi-mono-server4.*$run" 2>/dev/null
   exit 0
 fi
-mkdir -p $run
+mkdir -p $run /tmp/HiTrack4/TmpReports /tmp/HiTrack4/AudiogramImagesTmp /tmp/HiTrack4/AudiogramImagesArchive /tmp/HiTrack4/MergeLogs/MergeTemp
 apps="/ExceptionReporterWS:$root/001_ExceptionReporterWS/src"
 [ -f "$root/007_HiTrack4/src/bin/HiTrack_4_Web_PL.dll" ] && apps="$apps,/HiTrack_4/HiTrack_4_Web_PL:$root/007_HiTrack4/src"
 [ -f "$root/009_HiTrack4/src/bin/HiTrack_4_WebServices.dll" ] && apps="$apps,/HiTrack_4/WebServices:$root/009_HiTrack4/src"
@@ -33,6 +33,10 @@ http {
   scgi_temp_path $run/scgi;
   server {
     listen 127.0.0.1:$port;
+    # files the web application writes for the browser (reports, merge logs, audiograms; 007's Web.config)
+    location /HiTrack4Files/ {
+      alias /tmp/HiTrack4/;
+    }
     location / {
       fastcgi_pass unix:$run/fastcgi.sock;
       include /etc/nginx/fastcgi_params;
@@ -45,8 +49,10 @@ http {
 CONF
 pkill -f "fastcgi-mono-server4.*$run" 2>/dev/null
 [ -f $run/nginx.pid ] && kill "$(cat $run/nginx.pid)" 2>/dev/null && sleep 1
+rm -f $run/fastcgi.sock
 MONO_IOMAP=all nohup fastcgi-mono-server4 /applications="$apps" /socket=unix:$run/fastcgi.sock /logfile=$run/fastcgi.log /loglevels=Standard > $run/fastcgi.out 2>&1 &
 for i in $(seq 1 50); do [ -S $run/fastcgi.sock ] && break; sleep 0.2; done
-chmod 777 $run/fastcgi.sock 2>/dev/null
+# the server sets the socket's mode just after making it, so nginx (www-data) may be locked out at first
+for i in $(seq 1 10); do chmod 777 $run/fastcgi.sock 2>/dev/null; sleep 0.2; done
 nginx -c $run/nginx.conf || exit 1
 echo "web parts on http://127.0.0.1:$port/"

@@ -71,4 +71,22 @@ Public Class WSMergeCompanionTests
         Assert.Equal(CInt(Merger.BatchStatus.NoRowsToMerge), New WSMergeCompanion().ProcessFile(SourceId, "admin", CompanionPassword("admin"), "Main Facility", "", m))
         Assert.Equal("File not found: data.txt", m)
     End Sub
+
+    ' The seeded source 1 (screening equipment XML): its uploaded file is imported and merged.
+    <Fact>
+    Public Sub ProcessFileMergesTheUploadedFileIntoHiTrack4()
+        Dim last As String = "C" & Guid.NewGuid().ToString("N").Substring(0, 10)
+        Dim xml As String = "<Screenings><Screening><MRN>" & last & "</MRN><LastName>" & last & "</LastName><FirstName>Ida</FirstName>" &
+            "<Gender>F</Gender><BirthDate>2026-10-01T08:30:00</BirthDate><TestType>TEOAE</TestType><Ear>L</Ear><Result>Pass</Result>" &
+            "<TestDate>2026-10-02T09:00:00</TestDate><TestID>L1</TestID></Screening></Screenings>"
+        Dim service As New WSMergeCompanion()
+        Dim m As String = Nothing
+        Assert.Equal(2, service.UploadFile(1, "admin", "Main Facility", CompanionPassword("admin"), "screening.xml", System.Text.Encoding.ASCII.GetBytes(xml)))
+        Assert.Equal(CInt(Merger.BatchStatus.MergeSuccessfulNoProblems), service.ProcessFile(1, "admin", CompanionPassword("admin"), "Main Facility", "", m))
+        Using cnn As New SqlClient.SqlConnection(Setting("WSConnectionString")), cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM Baby WHERE last_name = @p0", cnn)
+            cmd.Parameters.AddWithValue("@p0", last)
+            cnn.Open()
+            Assert.Equal(1, CInt(cmd.ExecuteScalar()))
+        End Using
+    End Sub
 End Class
