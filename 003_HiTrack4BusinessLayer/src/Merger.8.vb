@@ -165,6 +165,12 @@ Partial Public Class Merger
 
         Try
 
+            ' A caller that records a match without a merge (MedicalPersons.ReplaceItem) gets the
+            ' history dataset on first use.
+            If mdsMatchHistory Is Nothing Then
+                mdsMatchHistory = New DataAccess.MatchHistoryDataSet(mstrCandidateConnect)
+                mdsMatchHistory.SetSessionVariables(mstrCurrentUserName, intMergeConnectionTimeout)
+            End If
             dsHistory = mdsMatchHistory
 
             ' Key sets of different lengths are logged as an error, and nothing is recorded.

@@ -708,6 +708,7 @@ END$$
 
 -- procSystemPersonList: the medical people known to the facility (or to the facilities of the
 -- group) and the facilities, with their use type: the "SPL" list of the fix screen.
+-- view_id is the caller's, else the merge view of the row (System_Person 38, Facility 5).
 -- generated_only 'Y' keeps only rows an import made up (name with "Generate", short, or equal to
 -- the alternate id).
 DROP PROCEDURE IF EXISTS procSystemPersonList$$
@@ -715,7 +716,7 @@ CREATE PROCEDURE procSystemPersonList(IN g_or_f_id CHAR(36), IN user_id CHAR(36)
     IN generated_only VARCHAR(1), IN optional_view_id SMALLINT)
 BEGIN
     SELECT x.id, x.party_name, x.alt_id, x.system_use_type, t.description AS use_type_desc,
-           optional_view_id AS view_id, x.tablename, x.last_name, x.first_name
+           COALESCE(optional_view_id, IF(x.tablename = 'Facility', 5, 38)) AS view_id, x.tablename, x.last_name, x.first_name
       FROM (SELECT p.id, p.party_name, p.alt_id, p.system_use_type, 'Person' AS tablename, p.last_name, p.first_name
               FROM Person p
              WHERE COALESCE(p.deleted, 'N') <> 'Y' AND p.system_use_type IS NOT NULL
