@@ -1,7 +1,7 @@
 <%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.BabyList" %>
 <!DOCTYPE html>
 <html>
-<head><title>Baby List</title></head>
+<head runat="server"><title>Baby List</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Baby List</h3>

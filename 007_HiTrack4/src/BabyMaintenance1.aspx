@@ -6,17 +6,34 @@
 <%@ Register TagPrefix="uc" TagName="Transitions" Src="~/Controls/Transitions.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Tracking Hstory</title></head>
+<head runat="server"><title>Tracking History</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
     <table width="100%"><tr><td valign="top" width="220">
       <uc:FileCabinet ID="FileCabinet1" runat="server" />
     </td><td valign="top">
-    <h3>Tracking Hstory</h3>
+    <div class="BabyNav" style="padding:4px; background:#eee;">
+      <a href="BabySummary2.aspx">Overview</a> | <a href="BabyDetail.aspx">Details</a> | <a href="ScreeningEntryPage.aspx">Screening</a> |
+      <a href="DxTests.aspx">Diagnostics</a> | <a href="ShowAudiogram.aspx">Audiograms</a> | <a href="EditAmplification.aspx">Amplification</a> |
+      <a href="HearingDisposition.aspx">Hearing Disposition</a> | <a href="RiskIndicators.aspx">Risk Indicators</a> |
+      <a href="EIServices.aspx">EI Services</a> | <a href="RecomAction.aspx">Recommended Actions</a> | <a href="BabyLetters.aspx">Letters</a> |
+      <a href="BabyMaintenance1.aspx">Tracking History</a> | <a href="ManualTransition.aspx">Transitions</a> | <a href="BabyTransfer.aspx">Transfer</a>
+    </div>
+    <h3>Tracking History</h3>
     <div><uc:FileFolder ID="babyFileFolder" runat="server" /></div>
-    <div><uc:TrackingStatusControl ID="TSC" runat="server" /></div>
-    <div><uc:Transitions ID="Transitions1" runat="server" /></div>
+    <iewc:TabStrip ID="tsState" runat="server" TargetID="TabPages">
+      <iewc:Tab Text="State History" />
+      <iewc:Tab Text="Tracking Status" />
+    </iewc:TabStrip>
+    <iewc:MultiPage ID="TabPages" runat="server">
+      <iewc:PageView runat="server">
+        <uc:Transitions ID="Transitions1" runat="server" />
+      </iewc:PageView>
+      <iewc:PageView runat="server">
+        <uc:TrackingStatusControl ID="TSC" runat="server" />
+      </iewc:PageView>
+    </iewc:MultiPage>
     </td></tr></table>
   </form>
 </body>

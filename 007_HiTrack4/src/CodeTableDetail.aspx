@@ -2,7 +2,7 @@
 <%@ Register TagPrefix="uc" TagName="codeTable" Src="~/Controls/codeTable.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Code Table Detail</title></head>
+<head runat="server"><title>Code Table Detail</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Code Table Detail</h3>

@@ -397,6 +397,7 @@ Public Module Common
         End Try
 
         facility.InitializeProtocolEngine(ConnectionString, sc.User.Name, sc.DatabaseTimeout)
+        facility.FacilityDoctors = New BusinessLayer.Facility(ConnectionString, sc.User.Name, sc.DatabaseTimeout).PrimaryCareProviders(facility_id)
         sc.BabyList.ReloadBabyList = True
         ' Business objects made for the previous facility are made again on next use.
         BLGarbageCollector(session, "")

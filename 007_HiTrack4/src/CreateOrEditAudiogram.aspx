@@ -2,7 +2,7 @@
 <%@ Register TagPrefix="uc" TagName="CreateOrEditAudiogram" Src="~/Controls/CreateOrEditAudiogram.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Create Or Edit Audiogram</title></head>
+<head runat="server"><title>Create Or Edit Audiogram</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Create Or Edit Audiogram</h3>

@@ -1,7 +1,7 @@
 <%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.Credits" %>
 <!DOCTYPE html>
 <html>
-<head><title>Credits</title></head>
+<head runat="server"><title>Credits</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Credits</h3>

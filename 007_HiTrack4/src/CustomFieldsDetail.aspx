@@ -1,7 +1,7 @@
 <%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.CustomFieldDetail" %>
 <!DOCTYPE html>
 <html>
-<head><title>Custom Field Detail</title></head>
+<head runat="server"><title>Custom Field Detail</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Custom Field Detail</h3>

@@ -5,13 +5,20 @@
 <%@ Register TagPrefix="uc" TagName="FileFolder" Src="~/FileFolder.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>EIServices</title></head>
+<head runat="server"><title>EIServices</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
     <table width="100%"><tr><td valign="top" width="220">
       <uc:FileCabinet ID="FileCabinet1" runat="server" />
     </td><td valign="top">
+    <div class="BabyNav" style="padding:4px; background:#eee;">
+      <a href="BabySummary2.aspx">Overview</a> | <a href="BabyDetail.aspx">Details</a> | <a href="ScreeningEntryPage.aspx">Screening</a> |
+      <a href="DxTests.aspx">Diagnostics</a> | <a href="ShowAudiogram.aspx">Audiograms</a> | <a href="EditAmplification.aspx">Amplification</a> |
+      <a href="HearingDisposition.aspx">Hearing Disposition</a> | <a href="RiskIndicators.aspx">Risk Indicators</a> |
+      <a href="EIServices.aspx">EI Services</a> | <a href="RecomAction.aspx">Recommended Actions</a> | <a href="BabyLetters.aspx">Letters</a> |
+      <a href="BabyMaintenance1.aspx">Tracking History</a> | <a href="ManualTransition.aspx">Transitions</a> | <a href="BabyTransfer.aspx">Transfer</a>
+    </div>
     <h3>EIServices</h3>
     <div><uc:EIServices ID="EIServices1" runat="server" /></div>
     <div><uc:FileFolder ID="babyFileFolder" runat="server" /></div>

@@ -1,12 +1,26 @@
 <%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.EditAmplification" %>
+<%@ Register TagPrefix="uc" TagName="Context" Src="~/Controls/Context.ascx" %>
 <%@ Register TagPrefix="uc" TagName="EditAmplificationRecord" Src="~/Controls/EditAmplificationRecord.ascx" %>
+<%@ Register TagPrefix="uc" TagName="FileCabinet" Src="~/Controls/FileCabinet.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Edit Amplification</title></head>
+<head runat="server"><title>Edit Amplification</title></head>
 <body>
   <form id="Form1" runat="server">
+    <uc:Context ID="mainContext" runat="server" />
+    <table width="100%"><tr><td valign="top" width="220">
+      <uc:FileCabinet ID="FileCabinet1" runat="server" />
+    </td><td valign="top">
+    <div class="BabyNav" style="padding:4px; background:#eee;">
+      <a href="BabySummary2.aspx">Overview</a> | <a href="BabyDetail.aspx">Details</a> | <a href="ScreeningEntryPage.aspx">Screening</a> |
+      <a href="DxTests.aspx">Diagnostics</a> | <a href="ShowAudiogram.aspx">Audiograms</a> | <a href="EditAmplification.aspx">Amplification</a> |
+      <a href="HearingDisposition.aspx">Hearing Disposition</a> | <a href="RiskIndicators.aspx">Risk Indicators</a> |
+      <a href="EIServices.aspx">EI Services</a> | <a href="RecomAction.aspx">Recommended Actions</a> | <a href="BabyLetters.aspx">Letters</a> |
+      <a href="BabyMaintenance1.aspx">Tracking History</a> | <a href="ManualTransition.aspx">Transitions</a> | <a href="BabyTransfer.aspx">Transfer</a>
+    </div>
     <h3>Edit Amplification</h3>
     <div><uc:EditAmplificationRecord ID="EditAmplificationRecord1" runat="server" /></div>
+    </td></tr></table>
   </form>
 </body>
 </html>

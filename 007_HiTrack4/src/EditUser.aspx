@@ -4,15 +4,15 @@
 <%@ Register TagPrefix="uc" TagName="NewUserControl" Src="~/NewUserControl.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title><div style=</title></head>
+<head runat="server"><title>User Maintenance</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
     <table width="100%"><tr><td valign="top" width="220">
       <uc:FileCabinet ID="FileCabinet1" runat="server" />
     </td><td valign="top">
-    <h3><div style=</h3>
-    <div><uc:NewUserControl ID="EditUser1" runat="server" /></div>
+    <h3>User Maintenance</h3>
+    <div><span>Edit User1</span> <uc:NewUserControl ID="EditUser1" runat="server" /></div>
     </td></tr></table>
   </form>
 </body>

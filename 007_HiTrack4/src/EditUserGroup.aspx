@@ -4,14 +4,14 @@
 <%@ Register TagPrefix="uc" TagName="FileCabinet" Src="~/Controls/FileCabinet.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title><div style=</title></head>
+<head runat="server"><title>Group Maintenance</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
     <table width="100%"><tr><td valign="top" width="220">
       <uc:FileCabinet ID="FileCabinet1" runat="server" />
     </td><td valign="top">
-    <h3><div style=</h3>
+    <h3>Group Maintenance</h3>
     <div><uc:EditUserGroup ID="EditUserGroup1" runat="server" /></div>
     </td></tr></table>
   </form>

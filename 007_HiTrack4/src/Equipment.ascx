@@ -7,9 +7,10 @@
   <div><asp:Button ID="btnEquipCancel" runat="server" Text="Equip Cancel" /></div>
   <div><asp:Button ID="btnEquipEdit" runat="server" Text="Equip Edit" /></div>
   <div><asp:Button ID="btnEquipDel" runat="server" Text="Equip Del" /></div>
-  <div><asp:DataGrid ID="grdFacilityEquip" runat="server" AllowPaging="True">
+  <div><b>Facility Equip</b><br /><asp:DataGrid ID="grdFacilityEquip" runat="server" AllowPaging="True">
+      <SelectedItemStyle BackColor="#C8D8F0" />
       <Columns>
-        <asp:TemplateColumn HeaderText="Img Btn Select"><ItemTemplate><asp:ImageButton ID="ImgBtnSelect" runat="server" /></ItemTemplate></asp:TemplateColumn>
+        <asp:TemplateColumn HeaderText="Img Btn Select"><ItemTemplate><asp:ImageButton ID="ImgBtnSelect" runat="server" AlternateText="Img Btn Select" /></ItemTemplate></asp:TemplateColumn>
       </Columns>
     </asp:DataGrid></div>
 </div>

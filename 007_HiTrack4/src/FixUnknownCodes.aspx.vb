@@ -45,7 +45,8 @@ Public Class FixUnknownCodes
   End Sub
 
   Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-
+    ' The markup binds GetAuth and GetDataLoc into its script.
+    DataBind()
   End Sub
 
 #Region " Public Functions "

@@ -8,7 +8,7 @@
   <div><asp:Button ID="btnCancel" runat="server" Text="Cancel" /></div>
   <div><input type="hidden" id="hidSave" runat="server" /></div>
   <div><asp:Button ID="btnSave" runat="server" Text="Save" /></div>
-  <div><uc:PersonInformation ID="med_person" runat="server" /></div>
-  <div><uc:PartyInformation ID="med_party" runat="server" /></div>
+  <div><span>Med person</span> <uc:PersonInformation ID="med_person" runat="server" /></div>
+  <div><span>Med party</span> <uc:PartyInformation ID="med_party" runat="server" /></div>
   <div><uc:FacilityAssignment ID="FacilityAssignment1" runat="server" /></div>
 </div>

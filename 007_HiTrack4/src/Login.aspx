@@ -2,7 +2,7 @@
 <%@ Register TagPrefix="uc" TagName="Login" Src="~/Controls/Login.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Login</title></head>
+<head runat="server"><title>Login</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Login</h3>

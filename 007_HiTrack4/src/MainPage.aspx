@@ -5,7 +5,7 @@
 <%@ Register TagPrefix="uc" TagName="babyList" Src="~/Controls/babyList.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Baby List</title></head>
+<head runat="server"><title>Baby List</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
@@ -13,9 +13,10 @@
       <uc:FileCabinet ID="FileCabinet1" runat="server" />
     </td><td valign="top">
     <h3>Baby List</h3>
+    <div><a href="BabyDetail.aspx?babyMode=new">Add a baby</a></div>
     <div><uc:babyList ID="BabyList1" runat="server" /></div>
     <div><uc:FileFolder ID="babyFileFolder" runat="server" /></div>
-    <div><span>Code Table</span> <asp:DropDownList ID="ddlCodeTable" runat="server" /></div>
+    <div><asp:DropDownList ID="ddlCodeTable" runat="server" Visible="False" /></div>
     </td></tr></table>
   </form>
 </body>

@@ -3,7 +3,10 @@
 <%@ Register TagPrefix="uc" TagName="FileCabinet" Src="~/Controls/FileCabinet.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Pending data for '</title></head>
+<head runat="server"><title>Pending data for '</title><script type="text/javascript">
+  function DisableBtn(b) { b.disabled = true; }
+</script>
+</head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
@@ -12,9 +15,11 @@
     </td><td valign="top">
     <h3>Pending data for '</h3>
     <div><asp:Label ID="lblMessage" runat="server" /></div>
-    <div><asp:DataGrid ID="dgdStatusCounts" runat="server"></asp:DataGrid></div>
+    <div><b>Status Counts</b><br /><asp:DataGrid ID="dgdStatusCounts" runat="server">
+      <SelectedItemStyle BackColor="#C8D8F0" /></asp:DataGrid></div>
     <div><asp:Label ID="lblRowLimit" runat="server" /></div>
-    <div><asp:DataGrid ID="dgdMergeData" runat="server"></asp:DataGrid></div>
+    <div><b>Merge Data</b><br /><asp:DataGrid ID="dgdMergeData" runat="server">
+      <SelectedItemStyle BackColor="#C8D8F0" /></asp:DataGrid></div>
     <div><asp:Button ID="btnMergeExisting" runat="server" Text="Merge Existing" /></div>
     <div><asp:Button ID="btnCleanMergeDB" runat="server" Text="Clean Merge DB" /></div>
     </td></tr></table>

@@ -1,7 +1,7 @@
 <%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.MergeInProgress" %>
 <!DOCTYPE html>
 <html>
-<head><title>Merge In Progress</title></head>
+<head runat="server"><title>Merge In Progress</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Merge In Progress</h3>

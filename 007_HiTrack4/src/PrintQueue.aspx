@@ -4,7 +4,7 @@
 <%@ Register TagPrefix="uc" TagName="PrintQueue" Src="~/Controls/PrintQueue.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Letter Queue</title></head>
+<head runat="server"><title>Letter Queue</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
@@ -13,7 +13,7 @@
     </td><td valign="top">
     <h3>Letter Queue</h3>
     <div><uc:PrintQueue ID="PrintQueue1" runat="server" /></div>
-    <div><span>Code Table</span> <asp:DropDownList ID="ddlCodeTable" runat="server" /></div>
+    <div><asp:DropDownList ID="ddlCodeTable" runat="server" Visible="False" /></div>
     </td></tr></table>
   </form>
 </body>

@@ -3,24 +3,32 @@
 <%@ Register TagPrefix="uc" TagName="LockableDDL" Src="~/Controls/LockableDDL.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Recom Action Detail</title></head>
+<head runat="server"><title>Recom Action Detail</title><script type="text/javascript">
+  function setResp(t) {
+    // P: the responsible party is a person (names); O: an organization (list).
+    var org = (t == 'O');
+    ['txtRespLastName', 'txtRespFirstName'].forEach(function (id) { var e = document.querySelector('[id$="' + id + '"]'); if (e) e.disabled = org; });
+    var d = document.querySelector('[id$="ddlRespOrg_ddlList"]'); if (d) d.disabled = !org;
+  }
+</script>
+</head>
 <body>
   <form id="mainForm" runat="server">
     <h3>Recom Action Detail</h3>
     <div><asp:Label ID="lblBaby" runat="server" /></div>
-    <div><uc:LockableDDL ID="lckActionType" runat="server" /></div>
-    <div><uc:HTDateBox ID="TargetDate" runat="server" /></div>
-    <div><uc:HTDateBox ID="ConfirmDate" runat="server" /></div>
+    <div><span>Action Type</span> <uc:LockableDDL ID="lckActionType" runat="server" /></div>
+    <div><span>Target Date</span> <uc:HTDateBox ID="TargetDate" runat="server" /></div>
+    <div><span>Confirm Date</span> <uc:HTDateBox ID="ConfirmDate" runat="server" /></div>
     <div><span>Status</span> <asp:DropDownList ID="ddlStatus" runat="server" /></div>
     <div><span>Notes</span> <asp:TextBox ID="txtNotes" runat="server" /></div>
-    <div><asp:RadioButton ID="optPerson" runat="server" Text="Person" /></div>
+    <div><asp:RadioButton ID="optPerson" runat="server" Text="Person" GroupName="respType" /></div>
     <div><span>Resp Last Name</span> <asp:TextBox ID="txtRespLastName" runat="server" /></div>
     <div><span>Resp First Name</span> <asp:TextBox ID="txtRespFirstName" runat="server" /></div>
-    <div><asp:RadioButton ID="optOrganization" runat="server" Text="Organization" /></div>
-    <div><uc:LockableDDL ID="ddlRespOrg" runat="server" /></div>
+    <div><asp:RadioButton ID="optOrganization" runat="server" Text="Organization" GroupName="respType" /></div>
+    <div><span>Resp Org</span> <uc:LockableDDL ID="ddlRespOrg" runat="server" /></div>
     <div><span>Med Last Name</span> <asp:TextBox ID="txtMedLastName" runat="server" /></div>
     <div><span>Med First Name</span> <asp:TextBox ID="txtMedFirstName" runat="server" /></div>
-    <div><uc:HTDateBox ID="RecomDate" runat="server" /></div>
+    <div><span>Recom Date</span> <uc:HTDateBox ID="RecomDate" runat="server" /></div>
     <div><asp:Button ID="btnApplySave" runat="server" Text="Apply Save" /></div>
     <div><asp:Button ID="btnCancelClose" runat="server" Text="Cancel Close" /></div>
     <div><input type="hidden" id="hidDirectAddError" runat="server" /></div>

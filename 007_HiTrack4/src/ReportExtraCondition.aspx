@@ -2,11 +2,11 @@
 <%@ Register TagPrefix="uc" TagName="ReportExtraCondition" Src="~/Controls/ReportExtraCondition.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Report Extra Condition</title></head>
+<head runat="server"><title>Report Extra Condition</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Report Extra Condition</h3>
-    <div><asp:Label ID="TitleLbl" runat="server" /></div>
+    <div><asp:Label ID="TitleLbl" runat="server" Text="Title Lbl" /></div>
     <div><uc:ReportExtraCondition ID="ReportExtraCondition1" runat="server" /></div>
   </form>
 </body>

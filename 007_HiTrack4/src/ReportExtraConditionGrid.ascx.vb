@@ -32,7 +32,8 @@ Public Class ReportExtraConditionGrid
 
 #Region " Event Handlers "
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        dgConditions.Height = New Unit(0)
+        ' A style attribute: Mono's DataGrid can't reload a changed ControlStyle from view state.
+        dgConditions.Style("height") = "0px"
 
         ' On first load an empty list is stored. Postbacks reuse that same session object, so
         ' changes persist across requests.

@@ -3,7 +3,7 @@
 <%@ Register TagPrefix="uc" TagName="FileCabinet" Src="~/Controls/FileCabinet.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Report Criteria</title></head>
+<head runat="server"><title>Report Criteria</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
@@ -11,7 +11,7 @@
       <uc:FileCabinet ID="FileCabinet1" runat="server" />
     </td><td valign="top">
     <h3>Report Criteria</h3>
-    <div><span>Code Table</span> <asp:DropDownList ID="ddlCodeTable" runat="server" /></div>
+    <div><asp:DropDownList ID="ddlCodeTable" runat="server" Visible="False" /></div>
     </td></tr></table>
   </form>
 </body>

@@ -4,7 +4,7 @@
 <%@ Register TagPrefix="uc" TagName="ReportLauncherCDCReportData1" Src="~/ReportLauncherCDCReportData1.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>CDC Report Selection Criteria</title></head>
+<head runat="server"><title>CDC Report Selection Criteria</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
@@ -12,7 +12,7 @@
       <uc:FileCabinet ID="FileCabinet1" runat="server" />
     </td><td valign="top">
     <h3>CDC Report Selection Criteria</h3>
-    <div><uc:ReportLauncherCDCReportData1 ID="report_launcher" runat="server" /></div>
+    <div><span>Report launcher</span> <uc:ReportLauncherCDCReportData1 ID="report_launcher" runat="server" /></div>
     </td></tr></table>
   </form>
 </body>

@@ -4,7 +4,7 @@
 <%@ Register TagPrefix="uc" TagName="ReportLauncherDataCleaning" Src="~/Controls/ReportLauncherDataCleaning.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Report Launcher Data Cleaning</title></head>
+<head runat="server"><title>Report Launcher Data Cleaning</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
@@ -12,8 +12,8 @@
       <uc:FileCabinet ID="FileCabinet1" runat="server" />
     </td><td valign="top">
     <h3>Report Launcher Data Cleaning</h3>
-    <div><uc:ReportLauncherDataCleaning ID="report_launcher" runat="server" /></div>
-    <div><span>Code Table</span> <asp:DropDownList ID="ddlCodeTable" runat="server" /></div>
+    <div><span>Report launcher</span> <uc:ReportLauncherDataCleaning ID="report_launcher" runat="server" /></div>
+    <div><asp:DropDownList ID="ddlCodeTable" runat="server" Visible="False" /></div>
     </td></tr></table>
   </form>
 </body>

@@ -4,7 +4,7 @@
 <%@ Register TagPrefix="uc" TagName="ReportLauncherEarlyIntervention" Src="~/Controls/ReportLauncherEarlyIntervention.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Early Intervention Report Selection Criteria</title></head>
+<head runat="server"><title>Early Intervention Report Selection Criteria</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
@@ -12,8 +12,8 @@
       <uc:FileCabinet ID="FileCabinet1" runat="server" />
     </td><td valign="top">
     <h3>Early Intervention Report Selection Criteria</h3>
-    <div><uc:ReportLauncherEarlyIntervention ID="report_launcher" runat="server" /></div>
-    <div><span>Code Table</span> <asp:DropDownList ID="ddlCodeTable" runat="server" /></div>
+    <div><span>Report launcher</span> <uc:ReportLauncherEarlyIntervention ID="report_launcher" runat="server" /></div>
+    <div><asp:DropDownList ID="ddlCodeTable" runat="server" Visible="False" /></div>
     </td></tr></table>
   </form>
 </body>

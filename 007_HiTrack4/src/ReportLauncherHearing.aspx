@@ -4,7 +4,7 @@
 <%@ Register TagPrefix="uc" TagName="ReportLauncherHearing1" Src="~/Controls/ReportLauncherHearing1.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Hearing Status Report Selection Criteria</title></head>
+<head runat="server"><title>Hearing Status Report Selection Criteria</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
@@ -12,8 +12,8 @@
       <uc:FileCabinet ID="FileCabinet1" runat="server" />
     </td><td valign="top">
     <h3>Hearing Status Report Selection Criteria</h3>
-    <div><uc:ReportLauncherHearing1 ID="report_launcher" runat="server" /></div>
-    <div><span>Code Table</span> <asp:DropDownList ID="ddlCodeTable" runat="server" /></div>
+    <div><span>Report launcher</span> <uc:ReportLauncherHearing1 ID="report_launcher" runat="server" /></div>
+    <div><asp:DropDownList ID="ddlCodeTable" runat="server" Visible="False" /></div>
     </td></tr></table>
   </form>
 </body>

@@ -6,7 +6,7 @@
 <%@ Register TagPrefix="uc" TagName="UserDefinedReportSorting" Src="~/UserDefinedReportSorting.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>User Defined Report Selection Criteria</title></head>
+<head runat="server"><title>User Defined Report Selection Criteria</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
@@ -14,15 +14,22 @@
       <uc:FileCabinet ID="FileCabinet1" runat="server" />
     </td><td valign="top">
     <h3>User Defined Report Selection Criteria</h3>
-    <div><span>Report Name</span> <asp:TextBox ID="txtReportName" runat="server" /></div>
-    <div><asp:Button ID="btnSave" runat="server" Text="Save" /></div>
-    <div><asp:Button ID="btnGenerate" runat="server" Text="Generate" /></div>
-    <div><asp:Button ID="btnCancel" runat="server" Text="Cancel" /></div>
-    <div><uc:UserDefinedReportColumnDefinitions ID="reportElements" runat="server" /></div>
-    <div><uc:UserDefinedReportSorting ID="reportSort" runat="server" /></div>
-    <div><uc:UserDefinedReportSelectionCriteria ID="report_launcher" runat="server" /></div>
-    <div><iewc:TabStrip ID="tsState" runat="server"></iewc:TabStrip></div>
-    <div><iewc:MultiPage ID="TabPages" runat="server"></iewc:MultiPage></div>
+    <div><span>Report Name</span> <asp:TextBox ID="txtReportName" runat="server" Columns="50" /></div>
+    <iewc:TabStrip ID="tsState" runat="server" TargetID="TabPages">
+      <iewc:Tab Text="Columns" />
+      <iewc:Tab Text="Sorting" />
+      <iewc:Tab Text="Selection Criteria" />
+    </iewc:TabStrip>
+    <iewc:MultiPage ID="TabPages" runat="server">
+      <iewc:PageView runat="server"><uc:UserDefinedReportColumnDefinitions ID="reportElements" runat="server" /></iewc:PageView>
+      <iewc:PageView runat="server"><uc:UserDefinedReportSorting ID="reportSort" runat="server" /></iewc:PageView>
+      <iewc:PageView runat="server"><uc:UserDefinedReportSelectionCriteria ID="report_launcher" runat="server" /></iewc:PageView>
+    </iewc:MultiPage>
+    <div>
+      <asp:Button ID="btnGenerate" runat="server" Text="Generate Report" />
+      <asp:Button ID="btnSave" runat="server" Text="Save" />
+      <asp:Button ID="btnCancel" runat="server" Text="Cancel" />
+    </div>
     </td></tr></table>
   </form>
 </body>

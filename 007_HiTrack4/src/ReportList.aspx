@@ -4,7 +4,7 @@
 <%@ Register TagPrefix="uc" TagName="ReportList" Src="~/Controls/ReportList.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Reports</title></head>
+<head runat="server"><title>Reports</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
@@ -12,8 +12,8 @@
       <uc:FileCabinet ID="FileCabinet1" runat="server" />
     </td><td valign="top">
     <h3>Reports</h3>
-    <div><uc:ReportList ID="report_list" runat="server" /></div>
-    <div><span>Code Table</span> <asp:DropDownList ID="ddlCodeTable" runat="server" /></div>
+    <div><span>Report list</span> <uc:ReportList ID="report_list" runat="server" /></div>
+    <div><asp:DropDownList ID="ddlCodeTable" runat="server" Visible="False" /></div>
     </td></tr></table>
   </form>
 </body>

@@ -1,13 +1,26 @@
 <%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.ScreeningEntryPage" %>
 <%@ Register TagPrefix="uc" TagName="BabyScreenForm" Src="~/BabyScreenForm.ascx" %>
+<%@ Register TagPrefix="uc" TagName="Context" Src="~/Controls/Context.ascx" %>
+<%@ Register TagPrefix="uc" TagName="FileCabinet" Src="~/Controls/FileCabinet.ascx" %>
 <%@ Register TagPrefix="uc" TagName="MCResults" Src="~/MCResults.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Screening Entry Page</title></head>
+<head runat="server"><title>Screening Entry Page</title></head>
 <body>
   <form id="Form1" runat="server">
+    <uc:Context ID="mainContext" runat="server" />
+    <table width="100%"><tr><td valign="top" width="220">
+      <uc:FileCabinet ID="FileCabinet1" runat="server" />
+    </td><td valign="top">
+    <div class="BabyNav" style="padding:4px; background:#eee;">
+      <a href="BabySummary2.aspx">Overview</a> | <a href="BabyDetail.aspx">Details</a> | <a href="ScreeningEntryPage.aspx">Screening</a> |
+      <a href="DxTests.aspx">Diagnostics</a> | <a href="ShowAudiogram.aspx">Audiograms</a> | <a href="EditAmplification.aspx">Amplification</a> |
+      <a href="HearingDisposition.aspx">Hearing Disposition</a> | <a href="RiskIndicators.aspx">Risk Indicators</a> |
+      <a href="EIServices.aspx">EI Services</a> | <a href="RecomAction.aspx">Recommended Actions</a> | <a href="BabyLetters.aspx">Letters</a> |
+      <a href="BabyMaintenance1.aspx">Tracking History</a> | <a href="ManualTransition.aspx">Transitions</a> | <a href="BabyTransfer.aspx">Transfer</a>
+    </div>
     <h3>Screening Entry Page</h3>
-    <div><span>Code Table</span> <asp:DropDownList ID="ddlCodeTable" runat="server" /></div>
+    <div><asp:DropDownList ID="ddlCodeTable" runat="server" Visible="False" /></div>
     <div><uc:BabyScreenForm ID="BabyScreenForm1" runat="server" /></div>
     <div><asp:Label ID="lblMostConcResults" runat="server" /></div>
     <div><uc:MCResults ID="MCResults1" runat="server" /></div>
@@ -23,6 +36,7 @@
     <div><span>OPMCRLeft</span> <asp:DropDownList ID="ddlOPMCRLeft" runat="server" /></div>
     <div><asp:CheckBox ID="chkOverrideIP" runat="server" Text="Override IP" AutoPostBack="True" /></div>
     <div><asp:CheckBox ID="chkOverrideOP" runat="server" Text="Override OP" AutoPostBack="True" /></div>
+    </td></tr></table>
   </form>
 </body>
 </html>

@@ -4,7 +4,7 @@
 <%@ Register TagPrefix="uc" TagName="HiTrackSetup" Src="~/HiTrackSetup.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Setup</title></head>
+<head runat="server"><title>Setup</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />
@@ -12,7 +12,7 @@
       <uc:FileCabinet ID="FileCabinet1" runat="server" />
     </td><td valign="top">
     <h3>Setup</h3>
-    <div><uc:HiTrackSetup ID="HiTrack_Setup" runat="server" /></div>
+    <div><span>Hi Track Setup</span> <uc:HiTrackSetup ID="HiTrack_Setup" runat="server" /></div>
     </td></tr></table>
   </form>
 </body>

@@ -4,7 +4,7 @@
 <%@ Register TagPrefix="uc" TagName="UserGroupMaint" Src="~/Controls/UserGroupMaint.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>User Groups</title></head>
+<head runat="server"><title>User Groups</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />

@@ -4,7 +4,7 @@
 <%@ Register TagPrefix="uc" TagName="UserMaint" Src="~/Controls/UserMaint.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>User Maintenance</title></head>
+<head runat="server"><title>User Maintenance</title></head>
 <body>
   <form id="mainForm" runat="server">
     <uc:Context ID="mainContext" runat="server" />

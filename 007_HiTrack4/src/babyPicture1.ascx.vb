@@ -53,6 +53,8 @@ Public Class babyPicture1
 		Catch ex As Exception
 			PopupMessage(Response, "Cannot load Baby Overview: " & ex.Message)
 		End Try
+		' The markup binds getBabyDetail and getAdvancedDetails.
+		DataBind()
 
 	End Sub
 

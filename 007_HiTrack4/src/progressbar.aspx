@@ -1,7 +1,7 @@
 <%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.ProgressBar" %>
 <!DOCTYPE html>
 <html>
-<head><title>Progress Bar</title></head>
+<head runat="server"><title>Progress Bar</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Progress Bar</h3>

@@ -2,16 +2,16 @@
 <%@ Register TagPrefix="uc" TagName="HTDateBox" Src="~/Controls/HTDateBox/HTDateBox.ascx" %>
 <%@ Register TagPrefix="uc" TagName="LockableDDL" Src="~/Controls/LockableDDL.ascx" %>
 <div class="AddAmplification">
-  <div><uc:HTDateBox ID="L_DateFitted" runat="server" /></div>
-  <div><uc:HTDateBox ID="L_DiscontinuedDate" runat="server" /></div>
-  <div><uc:HTDateBox ID="L_WarrantyDate" runat="server" /></div>
-  <div><uc:HTDateBox ID="L_PurchaseDate" runat="server" /></div>
-  <div><uc:HTDateBox ID="R_DateFitted" runat="server" /></div>
-  <div><uc:HTDateBox ID="R_DiscontinuedDate" runat="server" /></div>
-  <div><uc:HTDateBox ID="R_WarrantyDate" runat="server" /></div>
-  <div><uc:HTDateBox ID="R_PurchaseDate" runat="server" /></div>
-  <div><uc:LockableDDL ID="L_lckAudiologist" runat="server" /></div>
-  <div><uc:LockableDDL ID="R_lckAudiologist" runat="server" /></div>
+  <div><span>L Date Fitted</span> <uc:HTDateBox ID="L_DateFitted" runat="server" /></div>
+  <div><span>L Discontinued Date</span> <uc:HTDateBox ID="L_DiscontinuedDate" runat="server" /></div>
+  <div><span>L Warranty Date</span> <uc:HTDateBox ID="L_WarrantyDate" runat="server" /></div>
+  <div><span>L Purchase Date</span> <uc:HTDateBox ID="L_PurchaseDate" runat="server" /></div>
+  <div><span>R Date Fitted</span> <uc:HTDateBox ID="R_DateFitted" runat="server" /></div>
+  <div><span>R Discontinued Date</span> <uc:HTDateBox ID="R_DiscontinuedDate" runat="server" /></div>
+  <div><span>R Warranty Date</span> <uc:HTDateBox ID="R_WarrantyDate" runat="server" /></div>
+  <div><span>R Purchase Date</span> <uc:HTDateBox ID="R_PurchaseDate" runat="server" /></div>
+  <div><span>L lck Audiologist</span> <uc:LockableDDL ID="L_lckAudiologist" runat="server" /></div>
+  <div><span>R lck Audiologist</span> <uc:LockableDDL ID="R_lckAudiologist" runat="server" /></div>
   <div><asp:Label ID="lblBabyName" runat="server" /></div>
   <div><span>R ddl Type</span> <asp:DropDownList ID="R_ddlType" runat="server" /></div>
   <div><span>R ddl Style</span> <asp:DropDownList ID="R_ddlStyle" runat="server" /></div>

@@ -4,8 +4,8 @@
 <div class="CreateOrEditAudiogram">
   <div><input type="hidden" id="ClearToPost" runat="server" /></div>
   <div><asp:Label ID="TitleLbl" runat="server" /></div>
-  <div><uc:HTDateBox ID="CreateDate" runat="server" /></div>
-  <div><uc:LockableDDL ID="lckAudiologist" runat="server" /></div>
+  <div><span>Create Date</span> <uc:HTDateBox ID="CreateDate" runat="server" /></div>
+  <div><span>Audiologist</span> <uc:LockableDDL ID="lckAudiologist" runat="server" /></div>
   <div><span>Stage</span> <asp:DropDownList ID="ddlStage" runat="server" /></div>
   <div><span>Test Desc</span> <asp:DropDownList ID="ddlTestDesc" runat="server" /></div>
   <div><asp:Button ID="btnSaveAudiogram" runat="server" Text="Save Audiogram" /></div>

@@ -1,10 +1,10 @@
 <%@ Control Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.Controls.CustomFields" %>
 <div class="CustomFields">
   <div><asp:Button ID="btnEdit" runat="server" Text="Edit" /></div>
-  <div><asp:DataGrid ID="dgCustomFields" runat="server">
+  <div><b>Custom Fields</b><br /><asp:DataGrid ID="dgCustomFields" runat="server">
+      <SelectedItemStyle BackColor="#C8D8F0" />
       <Columns>
-        <asp:TemplateColumn HeaderText="Image Btn Select"><ItemTemplate><asp:ImageButton ID="ImageBtnSelect" runat="server" /></ItemTemplate></asp:TemplateColumn>
-        <asp:ButtonColumn CommandName="SEL" Text="SEL" />
+        <asp:TemplateColumn><ItemTemplate><asp:ImageButton ID="ImageBtnSelect" runat="server" CommandName="SEL" AlternateText="Select" /></ItemTemplate></asp:TemplateColumn>
       </Columns>
     </asp:DataGrid></div>
   <div><input type="hidden" id="hidRefresh" runat="server" /></div>

@@ -13,9 +13,9 @@
   <div><asp:Button ID="btnSave" runat="server" Text="Save" /></div>
   <div><asp:Button ID="btnHidden" runat="server" Text="Hidden" /></div>
   <div><input type="hidden" id="hidPostBack" runat="server" /></div>
-  <div><uc:HTDateBox ID="FittedDate" runat="server" /></div>
-  <div><uc:HTDateBox ID="DiscontinuedDate" runat="server" /></div>
-  <div><uc:HTDateBox ID="WarrantyDate" runat="server" /></div>
-  <div><uc:HTDateBox ID="PurchaseDate" runat="server" /></div>
-  <div><uc:LockableDDL ID="lckAudiologist" runat="server" /></div>
+  <div><span>Fitted Date</span> <uc:HTDateBox ID="FittedDate" runat="server" /></div>
+  <div><span>Discontinued Date</span> <uc:HTDateBox ID="DiscontinuedDate" runat="server" /></div>
+  <div><span>Warranty Date</span> <uc:HTDateBox ID="WarrantyDate" runat="server" /></div>
+  <div><span>Purchase Date</span> <uc:HTDateBox ID="PurchaseDate" runat="server" /></div>
+  <div><span>Audiologist</span> <uc:LockableDDL ID="lckAudiologist" runat="server" /></div>
 </div>

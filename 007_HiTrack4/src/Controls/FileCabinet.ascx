@@ -4,10 +4,14 @@
     window.location.href = '/HiTrack_4/HiTrack_4_Web_PL/MainPage.aspx?ListStateCode=' + code + '&ListStateName=' + encodeURIComponent(name);
   }
 </script>
-<div class="FileCabinet" style="width:200px;">
+<style type="text/css">
+  .fcDrawer > div { position: static !important; height: auto !important; }
+  .fcDrawer span { position: relative !important; display: block; top: 0 !important; cursor: pointer; }
+</style>
+<div class="FileCabinet" style="width:220px;">
   <div><a id="AllDataLink" runat="server" href="/HiTrack_4/HiTrack_4_Web_PL/MainPage.aspx?ListStateCode=BBBBBBBB-FA1C-4398-9230-045D3CE59640&amp;ListStateName=All_Babies">All Babies</a></div>
   <div><b>Action</b></div>
-  <div style="position:relative; height:<%# getHeight("action") %>;"><%# getFolderHtml("action") %></div>
+  <div class="fcDrawer"><%# getFolderHtml("action") %></div>
   <div><b>No Action</b></div>
-  <div style="position:relative; height:<%# getHeight("no_action") %>;"><%# getFolderHtml("no_action") %></div>
+  <div class="fcDrawer"><%# getFolderHtml("no_action") %></div>
 </div>

@@ -77,7 +77,10 @@ Public Class FileCabinet
         Else
             id = Guid.Empty
         End If
-        dsState = stateView.getTreeViewDataSet(objSessionContext.Facility.Id, objSessionContext.BabyList.StartDate, BusinessLayer.Common.EndOfDayForDate(objSessionContext.BabyList.EndDate), objSessionContext.Facility.LoadFolderCounts)
+        ' Unset list dates (Date.MinValue) count every baby born up to today.
+        Dim start_date As Date = IIf(objSessionContext.BabyList.StartDate = Date.MinValue, New Date(1900, 1, 1), objSessionContext.BabyList.StartDate)
+        Dim end_date As Date = IIf(objSessionContext.BabyList.EndDate = Date.MinValue, Date.Today, objSessionContext.BabyList.EndDate)
+        dsState = stateView.getTreeViewDataSet(objSessionContext.Facility.Id, start_date, BusinessLayer.Common.EndOfDayForDate(end_date), objSessionContext.Facility.LoadFolderCounts)
         Session("babyStateList") = dsState
     End Sub
 

@@ -1,9 +1,12 @@
 <%@ Control Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.Controls.HearingDispositionHistory" %>
+<script type="text/javascript">
+  function enablesavemc() { var b = document.querySelector('[id$="btnSaveMC"]'); if (b) b.disabled = false; }
+</script>
 <div class="HearingDispositionHistory">
-  <div><asp:DataGrid ID="dgHDHistory" runat="server">
+  <div><b>HDHistory</b><br /><asp:DataGrid ID="dgHDHistory" runat="server">
+      <SelectedItemStyle BackColor="#C8D8F0" />
       <Columns>
-        <asp:TemplateColumn HeaderText="Img Btn Select"><ItemTemplate><asp:ImageButton ID="ImgBtnSelect" runat="server" /></ItemTemplate></asp:TemplateColumn>
-        <asp:ButtonColumn CommandName="SEL" Text="SEL" />
+        <asp:TemplateColumn><ItemTemplate><asp:ImageButton ID="ImgBtnSelect" runat="server" CommandName="SEL" AlternateText="Select" /></ItemTemplate></asp:TemplateColumn>
       </Columns>
     </asp:DataGrid></div>
   <div><span>Right MC</span> <asp:DropDownList ID="ddlRight_MC" runat="server" /></div>

@@ -90,7 +90,8 @@ Public Class HearingDispositionHistory
         'I wanted it to change the last (1st in sorted view here) rows in the ds
         Session("Hearing_Disposition_History_dataset") = allEventDS
 
-        dgHDHistory.Height = New System.Web.UI.WebControls.Unit(0)
+        ' A style attribute: Mono's DataGrid can't reload a changed ControlStyle from view state.
+        dgHDHistory.Style("height") = "0px"
         dgHDHistory.DataSource = allEventDS
         dgHDHistory.DataKeyField = "id"
         dgHDHistory.DataBind()

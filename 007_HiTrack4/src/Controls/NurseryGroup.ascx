@@ -11,8 +11,8 @@
   <div><input type="button" id="btnEditGroups" runat="server" value="Edit Groups" /></div>
   <div><input type="button" id="btnAdd" runat="server" value="Add" /></div>
   <div><asp:Button ID="btnDelete" runat="server" Text="Delete" /></div>
-  <div><asp:Label ID="lblExpDate" runat="server" /></div>
+  <div><asp:Label ID="lblExpDate" runat="server" Text="Exp Date" /></div>
   <div><asp:CheckBox ID="chkObsoleted" runat="server" Text="Obsoleted" /></div>
   <div><asp:Button ID="btnSave" runat="server" Text="Save" /></div>
-  <div><uc:GroupBuilder ID="gbNurseryGroup" runat="server" /></div>
+  <div><span>Gb Nursery Group</span> <uc:GroupBuilder ID="gbNurseryGroup" runat="server" /></div>
 </div>

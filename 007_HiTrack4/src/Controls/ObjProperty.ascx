@@ -3,7 +3,8 @@
 <div class="ObjProperty">
   <div><asp:Label ID="lblError" runat="server" /></div>
   <div><asp:Panel ID="notesdiv" runat="server"></asp:Panel></div>
-  <div><asp:DataGrid ID="dgProperty" runat="server"></asp:DataGrid></div>
+  <div><b>Property</b><br /><asp:DataGrid ID="dgProperty" runat="server">
+      <SelectedItemStyle BackColor="#C8D8F0" /></asp:DataGrid></div>
   <div><asp:Button ID="btnAddNew" runat="server" Text="Add New" /></div>
   <div><asp:Panel ID="PnlEdit" runat="server"></asp:Panel></div>
   <div><asp:Label ID="lblAction" runat="server" /></div>
@@ -13,5 +14,5 @@
   <div><asp:Button ID="btnChange" runat="server" Text="Change" /></div>
   <div><asp:Button ID="btnDelete" runat="server" Text="Delete" /></div>
   <div><asp:Button ID="btnCancel" runat="server" Text="Cancel" /></div>
-  <div><uc:LockableDDL ID="lckCustomFieldEntry" runat="server" /></div>
+  <div><span>Custom Field Entry</span> <uc:LockableDDL ID="lckCustomFieldEntry" runat="server" /></div>
 </div>

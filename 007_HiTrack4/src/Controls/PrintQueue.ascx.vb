@@ -53,8 +53,9 @@ Public Class PrintQueue
         sc = CType(Session("SessionContext"), SessionContext)
         grdHistory.AutoGenerateColumns = False
         grdPending.AutoGenerateColumns = False
-        grdHistory.Height = 0
-        grdPending.Height = 0
+        ' Heights go in as style attributes: Mono's DataGrid can't reload a changed ControlStyle from view state.
+        grdHistory.Style("height") = "0px"
+        grdPending.Style("height") = "0px"
         m_LetterGenerator = sc.Facility.LetterGen
 
         If Not IsPostBack Then
@@ -134,8 +135,8 @@ Public Class PrintQueue
 
         Me.PanelTabStrip.Height = 0
         Me.TabPages.Height = 0
-        Me.grdHistory.Height = 0
-        Me.grdPending.Height = 0
+        Me.grdHistory.Style("height") = "0px"
+        Me.grdPending.Style("height") = "0px"
         Me.panelBabyLetters.Height = 0
 
         'Reset the enable and disabled buttons, in case any are added.

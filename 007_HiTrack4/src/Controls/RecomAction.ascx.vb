@@ -54,7 +54,8 @@ Public Class RecomAction
             End If
         Else
             RecomActionDataSet1 = CType(Session("RecomActionDataSet1"), DataSet)
-            Me.dgRecomActionList.DataSource = RecomActionDataSet1.Tables(0)
+            ' Its DefaultView: Mono binds a typed table's rows themselves, whose getters throw on nulls.
+            Me.dgRecomActionList.DataSource = RecomActionDataSet1.Tables(0).DefaultView
             Me.dgRecomActionList.DataBind()
         End If
     End Sub

@@ -7,11 +7,11 @@
   <div><asp:Button ID="btnNext" runat="server" Text="Next" /></div>
   <div><asp:Button ID="btnPrevious" runat="server" Text="Previous" /></div>
   <div><uc:ReportElement ID="ReportElement1" runat="server" /></div>
-  <div><uc:ReportElement ID="ReportElement2" runat="server" /></div>
-  <div><uc:ReportElement ID="ReportElement3" runat="server" /></div>
-  <div><uc:ReportElement ID="ReportElement4" runat="server" /></div>
+  <div><span>Report Element2</span> <uc:ReportElement ID="ReportElement2" runat="server" /></div>
+  <div><span>Report Element3</span> <uc:ReportElement ID="ReportElement3" runat="server" /></div>
+  <div><span>Report Element4</span> <uc:ReportElement ID="ReportElement4" runat="server" /></div>
   <div><span>Name</span> <asp:TextBox ID="tbName" runat="server" /></div>
   <div><asp:Label ID="lblPageNumber" runat="server" /></div>
-  <div><asp:Label ID="lblName" runat="server" /></div>
-  <div><uc:ReportElement ID="ReportElement5" runat="server" /></div>
+  <div><asp:Label ID="lblName" runat="server" Text="Name" /></div>
+  <div><span>Report Element5</span> <uc:ReportElement ID="ReportElement5" runat="server" /></div>
 </div>

@@ -9,8 +9,8 @@
   <div><asp:CheckBox ID="chkOnlyIncludeConfirmed" runat="server" Text="Only Include Confirmed" /></div>
   <div><asp:CheckBox ID="chkIncludeNormal" runat="server" Text="Include Normal" /></div>
   <div><asp:CheckBox ID="chkIncludeSuspected" runat="server" Text="Include Suspected" /></div>
-  <div><span>Rdo Loss Type</span> <asp:RadioButtonList ID="rdoLossType" runat="server" AutoPostBack="True" /></div>
-  <div><span>List Loss Type</span> <asp:CheckBoxList ID="listLossType" runat="server" /></div>
+  <div><span>Type of loss</span> <asp:RadioButtonList ID="rdoLossType" runat="server" AutoPostBack="True" RepeatDirection="Horizontal" RepeatLayout="Flow"><asp:ListItem Selected="True">All types</asp:ListItem><asp:ListItem>Only these types:</asp:ListItem></asp:RadioButtonList></div>
+  <div><asp:CheckBoxList ID="listLossType" runat="server" Enabled="False" RepeatColumns="3" /></div>
   <div><span>Sort By</span> <asp:DropDownList ID="ddlSortBy" runat="server" /></div>
   <div><asp:Button ID="btnCancel" runat="server" Text="Cancel" /></div>
   <div><uc:ReportGeneralCondition ID="ReportGeneralCondition1" runat="server" /></div>

@@ -3,10 +3,10 @@
   <div><asp:Button ID="btnNewGroup" runat="server" Text="New Group" /></div>
   <div><asp:Button ID="btnEditGroup" runat="server" Text="Edit Group" /></div>
   <div><asp:Button ID="btnRemoveGroup" runat="server" Text="Remove Group" /></div>
-  <div><asp:DataGrid ID="dgGroups" runat="server">
+  <div><b>Groups</b><br /><asp:DataGrid ID="dgGroups" runat="server">
+      <SelectedItemStyle BackColor="#C8D8F0" />
       <Columns>
-        <asp:TemplateColumn HeaderText="Img Btn Select"><ItemTemplate><asp:ImageButton ID="ImgBtnSelect" runat="server" /></ItemTemplate></asp:TemplateColumn>
-        <asp:ButtonColumn CommandName="SEL" Text="SEL" />
+        <asp:TemplateColumn><ItemTemplate><asp:ImageButton ID="ImgBtnSelect" runat="server" CommandName="SEL" AlternateText="Select" /></ItemTemplate></asp:TemplateColumn>
       </Columns>
     </asp:DataGrid></div>
   <div><asp:ImageButton ID="ImageButton1" runat="server" AlternateText="Image Button1" /></div>

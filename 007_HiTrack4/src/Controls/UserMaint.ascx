@@ -5,13 +5,13 @@
   <div><asp:Button ID="btnEditUser" runat="server" Text="Edit User" /></div>
   <div><asp:Button ID="btnChangePassword" runat="server" Text="Change Password" /></div>
   <div><asp:Button ID="btnRemoveUser" runat="server" Text="Remove User" /></div>
-  <div><asp:DataGrid ID="dgHTUsers" runat="server">
+  <div><b>HTUsers</b><br /><asp:DataGrid ID="dgHTUsers" runat="server">
+      <SelectedItemStyle BackColor="#C8D8F0" />
       <Columns>
-        <asp:TemplateColumn HeaderText="Img Btn Select"><ItemTemplate><asp:ImageButton ID="ImgBtnSelect" runat="server" /></ItemTemplate></asp:TemplateColumn>
-        <asp:ButtonColumn CommandName="SEL" Text="SEL" />
+        <asp:TemplateColumn><ItemTemplate><asp:ImageButton ID="ImgBtnSelect" runat="server" CommandName="SEL" AlternateText="Select" /></ItemTemplate></asp:TemplateColumn>
       </Columns>
     </asp:DataGrid></div>
-  <div><uc:NumericUpDown ID="numPasswordExpiredDays" runat="server" /></div>
+  <div><span>Num Password Expired Days</span> <uc:NumericUpDown ID="numPasswordExpiredDays" runat="server" /></div>
   <div><asp:Button ID="btnSavePasswordExpiration" runat="server" Text="Save Password Expiration" /></div>
   <div><asp:Label ID="lblError" runat="server" /></div>
 </div>

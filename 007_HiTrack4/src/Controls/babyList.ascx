@@ -8,7 +8,7 @@
       <asp:BoundColumn DataField="IDNumber" HeaderText="ID" />
       <asp:BoundColumn DataField="birth_datetime" HeaderText="Birth" DataFormatString="{0:d}" />
       <asp:BoundColumn DataField="stateName" HeaderText="Status" />
-      <asp:BoundColumn DataField="party_name" HeaderText="Facility" />
+      <asp:BoundColumn DataField="birth_facility" HeaderText="Facility" />
     </Columns>
   </asp:DataGrid>
 </div>

@@ -2,7 +2,7 @@
 <%@ Register TagPrefix="uc" TagName="AddEditContact" Src="~/Controls/AddEditContact.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Add Edit Contact</title></head>
+<head runat="server"><title>Add Edit Contact</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Add Edit Contact</h3>

@@ -2,14 +2,14 @@
 <%@ Register TagPrefix="uc" TagName="AddEditFacility" Src="~/AddEditFacility.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Add Edit Facility Page</title></head>
+<head runat="server"><title>Add Edit Facility Page</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Add Edit Facility Page</h3>
     <div><asp:Label ID="TitleLbl" runat="server" /></div>
     <div><asp:Button ID="btnSave" runat="server" Text="Save" /></div>
     <div><asp:Button ID="btnCancel" runat="server" Text="Cancel" /></div>
-    <div><uc:AddEditFacility ID="add_edit_facility" runat="server" /></div>
+    <div><span>Add edit facility</span> <uc:AddEditFacility ID="add_edit_facility" runat="server" /></div>
   </form>
 </body>
 </html>

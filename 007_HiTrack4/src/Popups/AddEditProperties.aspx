@@ -1,13 +1,11 @@
 <%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.AddEditProperties" %>
-<%@ Register TagPrefix="uc" TagName="AddEditFacility" Src="~/AddEditFacility.ascx" %>
 <%@ Register TagPrefix="uc" TagName="ObjProperty" Src="~/Controls/ObjProperty.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Add Edit Properties</title></head>
+<head runat="server"><title>Add Edit Properties</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Add Edit Properties</h3>
-    <div><uc:AddEditFacility ID="add_edit_facility" runat="server" /></div>
     <div><asp:Label ID="lblTitle" runat="server" /></div>
     <div><uc:ObjProperty ID="objprop" runat="server" /></div>
     <div><asp:Button ID="btnClose" runat="server" Text="Close" /></div>

@@ -1,7 +1,7 @@
 <%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.DataSetPrinter" %>
 <!DOCTYPE html>
 <html>
-<head><title>Data Set Printer</title></head>
+<head runat="server"><title>Data Set Printer</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Data Set Printer</h3>
@@ -9,8 +9,10 @@
     <div><asp:Button ID="btnSave" runat="server" Text="Save" /></div>
     <div><asp:Button ID="btnClose" runat="server" Text="Close" /></div>
     <div><asp:Panel ID="pnlCriteria" runat="server"></asp:Panel></div>
-    <div><asp:DataGrid ID="dgCriteria" runat="server"></asp:DataGrid></div>
-    <div><asp:DataGrid ID="DataGrid1" runat="server"></asp:DataGrid></div>
+    <div><b>Criteria</b><br /><asp:DataGrid ID="dgCriteria" runat="server">
+      <SelectedItemStyle BackColor="#C8D8F0" /></asp:DataGrid></div>
+    <div><b>Data Grid1</b><br /><asp:DataGrid ID="DataGrid1" runat="server">
+      <SelectedItemStyle BackColor="#C8D8F0" /></asp:DataGrid></div>
   </form>
 </body>
 </html>

@@ -1,19 +1,20 @@
 <%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.ManualMergeDetail" %>
 <!DOCTYPE html>
 <html>
-<head><title>Manual Merge Detail</title></head>
+<head runat="server"><title>Manual Merge Detail</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Manual Merge Detail</h3>
     <div><asp:Button ID="btnUseThisCandidate" runat="server" Text="Use This Candidate" /></div>
-    <div><asp:DataGrid ID="dgdFieldValues" runat="server">
+    <div><b>Field Values</b><br /><asp:DataGrid ID="dgdFieldValues" runat="server">
+      <SelectedItemStyle BackColor="#C8D8F0" />
       <Columns>
-        <asp:TemplateColumn HeaderText="Img Btn Select"><ItemTemplate><asp:ImageButton ID="ImgBtnSelect" runat="server" /></ItemTemplate></asp:TemplateColumn>
+        <asp:TemplateColumn><ItemTemplate><asp:ImageButton ID="ImgBtnSelect" runat="server" CommandName="SEL" AlternateText="Select" /></ItemTemplate></asp:TemplateColumn>
         <asp:ButtonColumn CommandName="Select" Text="Select" />
-        <asp:ButtonColumn CommandName="SEL" Text="SEL" />
       </Columns>
     </asp:DataGrid></div>
-    <div><asp:DataGrid ID="dgdCandidates" runat="server"></asp:DataGrid></div>
+    <div><b>Candidates</b><br /><asp:DataGrid ID="dgdCandidates" runat="server">
+      <SelectedItemStyle BackColor="#C8D8F0" /></asp:DataGrid></div>
     <div><asp:Label ID="lblEditMessage" runat="server" /></div>
     <div><asp:Panel ID="fraFix" runat="server"></asp:Panel></div>
     <div><span>Fix</span> <asp:TextBox ID="txtFix" runat="server" /></div>

@@ -2,14 +2,14 @@
 <%@ Register TagPrefix="uc" TagName="GroupBuilder" Src="~/Controls/GroupBuilder.ascx" %>
 <!DOCTYPE html>
 <html>
-<head><title>Popup Multi Select</title></head>
+<head runat="server"><title>Popup Multi Select</title></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Popup Multi Select</h3>
     <div><asp:Label ID="Label1" runat="server" /></div>
     <div><asp:Label ID="lblInvisibleItems" runat="server" /></div>
     <div><asp:Button ID="btnClose" runat="server" Text="Close" /></div>
-    <div><uc:GroupBuilder ID="gbGroupBuilder" runat="server" /></div>
+    <div><span>Gb Group Builder</span> <uc:GroupBuilder ID="gbGroupBuilder" runat="server" /></div>
   </form>
 </body>
 </html>

@@ -1,5 +1,2 @@
 <%@ Control Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.Controls.HTDateBox" %>
-<div class="HTDateBox">
-  <div><asp:Panel ID="overDiv" runat="server"></asp:Panel></div>
-  <div><span>Field</span> <asp:TextBox ID="field" runat="server" /></div>
-</div>
+<span class="HTDateBox"><asp:Panel ID="overDiv" runat="server"></asp:Panel><asp:TextBox ID="field" runat="server" Columns="10" ToolTip="mm/dd/yyyy" /></span>
