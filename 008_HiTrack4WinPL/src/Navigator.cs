@@ -264,6 +264,7 @@ namespace HiTrack_4_Win_PL
 			MainForm.frmCurrent.Resize += new EventHandler(this.frmCurrent_Resize);	
 			this.MainForm.frmCurrent.StartPosition = FormStartPosition.Manual;
 			this.MainForm.frmCurrent.ClientSize = new System.Drawing.Size(0,0);
+			this.MainForm.frmCurrent.MdiParent = this.MainForm; // before Show: Mono rebuilds a shown form's handle when it changes
 			this.MainForm.frmCurrent.Show();
 
 			this.FocusCurrentForm();
@@ -718,6 +719,7 @@ namespace HiTrack_4_Win_PL
 
 			this.MainForm.frmCurrent.StartPosition = FormStartPosition.Manual;
 			this.MainForm.frmCurrent.ClientSize = new System.Drawing.Size(0,0);
+			this.MainForm.frmCurrent.MdiParent = this.MainForm; // before Show: Mono rebuilds a shown form's handle when it changes
 			this.MainForm.frmCurrent.Show();
 
 			this.FocusCurrentForm();

@@ -294,16 +294,16 @@ BEGIN
     WHERE (f.id = g_or_f_id OR f.id IN (SELECT g.facility_id FROM Facility_In_Group g WHERE g.group_id = g_or_f_id))
       AND (visible_only <> 'Y' OR COALESCE(f.visibility, 1) <> 0);
     SELECT r.* FROM Risk_Indicator r WHERE visible_only <> 'Y' OR COALESCE(r.visibility, 1) <> 0 ORDER BY r.list_order;
-    SELECT p.id, p.alt_id, p.last_name, p.first_name, p.organization, p.visibility FROM Person p
+    SELECT p.id, p.alt_id, p.last_name, p.first_name, p.organization, p.visibility, 0 AS list_order FROM Person p
     WHERE p.system_use_type = 'CCCCCCCC-FA1C-4398-9230-045D3CE59651' AND p.id IN (SELECT k.party_id FROM Party_Known_To_Facility k WHERE k.facility_id = g_or_f_id
            OR k.facility_id IN (SELECT g.facility_id FROM Facility_In_Group g WHERE g.group_id = g_or_f_id)) AND (visible_only <> 'Y' OR COALESCE(p.visibility, 1) <> 0);
-    SELECT p.id, p.organization, p.party_name, p.alt_id, p.visibility FROM Person p
+    SELECT p.id, p.organization, p.party_name, p.alt_id, p.visibility, 0 AS list_order FROM Person p
     WHERE p.system_use_type = 'CCCCCCCC-FA1C-4398-9230-045D3CE59642' AND p.id IN (SELECT k.party_id FROM Party_Known_To_Facility k WHERE k.facility_id = g_or_f_id
            OR k.facility_id IN (SELECT g.facility_id FROM Facility_In_Group g WHERE g.group_id = g_or_f_id)) AND (visible_only <> 'Y' OR COALESCE(p.visibility, 1) <> 0);
-    SELECT p.id, p.last_name, p.first_name, p.alt_id, p.visibility FROM Person p
+    SELECT p.id, p.last_name, p.first_name, p.alt_id, p.visibility, 0 AS list_order FROM Person p
     WHERE p.system_use_type = 'CCCCCCCC-FA1C-4398-9230-045D3CE59648' AND p.id IN (SELECT k.party_id FROM Party_Known_To_Facility k WHERE k.facility_id = g_or_f_id
            OR k.facility_id IN (SELECT g.facility_id FROM Facility_In_Group g WHERE g.group_id = g_or_f_id)) AND (visible_only <> 'Y' OR COALESCE(p.visibility, 1) <> 0);
-    SELECT p.id, p.last_name, p.first_name, p.organization, p.party_name, p.alt_id, p.visibility FROM Person p
+    SELECT p.id, p.last_name, p.first_name, p.organization, p.party_name, p.alt_id, p.visibility, 0 AS list_order FROM Person p
     WHERE p.system_use_type = 'CCCCCCCC-FA1C-4398-9230-045D3CE59641' AND p.id IN (SELECT k.party_id FROM Party_Known_To_Facility k WHERE k.facility_id = g_or_f_id
            OR k.facility_id IN (SELECT g.facility_id FROM Facility_In_Group g WHERE g.group_id = g_or_f_id)) AND (visible_only <> 'Y' OR COALESCE(p.visibility, 1) <> 0);
 END$$

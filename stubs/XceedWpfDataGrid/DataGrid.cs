@@ -1,6 +1,8 @@
-// A compile-only stand-in for the Xceed WPF DataGrid (Xceed.Wpf.DataGrid): the types and members
-// 008's baby list and letter grids call, written from those callers. WPF does not run on Mono, so
-// nothing here is exercised at run time; members keep plain state so the code reads as it would.
+// A stand-in for the Xceed WPF DataGrid (Xceed.Wpf.DataGrid): the types and members 008's baby list
+// and letter grids call, written from those callers, over the WPF stand-in (stubs/Wpf). Shown in an
+// ElementHost, a DataGridControl is a Windows Forms DataGridView over its ItemsSource, with the
+// columns' titles, widths, order and visibility; clicks, double clicks, keys and its context menu
+// reach the grid's selection and the routed events 008 handles.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -8,6 +10,8 @@ using System.Collections.ObjectModel;
 using System.ComponentModel;
 using System.Windows;
 using System.Windows.Controls;
+
+[assembly: System.Windows.Markup.XmlnsDefinition("http://schemas.xceed.com/wpf/xaml/datagrid", "Xceed.Wpf.DataGrid")]
 
 namespace Xceed.Wpf.DataGrid
 {
@@ -31,18 +35,31 @@ namespace Xceed.Wpf.DataGrid
 
 	public class ColumnBase : DependencyObject
 	{
+		private object title;
+		private bool visible = true;
+		private bool readOnly;
+		private ColumnWidth width;
+		private int visiblePosition;
+
 		public string FieldName { get; set; }
-		public object Title { get; set; }
-		public bool Visible { get; set; } = true;
-		public bool ReadOnly { get; set; }
-		public ColumnWidth Width { get; set; }
-		public int VisiblePosition { get; set; }
+		public object Title { get { return title; } set { title = value; OnChanged(); } }
+		public bool Visible { get { return visible; } set { visible = value; OnChanged(); } }
+		public bool ReadOnly { get { return readOnly; } set { readOnly = value; OnChanged(); } }
+		public ColumnWidth Width { get { return width; } set { width = value; OnChanged(); } }
+		public int VisiblePosition { get { return visiblePosition; } set { visiblePosition = value; OnChanged(); } }
 		public bool AllowAutoFilter { get; set; } = true;
 		public bool AllowSort { get; set; } = true;
 		public DataTemplate CellContentTemplate { get; set; }
 		public DataTemplate TitleTemplate { get; set; }
 		public object CellEditor { get; set; }
 		public bool AllowGroup { get; set; } = true;
+
+		internal event EventHandler Changed;
+
+		private void OnChanged()
+		{
+			if (Changed != null) Changed(this, EventArgs.Empty);
+		}
 	}
 
 	public class Column : ColumnBase
@@ -56,7 +73,7 @@ namespace Xceed.Wpf.DataGrid
 			get
 			{
 				foreach (ColumnBase column in this)
-					if (column.FieldName == fieldName)
+					if (string.Equals(column.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
 						return column;
 				return null;
 			}
@@ -147,11 +164,21 @@ namespace Xceed.Wpf.DataGrid
 	{
 		private readonly ColumnCollection columns = new ColumnCollection();
 		private readonly ArrayList selectedItems = new ArrayList();
+		private IEnumerable itemsSource;
+		private int selectedIndex = -1;
+		private System.Windows.Forms.DataGridView gridView;
+		private bool showingSelection;
+
+		public DataGridControl()
+		{
+			AutoCreateColumns = true;
+			Template = new ControlTemplate(typeof(DataGridControl));
+			Template.RegisterName("PART_ScrollViewer", new ScrollViewer());
+			columns.CollectionChanged += Columns_CollectionChanged;
+		}
 
 		public ColumnCollection Columns { get { return columns; } }
 		public Views.ViewBase View { get; set; }
-		public object SelectedItem { get; set; }
-		public int SelectedIndex { get; set; } = -1;
 		public bool AutoCreateDetailConfigurations { get; set; }
 		public bool AllowDrag { get; set; }
 		public Views.ViewBase PrintView { get; set; }
@@ -165,9 +192,197 @@ namespace Xceed.Wpf.DataGrid
 		public SelectionMode SelectionMode { get; set; }
 		public event DataGridSelectionChangedEventHandler SelectionChanged;
 
+		/// <summary>Setting the source makes a column for each field of a DataView's table, as AutoCreateColumns asks.</summary>
+		public override IEnumerable ItemsSource
+		{
+			get { return itemsSource; }
+			set
+			{
+				itemsSource = value;
+				selectedIndex = -1;
+				SelectedItem = null;
+				selectedItems.Clear();
+				System.Data.DataView dataView = SourceList as System.Data.DataView;
+				if (AutoCreateColumns && dataView != null)
+					foreach (System.Data.DataColumn field in dataView.Table.Columns)
+						if (columns[field.ColumnName] == null)
+							columns.Add(new Column { FieldName = field.ColumnName, Title = field.ColumnName });
+				if (gridView != null) Bind();
+			}
+		}
+
+		private IList SourceList
+		{
+			get
+			{
+				System.Windows.Data.ListCollectionView view = itemsSource as System.Windows.Data.ListCollectionView;
+				return view != null ? view.SourceCollection as IList : itemsSource as IList;
+			}
+		}
+
+		public int SelectedIndex
+		{
+			get { return selectedIndex; }
+			set
+			{
+				if (value == selectedIndex) return;
+				selectedIndex = value;
+				SelectedItem = value >= 0 && value < Items.Count ? Items[value] : null;
+				CurrentItem = SelectedItem;
+				selectedItems.Clear();
+				if (SelectedItem != null) selectedItems.Add(SelectedItem);
+				ShowSelection();
+				OnSelectionChanged(new DataGridSelectionChangedEventArgs());
+			}
+		}
+
+		public object SelectedItem { get; set; }
+
 		protected void OnSelectionChanged(DataGridSelectionChangedEventArgs e)
 		{
 			if (SelectionChanged != null) SelectionChanged(this, e);
+		}
+
+		protected override System.Windows.Forms.Control CreateView()
+		{
+			gridView = new System.Windows.Forms.DataGridView();
+			gridView.ReadOnly = true;
+			gridView.AllowUserToAddRows = false;
+			gridView.AllowUserToDeleteRows = false;
+			gridView.RowHeadersVisible = false;
+			gridView.MultiSelect = false;
+			gridView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect;
+			gridView.BackgroundColor = System.Drawing.Color.FromArgb(255, 241, 225);
+			gridView.AlternatingRowsDefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(0xf2, 0xe6, 0xd3);
+			gridView.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.FromArgb(0xd2, 0xd2, 0xff);
+			gridView.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.Black;
+			// a newly bound DataGridView makes its first row current; the grid's own selection is shown after that
+			gridView.DataBindingComplete += delegate { ShowColumns(); ShowSelectionLater(); };
+			gridView.HandleCreated += delegate { ShowSelectionLater(); };
+			gridView.CellMouseDown += GridView_CellMouseDown;
+			gridView.CellMouseDoubleClick += GridView_CellMouseDoubleClick;
+			gridView.KeyDown += GridView_KeyDown;
+			gridView.MouseMove += delegate { RaiseEvent(new System.Windows.Input.MouseEventArgs { RoutedEvent = PreviewMouseMoveEvent }); };
+			gridView.ContextMenuStrip = new System.Windows.Forms.ContextMenuStrip();
+			gridView.ContextMenuStrip.Opening += ContextMenuStrip_Opening;
+			Bind();
+			return gridView;
+		}
+
+		private void Bind()
+		{
+			showingSelection = true;
+			gridView.DataSource = SourceList;
+			showingSelection = false;
+			ShowColumns();
+			ShowSelection();
+		}
+
+		private void Columns_CollectionChanged(object sender, System.Collections.Specialized.NotifyCollectionChangedEventArgs e)
+		{
+			if (e.NewItems != null)
+				foreach (ColumnBase column in e.NewItems)
+				{
+					column.Changed -= Column_Changed;
+					column.Changed += Column_Changed;
+				}
+			ShowColumns();
+		}
+
+		private void Column_Changed(object sender, EventArgs e)
+		{
+			ShowColumns();
+		}
+
+		/// <summary>Gives the DataGridView's columns the titles, widths, visibility and order of the grid's columns.</summary>
+		private void ShowColumns()
+		{
+			if (gridView == null) return;
+			List<ColumnBase> ordered = new List<ColumnBase>(columns);
+			ordered.Sort(delegate (ColumnBase a, ColumnBase b) { return a.VisiblePosition.CompareTo(b.VisiblePosition); });
+			List<System.Windows.Forms.DataGridViewColumn> shownOrder = new List<System.Windows.Forms.DataGridViewColumn>();
+			foreach (ColumnBase column in ordered)
+			{
+				System.Windows.Forms.DataGridViewColumn shown = null;
+				foreach (System.Windows.Forms.DataGridViewColumn candidate in gridView.Columns)
+					if (string.Equals(candidate.DataPropertyName, column.FieldName, StringComparison.OrdinalIgnoreCase))
+						shown = candidate;
+				if (shown == null) continue;
+				shown.HeaderText = Convert.ToString(column.Title);
+				shown.Visible = column.Visible;
+				if (column.Width.Value > 0) shown.Width = (int)column.Width.Value;
+				shownOrder.Add(shown);
+			}
+			// each column moved to the end in turn leaves them in the grid's order
+			foreach (System.Windows.Forms.DataGridViewColumn shown in shownOrder)
+				shown.DisplayIndex = gridView.Columns.Count - 1;
+		}
+
+		private void ShowSelection()
+		{
+			if (gridView == null || showingSelection) return;
+			showingSelection = true;
+			try
+			{
+				gridView.ClearSelection();
+				if (selectedIndex >= 0 && selectedIndex < gridView.Rows.Count)
+				{
+					System.Windows.Forms.DataGridViewColumn first = gridView.Columns.GetFirstColumn(System.Windows.Forms.DataGridViewElementStates.Visible);
+					if (first != null) gridView.CurrentCell = gridView.Rows[selectedIndex].Cells[first.Index];
+					gridView.Rows[selectedIndex].Selected = true;
+				}
+			}
+			finally { showingSelection = false; }
+		}
+
+		private void ShowSelectionLater()
+		{
+			if (gridView.IsHandleCreated) gridView.BeginInvoke((Action)ShowSelection);
+		}
+
+		private void GridView_CellMouseDown(object sender, System.Windows.Forms.DataGridViewCellMouseEventArgs e)
+		{
+			if (e.Button != System.Windows.Forms.MouseButtons.Left) return;
+			RaiseEvent(new System.Windows.Input.MouseButtonEventArgs(System.Windows.Input.MouseButton.Left, PreviewMouseLeftButtonDownEvent));
+			if (e.RowIndex >= 0) SelectedIndex = e.RowIndex;
+		}
+
+		private void GridView_CellMouseDoubleClick(object sender, System.Windows.Forms.DataGridViewCellMouseEventArgs e)
+		{
+			if (e.RowIndex < 0) return;
+			SelectedIndex = e.RowIndex;
+			DataRow row = new DataRow();
+			row.DataContext = SelectedItem;
+			row.RaiseEvent(new System.Windows.Input.MouseButtonEventArgs(
+				e.Button == System.Windows.Forms.MouseButtons.Left ? System.Windows.Input.MouseButton.Left : System.Windows.Input.MouseButton.Right,
+				Control.MouseDoubleClickEvent));
+		}
+
+		/// <summary>Keys go to the grid's PreviewKeyDown handlers, which move the selection themselves.</summary>
+		private void GridView_KeyDown(object sender, System.Windows.Forms.KeyEventArgs e)
+		{
+			if (e.KeyCode == System.Windows.Forms.Keys.Tab) return;
+			e.Handled = true;
+			RaiseEvent(new System.Windows.Input.KeyEventArgs(e.KeyData));
+		}
+
+		/// <summary>Shows the labels of the grid's ContextMenu; a click is their PreviewMouseDown.</summary>
+		private void ContextMenuStrip_Opening(object sender, CancelEventArgs e)
+		{
+			System.Windows.Forms.ContextMenuStrip strip = gridView.ContextMenuStrip;
+			strip.Items.Clear();
+			if (ContextMenu == null || ContextMenu.Items.Count == 0) { e.Cancel = true; return; }
+			ContextMenu.PlacementTarget = this;
+			foreach (object item in ContextMenu.Items)
+			{
+				UIElement element = item as UIElement;
+				ContentControl content = item as ContentControl;
+				strip.Items.Add(Convert.ToString(content != null ? content.Content : item), null, delegate
+				{
+					if (element != null)
+						element.RaiseEvent(new System.Windows.Input.MouseButtonEventArgs(System.Windows.Input.MouseButton.Left, PreviewMouseDownEvent));
+				});
+			}
 		}
 
 		public void SaveUserSettings(Settings.SettingsRepository settingsRepository, Settings.UserSettings settings) { }

@@ -1,6 +1,5 @@
 using System;
 using System.Windows.Controls;
-using System.Windows.Controls.Primitives;
 using System.Windows.Forms.Integration;
 using System.Windows.Forms;
 using Xceed.Wpf.DataGrid;

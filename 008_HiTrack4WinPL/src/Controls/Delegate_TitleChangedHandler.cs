@@ -1,4 +1,4 @@
-using System; using System.Collections.Generic; using System.Linq; using System.Text; using System.Windows.Media.Animation;
+using System; using System.Collections.Generic; using System.Linq; using System.Text;
 
 namespace HiTrack_4_Win_PL.Controls
 {

@@ -196,6 +196,7 @@ namespace HiTrack_4_Win_PL.Controls
 				{
 					try
 					{
+						if (FindForm() != null) FindForm().Close(); // Mono keeps a dialog left by ExitThread alone modal
 						System.Windows.Forms.Application.ExitThread();
 					}
 					catch(System.Threading.ThreadAbortException)

@@ -1,4 +1,4 @@
-using System; using System.Collections.Generic; using System.Linq; using System.Text; using System.IO; using System.Windows.Media.Imaging; using System.Windows; using System.Windows.Controls;  using System.Windows.Media;  using System.Windows.Input;  using HiTrack_4_Win_PL.Common; using System.Windows.Shapes;
+using System; using System.Collections.Generic; using System.Linq; using System.Text; using System.IO; using System.Windows; using System.Windows.Controls;  using System.Windows.Media;  using System.Windows.Input;  using HiTrack_4_Win_PL.Common;
 
 namespace HiTrack_4_Win_PL.Forms
 {

@@ -3,7 +3,6 @@ using System.Drawing;
 using System.Collections;
 using System.ComponentModel;
 using System.Windows.Forms;
-using System.Windows.Documents;
 
 
 namespace HiTrack_4_Win_PL.Forms

@@ -47,6 +47,9 @@ namespace HiTrack_4_Win_PL.Forms
 			this.ControlBox = false;
 			this.Controls.Add(this.MainPanel);
 			this.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None;
+			// Navigator shows a screen at client size 0 before docking it; on Mono an auto-scrolling
+			// panel smaller than its scroll bars throws, so the screen never gets that small.
+			this.MinimumSize = new System.Drawing.Size(100, 100);
 			this.Name = "TemplateForm";
 			this.ShowInTaskbar = false;
 			this.ResumeLayout(false);

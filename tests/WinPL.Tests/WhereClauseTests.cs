@@ -1,0 +1,48 @@
+using System;
+using System.Data;
+using HiTrack_4_Win_PL.Controls;
+using Xunit;
+
+namespace WinPL.Tests
+{
+    /// <summary>
+    /// The report launchers' pick lists (facilities, results, stages...) become the SQL
+    /// condition the report procedures receive: the ticked items' codes, in a list.
+    /// </summary>
+    public class WhereClauseTests
+    {
+        private static readonly Guid first = new Guid("11111111-1111-1111-1111-111111111111");
+        private static readonly Guid second = new Guid("22222222-2222-2222-2222-222222222222");
+
+        private static DataBoundCheckedListBox List(params bool[] ticks)
+        {
+            Display.Ensure();
+            DataTable t = new DataTable();
+            t.Columns.Add("code", typeof(Guid));
+            t.Columns.Add("description");
+            t.Rows.Add(first, "North");
+            t.Rows.Add(second, "South");
+            DataBoundCheckedListBox list = new DataBoundCheckedListBox();
+            list.DisplayMember = "description";
+            list.ValueMember = "code";
+            list.DataSource = t;
+            list.BindData(DataBoundCheckedListBox.CheckingLogic.External);
+            for (int i = 0; i < ticks.Length; i++)
+                list.SetItemChecked(i, ticks[i]);
+            return list;
+        }
+
+        [Fact]
+        public void TickedItemsBecomeAnInList()
+        {
+            Assert.Equal("facility_id in ('" + second + "')", List(false, true).GenerateWhereClause("facility_id"));
+        }
+
+        // Nothing ticked selects nothing, rather than everything.
+        [Fact]
+        public void NothingTickedMatchesNoRow()
+        {
+            Assert.Equal("facility_id in (NULL)", List(false, false).GenerateWhereClause("facility_id"));
+        }
+    }
+}
