@@ -326,7 +326,7 @@ Public Class PersonInfo
         ' Any birth year up to and including 1900 counts as unknown, and year, month and day are
         ' all set to DBNull. For example 1900 and 0 are cleared, while 1901 is kept.
         Dim nd As DateTime = Convert.ToDateTime(#1/1/1900#)
-        If personFlds.Contains("birthdate_yr") AndAlso personFlds("birthdate_yr") <= nd.Year Then
+        If personFlds.Contains("birthdate_yr") AndAlso Not IsDBNull(personFlds("birthdate_yr")) AndAlso personFlds("birthdate_yr") <= nd.Year Then
             personFlds("birthdate_yr") = DBNull.Value
             personFlds("birthdate_mo") = DBNull.Value
             personFlds("birthdate_dy") = DBNull.Value

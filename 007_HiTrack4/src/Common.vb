@@ -551,7 +551,7 @@ Public Module Common
         Return True
     End Function
 
-    Public Function CreateArray(ByVal ParamArray items() As Object) As Object
+    Public Function CreateArray(ByVal ParamArray items() As Object) As Object()
         Return items
     End Function
 

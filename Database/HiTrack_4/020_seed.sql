@@ -647,9 +647,12 @@ INSERT INTO `Result_Computation_Method` (`id`, `description`, `ears_to_consider`
   ('CAFE0BAD-FA1C-4398-9230-045F3CA22208', 'Right Disposition', 'R', NULL, NULL, NULL, 14, 'BBBBBBBB-FA1C-4398-9230-045D3CE59655', 'Y', NULL, 'BBBBBBBB-FA1C-4398-9230-045D3CE59655', '2026-01-01 00:00:00', 'admin'),
   ('CAFE0BAD-FA1C-4398-9230-045F3CA22209', 'SF Disposition', 'B', NULL, NULL, NULL, 15, 'BBBBBBBB-FA1C-4398-9230-045D3CE59655', 'Y', NULL, 'BBBBBBBB-FA1C-4398-9230-045D3CE59655', '2026-01-01 00:00:00', 'admin');
 
-INSERT INTO `Risk_Indicator` (`id`, `label`, `description`, `list_order`, `visibility`, `risk_level`, `default_value`, `required`, `auto_fill_condition`, `change_datetime`, `change_user_id`) VALUES
-  ('A0C0BBB1-FA1C-4398-9230-045D3CE59602', 'NICU > 48 hrs', 'NICU stay of more than 48 hours', 1, 1, 1, 'N', 'N', NULL, '2026-01-01 00:00:00', 'admin'),
-  ('A0C0BBB1-FA1C-4398-9230-045D3CE59605', 'Birth Weight', 'Low birth weight', 2, 1, 1, 'N', 'N', NULL, '2026-01-01 00:00:00', 'admin');
+INSERT INTO `Risk_Indicator_Group` (`id`, `label`, `list_order`, `description`, `change_datetime`, `change_user_id`, `facility_id`) VALUES
+  ('A4D5A1F5-A215-4779-9BE3-9DCF82CFBD8E', 'Risk Indicators', 1, 'Risk Indicators', '2026-01-01 00:00:00', 'admin', NULL);
+
+INSERT INTO `Risk_Indicator` (`id`, `label`, `description`, `list_order`, `visibility`, `risk_level`, `default_value`, `required`, `auto_fill_condition`, `change_datetime`, `change_user_id`, `group_id`) VALUES
+  ('A0C0BBB1-FA1C-4398-9230-045D3CE59602', 'NICU > 48 hrs', 'NICU stay of more than 48 hours', 1, 1, 1, 'N', 'N', NULL, '2026-01-01 00:00:00', 'admin', 'A4D5A1F5-A215-4779-9BE3-9DCF82CFBD8E'),
+  ('A0C0BBB1-FA1C-4398-9230-045D3CE59605', 'Birth Weight', 'Low birth weight', 2, 1, 1, 'N', 'N', NULL, '2026-01-01 00:00:00', 'admin', 'A4D5A1F5-A215-4779-9BE3-9DCF82CFBD8E');
 
 INSERT INTO `Letter` (`id`, `title`, `description`, `use_criteria`, `date_obsoleted`, `letter_type`, `recipient_role`, `list_order`, `change_datetime`, `change_user_id`) VALUES
   ('CCCCCCCC-FA1C-4398-9230-045D3CE59800', 'Inpatient Pass PC', 'Inpatient Pass PC', NULL, NULL, 'CCCCCCCC-FA1C-4398-9230-045D3CE59800', 'CAAABBBB-FA1C-4398-9230-045D3CE59657', 1, '2026-01-01 00:00:00', 'admin'),
@@ -715,7 +718,8 @@ INSERT INTO `Access_Right` (`id`, `description`, `change_datetime`, `change_user
   ('D28C1AD9-BDB5-5F85-A50D-581C71287A71', 'External Links', '2026-01-01 00:00:00', 'admin'),
   ('3983B539-866A-59F5-8F0D-AAB67A0CF3D1', 'Lab Testing', '2026-01-01 00:00:00', 'admin'),
   ('25D9892B-F1A4-524B-9A5C-3173A726C923', 'CDC Report', '2026-01-01 00:00:00', 'admin'),
-  ('AD828C7A-A4E3-557E-9FFB-6547535AC12D', 'Intervention', '2026-01-01 00:00:00', 'admin');
+  ('AD828C7A-A4E3-557E-9FFB-6547535AC12D', 'Intervention', '2026-01-01 00:00:00', 'admin'),
+  ('9231A8C0-90ED-4A1D-BC6D-2A65D1A76F9E', 'Administration', '2026-01-01 00:00:00', 'admin');
 
 INSERT INTO `User_Group_Possesses_Access_Right` (`user_group_id`, `access_right_id`, `change_datetime`, `change_user_id`) VALUES
   ('F18F29CE-A67B-4871-90E5-92620118DE17', '76E0614A-B0B2-552A-8A7B-0152FDF21A7D', '2026-01-01 00:00:00', 'admin'),
@@ -739,6 +743,7 @@ INSERT INTO `User_Group_Possesses_Access_Right` (`user_group_id`, `access_right_
   ('F18F29CE-A67B-4871-90E5-92620118DE17', '3983B539-866A-59F5-8F0D-AAB67A0CF3D1', '2026-01-01 00:00:00', 'admin'),
   ('F18F29CE-A67B-4871-90E5-92620118DE17', '25D9892B-F1A4-524B-9A5C-3173A726C923', '2026-01-01 00:00:00', 'admin'),
   ('F18F29CE-A67B-4871-90E5-92620118DE17', 'AD828C7A-A4E3-557E-9FFB-6547535AC12D', '2026-01-01 00:00:00', 'admin'),
+  ('F18F29CE-A67B-4871-90E5-92620118DE17', '9231A8C0-90ED-4A1D-BC6D-2A65D1A76F9E', '2026-01-01 00:00:00', 'admin'),
   ('3324FE7B-97DE-421F-8F2F-92620118E647', '76E0614A-B0B2-552A-8A7B-0152FDF21A7D', '2026-01-01 00:00:00', 'admin'),
   ('3324FE7B-97DE-421F-8F2F-92620118E647', '318ADEC5-DE48-5F78-B862-BC77DD2357F0', '2026-01-01 00:00:00', 'admin'),
   ('3324FE7B-97DE-421F-8F2F-92620118E647', '3F8C99FF-A721-5537-9A1E-1776538BB597', '2026-01-01 00:00:00', 'admin'),
@@ -883,7 +888,8 @@ INSERT INTO `Facility` (`id`, `is_person`, `system_use_type`, `party_name`, `agg
 
 INSERT INTO `Party` (`id`, `is_person`, `system_use_type`, `party_name`, `aggregate_site_id`, `alt_id`, `visibility`, `preferred_locator`, `deleted`, `entered_on`, `change_datetime`, `change_user_id`) VALUES
   ('115A570F-AA48-547A-B5AE-B920032BB189', 'N', NULL, 'Main Facility', NULL, NULL, 1, NULL, 'N', '2026-01-01 00:00:00', '2026-01-01 00:00:00', 'admin'),
-  ('B7CC33E8-1D38-53AB-8357-F456BE15A8C6', 'Y', NULL, 'Administrator', NULL, NULL, 1, NULL, 'N', '2026-01-01 00:00:00', '2026-01-01 00:00:00', 'admin');
+  ('B7CC33E8-1D38-53AB-8357-F456BE15A8C6', 'Y', NULL, 'Administrator', NULL, NULL, 1, NULL, 'N', '2026-01-01 00:00:00', '2026-01-01 00:00:00', 'admin'),
+  ('F066E1A3-4091-4F04-A595-E4346D0BCF17', 'Y', 'CCCCCCCC-FA1C-4398-9230-045D3CE59642', 'Audiologist', NULL, NULL, 1, NULL, 'N', '2026-01-01 00:00:00', '2026-01-01 00:00:00', 'admin');
 
 INSERT INTO `Protocol_Used_By_Facility` (`facility_id`, `protocol_id`, `change_datetime`, `change_user_id`) VALUES
   ('115A570F-AA48-547A-B5AE-B920032BB189', 'ABABABAB-FA1C-4398-9230-045D31321600', '2026-01-01 00:00:00', 'admin');
@@ -926,6 +932,10 @@ INSERT INTO `Letter_Usage` (`letter_id`, `facility_id`, `change_datetime`, `chan
 INSERT INTO `Person` (`id`, `is_person`, `person_type`, `deceased`, `last_name`, `first_name`, `party_name`, `visibility`, `deleted`, `entered_on`, `change_datetime`, `change_user_id`) VALUES
   ('B7CC33E8-1D38-53AB-8357-F456BE15A8C6', 'Y', NULL, 'N', 'Administrator', 'System', 'Administrator', 1, 'N', '2026-01-01 00:00:00', '2026-01-01 00:00:00', 'admin');
 
+-- The Main Facility's audiologist.
+INSERT INTO `Person` (`id`, `is_person`, `system_use_type`, `deceased`, `last_name`, `first_name`, `party_name`, `visibility`, `deleted`, `entered_on`, `change_datetime`, `change_user_id`) VALUES
+  ('F066E1A3-4091-4F04-A595-E4346D0BCF17', 'Y', 'CCCCCCCC-FA1C-4398-9230-045D3CE59642', 'N', 'Audiologist', 'Staff', 'Audiologist', 1, 'N', '2026-01-01 00:00:00', '2026-01-01 00:00:00', 'admin');
+
 INSERT INTO `HT_User` (`id`, `username`, `password`, `password_expiration_date`, `days_to_expire`, `active`, `change_datetime`, `change_user_id`, `known_to_site_id`, `password_changed_datetime`) VALUES
   ('B7CC33E8-1D38-53AB-8357-F456BE15A8C6', 'admin', CONCAT('y?', CHAR(20), '??T,u'), NULL, NULL, 'Y', '2026-01-01 00:00:00', 'admin', NULL, '2026-01-01 00:00:00');
 
@@ -936,7 +946,8 @@ INSERT INTO `Contact_Role` (`contact_id`, `for_party_id`, `contact_role_type`, `
   ('B7CC33E8-1D38-53AB-8357-F456BE15A8C6', '115A570F-AA48-547A-B5AE-B920032BB189', 'CAAABBBB-FA1C-4398-9230-045D3CE59655', '2026-01-01 00:00:00', NULL, '2026-01-01 00:00:00', 'admin');
 
 INSERT INTO `Party_Known_To_Facility` (`party_id`, `facility_id`, `change_datetime`, `change_user_id`) VALUES
-  ('B7CC33E8-1D38-53AB-8357-F456BE15A8C6', '115A570F-AA48-547A-B5AE-B920032BB189', '2026-01-01 00:00:00', 'admin');
+  ('B7CC33E8-1D38-53AB-8357-F456BE15A8C6', '115A570F-AA48-547A-B5AE-B920032BB189', '2026-01-01 00:00:00', 'admin'),
+  ('F066E1A3-4091-4F04-A595-E4346D0BCF17', '115A570F-AA48-547A-B5AE-B920032BB189', '2026-01-01 00:00:00', 'admin');
 
 INSERT INTO `Reports_Config` (`ReportID`, `Title`, `Description`, `facility_use`, `central_use`, `list_order`, `date_obsoleted`, `report_category`) VALUES
   (1, 'Inpatient Screening', 'This report lists infants known to the current Facility or Facility Group.', 'Y', 'Y', 1, NULL, 0),

@@ -368,7 +368,7 @@ END$$
 DROP PROCEDURE IF EXISTS procAccessRights$$
 CREATE PROCEDURE procAccessRights(IN user_group_id CHAR(36))
 BEGIN
-    SELECT a.id, a.description
+    SELECT a.id, a.description, a.description AS explanation -- the group builder's hover text
       FROM Access_Right a
      WHERE EXISTS (SELECT 1 FROM User_Group_Possesses_Access_Right r
                     WHERE r.access_right_id = a.id AND r.user_group_id = user_group_id)
@@ -378,7 +378,7 @@ END$$
 DROP PROCEDURE IF EXISTS procNotAccessRights$$
 CREATE PROCEDURE procNotAccessRights(IN user_group_id CHAR(36))
 BEGIN
-    SELECT a.id, a.description
+    SELECT a.id, a.description, a.description AS explanation -- the group builder's hover text
       FROM Access_Right a
      WHERE NOT EXISTS (SELECT 1 FROM User_Group_Possesses_Access_Right r
                         WHERE r.access_right_id = a.id AND r.user_group_id = user_group_id)
@@ -697,7 +697,8 @@ DROP PROCEDURE IF EXISTS procGetMedicalPersons$$
 CREATE PROCEDURE procGetMedicalPersons(IN facility_id CHAR(36), IN sys_use_type CHAR(36))
 BEGIN
     SELECT p.id, p.is_person, p.first_name, p.last_name, p.middle_names, p.organization, p.party_name,
-           p.alt_id, p.system_use_type, p.job_title,
+           p.alt_id, p.system_use_type, p.job_title, p.visibility,
+           IF(IFNULL(p.is_person, 'Y') = 'Y', 'Person', 'Organization') AS database_table,
            COALESCE(NULLIF(TRIM(CONCAT_WS(' ', p.first_name, p.last_name)), ''), p.organization, p.party_name) AS FullName
       FROM Person p
      WHERE (sys_use_type IS NULL OR p.system_use_type = sys_use_type)

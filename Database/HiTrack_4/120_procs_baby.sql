@@ -219,7 +219,7 @@ BEGIN
     VALUES (id, IFNULL(is_person, 'Y'), system_use_type,
             LEFT(IF(last_name IS NULL AND first_name IS NULL, organization,
                     CONCAT_WS(', ', last_name, first_name)), 102),
-            alt_id, visibility, preferred_locator, IFNULL(deleted, 'N'), NOW(), NOW(), NOW(), change_user_id);
+            alt_id, IFNULL(visibility, 1), preferred_locator, IFNULL(deleted, 'N'), NOW(), NOW(), NOW(), change_user_id);
     IF facility_id IS NOT NULL THEN
         INSERT IGNORE INTO Party_Known_To_Facility (party_id, facility_id, change_datetime, change_user_id)
         VALUES (id, facility_id, NOW(), change_user_id);
@@ -239,7 +239,7 @@ BEGIN
                         preferred_language_code, organization, education_level, party_name,
                         entered_on, record_change_datetime, change_datetime, change_user_id)
     VALUES (id, IFNULL(is_person, 'Y'), system_use_type, preferred_locator, IFNULL(deleted, 'N'), alt_id,
-            visibility, person_type, deceased_date_dy, deceased_date_mo, deceased_date_yr, deceased,
+            IFNULL(visibility, 1), person_type, deceased_date_dy, deceased_date_mo, deceased_date_yr, deceased,
             last_name, first_name, middle_names, national_id, birthdate_dy, birthdate_mo, birthdate_yr,
             suffix, honorific, preferred_name, gender, job_title, preferred_language_code, organization,
             education_level,
@@ -711,7 +711,12 @@ BEGIN
               FROM Person_Assigned_Medical_ID_for_Birth_at_Facility m
               LEFT JOIN Party f ON f.id = m.facility_id
              WHERE m.person_id = b.id AND NOT (m.IDNumber <=> L.baby_IDNumber)) AS med_id_info,
-           b.deceased_date_dy, b.deceased_date_mo, b.deceased_date_yr
+           b.deceased_date_dy, b.deceased_date_mo, b.deceased_date_yr,
+           L.nursery_description AS nursery_desc, L.Doctor AS PCP_FullName,
+           (SELECT cr.contact_id FROM Contact_Role cr
+             WHERE cr.for_party_id = b.id AND cr.role_end IS NULL
+               AND cr.contact_role_type = 'CAAABBBB-FA1C-4398-9230-045D3CE59645'
+             ORDER BY cr.role_start DESC LIMIT 1) AS PCP_ID
       FROM Baby b
       JOIN vwBabyListRow L ON L.baby_id = b.id
      WHERE b.id = babyId;
@@ -953,12 +958,12 @@ BEGIN
         @ht_from = DATE_SUB(CURDATE(), INTERVAL IFNULL(appt_days_behind, 0) DAY),
         @ht_to = DATE_ADD(CURDATE(), INTERVAL IFNULL(appt_days_ahead, 0) + 1 DAY);
     SET @ht_sql = CONCAT(
-        'SELECT BF.id, BF.nursery_level_code, BF.baby_state, L.nursery_description AS description, L.FullName, ',
-        'BF.gender, BF.birth_datetime, BF.birthing_facility_id, L.birth_facility AS party_name, MEDI.IDNumber, ',
+        'SELECT BF.id, BF.nursery_level_code, L.nursery_description AS description, L.FullName, ',
+        'BF.gender, BF.birth_datetime, BF.birthing_facility_id, MEDI.IDNumber, ',
         'L.stateName, BF.baby_state AS stateCode, L.baby_stageName, BF.baby_ehdi_stage AS baby_stageCode, ',
         'L.tracking_status_description AS tracking_status, BF.tracking_status AS tsc, BF.protocol_used, ',
         'L.birth_facility, BF.responsible_facility, L.HeadResultIn, L.InDate, L.HeadResultOut, L.OutDate, L.Doctor, ',
-        'L.baby_entered_on AS entered_on, L.SourceFacilityName, BF.record_change_datetime, ',
+        'L.baby_entered_on AS entered_on, L.SourceFacilityName, ',
         IF(appt, '(SELECT MIN(e.event_date) FROM Event e WHERE e.baby_id = BF.id AND e.event_date >= ? AND e.event_date < ?)',
                  'CAST(NULL AS DATETIME)'), ' AS next_ra ',
         'FROM Baby BF JOIN vwBabyListRow L ON L.baby_id = BF.id ',
@@ -1089,15 +1094,19 @@ BEGIN
                 OR b.responsible_facility IN (SELECT g.facility_id FROM Facility_In_Group g WHERE g.group_id = g_or_f_id))
            AND (count_start_date IS NULL OR b.birth_datetime >= count_start_date)
            AND (count_end_date IS NULL OR b.birth_datetime <= count_end_date))
-    SELECT CAST(s.code AS CHAR(38)) AS str_code, s.alt_code, s.label, s.description, s.UITreeDepth, s.UITreeSequence,
+    -- k.m = 1: the marker row the file cabinet splits its drawers at ("Account for Babies", first
+    -- of the no-action drawer), just after No Action Needed.
+    SELECT IF(k.m = 1, 'AD105D1A-B10F-ACE0-0000-000000000006', CAST(s.code AS CHAR(38))) AS str_code, s.alt_code,
+           IF(k.m = 1, 'Account for Babies', s.label) AS label, IF(k.m = 1, 'Account for Babies', s.description) AS description,
+           s.UITreeDepth + k.m AS UITreeDepth, s.UITreeSequence,
            s.UIAction,
            CAST((SELECT COUNT(*) FROM babies x JOIN tree t ON t.below = x.baby_state
                   WHERE t.code = s.code
                     AND (s.parent_state_code IS NULL
                          OR x.tracking_status IN ('AD105D1A-B10F-ACE0-0000-000000000001', 'AD105D1A-B10F-ACE0-0000-000000000006')))
                 AS SIGNED) AS BabyCount,
-           s.parent_state_code, s.folder_description
-      FROM Protocol_State s
+           IF(k.m = 1, s.code, s.parent_state_code) AS parent_state_code, s.folder_description
+      FROM Protocol_State s JOIN (SELECT 0 AS m UNION ALL SELECT 1) k ON k.m = 0 OR s.code = 'BBBBBBBB-FA1C-4398-9230-045D3CE59657'
      WHERE s.date_obsoleted IS NULL
        AND (s.parent_state_code IS NULL
             OR s.code IN (SELECT sp.state_code FROM State_Is_For_Protocol sp
@@ -1105,7 +1114,7 @@ BEGIN
                                                      WHERE pf.facility_id = g_or_f_id
                                                         OR pf.facility_id IN (SELECT g.facility_id FROM Facility_In_Group g WHERE g.group_id = g_or_f_id)))
             OR NOT EXISTS (SELECT 1 FROM Protocol_Used_By_Facility pf WHERE pf.facility_id = g_or_f_id))
-     ORDER BY s.UITreeSequence;
+     ORDER BY s.UITreeSequence, k.m;
 END$$
 
 DELIMITER ;

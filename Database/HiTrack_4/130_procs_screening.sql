@@ -91,9 +91,13 @@ DELIMITER $$
 DROP PROCEDURE IF EXISTS procEventListForBabyTest$$
 CREATE PROCEDURE procEventListForBabyTest(IN baby_id CHAR(36), IN event_type VARCHAR(1))
 BEGIN
-    SELECT e.id, e.baby_id, e.facility_id, e.medical_person_id, e.event_status_code, e.stage_code,
+    -- An event merged without its stage (screening equipment files) is taken as inpatient up to
+    -- the discharge, outpatient after it, as procTestListForBaby tells them apart.
+    SELECT e.id, e.baby_id, e.facility_id, e.medical_person_id, e.event_status_code,
+           IFNULL(e.stage_code, IF(b.baby_discharge IS NULL OR e.event_date <= b.baby_discharge,
+                  'BBBBBBBB-FA1C-4398-9230-045D3CE59643', 'BBBBBBBB-FA1C-4398-9230-045D3CE59652')) AS stage_code,
            e.nursery_level_code, e.event_date, e.change_user_id, e.change_datetime, e.event_type
-    FROM Event e
+    FROM Event e LEFT JOIN Baby b ON b.id = e.baby_id
     WHERE e.baby_id = baby_id AND (event_type IS NULL OR e.event_type = event_type)
     ORDER BY e.event_date;
 END$$

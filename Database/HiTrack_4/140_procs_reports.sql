@@ -1175,14 +1175,14 @@ CREATE PROCEDURE procReportCompleteList()
 BEGIN
     DECLARE c INT DEFAULT 0;
     WHILE c <= 3 DO
-        SELECT rc.Title AS Report_Title, rc.ReportID,
+        SELECT rc.Title AS Report_Title, rc.ReportID, rc.Description AS Report_Description,
                ELT(c + 1, 'Baby Lists', 'Summary Reports', 'Data Reports', 'Data Cleaning') AS Report_Category_Description
           FROM Reports_Config rc
          WHERE rc.date_obsoleted IS NULL AND IFNULL(rc.report_category, 0) = c
          ORDER BY rc.list_order;
         SET c = c + 1;
     END WHILE;
-    SELECT IFNULL(fs.name, 'User Defined Report') AS Report_Title, fs.id AS ReportID,
+    SELECT IFNULL(fs.name, 'User Defined Report') AS Report_Title, fs.id AS ReportID, fs.name AS Report_Description,
            'User Defined Reports' AS Report_Category_Description
       FROM Form_Settings fs
      WHERE fs.form_id = 34

@@ -22,7 +22,8 @@ Public Class BabyLetters
         Dim ei_letters As Boolean = False
         Dim other_facility_letters As Integer = 0
         Dim started As Date
-        dgPending.DataSource = gen.PendingLetters("B"c, sc.Baby.Id, sc.Facility.Id, ei_letters, other_facility_letters, started, BusinessLayer.Common.DATE_NULL).Tables("procPendingLetters")
+        ' Bound through a DataView: a typed table binds by its row properties, which throw on an empty date.
+        dgPending.DataSource = gen.PendingLetters("B"c, sc.Baby.Id, sc.Facility.Id, ei_letters, other_facility_letters, started, BusinessLayer.Common.DATE_NULL).Tables("procPendingLetters").DefaultView
         dgPending.DataBind()
         dgRequests.DataSource = gen.LettersForBabyState(sc.Facility.Id, sc.Baby.ProtocolState.StateId).Tables("Letter_Is_For_State_And_Baby_Role")
         dgRequests.DataBind()
