@@ -94,6 +94,14 @@ Partial Public Class DataTranslator
         gidBatchID = newbatch.GetBatchID
         Dim params As New Hashtable
         params.Add("batch_id", gidBatchID)
+        ' A transfer file's rows carry no merge status: they go in as imported, for the merger to take.
+        For Each t As DataTable In dsHT4Data.Tables
+            If t.Columns.Contains("merge_status") Then
+                For Each r As DataRow In t.Select("merge_status IS NULL")
+                    r("merge_status") = Merger.MergeRowStatus.Imported
+                Next
+            End If
+        Next
         dsHT4Data.UpdateWithParams(params)
 
         Return gidBatchID

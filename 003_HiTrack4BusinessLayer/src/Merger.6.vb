@@ -331,6 +331,8 @@ Partial Public Class Merger
     If Not blnSyncMergerDataSet Then
       mdsRowsByStatus = New HT4MergeDataSet(Me.MergeConnectString(False), HT4MergeDataSet.State.Merge, Me.intMergeConnectionTimeout)
     Else
+      ' The merger's own set is made on first use (a manual merge before any automatic one).
+      If mdsMerge Is Nothing Then ClearAllCachedMergeRows()
       mdsRowsByStatus = mdsMerge
       If strOptionalMergeViewName <> "" Then
         mdsRowsByStatus.Tables(strOptionalMergeViewName).Clear()

@@ -482,6 +482,10 @@ Partial Public Class Merger
     End Property
 
     Public Function GetMergeHistory(ByVal dteStartDate As DateTime) As DataSet
+        If mdsMatchHistory Is Nothing Then
+            mdsMatchHistory = New DataAccess.MatchHistoryDataSet(mstrCandidateConnect)
+            mdsMatchHistory.SetSessionVariables(mstrCurrentUserName, intMergeConnectionTimeout)
+        End If
         Return mdsMatchHistory.GetMergeHistoryForFacility(mgidMergingFacility, dteStartDate)
     End Function
 

@@ -19,6 +19,7 @@
       <SelectedItemStyle BackColor="#C8D8F0" /></asp:DataGrid></div>
     <div><asp:Label ID="lblRowLimit" runat="server" /></div>
     <div><b>Merge Data</b><br /><asp:DataGrid ID="dgdMergeData" runat="server">
+      <Columns><asp:ButtonColumn Text="Details" CommandName="Details" /></Columns>
       <SelectedItemStyle BackColor="#C8D8F0" /></asp:DataGrid></div>
     <div><asp:Button ID="btnMergeExisting" runat="server" Text="Merge Existing" /></div>
     <div><asp:Button ID="btnCleanMergeDB" runat="server" Text="Clean Merge DB" /></div>

@@ -31,7 +31,7 @@
         <div><asp:Label ID="Label2" runat="server" /></div>
         <b>Merge Report</b><br /><asp:DataGrid ID="dgdMergeReport" runat="server"></asp:DataGrid>
         <div><asp:Label ID="Label3" runat="server" /></div>
-        <b>Status Counts</b><br /><asp:DataGrid ID="dgdStatusCounts" runat="server"></asp:DataGrid>
+        <b>Status Counts</b><br /><asp:DataGrid ID="dgdStatusCounts" runat="server"><Columns><asp:ButtonColumn Text="Review" CommandName="Review" /></Columns></asp:DataGrid>
         <div>
           <asp:Button ID="btnClearAndGo" runat="server" Text="Review Batch" />
           <asp:Button ID="btnWordOnPending" runat="server" Text="Pending Letters" />

@@ -142,9 +142,9 @@ Public Class MergeData
                 Try
                     ' The upload is renamed with a unique suffix so it no longer matches the
                     ' expected file name, and a later upload of the same type is not rejected as
-                    ' "already uploaded". The path is upper-cased before the replace, so the new
-                    ' name comes out in upper case apart from the inserted bare name and suffix.
-                    Rename(strImportedfile, Replace(UCase(strImportedfile), UCase(Session("MergeFilename")), strFilename.ToString & UniqueFilename(Now, "imptd")))
+                    ' "already uploaded". The name is replaced ignoring case; the folder keeps its
+                    ' case (the server's file system tells cases apart).
+                    Rename(strImportedfile, Replace(strImportedfile, Session("MergeFilename"), strFilename.ToString & UniqueFilename(Now, "imptd"), 1, -1, CompareMethod.Text))
                 Catch ex As Exception
                     lblImportMessage.Text = "Server could not rename uploaded file! "
                 End Try
@@ -499,7 +499,7 @@ Public Class MergeData
                 strImportedfile = mstrBaseDir & Session("MergeFilename")
                 Dim strBareFilename As String = Replace(System.IO.Path.GetFileName(strImportedfile), System.IO.Path.GetExtension(strImportedfile), "")
                 Try
-                    Rename(strImportedfile, Replace(UCase(strImportedfile), UCase(Session("MergeFilename")), strBareFilename.ToString & UniqueFilename(Now, "imptd")))
+                    Rename(strImportedfile, Replace(strImportedfile, Session("MergeFilename"), strBareFilename.ToString & UniqueFilename(Now, "imptd"), 1, -1, CompareMethod.Text))
                 Catch ex As Exception
                     lblImportMessage.Text = "Could not rename uploaded file!"
                 End Try

@@ -152,7 +152,11 @@ DROP PROCEDURE IF EXISTS procBatchSelect$$
 CREATE PROCEDURE procBatchSelect(IN facility_id CHAR(36), IN oldest_startdate DATETIME, IN batch_id CHAR(36), IN loadcounts CHAR(1))
 BEGIN
     SELECT b.id, b.facility_id, b.data_source_id, b.start_datetime, b.stop_datetime, b.error_count, b.warning_count,
-           b.batch_status, b.uses_merge_level,
+           b.batch_status,
+           -- the batch's merge level and name are its merge source's (HiTrack_4 Equipment and its type)
+           COALESCE(b.uses_merge_level, (SELECT t.uses_merge_level FROM HiTrack_4.Equipment e JOIN HiTrack_4.Equipment_Type t
+               ON t.ID = e.Equipment_Type WHERE e.ID = b.data_source_id)) AS uses_merge_level,
+           (SELECT e.EquipmentName FROM HiTrack_4.Equipment e WHERE e.ID = b.data_source_id) AS data_source,
            CASE WHEN loadcounts = 'Y' THEN
                (SELECT COUNT(*) FROM Baby x WHERE x.batch_id = b.id AND x.merge_status IN (0,2,4,6,11))
              + (SELECT COUNT(*) FROM Test x WHERE x.batch_id = b.id AND x.merge_status IN (0,2,4,6,11))
@@ -163,6 +167,12 @@ BEGIN
       AND (batch_id IS NULL OR b.id = batch_id)
       AND (oldest_startdate IS NULL OR b.start_datetime >= oldest_startdate)
     ORDER BY b.start_datetime DESC;
+    -- The batches' facilities with their name and protocol (003 ImportBatch.AddFacilityInfo).
+    SELECT f.id AS facility_id, f.party_name,
+           (SELECT MIN(p.protocol_id) FROM HiTrack_4.Protocol_Used_By_Facility p WHERE p.facility_id = f.id) AS protocol_id
+    FROM HiTrack_4.Facility f
+    WHERE f.id IN (SELECT b.facility_id FROM Import_Batch b WHERE (facility_id IS NULL OR b.facility_id = facility_id)
+                   AND (batch_id IS NULL OR b.id = batch_id));
 END$$
 
 DROP PROCEDURE IF EXISTS procBatchCreate$$
@@ -602,19 +612,19 @@ INSERT IGNORE INTO Merge_View_SQLCommand (ID, view_id, command_text, command_typ
   (83, 8, 'CSF,test,ear,result,test_date', 'U', 1, 'N', NULL, NULL);
 
 INSERT IGNORE INTO Merge_View_Field (ID, view_id, merge_field, dest_field, conv_function, overwrite_option, UI_usage, UI_sequence, merge_level) VALUES
-  (51, 5, 'party_name', 'party_name', NULL, 'N', 'Name', 1, NULL),
-  (31, 3, 'last_name', 'last_name', NULL, 'N', 'Last Name', 1, NULL),
-  (32, 3, 'first_name', 'first_name', NULL, 'N', 'First Name', 2, NULL),
-  (33, 3, 'middle_names', 'middle_names', NULL, 'N', 'Middle Names', 3, NULL),
-  (34, 3, 'gender', 'gender', NULL, 'N', 'Gender', 4, NULL),
-  (35, 3, 'birth_datetime', 'birth_datetime', NULL, 'N', 'Birth Date', 5, NULL),
-  (36, 3, 'weight', 'weight', NULL, 'N', 'Weight', 6, NULL),
-  (37, 3, 'brn', 'brn', NULL, 'N', 'Medical Record', 7, NULL),
-  (71, 7, 'event_date', 'event_date', NULL, 'N', 'Event Date', 1, NULL),
-  (72, 7, 'event_type', 'event_type', NULL, 'N', 'Event Type', 2, NULL),
-  (81, 8, 'ear', 'ear', NULL, 'N', 'Ear', 1, NULL),
-  (82, 8, 'result', 'result', NULL, 'N', 'Result', 2, NULL),
-  (83, 8, 'test_date', 'test_date', NULL, 'N', 'Test Date', 3, NULL);
+  (51, 5, 'party_name', 'party_name', NULL, 'N', 'P', 1, NULL),
+  (31, 3, 'last_name', 'last_name', NULL, 'N', 'P', 1, NULL),
+  (32, 3, 'first_name', 'first_name', NULL, 'N', 'P', 2, NULL),
+  (33, 3, 'middle_names', 'middle_names', NULL, 'N', 'U', 3, NULL),
+  (34, 3, 'gender', 'gender', NULL, 'N', 'U', 4, NULL),
+  (35, 3, 'birth_datetime', 'birth_datetime', NULL, 'N', 'U', 5, NULL),
+  (36, 3, 'weight', 'weight', NULL, 'N', 'U', 6, NULL),
+  (37, 3, 'brn', 'brn', NULL, 'N', 'U', 7, NULL),
+  (71, 7, 'event_date', 'event_date', NULL, 'N', 'U', 1, NULL),
+  (72, 7, 'event_type', 'event_type', NULL, 'N', 'P', 2, NULL),
+  (81, 8, 'ear', 'ear', NULL, 'N', 'P', 1, NULL),
+  (82, 8, 'result', 'result', NULL, 'N', 'P', 2, NULL),
+  (83, 8, 'test_date', 'test_date', NULL, 'N', 'U', 3, NULL);
 
 -- Candidate searches, tried in filter_sequence order until a high confidence match: the same
 -- row again, then (babies) the same name and birth date, or the same birth date and record number.

@@ -93,7 +93,8 @@ DROP PROCEDURE IF EXISTS procMergeHistoryForFacility$$
 CREATE PROCEDURE procMergeHistoryForFacility(IN facility_id CHAR(36), IN start_date DATETIME)
 BEGIN
     SELECT h.history_id AS id, h.facility_id, h.batch_id, h.started_datetime, h.finished_datetime, h.invalidated_datetime,
-           h.merge_result, h.total_rows_added, h.total_rows_updated, h.baby_rows_added, h.baby_rows_updated
+           h.merge_result, h.total_rows_added, h.total_rows_updated, h.baby_rows_added, h.baby_rows_updated,
+           (SELECT b.source_file FROM HT4Merge.Import_Batch b WHERE b.id = h.batch_id) AS source_file
     FROM Merge_History_For_Facility h
     WHERE h.facility_id = facility_id AND (start_date IS NULL OR h.started_datetime >= start_date)
     ORDER BY h.started_datetime DESC;
