@@ -37,7 +37,7 @@ namespace HiTrack_4_Win_PL.Forms
         private void ddlStage_SelectedIndexChanged(object sender, EventArgs e)
         {
             if (!(ddlStage.SelectedValue is Guid)) return;
-            DataTable byProtocol = dsMetaData.Tables["ClassificationsByProtocol"];
+            DataTable byProtocol = dsMetaData.Tables["Conditions"];
             // One entry per classification of the stage, whatever protocols use it.
             DataTable dt = byProtocol.Clone();
             foreach (DataRow dr in byProtocol.Select("stage_code = '" + ddlStage.SelectedValue.ToString() + "'"))

@@ -222,7 +222,7 @@ namespace HiTrack_4_Win_PL.Forms
                 DataGridViewColumn col = isBool ? (DataGridViewColumn)new DataGridViewCheckBoxColumn() : new DataGridViewTextBoxColumn();
                 col.DataPropertyName = mappingNames[i];
                 col.HeaderText = displayNames[i];
-                col.Width = Math.Max(widths[i], 2);
+                col.Width = Math.Max(widths[i], col.MinimumWidth);
                 col.Visible = widths[i] > 0 && dt.Columns.Contains(mappingNames[i]);
                 col.ReadOnly = !isBool;
                 grid.Columns.Add(col);

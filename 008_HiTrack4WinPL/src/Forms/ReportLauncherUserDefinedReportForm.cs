@@ -47,7 +47,7 @@ namespace HiTrack_4_Win_PL.Forms
                 HiTrack_4_Win_PL.Controls.ReportCondition.ReportElement.m_Elements.Clear();
                 HiTrack_4_Win_PL.Controls.ReportCondition.ReportElement.m_Elements = null;
             }
-            dsReportDDL = generator.getReportDDL();
+            dsReportDDL = HiTrack_4_Reports.ReportCommon.getReportDDL(MainForm.Session.DataConnection.ConnectString);
             reportGeneralCondition1.loadDDLData(ref dsReportDDL);
             IReport report = generator;
             reportExtraCondition1.initializeVariables(ref report);

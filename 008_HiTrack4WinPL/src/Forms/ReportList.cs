@@ -304,7 +304,7 @@ namespace HiTrack_4_Win_PL.Forms
                 MyColumns[i].HeaderText = headerText[i];
                 MyColumns[i].DisplayIndex = i;
                 MyColumns[i].DataPropertyName = dataPropertyName[i];
-                MyColumns[i].Width = width[i];
+                MyColumns[i].Width = Math.Max(width[i], MyColumns[i].MinimumWidth);
                 if (headerText[i].EndsWith("Date"))
                     MyColumns[i].DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter;
             }

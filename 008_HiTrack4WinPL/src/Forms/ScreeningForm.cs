@@ -83,6 +83,7 @@ namespace HiTrack_4_Win_PL.Forms
             ddlStage.DisplayMember = "description";
             ddlStage.ValueMember = "code";
             ddlStage.DataSource = dsDDL.Tables["EHDI_Stage"];
+            ddlStage_SelectedIndexChanged(ddlStage, EventArgs.Empty);   // Mono raises no change for a list of one stage (lab testing)
 
             BindScreener(ddlRightScreener);
             BindScreener(ddlLeftScreener);
@@ -207,7 +208,7 @@ namespace HiTrack_4_Win_PL.Forms
                 (Guid)ddlStage.SelectedValue, ddlStage.Text, Guid.Empty, EventType, EventTypeDesc,
                 ref testID, (Guid)ddlType.SelectedValue, ddlType.Text,
                 screenerID, screenerID == Guid.Empty ? "" : screener.Text, ear, earDesc, result, resultDesc,
-                "N", "", "", "", "", "", -1, "", -1, "", dtpTestDate.Value, MainForm.Session.User.Name, ' ');
+                "N", "", "", "", "", "", -1, "", -1, "", dtpTestDate.Value.AddTicks(-(dtpTestDate.Value.Ticks % TimeSpan.TicksPerSecond)), MainForm.Session.User.Name, ' ');   // whole seconds: the ears of one entry share an event only when their dates match
             if (!ok)
                 MessageBox.Show("HI*TRACK was unable to add the test.\n\n" + BLEventTests.GetErrorMessages(), "HI*TRACK");
             return ok;

@@ -457,6 +457,7 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
 		private void dgConditions_DataSourceChanged(object sender, System.EventArgs e)
 		{
 			DataTable theTable = (DataTable) this.dgConditions.DataSource;
+			if (theTable == null) return;	// Mono raises this while the table styles are set up, before any source
 			dtAdvCriteria = theTable;
 
 			// refresh the arraylist of conditions
