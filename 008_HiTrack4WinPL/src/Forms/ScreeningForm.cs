@@ -250,6 +250,9 @@ namespace HiTrack_4_Win_PL.Forms
                 return false;
             }
 
+            // The most conclusive results the protocol's transitions read are worked out first.
+            string mcrMessage = string.Empty;
+            MainForm.Session.Baby.CalculateMCRs(ref mcrMessage, MainForm.Session.User.Name, MainForm.Session.DatabaseTimeout);
             bool transitionsOccurred = false;
             CommonFunctions.UpdateProtocol(ref transitionsOccurred);
             MainForm.Session.BabyList.bReloadBabyList = true;
