@@ -307,7 +307,7 @@ Partial Public Class Merger
 
         mdsManualMergeCurrentCandidates.EnforceConstraints = False
 
-        htSelectTextParameters.Add("facility_id", mstrFacilityID)
+        htSelectTextParameters.Add("facility_id", mgidMergingFacility)
         htSelectTextParameters.Add("batch_id", mBatch.GetBatchID)
         htSelectTextParameters.Add("object_id", drwMergeRow.Item(strFirstKeyName))
         dtReturn = New DataTable

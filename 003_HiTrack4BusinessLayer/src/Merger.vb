@@ -149,8 +149,8 @@ Partial Public Class Merger
     Private lngRecurseLevel As Long
     Public Const TemporaryCandidateTableName As String = "Merge"
     Private mmlMergingLevel As MergeLevel
-    Private gidInProgress As Guid
-    Private gidCompletedTracking As Guid
+    Private gidInProgress As New Guid(HiTrack_4.StaticData.TrackingStatus.In_Progress)
+    Private gidCompletedTracking As New Guid(HiTrack_4.StaticData.TrackingStatus.Complete)
     Private gidCurrentUser As Guid
     Public Const UpdateMergerStatusPlaceHolder As String = "merge_status = XXX"
     Private vm As SubjectViewMerger

@@ -534,10 +534,10 @@ Public Module Common
         Return row(field).ToString()
     End Function
 
-    ''' <summary>Removes characters outside the pattern's whitelist (by default whitespace, word characters, . ' and @ to _).</summary>
+    ''' <summary>Removes the characters the pattern matches (by default control characters other than tab and line ends), so passwords and paths keep every typed character.</summary>
     Public Function Strip(ByVal s As String, ByVal ParamArray regex_str() As String) As String
         If s Is Nothing Then Return s
-        Dim pattern As String = "[^\s\w\.\'@-_]"
+        Dim pattern As String = "[\x00-\x08\x0B\x0C\x0E-\x1F\x7F]"
         If regex_str IsNot Nothing AndAlso regex_str.Length > 0 AndAlso regex_str(0) IsNot Nothing Then pattern = regex_str(0)
         Return System.Text.RegularExpressions.Regex.Replace(s, pattern, "")
     End Function

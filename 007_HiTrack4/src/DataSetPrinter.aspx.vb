@@ -28,7 +28,7 @@ Public Class DataSetPrinter
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim SessionContext As SessionContext = Session("sessionContext")
         If Not Common.ValidateSessionForPopUp(False, SessionContext, Response) Then Exit Sub
-        DataGrid1.DataSource = Session("DataSetPrinterSource")
+        DataGrid1.DataSource = CType(Session("DataSetPrinterSource"), DataTable).DefaultView
         DataGrid1.DataBind()
         lblDescription.Text = "Generated on " & DateTime.Now.ToShortDateString & " at " & DateTime.Now.ToShortTimeString & " <br>" & DataGrid1.Items.Count.ToString & " records"
         If IsInSession(Session, "DataSetPrinterCriteria") AndAlso Session("DataSetPrinterCriteria").Rows.Count > 0 Then

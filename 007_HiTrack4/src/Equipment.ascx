@@ -3,7 +3,7 @@
   <div><span>Equip Type</span> <asp:DropDownList ID="ddlEquipType" runat="server" /></div>
   <div><span>Equip Name</span> <asp:TextBox ID="txtEquipName" runat="server" /></div>
   <div><span>Path</span> <asp:TextBox ID="txtPath" runat="server" /></div>
-  <div><asp:Button ID="btnEquipAdd" runat="server" Text="Equip Add" /></div>
+  <div><asp:Button ID="btnEquipAdd" runat="server" Text="Add" /></div>
   <div><asp:Button ID="btnEquipCancel" runat="server" Text="Equip Cancel" /></div>
   <div><asp:Button ID="btnEquipEdit" runat="server" Text="Equip Edit" /></div>
   <div><asp:Button ID="btnEquipDel" runat="server" Text="Equip Del" /></div>

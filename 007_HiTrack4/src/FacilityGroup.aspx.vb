@@ -453,6 +453,8 @@ Partial Public Class FacilityGroup
         ' forPartyId must be set before the role calls, because they do not take the group as an
         ' argument.
         m_Contact.forPartyId = gdGroupId
+        ' The contact is optional: with none entered there is nothing to save.
+        If Not add_facility_contact.PersonEntered() Then Exit Sub
         If add_facility_contact.Save(m_ContactId) Then
             ' This role GUID must match the one used in btnRemoveContact_Click. The role is added
             ' only when the person saved and does not already hold it.

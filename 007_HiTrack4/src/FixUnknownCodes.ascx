@@ -1,7 +1,8 @@
 <%@ Control Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.FixUnknownCodes" %>
 <script type="text/javascript">
   // Unknown-code placeholders: list them (petition L), show one's use (U) and its possible
-  // replacements (F), and replace it (R) through FixUC.aspx, the page GetDataLoc names.
+  // replacements (F), and replace it (R) through FixUC.aspx, the page GetDataLoc names; the
+  // replacement takes on the placeholder's alternate ID (its unknown code).
   var fucAuth = <%# GetAuth() %>;
   var fucLoc = <%# GetDataLoc() %>;
   var fucSel = null;
@@ -29,7 +30,7 @@
       for (var i = 0; i < rows.length; i++) {
         var r = rows[i];
         html += '<tr style="cursor:pointer" onclick="fucPick(this)" data-id="' + fucText(r, 'id') + '" data-type="' + fucText(r, 'system_use_type') +
-          '" data-view="' + fucText(r, 'view_id') + '"><td>' + fucText(r, 'party_name') + '</td><td>' + fucText(r, 'use_type_desc') + '</td><td>' + fucText(r, 'alt_id') + '</td></tr>';
+          '" data-view="' + fucText(r, 'view_id') + '" data-alt="' + fucText(r, 'alt_id') + '"><td>' + fucText(r, 'party_name') + '</td><td>' + fucText(r, 'use_type_desc') + '</td><td>' + fucText(r, 'alt_id') + '</td></tr>';
       }
       document.getElementById('fucRows').innerHTML = html || '<tr><td colspan="3">No unknown code placeholders.</td></tr>';
     });
@@ -38,7 +39,7 @@
     var trs = document.getElementById('fucRows').getElementsByTagName('tr');
     for (var i = 0; i < trs.length; i++) trs[i].style.backgroundColor = '';
     tr.style.backgroundColor = '#c8d8f0';
-    fucSel = { id: tr.getAttribute('data-id'), type: tr.getAttribute('data-type'), view: tr.getAttribute('data-view') };
+    fucSel = { id: tr.getAttribute('data-id'), type: tr.getAttribute('data-type'), view: tr.getAttribute('data-view'), alt: tr.getAttribute('data-alt') };
     fucGet('petition=U,' + fucSel.id + ',' + fucSel.view, function (xml) { document.getElementById('fucMsg').innerHTML = fucMessage(xml); });
     fucGet('petition=F,' + fucSel.type + ',' + fucSel.view, function (xml) {
       var ddl = document.querySelector('[id$="dllReplaceWithItem"]'), rows = xml ? xml.getElementsByTagName('SPL') : [];
@@ -50,9 +51,8 @@
   function fucReplace() {
     var ddl = document.querySelector('[id$="dllReplaceWithItem"]');
     if (!fucSel || ddl.selectedIndex < 0) { alert('Choose a placeholder and the item to replace it with.'); return false; }
-    var name = ddl.options[ddl.selectedIndex].text.replace(/,/g, ' ');
     var demographic = document.getElementById('fucDemographic').checked ? 'true' : 'false';
-    fucGet('petition=R,' + fucSel.id + ',' + ddl.value + ',' + encodeURIComponent(name) + ',' + demographic + ',' + fucAuth + ',' + fucSel.view, function (xml) {
+    fucGet('petition=R,' + fucSel.id + ',' + ddl.value + ',' + encodeURIComponent(fucSel.alt.replace(/,/g, ' ')) + ',' + demographic + ',' + fucAuth + ',' + fucSel.view, function (xml) {
       alert(fucMessage(xml));
       location.href = location.href;
     });

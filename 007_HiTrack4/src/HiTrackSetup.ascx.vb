@@ -14,6 +14,7 @@ Public Class HiTrackSetup
     ''' <summary>The code tables the program's screens offer as pick lists.</summary>
     Public Shared ReadOnly PickLists() As String = {"Amplification_Style", "Amplification_Type", "Configuration_Of_Loss", "Degree_Of_Loss", "Disposition_Type", "Enrollment_Status", "Insurance_Type", "Processing_Type", "Race", "Service_Type"}
     Private Const PICK_LISTS As Integer = 4
+    Private Const NURSERY_GROUPS As Integer = 7
     Private Const FACILITY_SETTINGS As Integer = 9
 
     Private m_Section As System.Web.UI.Control
@@ -65,10 +66,12 @@ Public Class HiTrackSetup
         Select Case SelectedSection
             Case PICK_LISTS
                 CType(m_Section, Controls.codeTable).InitializeDataSource(ddlPickList.SelectedValue, ddlPickList.SelectedItem.Text)
+            Case NURSERY_GROUPS
+                ' After the control's own Load, which gives it its business object.
+                AddHandler m_Section.Load, Sub(s As Object, e As EventArgs) CType(m_Section, Controls.NurseryGroup).BindDSForNurseryGroupDDL(True)
             Case FACILITY_SETTINGS
                 Dim sc As SessionContext = CType(Session("sessionContext"), SessionContext)
-                Dim settings As New Settings(Common.ConnectionString, sc.User.Name, sc.DatabaseTimeout)
-                CType(m_Section, GenericSettingsUsage).LoadData("Facility Settings", settings.GetSettingsDataSet(sc.Facility.Id, "F").Tables("NiceParameters"), "F")
+                CType(m_Section, GenericSettingsUsage).LoadData("Facility Settings", sc.Facility.Settings.GetSettingsDataSet(sc.Facility.Id, "F").Tables("NiceParameters"), "F")
         End Select
     End Sub
 

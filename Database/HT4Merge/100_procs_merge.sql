@@ -574,7 +574,8 @@ DELIMITER ;
 -- tests) at every merge level, and the translation rules of the screening equipment XML data
 -- model. Merge view ids are Merger.MergeViews' values. The merger reads the merge database with
 -- the 'S' command_text (+ mergedb_select_filter), searches HiTrack_4 with the 'S'
--- real_command_text + each filter's sql_text, scores candidates with the clues, and writes with
+-- real_command_text + each filter's sql_text (an 'and' condition, as the manual merge's own), scores
+-- candidates with the clues, and writes with
 -- the 'I' (insert, in command_order) and 'U' commands ("CSF,table,fields": the fields of
 -- Merge_View_Field an update may overwrite). @field is the merge row's value, written with a
 -- space after it.
@@ -588,26 +589,29 @@ INSERT IGNORE INTO Merge_View (ID, view_name, min_threshold, high_conf_threshold
   -- them for every Merger.MergeViews id (the highest: Change_log, 44); this view has no commands.
   (44, 'Change_log', 50, 100, 5, 'Y', 'id', 1, ' where change_log.batch_id = @batch_id', NULL, NULL);
 
--- A baby matched to another baby's id takes its events along, and an event its tests (status
--- dependencies: the merger rewrites the staged children's keys).
+-- A baby matched to another baby's id takes its events along, an event its tests, and a facility
+-- its babies and events (status dependencies: the merger rewrites the staged children's keys, and
+-- a system item is in use while a row of a dependant view refers to it).
 INSERT IGNORE INTO Merge_View_Dependency (id, view_id, dependant_on_view, dep_order, for_key, prim_key, dep_type) VALUES
   (1, 7, 3, 1, 'baby_id', 'id', 'S'),
-  (2, 8, 7, 1, 'event_id', 'id', 'S');
+  (2, 8, 7, 1, 'event_id', 'id', 'S'),
+  (3, 3, 5, 1, 'birthing_facility_id', 'id', 'S'),
+  (4, 7, 5, 2, 'facility_id', 'id', 'S');
 
 INSERT IGNORE INTO Merge_View_SQLCommand (ID, view_id, command_text, command_type, command_order, fail_ok, real_command_text, merge_level) VALUES
-  (51, 5, 'select * from facility', 'S', 1, 'N', 'select facility.* from facility where ', NULL),
+  (51, 5, 'select * from facility', 'S', 1, 'N', 'select facility.* from facility where 1=1 ', NULL),
   (52, 5, 'insert into party (id, is_person, party_name, alt_id, change_datetime, change_user_id, entered_on) values (@id , ''N'', @party_name , @alt_id , getdate(), ''merger_process'', getdate())', 'I', 1, 'N', NULL, NULL),
   (53, 5, 'insert into facility (id, is_person, party_name, alt_id, facility_type, facility_code, change_datetime, change_user_id) values (@id , ''N'', @party_name , @alt_id , @facility_type , @facility_code , getdate(), ''merger_process'')', 'I', 2, 'N', NULL, NULL),
   (54, 5, 'CSF,facility,party_name', 'U', 1, 'N', NULL, NULL),
-  (31, 3, 'select * from baby', 'S', 1, 'N', 'select baby.* from baby where ', NULL),
+  (31, 3, 'select * from baby', 'S', 1, 'N', 'select baby.* from baby where 1=1 ', NULL),
   (32, 3, 'insert into party (id, is_person, party_name, visibility, deleted, change_datetime, change_user_id, entered_on) values (@id , ''Y'', @party_name , 1, ''N'', @change_datetime , @change_user_id , getdate())', 'I', 1, 'N', NULL, NULL),
   (33, 3, 'insert into baby (id, is_person, person_type, last_name, first_name, middle_names, gender, birth_datetime, weight, brn, multiple, birth_order, nursery_level_code, parent_screening_consent, parent_data_sharing_consent, consent_given_verbally, deceased, visibility, deleted, responsible_facility, birthing_facility_id, protocol_used, baby_state, tracking_status, baby_ehdi_stage, change_datetime, change_user_id, entered_on) values (@id , ''Y'', ''B'', @last_name , @first_name , @middle_names , @gender , @birth_datetime , @weight , @brn , @multiple , @birth_order , @nursery_level_code , isnull(@parent_screening_consent , ''N''), isnull(@parent_data_sharing_consent , ''N''), isnull(@consent_given_verbally , ''N''), isnull(@deceased , ''N''), isnull(@visibility , 1), isnull(@deleted , ''N''), isnull(@responsible_facility , @source_facility ), @birthing_facility_id , @protocol_used , @baby_state , @tracking_status , @baby_ehdi_stage , @change_datetime , @change_user_id , getdate())', 'I', 2, 'N', NULL, NULL),
   (34, 3, 'insert into baby_computed_data (baby_id, change_datetime, change_user_id) values (@id , getdate(), ''merger_process'')', 'I', 3, 'Y', NULL, NULL),
   (35, 3, 'CSF,baby,last_name,first_name,middle_names,gender,birth_datetime,weight,brn', 'U', 1, 'N', NULL, NULL),
-  (71, 7, 'select * from event', 'S', 1, 'N', 'select event.* from event where ', NULL),
+  (71, 7, 'select * from event', 'S', 1, 'N', 'select event.* from event where 1=1 ', NULL),
   (72, 7, 'insert into event (id, baby_id, facility_id, medical_person_id, event_status_code, stage_code, nursery_level_code, event_date, event_type, change_datetime, change_user_id) values (@id , @baby_id , @facility_id , @medical_person_id , @event_status_code , @stage_code , @nursery_level_code , @event_date , @event_type , @change_datetime , @change_user_id )', 'I', 1, 'N', NULL, NULL),
   (73, 7, 'CSF,event,event_date,event_type', 'U', 1, 'N', NULL, NULL),
-  (81, 8, 'select * from test', 'S', 1, 'N', 'select test.* from test where ', NULL),
+  (81, 8, 'select * from test', 'S', 1, 'N', 'select test.* from test where 1=1 ', NULL),
   (82, 8, 'insert into test (ID, event_id, test_type, screener_id, ear, result, test_invalid, click_vs_tone, equip_test_id, merge_source_id, test_date, change_datetime, change_user_id) values (@ID , @event_id , @test_type , @screener_id , @ear , @result , @test_invalid , @click_vs_tone , @equip_test_id , @merge_source_id , @test_date , @change_datetime , @change_user_id )', 'I', 1, 'N', NULL, NULL),
   (83, 8, 'CSF,test,ear,result,test_date', 'U', 1, 'N', NULL, NULL);
 
@@ -629,13 +633,13 @@ INSERT IGNORE INTO Merge_View_Field (ID, view_id, merge_field, dest_field, conv_
 -- Candidate searches, tried in filter_sequence order until a high confidence match: the same
 -- row again, then (babies) the same name and birth date, or the same birth date and record number.
 INSERT IGNORE INTO Merge_View_Filter (ID, view_id, sql_text, filter_sequence, merge_level) VALUES
-  (51, 5, 'facility.id = @id ', 1, NULL),
-  (52, 5, 'facility.party_name = @party_name ', 2, NULL),
-  (31, 3, 'baby.id = @id ', 1, NULL),
-  (32, 3, 'baby.last_name = @last_name and baby.birth_datetime = @birth_datetime ', 2, NULL),
-  (33, 3, 'baby.brn = @brn and baby.birth_datetime = @birth_datetime ', 3, NULL),
-  (71, 7, 'event.id = @id ', 1, NULL),
-  (81, 8, 'test.ID = @ID ', 1, NULL);
+  (51, 5, 'and facility.id = @id ', 1, NULL),
+  (52, 5, 'and facility.party_name = @party_name ', 2, NULL),
+  (31, 3, 'and baby.id = @id ', 1, NULL),
+  (32, 3, 'and baby.last_name = @last_name and baby.birth_datetime = @birth_datetime ', 2, NULL),
+  (33, 3, 'and baby.brn = @brn and baby.birth_datetime = @birth_datetime ', 3, NULL),
+  (71, 7, 'and event.id = @id ', 1, NULL),
+  (81, 8, 'and test.ID = @ID ', 1, NULL);
 
 INSERT IGNORE INTO Match_Clue (ID, view_id, weight, merge_field, candidate_field, clue_function, clue_precision, clue_sequence, merge_level) VALUES
   (51, 5, 100, 'id', 'id', 'STREQUAL', 0, 1, NULL),
@@ -689,6 +693,8 @@ INSERT IGNORE INTO Translation_Action_Parameter (ID, Action_ID, Source_Field, De
   (30043, 3004, 'FACILITYID', 'Event', 'facility_id', NULL, NULL, NULL, 3),
   (30044, 3004, 'TestDate', 'Event', 'event_date', NULL, NULL, NULL, 4),
   (30045, 3004, NULL, 'Event', 'event_type', 'S', 'String', NULL, 5),
+  -- an equipment's screening is an inpatient one (the stage its most conclusive results count in)
+  (30046, 3004, NULL, 'Event', 'stage_code', 'BBBBBBBB-FA1C-4398-9230-045D3CE59643', 'String', NULL, 6),
   (30051, 3005, 'NEWID', 'Test', 'ID', NULL, NULL, NULL, 1),
   (30052, 3005, 'PARENTID', 'Test', 'event_id', NULL, NULL, NULL, 2),
   (30053, 3005, 'TestType', 'Test', 'test_type', NULL, NULL, NULL, 3),

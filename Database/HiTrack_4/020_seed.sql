@@ -974,12 +974,14 @@ INSERT INTO `Reports_Config` (`ReportID`, `Title`, `Description`, `facility_use`
 
 -- Equipment types (merge source types) and one merge source of Main Facility. Type 80 (the one
 -- the merge source screens preselect) is the screening equipment whose XML file (screening.xml)
--- the importer reads with data model 30 of HT4Merge at the screening equipment merge level (20).
+-- the importer reads with data model 30 of HT4Merge at the screening equipment merge level (20);
+-- its import alias s.xml names the copy the merge imports, which the merge page takes for an
+-- equipment file (an ".xml" name longer than that is a transfer file there).
 -- Type 81 is a transfer file exported from another HiTrack_4 database: file name "XML" marks an
 -- XML file of any name, merged at the HT4 upstream transfer level (50), with no data model.
 -- A merge source's file is its File_Location followed by its type's file_name.
 INSERT INTO `Equipment_Type` (`ID`, `Data_Model_Used`, `Equip_Type_Name`, `list_order`, `date_obsoleted`, `Visability`, `Executable_Path`, `Exe_Handle`, `file_name`, `version`, `import_alias`, `uses_merge_level`, `change_datetime`, `change_user_id`) VALUES
-  (80, 30, 'Screening Equipment XML', 1, NULL, 1, NULL, NULL, 'screening.xml', '1', NULL, 20, '2026-01-01 00:00:00', 'admin'),
+  (80, 30, 'Screening Equipment XML', 1, NULL, 1, NULL, NULL, 'screening.xml', '1', 's.xml', 20, '2026-01-01 00:00:00', 'admin'),
   (81, NULL, 'XML Transfer File', 2, NULL, 1, NULL, NULL, 'XML', '1', NULL, 50, '2026-01-01 00:00:00', 'admin');
 
 INSERT INTO `Equipment` (`ID`, `Equipment_Type`, `EquipmentName`, `SerialNumber`, `ModelName`, `execution_parameters`, `File_Location`, `change_datetime`, `change_user_id`) VALUES

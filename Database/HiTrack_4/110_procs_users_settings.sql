@@ -1060,7 +1060,7 @@ END$$
 DROP PROCEDURE IF EXISTS procNurseriesInGroup$$
 CREATE PROCEDURE procNurseriesInGroup(IN group_id CHAR(36))
 BEGIN
-    SELECT l.code AS id, l.description
+    SELECT l.code AS id, l.description AS NurseryDescription
       FROM Nursery_Level l
      WHERE EXISTS (SELECT 1 FROM Nursery_In_Group n WHERE n.nursery_id = l.code AND n.group_id = group_id)
      ORDER BY l.list_order, l.description;
@@ -1069,7 +1069,7 @@ END$$
 DROP PROCEDURE IF EXISTS procNurseriesNotInGroup$$
 CREATE PROCEDURE procNurseriesNotInGroup(IN group_id CHAR(36))
 BEGIN
-    SELECT l.code AS id, l.description
+    SELECT l.code AS id, l.description AS NurseryDescription
       FROM Nursery_Level l
      WHERE l.date_obsoleted IS NULL
        AND NOT EXISTS (SELECT 1 FROM Nursery_In_Group n WHERE n.nursery_id = l.code AND n.group_id = group_id)

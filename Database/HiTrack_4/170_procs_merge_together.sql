@@ -40,6 +40,8 @@ END$$
 -- ---------------------------------------------------------------------------------------------
 -- procSystemPersonMergeTogether: every reference to from_id becomes target_id, in the tables that
 -- refer to records of the view:
+--   Facility (5): the babies born at or kept by it, the events held there, transfers, letters,
+--     the parties known to it and the medical ids given there;
 --   Baby (3): the baby's events (and so their tests), audiograms, amplification, classification,
 --     enrollment, hearing dispositions, insurance, letters, most conclusive results, recommended
 --     actions, risk indicators, state and tracking status history, transfers, baskets, view log,
@@ -86,6 +88,23 @@ BEGIN
         DELETE m FROM Person_Assigned_Medical_ID_for_Birth_at_Facility m WHERE m.person_id = from_id;
         UPDATE IGNORE Baby_Computed_Data d SET d.baby_id = target_id WHERE d.baby_id = from_id;
         DELETE d FROM Baby_Computed_Data d WHERE d.baby_id = from_id;
+    END IF;
+
+    IF view_id = 5 THEN
+        UPDATE Baby b SET b.birthing_facility_id = target_id WHERE b.birthing_facility_id = from_id;
+        UPDATE Baby b SET b.responsible_facility = target_id WHERE b.responsible_facility = from_id;
+        UPDATE Event e SET e.facility_id = target_id WHERE e.facility_id = from_id;
+        UPDATE Transfer t SET t.from_facility = target_id WHERE t.from_facility = from_id;
+        UPDATE Transfer t SET t.to_facility = target_id WHERE t.to_facility = from_id;
+        UPDATE Letter_Copy l SET l.facility_id = target_id WHERE l.facility_id = from_id;
+        UPDATE IGNORE Party_Known_To_Facility k SET k.facility_id = target_id WHERE k.facility_id = from_id;
+        DELETE k FROM Party_Known_To_Facility k WHERE k.facility_id = from_id;
+        -- One medical id per person and facility: a baby's id at the kept facility stays.
+        UPDATE Person_Assigned_Medical_ID_for_Birth_at_Facility m SET m.facility_id = target_id
+         WHERE m.facility_id = from_id
+           AND NOT EXISTS (SELECT 1 FROM (SELECT t.person_id FROM Person_Assigned_Medical_ID_for_Birth_at_Facility t
+                                           WHERE t.facility_id = target_id) x
+                            WHERE x.person_id <=> m.person_id);
     END IF;
 
     IF view_id IN (1, 2, 3, 38) THEN

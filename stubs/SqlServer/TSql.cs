@@ -295,11 +295,11 @@ namespace SqlServerStandIn
         }
         static int Depth(string s, int upto) { int d = 0; for (int i = 0; i < upto; i++) { if (s[i] == '(') d++; else if (s[i] == ')') d--; } return d; }
 
-        /// <summary>Puts ';' between statements that T-SQL lets run together (e.g. "delete ... delete ...").</summary>
+        /// <summary>Puts ';' between statements that T-SQL lets run together (e.g. "delete ... delete ...", "select ... select ...").</summary>
         static string Separate(string code)
         {
             var sb = new StringBuilder(); int depth = 0;
-            var rx = new Regex(@"\G(\s+)(DELETE|INSERT|UPDATE|CALL|DROP|TRUNCATE|USE|ALTER|CREATE|BACKUP|RESTORE|START\s+TRANSACTION|COMMIT|ROLLBACK)\b", I);
+            var rx = new Regex(@"\G(\s+)(DELETE|INSERT|UPDATE|CALL|DROP|TRUNCATE|USE|ALTER|CREATE|BACKUP|RESTORE|START\s+TRANSACTION|COMMIT|ROLLBACK|SELECT)\b", I);
             for (int i = 0; i < code.Length; i++)
             {
                 char c = code[i];
@@ -311,6 +311,9 @@ namespace SqlServerStandIn
                     {
                         var before = Regex.Match(sb.ToString(), @"(\S+)\s*$");
                         var prev = before.Success ? before.Groups[1].Value : "";
+                        // a SELECT starts a statement only after a SELECT statement (not INSERT ... SELECT, UNION SELECT)
+                        var stmt = sb.ToString().Substring(sb.ToString().LastIndexOf(';') + 1);
+                        if (m.Groups[2].Value.ToUpper() == "SELECT" && (!Regex.IsMatch(stmt, @"^\s*SELECT\b", I) || Regex.IsMatch(prev, @"^(UNION|ALL|EXCEPT|INTERSECT|DISTINCT)$", I))) prev = "";
                         if (prev != "" && !prev.EndsWith(";") && !prev.EndsWith(",") && !prev.EndsWith("(")
                             && !Regex.IsMatch(prev, @"^(ON|FOR|AFTER|OF|OR|BEFORE|AND|INSTEAD|GRANT|INTO|LOW_PRIORITY|IGNORE|THEN|ELSE|BEGIN|DO|AS|IF|EXISTS|NOT|WITH)$", I))
                             sb.Append(';');

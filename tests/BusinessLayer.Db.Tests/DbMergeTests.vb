@@ -104,6 +104,17 @@ Public Class DbMergeTests
         Assert.Equal(baby, Scalar("select primary_key from Match_History_Record where batch_id = @p0 and merge_view_id = 3", rescreen.ToString).ToString)
     End Sub
 
+    ' A baby merged with a pass in both ears takes the protocol's automatic transitions on.
+    <Fact>
+    Public Sub AMergedBabyThatPassedBothEarsLeavesNeedInpatientScreening()
+        Dim last As String = UniqueName()
+        Dim batch As Guid = Import(ScreeningFile({last & "1", last, "Hana", "2026-07-01T08:30:00", "L", "Pass", "2026-07-02T09:00:00"},
+                                                 {last & "1", last, "Hana", "2026-07-01T08:30:00", "R", "Pass", "2026-07-02T09:05:00"}))
+        Dim msg As String = ""
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(batch, False, False, Level, msg))
+        Assert.NotEqual("BBBBBBBB-FA1C-4398-9230-045D3CE59643", Scalar("select baby_state from Baby where last_name = @p0", last).ToString.ToUpper)
+    End Sub
+
     ' A baby with another's last name and birth date but another first name is only a possible
     ' match (80 of 100): the batch waits, and the merge staff add it as a baby of its own.
     <Fact>
@@ -120,6 +131,10 @@ Public Class DbMergeTests
 
         Dim waiting As HT4MergeDataSet = staff.GetMergeDataSetByStatus(twin, Merger.MergeRowStatus.WaitingForManualResolution, 0, msg, False, "Baby")
         Assert.Equal(1, waiting.Tables("Baby").Rows.Count)
+        ' the merge staff's candidates for it (ManualMergeDetail): the baby of the first batch
+        Dim missing As Long
+        Assert.True(staff.LoadMatchCandidatesForObject(waiting.Tables("Baby").Rows(0), 0, missing, "id", msg), msg)
+        Assert.Equal("Dana", staff.Match_CandidateDataSet.Tables(Merger.TemporaryCandidateTableName).Rows(0)("first_name"))
         ' added; the batch still waits with the baby's screening, which the next merge of the batch takes
         Assert.Equal(Merger.MergeRowStatus.WaitingForManualResolution,
                      staff.ManualMergeSingleRowIntoView(twin, waiting.Tables("Baby").Rows(0), Merger.MergeViews.Baby, True, Level, msg))
@@ -143,7 +158,7 @@ Public Class DbMergeTests
         Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, New MergerSilent(Main, 1, "admin", "ht4admin", MainFacility, MainFacility, root).MergeFile(msg))
         Assert.Equal(1, TestsOfBaby(last, "Gail"))
         Assert.False(File.Exists(source & "screening.xml"))
-        Assert.Single(Directory.GetFiles(Path.Combine(root, "Merge"), "screening_xml_*.old"))
+        Assert.Single(Directory.GetFiles(Path.Combine(root, "Merge"), "s_xml_*.old"))
     End Sub
 
     ' A facility's babies born on a day go to a transfer file (the plain XML of HT4MergeDataSet)

@@ -139,6 +139,32 @@ Public Class DbMergeTogetherTests
         pi.DeletePerson(proper)
     End Sub
 
+    ' As Tools > Unknown Codes replaces a placeholder facility that an event uses: it is in use, and
+    ' the replacement takes its events and its code.
+    <Fact>
+    Public Sub ReplacedPlaceholderFacilityIsInUseAndItsEventsMoveToTheReplacement()
+        Dim fresh As String = Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim placeholder As Guid = NewFacility("U" & fresh), kept As Guid = NewFacility("Clinic " & fresh)
+        Scalar("update Facility set alt_id = @p1 where id = @p0", placeholder, "U" & fresh)
+        Dim medId As String = Nothing
+        Dim baby As Guid = AddBaby(medId)
+        Dim testId As Guid = AddTest(baby, Guid.Empty)
+        Scalar("update Event e join Test t on t.event_id = e.id set e.facility_id = @p1 where t.ID = @p0", testId, placeholder)
+        Dim mp As New MedicalPersons(ConnectionString, 60)
+        Dim usage As String = ""
+
+        Assert.True(mp.SystemItemIsBeingUsed(placeholder, CShort(Merger.MergeViews.Facility), usage, True))
+        mp.ReplaceItem(placeholder, kept, False, CShort(Merger.MergeViews.Facility), "U" & fresh)
+
+        Assert.Equal(kept, CType(Scalar("select e.facility_id from Event e join Test t on t.event_id = e.id where t.ID = @p0", testId), Guid))
+        Assert.False(mp.SystemItemIsBeingUsed(placeholder, CShort(Merger.MergeViews.Facility), usage, True))
+        Assert.Equal("U" & fresh, Scalar("select alt_id from Facility where id = @p0", kept))
+
+        Call New babyList(ConnectionString, "admin", 60).babyDelete(baby)
+        DropFacility(placeholder)
+        DropFacility(kept)
+    End Sub
+
     <Fact>
     Public Sub ScreenerKnownToAnotherFacilityIsNotKnownExclusively()
         Dim pi As New PersonInfo(ConnectionString, "admin", 60)

@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports System.Linq
 Imports HiTrack_4.BusinessLayer
 
 ' What the web pages read from the business layer: the file cabinet's folders, the medical
@@ -48,6 +49,13 @@ Public Class DbWebPageTests
         Finally
             Exec("DELETE FROM Event WHERE id = @p0", ev)
         End Try
+    End Sub
+
+    ' The nursery group control lists the nurseries by NurseryDescription.
+    <Fact>
+    Public Sub NurseryGroupListsNameTheNurseries()
+        Dim nurseries As DataTable = New NurseryGroup(ConnectionString).RetrieveNurseryNotInGroupList(Guid.NewGuid()).Tables(0)
+        Assert.Contains(nurseries.Rows.Cast(Of DataRow), Function(r) r("NurseryDescription").ToString() = "NICU")
     End Sub
 
     Private Shared Sub Exec(ByVal sql As String, ByVal ParamArray values() As Object)

@@ -129,6 +129,18 @@ namespace SqlServer.Tests
             }
         }
 
+        // The manual merge's candidates and their results: two SELECTs run together, as T-SQL allows.
+        [Fact]
+        public void SelectsRunTogetherGiveTwoResults()
+        {
+            using (var c = Open())
+            {
+                var ds = new DataSet();
+                new SqlDataAdapter("select name from item where qty > 0 order by name select count(*) from item", c).Fill(ds);
+                Assert.Equal(2, ds.Tables.Count);
+            }
+        }
+
         [Fact]
         public void CommandBuilderGetsKeyAndBaseTable()
         {

@@ -57,6 +57,28 @@ Public Class WebPLTests
         Assert.Equal("vwBabyFullForFacility.birth_datetime is null", blank.SQL(Nothing))
     End Sub
 
+    ' A new user's password and a merge source's folder are stored as typed.
+    <Fact>
+    Public Sub Strip_KeepsPasswordsAndPaths()
+        Assert.Equal("Pass#word!9/x", HiTrack_4.Common.Strip("Pass#word!9/x", Nothing))
+        Assert.Equal("/tmp/HiTrack4/Screening/", HiTrack_4.Common.Strip("/tmp/HiTrack4/Screening/", Nothing))
+    End Sub
+
+    ' A summary by facility shows its figures, not the facility list.
+    <Fact>
+    Public Sub MainTable_OfASummaryByFacilityHoldsItsFigures()
+        Dim ds As New DataSet
+        ds.Tables.Add("g_or_f").Columns.Add("total_babies", GetType(Integer))
+        For Each name As String In New String() {"InpResults", "OutpResults"}
+            Dim t As DataTable = ds.Tables.Add(name)
+            t.Columns.Add("label", GetType(String))
+            t.Rows.Add(name)
+        Next
+        Dim figures As DataTable = ReportLauncherBase.MainTable(ds)
+        Assert.Equal(2, figures.Rows.Count)
+        Assert.False(figures.Columns.Contains("total_babies"))
+    End Sub
+
     ' A report's list filter adds nothing when every item (or none) is ticked, else keeps the
     ' ticked values.
     <Fact>

@@ -244,16 +244,19 @@ Public MustInherit Class ReportLauncherBase
         Common.PopupWindow(Response, Common.AppendSlash(WebConfigurationManager.AppSettings("URLTmpReports")) & file_name, String.Empty, String.Empty, True)
     End Sub
 
-    ''' <summary>The report's own table in ds: the first that is not a criteria or header table.</summary>
+    ''' <summary>The report's own table in ds: the first that is not a criteria or header table; for a
+    ''' summary by facility (its g_or_f table lists the facilities) its figure tables in one.</summary>
     Public Shared Function MainTable(ByVal ds As DataSet) As DataTable
+        Dim figures As DataTable = Nothing
         For Each t As DataTable In ds.Tables
             Select Case t.TableName.ToLower
-                Case "criteria", "advcriteria", "header"
+                Case "criteria", "advcriteria", "header", "g_or_f"
                 Case Else
-                    Return t
+                    If Not ds.Tables.Contains("g_or_f") Then Return t
+                    If figures Is Nothing Then figures = t.Copy Else figures.Merge(t, False, MissingSchemaAction.Add)
             End Select
         Next
-        Return Nothing
+        Return figures
     End Function
 
     ''' <summary>Shows a report that has no layout in the data set printer, with its criteria.</summary>

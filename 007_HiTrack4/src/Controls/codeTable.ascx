@@ -13,6 +13,7 @@
     </Columns>
   </asp:DataGrid>
   <div>
+    <input type="button" value="Add" onclick="var c = this.parentNode.querySelector('[id$=hidRefresh]').id.replace(/_hidRefresh$/, ''); var w = window.open('CodeTableDetail.aspx?mode=new&amp;clientid=' + c, 'PickListEdit', 'height=250,width=500,left=50,top=25,menubar=no, resizable=no,scrollbars=no,titlebar=yes,toolbar=no'); if (w) { w.focus(); }" />
     <asp:Button ID="btnEdit" runat="server" Text="Edit" Enabled="False" />
     <asp:Button ID="btnDelete" runat="server" Text="Delete" Enabled="False" />
     <input type="hidden" id="hidRefresh" runat="server" />
