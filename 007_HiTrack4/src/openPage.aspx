@@ -7,8 +7,8 @@
     <%= getFlowChartTitle() %>
     <h4>Inpatient Screening</h4>
     <%= getHTMLTable("220", "60", "InpCount", 0, "InpScreened") %>
-    <%= getHTMLTable("220", "60", "InpScreened", 2, "InpNotScreened") %>
-    <div><%= getHTMLLabel("InpCount", 1) %></div>
+    <h5>Not screened</h5>
+    <%= getHTMLTable("220", "60", "InpCount", 1, "InpNotScreened") %>
     <h4>Outpatient Screening, left ear</h4>
     <div><%= getHTMLLabel("OutpLCount", 0) %></div>
     <%= getHTMLTable("220", "60", "OutpLCount", 1, "OutpLNotScreened") %>

@@ -61,7 +61,7 @@ Namespace Controls
 			btnEdit.Enabled = False
 			' This overwrites anything else stored under "dtCodeTableSource" in the session.
 			Session.Item("dtCodeTableSource") = BLObjectPropertyName.GetObjectPropertyNameList
-			dgCustomFields.DataSource = Session.Item("dtCodeTableSource")
+			dgCustomFields.DataSource = CType(Session.Item("dtCodeTableSource"), DataTable).DefaultView
 			' btnEdit_Click casts this key to Guid, so the code column must hold Guid values.
 			dgCustomFields.DataKeyField = "code"
 			dgCustomFields.DataBind()
