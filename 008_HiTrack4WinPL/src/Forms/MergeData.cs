@@ -128,7 +128,10 @@ namespace HiTrack_4_Win_PL.Forms
                     MainForm.Session.Facility.Id, LogFile("Importer"), MainForm.Session.Facility.Id);
                 importer.SetSessionVariables(MainForm.Session.User.Id, MainForm.Session.User.Name, MainForm.Session.DatabaseTimeout);
 
-                if (Path.GetExtension(file).ToLower() == ".xml")
+                // The source's file name "XML" marks HI*TRACK transfer files, as the silent merge reads it.
+                string sourceFileName = "";
+                equipment.GetFileName(source, ref sourceFileName);
+                if (sourceFileName == "XML")
                 {
                     // An HI*TRACK transfer file carries its own facility and protocol.
                     Guid fileFacility = MainForm.Session.Facility.Id;
