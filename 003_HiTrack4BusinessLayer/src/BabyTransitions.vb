@@ -952,6 +952,8 @@ Partial Public Class BabyTransitions
 
                 If Not gidClassf.Equals(System.Guid.Empty) Then
                     If GetExistingClassf(bc, gidClassf).Length = 0 Then
+                        'the stage's answer changed: the new one replaces the stage's earlier ones
+                        Me.DeleteClassificationsForStage(bc, CType(drStages(i).Item("code"), Guid), gidBabyProtocol)
                         drBclassif = bc.Baby_Classification.NewBaby_ClassificationRow
                         drBclassif.baby_id = gidBabyId
                         drBclassif.classf_code = gidClassf

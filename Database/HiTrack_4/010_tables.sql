@@ -67,7 +67,7 @@ CREATE TABLE `Baby` (
     `current_location` VARCHAR(64) NULL,
     `parent_screening_consent` VARCHAR(10) NULL,
     `parent_data_sharing_consent` VARCHAR(10) NULL,
-    `consent_given_verbally` VARCHAR(255) NULL,
+    `consent_given_verbally` VARCHAR(255) NOT NULL DEFAULT 'N',
     `last_coalesce_date` DATETIME NULL,
     `baby_state` CHAR(36) NULL,
     `responsible_facility` CHAR(36) NULL,

@@ -635,12 +635,15 @@ BEGIN
 END$$
 
 -- procViewChangeLog: the changes to the babies of the facility (or facility group) between the
--- two dates, newest first.
+-- two dates, newest first. The first eight columns are the ones 008's audit grid labels (Entity,
+-- Type, Field Changed, Previous Value, Changed Value, Date, Change User, Previous User).
 DROP PROCEDURE IF EXISTS procViewChangeLog$$
 CREATE PROCEDURE procViewChangeLog(IN g_or_f_id CHAR(36), IN oldestdate DATETIME, IN newestdate DATETIME)
 BEGIN
-    SELECT c.id, c.party_id, p.party_name, c.change_field, c.original_value, c.new_value,
-           c.change_datetime, c.change_user_id
+    SELECT p.party_name,
+           IF(c.test_id IS NOT NULL, 'Test', IF(EXISTS (SELECT 1 FROM Baby b WHERE b.id = c.party_id), 'Baby', 'Person')) AS type,
+           c.change_field, c.original_value, c.new_value, c.change_datetime, c.change_user_id, c.orig_change_user,
+           c.id, c.party_id, c.test_id
       FROM Change_Log c
       LEFT JOIN Party p ON p.id = c.party_id
      WHERE (oldestdate IS NULL OR c.change_datetime >= oldestdate)

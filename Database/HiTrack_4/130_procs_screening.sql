@@ -73,8 +73,11 @@ INSERT IGNORE INTO `State_Transition` (`code`, `from_state_code`, `to_state_code
 -- The seed's automatic "Missed Inpatient Auto" waits for the baby's discharge.
 UPDATE `State_Transition` SET `auto_condition` = 'MISSED' WHERE `code` = 'BBBBBBBB-FA1C-EEEE-EEEE-045D3CE59127' AND `auto_condition` IS NULL;
 
--- The inpatient stage is classified by procC.
+-- The procedures that classify the stages.
 UPDATE `EHDI_Stage` SET `classification_sql` = 'procC' WHERE `code` = 'BBBBBBBB-FA1C-4398-9230-045D3CE59643' AND `classification_sql` IS NULL;
+UPDATE `EHDI_Stage` SET `classification_sql` = 'procCOutp' WHERE `code` = 'BBBBBBBB-FA1C-4398-9230-045D3CE59652' AND `classification_sql` IS NULL;
+UPDATE `EHDI_Stage` SET `classification_sql` = 'procCPreDx' WHERE `code` = 'BBBBBBBB-FA1C-4398-9230-045D3CE59655' AND `classification_sql` IS NULL;
+UPDATE `EHDI_Stage` SET `classification_sql` = 'procCPostDx' WHERE `code` = 'BBBBBBBB-FA1C-4398-9230-045D3CE59665' AND `classification_sql` IS NULL;
 
 -- Auto-fill conditions of the seeded risk indicators (a condition over the Baby row b).
 UPDATE `Risk_Indicator` SET `auto_fill_condition` = 'b.total_days_in_any_nicu > 2' WHERE `id` = 'A0C0BBB1-FA1C-4398-9230-045D3CE59602' AND `auto_fill_condition` IS NULL;
@@ -715,35 +718,100 @@ END$$
 -- Classification (DsBabyClassf, BabyTransitions.UpdateBabyClassifications)
 -- ---------------------------------------------------------------------------------------------
 
--- procC: the baby's inpatient screening classification and the date it was reached: Inpatient
--- Pass (both ears passed), Inpatient Referred (both ears screened, one not passed), Inconclusive
--- Inpatient Results (one ear screened), Refused Inpatient Screening (a refused inpatient event),
--- else none.
-DROP PROCEDURE IF EXISTS procC$$
-CREATE PROCEDURE procC(IN baby_id CHAR(36), OUT classification CHAR(36), OUT `date` DATETIME)
+-- procCScreening: the baby's classification for a screening stage and the date it was reached:
+-- c_pass (both ears passed), c_refer (both ears screened, one not passed), c_inconclusive (one ear
+-- screened), c_refused (a refused event of the stage), else none.
+DROP PROCEDURE IF EXISTS procCScreening$$
+CREATE PROCEDURE procCScreening(IN baby_id CHAR(36), IN stage CHAR(36), IN c_pass CHAR(36), IN c_refer CHAR(36),
+    IN c_inconclusive CHAR(36), IN c_refused CHAR(36), OUT classification CHAR(36), OUT `date` DATETIME)
 BEGIN
-    DECLARE v_ip CHAR(36) DEFAULT 'BBBBBBBB-FA1C-4398-9230-045D3CE59643';
     DECLARE v_pass CHAR(36) DEFAULT 'FAD0BBBB-FA1C-4398-9230-045D3CE59601';
     DECLARE v_l, v_r CHAR(36);
     DECLARE v_date DATETIME;
-    SET v_l = funcPE_EarResult(baby_id, v_ip, 'L');
-    SET v_r = funcPE_EarResult(baby_id, v_ip, 'R');
+    SET v_l = funcPE_EarResult(baby_id, stage, 'L');
+    SET v_r = funcPE_EarResult(baby_id, stage, 'R');
     SELECT MAX(t.test_date) INTO v_date
     FROM Most_Conclusive_Result m JOIN Test t ON t.ID = m.test_id
-    WHERE m.baby_id = baby_id AND m.for_stage_code = v_ip AND m.for_ear IN ('L', 'R') AND m.date_obsoleted IS NULL;
+    WHERE m.baby_id = baby_id AND m.for_stage_code = stage AND m.for_ear IN ('L', 'R') AND m.date_obsoleted IS NULL;
     SET classification = NULL;
     SET `date` = NULL;
     IF v_l IS NOT NULL AND v_r IS NOT NULL THEN
-        SET classification = IF(v_l = v_pass AND v_r = v_pass, 'A1D54BAB-E500-0000-0000-00000000001A', 'A1D54BAB-E500-0000-0000-00000000001B');
+        SET classification = IF(v_l = v_pass AND v_r = v_pass, c_pass, c_refer);
         SET `date` = v_date;
     ELSEIF v_l IS NOT NULL OR v_r IS NOT NULL THEN
-        SET classification = 'A1D54BAB-E500-0000-0000-00000000003B';
+        SET classification = c_inconclusive;
         SET `date` = v_date;
-    ELSEIF EXISTS (SELECT 1 FROM Event e WHERE e.baby_id = baby_id AND e.stage_code = v_ip
+    ELSEIF EXISTS (SELECT 1 FROM Event e WHERE e.baby_id = baby_id AND e.stage_code = stage
                    AND e.event_status_code = 'EE00BBBB-FA1C-4398-9230-045D3CE59602') THEN
-        SET classification = 'A1D54BAB-E500-0000-0000-00000000003C';
-        SELECT MAX(e.event_date) INTO `date` FROM Event e WHERE e.baby_id = baby_id AND e.stage_code = v_ip
+        SET classification = c_refused;
+        SELECT MAX(e.event_date) INTO `date` FROM Event e WHERE e.baby_id = baby_id AND e.stage_code = stage
                AND e.event_status_code = 'EE00BBBB-FA1C-4398-9230-045D3CE59602';
+    END IF;
+END$$
+
+-- procC: the inpatient classification: Inpatient Pass, Inpatient Referred, Inconclusive Inpatient
+-- Results, Refused Inpatient Screening.
+DROP PROCEDURE IF EXISTS procC$$
+CREATE PROCEDURE procC(IN baby_id CHAR(36), OUT classification CHAR(36), OUT `date` DATETIME)
+BEGIN
+    CALL procCScreening(baby_id, 'BBBBBBBB-FA1C-4398-9230-045D3CE59643', 'A1D54BAB-E500-0000-0000-00000000001A',
+        'A1D54BAB-E500-0000-0000-00000000001B', 'A1D54BAB-E500-0000-0000-00000000003B', 'A1D54BAB-E500-0000-0000-00000000003C',
+        classification, `date`);
+END$$
+
+-- procCOutp: the outpatient classification: Outpatient Pass, Outpatient Refer, Outpatient
+-- Inconclusive Results, Refused Outpatient Screening.
+DROP PROCEDURE IF EXISTS procCOutp$$
+CREATE PROCEDURE procCOutp(IN baby_id CHAR(36), OUT classification CHAR(36), OUT `date` DATETIME)
+BEGIN
+    CALL procCScreening(baby_id, 'BBBBBBBB-FA1C-4398-9230-045D3CE59652', 'A1D54BAB-E500-0000-0000-000000000061',
+        'A1D54BAB-E500-0000-0000-000000000062', 'A1D54BAB-E500-0000-0000-000000000063', 'A1D54BAB-E500-0000-0000-000000000066',
+        classification, `date`);
+END$$
+
+-- procCPreDx: the pre-diagnosis classification: Confirmed Loss after Evaluation (a confirmed
+-- disposition with a loss), Normal Hearing after Evaluation (confirmed dispositions, no loss),
+-- Evaluation in Process (a diagnostic event or an unconfirmed disposition), Refused Evaluation (a
+-- refused diagnostic event), else none.
+DROP PROCEDURE IF EXISTS procCPreDx$$
+CREATE PROCEDURE procCPreDx(IN baby_id CHAR(36), OUT classification CHAR(36), OUT `date` DATETIME)
+BEGIN
+    SET classification = NULL;
+    SET `date` = NULL;
+    IF EXISTS (SELECT 1 FROM vwRptHearingDisposition hd WHERE hd.baby_id = baby_id AND hd.confirmed = 'Y' AND hd.is_loss = 'Y') THEN
+        SET classification = 'A1D54BAB-E500-0000-0000-000000000086';
+        SELECT MIN(hd.date_confirmed) INTO `date` FROM vwRptHearingDisposition hd
+         WHERE hd.baby_id = baby_id AND hd.confirmed = 'Y' AND hd.is_loss = 'Y';
+    ELSEIF EXISTS (SELECT 1 FROM Hearing_Disposition hd WHERE hd.baby_id = baby_id AND hd.confirmed = 'Y') THEN
+        SET classification = 'A1D54BAB-E500-0000-0000-000000000081';
+        SELECT MAX(hd.date_confirmed) INTO `date` FROM Hearing_Disposition hd WHERE hd.baby_id = baby_id AND hd.confirmed = 'Y';
+    ELSEIF EXISTS (SELECT 1 FROM Event e WHERE e.baby_id = baby_id AND e.event_type = 'D'
+                   AND e.event_status_code = 'EE00BBBB-FA1C-4398-9230-045D3CE59602') THEN
+        SET classification = 'A1D54BAB-E500-0000-0000-000000000084';
+        SELECT MAX(e.event_date) INTO `date` FROM Event e WHERE e.baby_id = baby_id AND e.event_type = 'D'
+               AND e.event_status_code = 'EE00BBBB-FA1C-4398-9230-045D3CE59602';
+    ELSEIF EXISTS (SELECT 1 FROM Event e WHERE e.baby_id = baby_id AND e.event_type = 'D')
+        OR EXISTS (SELECT 1 FROM Hearing_Disposition hd WHERE hd.baby_id = baby_id) THEN
+        SET classification = 'A1D54BAB-E500-0000-0000-000000000085';
+        SELECT MIN(e.event_date) INTO `date` FROM Event e WHERE e.baby_id = baby_id AND e.event_type = 'D';
+    END IF;
+END$$
+
+-- procCPostDx: the post-diagnosis classification: Enrolled in Intervention (an enrollment of
+-- status Enrolled), Refused Intervention (one of status Declined), else none.
+DROP PROCEDURE IF EXISTS procCPostDx$$
+CREATE PROCEDURE procCPostDx(IN baby_id CHAR(36), OUT classification CHAR(36), OUT `date` DATETIME)
+BEGIN
+    SET classification = NULL;
+    SET `date` = NULL;
+    IF EXISTS (SELECT 1 FROM Enrollment en WHERE en.baby_id = baby_id AND en.status = '45FA4B66-5857-5FE9-B85A-19527D7C850E') THEN
+        SET classification = 'A1D54BAB-E500-0000-0000-00000000008B';
+        SELECT MIN(en.date_enrolled) INTO `date` FROM Enrollment en
+         WHERE en.baby_id = baby_id AND en.status = '45FA4B66-5857-5FE9-B85A-19527D7C850E';
+    ELSEIF EXISTS (SELECT 1 FROM Enrollment en WHERE en.baby_id = baby_id AND en.status = '29573DC3-3A56-52E7-80E1-7589731BBE16') THEN
+        SET classification = 'A1D54BAB-E500-0000-0000-00000000008D';
+        SELECT MAX(IFNULL(en.status_date, en.date_enrolled)) INTO `date` FROM Enrollment en
+         WHERE en.baby_id = baby_id AND en.status = '29573DC3-3A56-52E7-80E1-7589731BBE16';
     END IF;
 END$$
 

@@ -500,8 +500,8 @@ END$$
 
 -- procNeedDxRpt: babies needing a diagnostic evaluation (outpatient refer, no OP -> evaluation,
 -- evaluation in process, confirmed loss; or an open recommendation) unless showall = 'Y'; one
--- BabyInfo row per open recommendation (actionWhereClause narrows recommended_action), then the
--- notes when includeNotes = 'Y'.
+-- BabyInfo row per open recommendation (actionWhereClause, " WHERE 1=1 and ..." as the launchers
+-- send it, narrows recommended_action), then the notes when includeNotes = 'Y'.
 DROP PROCEDURE IF EXISTS procNeedDxRpt$$
 CREATE PROCEDURE procNeedDxRpt(IN babyWhereClause TEXT, IN actionWhereClause TEXT, IN includeContact CHAR(1),
     IN includeNotes CHAR(1), IN sortBy VARCHAR(200), IN showall CHAR(1), IN g_or_f_id CHAR(36))
@@ -530,7 +530,7 @@ BEGIN
         'LEFT JOIN Action_Type act ON act.code = recommended_action.type ',
         'LEFT JOIN Recommendation_Status rst ON rst.code = recommended_action.status ',
         'LEFT JOIN Party rf ON rf.id = r.responsible_facility ',
-        'WHERE (1 = 1 ', IFNULL(actionWhereClause, ''), ') ',
+        IFNULL(actionWhereClause, ''), ' ',
         'ORDER BY rf.party_name, act.description, t.sort_order, recommended_action.date_recommended');
     PREPARE ht_stmt FROM @ht_sql;
     EXECUTE ht_stmt;
