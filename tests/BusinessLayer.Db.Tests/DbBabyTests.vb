@@ -134,6 +134,25 @@ Public Class DbBabyTests
         DeleteBaby(babyId)
     End Sub
 
+    ' The edit of a baby's name is in the facility's change log (Tools → Change Log, Auditing).
+    <Fact>
+    Public Sub EditedBabyNameIsInTheChangeLog()
+        Dim last As String = Nothing, medId As String = Nothing
+        Dim babyId As Guid = AddBaby(last, medId)
+        Dim bd As New babyDetail(ConnectionString, "admin", 60)
+        bd.getBabyDetail(babyId, MainFacility)
+        bd.BabyDetailUpdate(babyId, last & "Z", "Ann", "", medId, MainFacility, Guid.Empty, -1, "", "N"c, "N"c, 38, "", 3200,
+                            "N"c, -1, MainFacility, New DateTime(2026, 3, 4, 10, 0, 0), "N"c, "", "", "", "F"c, "admin",
+                            Default2Stage, InpatientStage, "N")
+
+        Dim log As DataTable = New Facility(ConnectionString, "admin", 60).GetChangeLog(MainFacility, DateTime.Today, Common.EndOfDayForDate(DateTime.Today), 60).Tables(0)
+        Dim row As DataRow = log.Select("party_id = '" & babyId.ToString & "' and change_field = 'last name'").Single()
+        Assert.Equal(last, row("original_value"))
+        Assert.Equal(last & "Z", row("new_value"))
+        Assert.Equal("admin", row("change_user_id"))
+        DeleteBaby(babyId)
+    End Sub
+
     <Fact>
     Public Sub BabyIsFoundInTheListByNameAndMedicalId()
         Dim last As String = Nothing, medId As String = Nothing

@@ -15,6 +15,7 @@ Public Class DbScreeningTests
     Private Shared ReadOnly NeedOutpatientAppointment As New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59650")
     Private Shared ReadOnly PassedScreening As New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59659")
     Private Shared ReadOnly InpatientStage As New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643")
+    Private Shared ReadOnly OutpatientStage As New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59652")
     Private Shared ReadOnly PreDiagnosisStage As New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59655")
     Private Shared ReadOnly InProgress As New Guid("AD105D1A-B10F-ACE0-0000-000000000001")
     Private Shared ReadOnly Complete As New Guid("EE00BBBB-FA1C-4398-9230-045D3CE59604")
@@ -24,6 +25,7 @@ Public Class DbScreeningTests
     Private Shared ReadOnly Pass As New Guid("FAD0BBBB-FA1C-4398-9230-045D3CE59601")
     Private Shared ReadOnly Refer As New Guid("FAD0BBBB-FA1C-4398-9230-045D3CE59602")
     Private Shared ReadOnly InpatientPass As New Guid("A1D54BAB-E500-0000-0000-00000000001A")
+    Private Shared ReadOnly OutpatientRefer As New Guid("A1D54BAB-E500-0000-0000-000000000062")
     Private Shared ReadOnly ReferOnInpatientScreening As New Guid("BBBBBBBB-FA1C-EEEE-EEEE-045D3CE59204")
 
     ' A baby added the way the baby screen adds one, waiting for inpatient screening.
@@ -53,6 +55,10 @@ Public Class DbScreeningTests
     ' Inpatient screening results entered as the screening form enters them: a test per (ear, type,
     ' result) triple of one event, then saved. Returns the test ids.
     Private Shared Function EnterScreening(baby As Guid, ParamArray tests() As Object) As List(Of Guid)
+        Return EnterScreeningAt(baby, InpatientStage, tests)
+    End Function
+
+    Private Shared Function EnterScreeningAt(baby As Guid, stage As Guid, tests() As Object) As List(Of Guid)
         Dim etf As New EventTestFreq(ConnectionString, "admin", 60)
         etf.getFreshEventTestFreqDataSet(baby, "S")
         Dim eventId As Guid = etf.GetNextGuid()
@@ -60,7 +66,7 @@ Public Class DbScreeningTests
         Dim ids As New List(Of Guid)
         For i As Integer = 0 To tests.Length - 1 Step 3
             Dim testId As Guid
-            Assert.True(etf.insertEventTest(eventId, MainFacility, "Main Facility", InpatientStage, "Inpatient", Guid.Empty, "S", "Screening",
+            Assert.True(etf.insertEventTest(eventId, MainFacility, "Main Facility", stage, "", Guid.Empty, "S", "Screening",
                                             testId, CType(tests(i + 1), Guid), "", Guid.Empty, "", CStr(tests(i)), "", CType(tests(i + 2), Guid), "",
                                             "N", "", "", "", "", "", -1, "", -1, "", testTime.AddSeconds(i), "admin", " "c), etf.GetErrorMessages())
             ids.Add(testId)
@@ -148,6 +154,28 @@ Public Class DbScreeningTests
         EnterScreening(baby, "L", TEOAE, Refer, "R", TEOAE, Pass)
         Recompute(baby, FullyAutomated)
         Assert.Equal(NeedOutpatientAppointment, State(baby))
+    End Sub
+
+    ' A stage has one current classification: Refer, then Pass in both ears, leaves Inpatient Pass alone.
+    <Fact>
+    Public Sub ReferThenPassLeavesOneInpatientClassification()
+        Dim baby As Guid = AddBaby()
+        EnterScreening(baby, "L", TEOAE, Refer, "R", TEOAE, Refer)
+        Recompute(baby, Default2Stage)
+        EnterScreening(baby, "L", TEOAE, Pass, "R", TEOAE, Pass)
+        Recompute(baby, Default2Stage)
+        Assert.Equal(1, CInt(Scalar("select count(*) from Baby_Classification where baby_id = @p0", baby)))
+        Assert.Equal(InpatientPass, Scalar("select classf_code from Baby_Classification where baby_id = @p0", baby))
+    End Sub
+
+    <Fact>
+    Public Sub OutpatientReferGivesTheOutpatientClassification()
+        Dim baby As Guid = AddBaby(FullyAutomated)
+        EnterScreening(baby, "L", TEOAE, Refer, "R", TEOAE, Refer)
+        Recompute(baby, FullyAutomated)
+        EnterScreeningAt(baby, OutpatientStage, {"L", AABR, Refer, "R", AABR, Pass})
+        Recompute(baby, FullyAutomated)
+        Assert.Equal(OutpatientRefer, Scalar("select c.classf_code from Baby_Classification c join Classification_Is_For_Stage s on s.classf_code = c.classf_code where c.baby_id = @p0 and s.stage_code = @p1", baby, OutpatientStage))
     End Sub
 
     <Fact>

@@ -194,7 +194,8 @@ Public Class DbReportTests
         Exec("insert into Recommended_Action (id, baby_id, type, status, date_recommended) values (@p0, @p1, '00C0BBBB-FA1C-4398-9230-045D3CE59603', '0E00BBBB-FA1C-4398-9230-045D3CE59605', NOW())", Guid.NewGuid(), a)
         Dim rpt As New NeedDxReport(ConnectionString)
 
-        Dim ds As DataSet = rpt.winRun("", rpt.ActionWhereClause({New Guid("00C0BBBB-FA1C-4398-9230-045D3CE59603")}), "N", "Y", False, "", "F", "", Criteria(), Criteria(), True, fac)
+        ' the action clause as both launchers send it
+        Dim ds As DataSet = rpt.winRun("", " WHERE 1=1 " & rpt.ActionWhereClause({New Guid("00C0BBBB-FA1C-4398-9230-045D3CE59603")}), "N", "Y", False, "", "F", "", Criteria(), Criteria(), True, fac)
 
         Assert.Equal({a}, Ids(ds.Tables("BabyInfo")).ToArray())
         Assert.Equal("Needs Diagnostic ABR", ds.Tables("BabyInfo").Rows(0)("Recom_action_desc"))
