@@ -535,7 +535,7 @@ BEGIN
       FROM Letter_Is_For_State_And_Baby_Role r
       JOIN Letter l ON l.id = r.letter_id AND l.date_obsoleted IS NULL
       JOIN Letter_Usage u ON u.letter_id = r.letter_id AND u.facility_id = facility_id
-     WHERE r.state_code = state_code
+     WHERE r.state_code = state_code OR state_code = '00000000-0000-0000-0000-000000000000'
      ORDER BY l.list_order;
 END$$
 

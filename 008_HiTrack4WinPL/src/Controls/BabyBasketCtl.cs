@@ -920,9 +920,9 @@ namespace HiTrack_4_Win_PL.Controls
 
             string[] HeaderTexts = { "Baby Name", "Medical ID", "Birth Date", "Responsible Facility", "ID" };
             string[] ColumnNames = { "FullName", "MedID", "BirthDateTime", "ResponsibleFacilityName", "ID" };
-            // The ID column has width 0 and is hidden below. It stays bound so code can read "ID"
-            // from each row.
-            int[] ColumnWidths = { 150, 75, 75, 150, 0 };
+            // The ID column has the least width a column takes and is hidden below. It stays bound
+            // so code can read "ID" from each row.
+            int[] ColumnWidths = { 150, 75, 75, 150, 5 };
             for (int i = 0; i < MyColumns.Length; i++)
             {
                 MyColumns[i] = new System.Windows.Forms.DataGridViewTextBoxColumn();

@@ -480,7 +480,8 @@ namespace HiTrack_4_Win_PL.Controls
             // Each refresh binds a new DataTable, so the currency manager has to be fetched again
             // here. The old one would still point at the previous table.
             HTCurrencyManager = (System.Windows.Forms.CurrencyManager)property_grid.BindingContext[property_grid.DataSource];
-            if (property_grid.CurrentRowIndex > -1)
+            // Mono's grid gives CurrentRowIndex 0 on an empty table, so the rows are counted.
+            if (HTCurrencyManager.Count > 0)
                 vwCurrentSelectedRow = (System.Data.DataRowView)HTCurrencyManager.Current;
         }
 

@@ -587,14 +587,14 @@ namespace HiTrack_4_Win_PL.Controls
 				{
 					Hashtable fields = GetPersonFields();
 					if (m_id == Guid.Empty) m_id = person_info.AddPerson(fields, facility_id);
-					else person_info.ModifyPerson(fields, facility_id);
+					else { person_info.GetPerson(HiTrack_4.BusinessLayer.Common.Hash("person_id", m_id)); person_info.ModifyPerson(fields, facility_id); }
 					MainForm.Session.Person.Id = m_id;
 				}
 				else
 				{
 					Hashtable fields = GetPartyFields();
 					if (m_id == Guid.Empty) m_id = party_info.AddParty(fields, facility_id);
-					else party_info.ModifyParty(fields, facility_id);
+					else { party_info.GetPartyInfo(HiTrack_4.BusinessLayer.Common.Hash("id", m_id)); party_info.ModifyParty(fields, facility_id); }
 					MainForm.Session.Party.Id = m_id;
 				}
 				SaveLocators(person_info, party_info);
@@ -623,11 +623,11 @@ namespace HiTrack_4_Win_PL.Controls
 			if (address != null || txtAddress1.Text.Trim() != string.Empty || txtCity.Text.Trim() != string.Empty || txtZip.Text.Trim() != string.Empty)
 			{
 				Hashtable fields = Locator(address);
-				fields["line_1"] = Value(txtAddress1.Text);
-				fields["line_2"] = Value(txtAddress2.Text);
-				fields["city"] = Value(txtCity.Text);
-				fields["state"] = Value(txtState.Text.ToUpper());
-				fields["zip"] = Value(txtZip.Text);
+				fields["line_1"] = txtAddress1.Text.Trim();
+				fields["line_2"] = txtAddress2.Text.Trim();
+				fields["city"] = txtCity.Text.Trim();
+				fields["state"] = txtState.Text.Trim().ToUpper();
+				fields["zip"] = txtZip.Text.Trim();
 				if (address == null) { if (person_info != null) person_info.AddAddress(fields); else party_info.AddAddress(fields); }
 				else { if (person_info != null) person_info.ModifyAddress(fields); else party_info.ModifyAddress(fields); }
 			}
@@ -643,7 +643,7 @@ namespace HiTrack_4_Win_PL.Controls
 			if (email != null || txtEmail.Text.Trim() != string.Empty)
 			{
 				Hashtable fields = Locator(email);
-				fields["email_address"] = Value(txtEmail.Text);
+				fields["email_address"] = txtEmail.Text.Trim();
 				if (email == null) { if (person_info != null) person_info.AddEmail(fields); else party_info.AddEmail(fields); }
 				else { if (person_info != null) person_info.ModifyEmail(fields); else party_info.ModifyEmail(fields); }
 			}

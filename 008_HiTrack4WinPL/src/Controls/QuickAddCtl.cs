@@ -32,6 +32,7 @@ namespace HiTrack_4_Win_PL.Controls
         public void Bind()
         {
             etf = new EventTestFreq(MainForm.Session.DataConnection.ConnectString, MainForm.Session.User.Name, MainForm.Session.DatabaseTimeout);
+            etf.getFreshEventTestFreqDataSet(MainForm.Session.Baby.Id, "S");
             DataSet ddl = etf.GetScreeningDDL(MainForm.Session.Baby.ResponsibleFacility.Id, MainForm.Session.Baby.ProtocolState.StateId, MainForm.Session.Baby.ProtocolUsed.Id);
             dtTypes4Stages = ddl.Tables["TestTypes4Stages"];
             dtResults4Types = ddl.Tables["TestResults4Types"];
@@ -135,6 +136,9 @@ namespace HiTrack_4_Win_PL.Controls
                 MessageBox.Show("An error occurred when saving data to the database.\n" + etf.GetErrorMessages(), "HI*TRACK");
                 return false;
             }
+            // As on the screening screen, the most conclusive results come before the protocol's transitions.
+            string mcr_message = string.Empty;
+            MainForm.Session.Baby.CalculateMCRs(ref mcr_message, MainForm.Session.User.Name, MainForm.Session.DatabaseTimeout);
             bool transitions = false;
             CommonFunctions.UpdateProtocol(ref transitions);
             etf = null;

@@ -1236,7 +1236,9 @@ namespace HiTrack_4_Win_PL.Forms
 						ReadFromFile();						
 						DisplayList();
 						BindDataSet();
-						dgProfiles.UnSelect(dgProfiles.CurrentRowIndex);
+						// Mono's grid has no rows yet right after the re-bind, so UnSelect and Select
+						// throw there, as in the form's load.
+						try { dgProfiles.UnSelect(dgProfiles.CurrentRowIndex); } catch {}
 
 						// Add always appends to the file, so the new profile is the last row after
 						// the reload.
@@ -1245,7 +1247,7 @@ namespace HiTrack_4_Win_PL.Forms
 						else
 							dgProfiles.CurrentRowIndex = rowIndex;
 
-						dgProfiles.Select(dgProfiles.CurrentRowIndex);
+						try { dgProfiles.Select(dgProfiles.CurrentRowIndex); } catch {}
 						// Saving also activates the profile just saved.
 						btnSelectProfile_Click(null, null);
 					}

@@ -340,7 +340,8 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
 			// The currency manager must be fetched again after DataSource changes, because the old
 			// one belongs to the previous table.
 			HTCurrencyManager = (CurrencyManager) this.dgMainGrid.BindingContext[dgMainGrid.DataSource];	
-			if(this.dgMainGrid.CurrentRowIndex > -1)
+			// Mono's grid gives CurrentRowIndex 0 on an empty table, so the rows are counted.
+			if(this.HTCurrencyManager.Count > 0)
 				this.vwCurrentSelectedRow = (DataRowView)this.HTCurrencyManager.Current;
 			TitleHeader = "Behavioral Tests for " + MainForm.Session.Baby.Name;
 			TitleHeaderCount = EventTestFreq.Rows.Count;
@@ -895,7 +896,7 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
 					// rely on current_Type instead. Column lookups by name find "0.5KHz_id" from
 					// "0.5Khz_id" because DataTable matches names case-insensitively when there is
 					// no exact match.
-					string[] sIdArray = new string[]{"0.5Khz_id", "1Khz_id", "2Khz_id", "3Khz_id", "4Khz_id", "6Khz_id", "8Khz_id", "SRT_id", "SD_id", "SAT_ID"};
+					string[] sIdArray = new string[]{"0.5Khz_id", "1Khz_id", "2Khz_id", "3Khz_id", "4Khz_id", "6Khz_id", "8Khz_id", "SRT_id", "SAT_ID", "SD_id"};
 					for (int i = 0; i < this.BehavEntryArray[0].FrequencyArray.Length; i++)
 					{
 						switch(i)

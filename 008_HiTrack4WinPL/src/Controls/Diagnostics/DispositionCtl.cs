@@ -20,6 +20,8 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
         {
             InitializeComponent();
             quick_add_mode = quickadd;
+            calhtDateConfirmed.MustEnterDate = false;
+            calhtDateConfirmed.Checked = false;
         }
 
         /// <summary>Stored ear code, "R" or "L".</summary>

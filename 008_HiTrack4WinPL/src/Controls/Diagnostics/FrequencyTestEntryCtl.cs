@@ -73,6 +73,7 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
                 lbl.Location = new Point(4, y + 3);
                 lbl.Size = new Size(60, 20);
                 FrequencyArray[i] = new FrequencyEntryCtl();
+                FrequencyArray[i].Name = "FrequencyEntryCtl" + i;
                 FrequencyArray[i].Location = new Point(66, y);
                 FrequencyArray[i].IsPercentType = percent_rows[i];
                 FrequencyArray[i].BindDDL(responses.Copy());
