@@ -1654,7 +1654,7 @@ namespace HiTrack_4_Win_PL.Controls
                     // one was skipped.
                     if (!(dr["deceased"].ToString() == "Y"))
                     {
-                        HiTrack_4_Win_PL.Forms.MainForm.Session.Facility.LetterGen.RequestLetters((System.Guid)dr["ID"], HiTrack_4_Win_PL.Forms.MainForm.Session.Facility.Id, letter_id.ToString(), HiTrack_4.BusinessLayer.LetterGenerator.TransitionType.AutoTransition);
+                        HiTrack_4_Win_PL.Forms.MainForm.Session.Facility.LetterGen.RequestLetters((System.Guid)dr["ID"], HiTrack_4_Win_PL.Forms.MainForm.Session.Facility.Id, letter_id.ToString(), HiTrack_4.BusinessLayer.LetterGenerator.TransitionType.Manual);
                     } else somedeceased = true;
 				}
 				catch (System.Exception ex)

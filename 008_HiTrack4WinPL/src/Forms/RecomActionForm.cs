@@ -199,6 +199,10 @@ namespace HiTrack_4_Win_PL.Forms
 
             try
             {
+                // The action stores a person by id only, so a typed responsible person with no id yet is added as a person.
+                if (isPerson && respPerson == Guid.Empty && txtRespLastName.Text.Trim() != string.Empty)
+                    respPerson = new HiTrack_4.BusinessLayer.PersonInfo(MainForm.Session.DataConnection.ConnectString, MainForm.Session.User.Name, MainForm.Session.DatabaseTimeout).AddPerson(
+                        HiTrack_4.BusinessLayer.Common.Hash("is_person", "Y", "last_name", txtRespLastName.Text.Trim(), "first_name", txtRespFirstName.Text.Trim(), "gender", DBNull.Value, "deleted", "N", "change_user_id", MainForm.Session.User.Name), MainForm.Session.Facility.Id);
                 if (editRecomID == Guid.Empty)
                     BLRecomAction.addRecomAction(MainForm.Session.Baby.Id, MainForm.Session.User.Id, actionType, ddlActionType.Text,
                         targetDate, confirmDate, status, ddlStatus.Text, txtNotes.Text.Trim(), isPerson,

@@ -91,11 +91,11 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
         {
             DataTable dt = new DataTable();
             dt.Columns.Add("value");
-            dt.Columns.Add("description");
+            dt.Columns.Add("display");
             if (blank_first) dt.Rows.Add(string.Empty, string.Empty);
             for (int i = 0; i < values.Length; i++)
                 dt.Rows.Add(values[i], texts[i]);
-            ddl.DisplayMember = "description";
+            ddl.DisplayMember = "display";
             ddl.ValueMember = "value";
             ddl.DataSource = dt;
         }
@@ -115,6 +115,7 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
         /// <summary>True while no choice but the ear (and date) has been made.</summary>
         public virtual bool IsEmpty()
         {
+            if ((string)ddlEar.SelectedValue == "Blank") return true;
             if (!quick_add_mode && (lckAudiologist.SelectedValue is Guid) && (Guid)lckAudiologist.SelectedValue != Guid.Empty)
                 return false;
             if ((!quick_add_mode && ddlStage.SelectedIndex > 0) || ddlConduction.SelectedIndex > 0)
