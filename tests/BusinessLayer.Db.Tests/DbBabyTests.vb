@@ -187,6 +187,8 @@ Public Class DbBabyTests
             Assert.Equal(New List(Of Guid) From {babyId}, Ids(t))
             Assert.Equal(1, Convert.ToInt32(t.Rows(0)("milestone")))
             Assert.Equal(New DateTime(2026, 4, 4, 10, 0, 0), t.Rows(0)("target"))
+            ' The baby list names every column the milestone list returns.
+            Assert.DoesNotContain(t.Columns.Cast(Of DataColumn)(), Function(c) {"screened", "identified", "enrolled"}.Contains(c.ColumnName))
             Assert.Empty(bl.GetMileStoneBabyList(MainFacility, where, ActionNeeded, 1, 3, 6, 2).Tables("procBabyListSelect").Rows)
         Finally
             DeleteBaby(babyId)

@@ -208,6 +208,13 @@ Public Class DbLetterTests
         Assert.Equal(2, gen.LettersForBabyState(MainFacility, riskMonitoring).Tables("Letter_Is_For_State_And_Baby_Role").Rows.Count)
     End Sub
 
+    ' The baby basket asks for the letters of any state with an empty state.
+    <Fact>
+    Public Sub AnEmptyStateOffersTheLettersOfEveryState()
+        Dim offered As DataTable = NewGenerator().LettersForBabyState(MainFacility, Guid.Empty).Tables("Letter_Is_For_State_And_Baby_Role")
+        Assert.True(offered.Rows.Cast(Of DataRow).Select(Function(r) r("state_code")).Distinct().Count() > 1)
+    End Sub
+
     <Fact>
     Public Sub NeverPrintLeavesTheQueueForTheHistoryWithoutText()
         Dim last As String = Nothing
