@@ -73,6 +73,7 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
                 lbl.Location = new Point(4, y + 3);
                 lbl.Size = new Size(60, 20);
                 FrequencyArray[i] = new FrequencyEntryCtl();
+                FrequencyArray[i].Name = "FrequencyEntryCtl" + i;
                 FrequencyArray[i].Location = new Point(66, y);
                 FrequencyArray[i].IsPercentType = percent_rows[i];
                 FrequencyArray[i].BindDDL(responses.Copy());
@@ -90,11 +91,11 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
         {
             DataTable dt = new DataTable();
             dt.Columns.Add("value");
-            dt.Columns.Add("description");
+            dt.Columns.Add("display");
             if (blank_first) dt.Rows.Add(string.Empty, string.Empty);
             for (int i = 0; i < values.Length; i++)
                 dt.Rows.Add(values[i], texts[i]);
-            ddl.DisplayMember = "description";
+            ddl.DisplayMember = "display";
             ddl.ValueMember = "value";
             ddl.DataSource = dt;
         }
@@ -114,6 +115,7 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
         /// <summary>True while no choice but the ear (and date) has been made.</summary>
         public virtual bool IsEmpty()
         {
+            if ((string)ddlEar.SelectedValue == "Blank") return true;
             if (!quick_add_mode && (lckAudiologist.SelectedValue is Guid) && (Guid)lckAudiologist.SelectedValue != Guid.Empty)
                 return false;
             if ((!quick_add_mode && ddlStage.SelectedIndex > 0) || ddlConduction.SelectedIndex > 0)
