@@ -224,22 +224,24 @@ Public Module Common
     ''' <summary>
     ''' The business object or web-service proxy called name, made once per session and kept under
     ''' that name. Web-service proxies share one CookieContainer, since the services keep their
-    ''' state in their session. Passing arguments for "WSMerger" or "Contacts" makes a fresh
-    ''' object, since those arguments set it up for one use.
+    ''' state in their session. Passing arguments for "WSMerger" makes a fresh object, since
+    ''' those arguments set it up for one use; "Contacts" is kept once per set of arguments.
     ''' </summary>
     Public Function GetBLObject(ByVal name As String, ByVal session As HttpSessionState, ByVal ParamArray params() As Object) As Object
         If session Is Nothing Then session = HttpContext.Current.Session
-        Dim fresh As Boolean = (name = "WSMerger" OrElse name = "Contacts") AndAlso params IsNot Nothing AndAlso params.Length > 0
-        If Not fresh AndAlso session(name) IsNot Nothing Then Return session(name)
+        Dim fresh As Boolean = name = "WSMerger" AndAlso params IsNot Nothing AndAlso params.Length > 0
+        Dim key As String = name
+        If name = "Contacts" AndAlso params IsNot Nothing Then key = name & ":" & String.Join(",", params)
+        If Not fresh AndAlso session(key) IsNot Nothing Then Return session(key)
 
         Dim obj As Object = MakeBLObject(name, session, params)
-        session(name) = obj
+        session(key) = obj
         Dim keys As ArrayList = CType(session(BL_OBJECT_KEYS), ArrayList)
         If keys Is Nothing Then
             keys = New ArrayList
             session(BL_OBJECT_KEYS) = keys
         End If
-        If Not keys.Contains(name) Then keys.Add(name)
+        If Not keys.Contains(key) Then keys.Add(key)
         Return obj
     End Function
 

@@ -96,4 +96,18 @@ Public Class WebPLTests
         Assert.False(UserDefinedReportColumnDefinitions.AddColumn(available, selected, "c8", "DESC"))
         Assert.Equal(8, selected.Rows.Count)
     End Sub
+
+    ' The contact pop-up's postback gets the Contacts object its first load filled: the same
+    ' arguments give the session's object again, other arguments another one.
+    <Fact>
+    Public Sub ContactsObject_IsKeptPerArguments()
+        Dim context As New System.Web.HttpContext(New System.Web.HttpRequest("", "http://localhost/", ""), New System.Web.HttpResponse(New IO.StringWriter))
+        System.Web.SessionState.SessionStateUtility.AddHttpSessionStateToContext(context, New System.Web.SessionState.HttpSessionStateContainer("s",
+            New System.Web.SessionState.SessionStateItemCollection, New System.Web.HttpStaticObjectsCollection, 20, True,
+            System.Web.HttpCookieMode.UseCookies, System.Web.SessionState.SessionStateMode.InProc, False))
+        Dim party As Guid = Guid.NewGuid
+        Dim first As Object = Common.GetBLObject("Contacts", context.Session, 1, party, "B", "A")
+        Assert.Same(first, Common.GetBLObject("Contacts", context.Session, 1, party, "B", "A"))
+        Assert.NotSame(first, Common.GetBLObject("Contacts", context.Session, 1, Guid.NewGuid, "B", "A"))
+    End Sub
 End Class
