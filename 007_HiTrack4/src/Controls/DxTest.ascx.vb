@@ -206,7 +206,7 @@ Public Class DxTest
 
             ' Bound straight to the table with no sort or paging here. Grid item index N is
             ' therefore row N, which the edit and delete handlers rely on.
-            dgArray(i).DataSource = dsGridDataSource.Tables(i)
+            dgArray(i).DataSource = dsGridDataSource.Tables(i).DefaultView
             dgArray(i).DataBind()
 
         Next
@@ -551,6 +551,14 @@ Public Class DxTest
                 btnTymDelete.Enabled = True
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Mono's BoundColumn reads its field through DataBinder.Eval, which takes the dot in "0.5KHz"
+    ''' for a property path, so that column's cell is filled here.
+    ''' </summary>
+    Private Sub dgBehav_ItemDataBound(ByVal sender As Object, ByVal e As DataGridItemEventArgs) Handles dgBehav.ItemDataBound
+        If e.Item.DataItem IsNot Nothing Then e.Item.Cells(7).Text = Server.HtmlEncode(CType(e.Item.DataItem, DataRowView)("0.5KHz").ToString)
     End Sub
 
     Private Sub dgBehav_ItemCommand(ByVal source As Object, ByVal e As System.Web.UI.WebControls.DataGridCommandEventArgs) Handles dgBehav.ItemCommand
