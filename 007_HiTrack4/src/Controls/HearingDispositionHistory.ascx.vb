@@ -106,9 +106,9 @@ Public Class HearingDispositionHistory
         ddlRight_MC.DataValueField = "id"
         ddlRight_MC.DataTextField = "mc_display"
 
-        ddlLeft_MC.DataSource = myEngine.GetMostConclusiveDataSource("L")
-        ddlSF_MC.DataSource = myEngine.GetMostConclusiveDataSource("S")
-        ddlRight_MC.DataSource = myEngine.GetMostConclusiveDataSource("R")
+        ddlLeft_MC.DataSource = myEngine.GetMostConclusiveDataSource("L").DefaultView
+        ddlSF_MC.DataSource = myEngine.GetMostConclusiveDataSource("S").DefaultView
+        ddlRight_MC.DataSource = myEngine.GetMostConclusiveDataSource("R").DefaultView
         ddlLeft_MC.DataBind()
         ddlSF_MC.DataBind()
         ddlRight_MC.DataBind()

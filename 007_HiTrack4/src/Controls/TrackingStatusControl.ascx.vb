@@ -41,7 +41,7 @@ Public Class TrackingStatusControl
         lblCurrentStatus.Text = Server.HtmlEncode(sc.Baby.TrackingStatus.StatusDescription)
         Dim current As DataSet = engine.CurrentDataSet
         If current IsNot Nothing AndAlso current.Tables.Contains("Tracking_Status_History") Then
-            dgStatusHistory.DataSource = current.Tables("Tracking_Status_History")
+            dgStatusHistory.DataSource = current.Tables("Tracking_Status_History").DefaultView
             dgStatusHistory.DataBind()
         End If
     End Sub
