@@ -11,7 +11,7 @@
   <div><asp:Image ID="imgProtocolLeters" runat="server" /></div>
   <div><asp:Button ID="btnNoManual" runat="server" Text="No Manual" /></div>
   <div><asp:CheckBox ID="chkFilterActions" runat="server" Text="Filter Actions" AutoPostBack="True" /></div>
-  <div><b>Xns</b><br /><asp:DataGrid ID="dgdXns" runat="server">
+  <div><b>Xns</b><br /><asp:DataGrid ID="dgdXns" runat="server" DataKeyField="code">
       <SelectedItemStyle BackColor="#C8D8F0" />
       <Columns>
         <asp:ButtonColumn CommandName="Select" Text="Select" />

@@ -59,7 +59,8 @@ Namespace Controls
             ' The session context must already hold a baby, because the baby's facility, state and
             ' dates are used without checks.
             sc = CType(Session("sessionContext"), SessionContext)
-            myProtEngine = CType(GetBLObject("BabyTransitions", Session, sc.Baby.ResponsibleFacility.Id), BusinessLayer.BabyTransitions)
+            ' The engine Common.updateProtocol sets to this baby; a transition taken on it is the baby's.
+            myProtEngine = sc.Facility.ProtocolEngine
 
             If Not IsPostBack Then
                 RefreshControl(False)
@@ -105,7 +106,7 @@ Namespace Controls
 
                 updateProtocol(Session, bWasUpdated, bTakeAutoTransitions)
                 lblTitle.Text = "Current Action: <span style='color:#0000FF'>" & sc.Baby.ProtocolState.StateName.ToString & "</span>"
-                myProtEngine = CType(GetBLObject("BabyTransitions", Session, sc.Baby.ResponsibleFacility.Id), BabyTransitions)
+                myProtEngine = sc.Facility.ProtocolEngine
                 Dim DS As DataSet = myProtEngine.CurrentDataSetCopy
 
                 If Not chkFilterActions.Checked Then
@@ -169,7 +170,7 @@ Namespace Controls
         Private Function Possible_Transitions() As DataTable
             'Return the appropriate Possible_Transitions table
             If chkFilterActions.Checked Then
-                myProtEngine = CType(GetBLObject("BabyTransitions", Session, sc.Baby.ResponsibleFacility.Id), BabyTransitions)
+                myProtEngine = sc.Facility.ProtocolEngine
                 Return myProtEngine.CurrentDataSetCopy.Tables("Possible_Transitions")
             Else
                 Return myProtEngine.AllTransitionsFromState(sc.Baby.ProtocolState.StateId, sc.Baby.ProtocolUsed.Id)
