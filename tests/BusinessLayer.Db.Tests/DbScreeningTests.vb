@@ -193,7 +193,7 @@ Public Class DbScreeningTests
 
         Dim ds As DataSet = New EventTestFreq(ConnectionString, "admin", 60).getFreshEventTestFreqDataSet(baby, "D")
         Dim test As DataRow = ds.Tables("procTestListForBaby").Rows.Cast(Of DataRow).Single()
-        Assert.Equal("Behavioral Conventional", test("test_type_desc").ToString())
+        Assert.Equal("Behavioral - Conventional", test("test_type_desc").ToString())
         Dim freqs As List(Of DataRow) = ds.Tables("procFrequencyMeasurementListForBaby").Rows.Cast(Of DataRow).OrderBy(Function(r) CInt(r("frequency"))).ToList()
         Assert.Equal(2, freqs.Count)
         Assert.Equal(65, CInt(freqs(1)("db_level")))

@@ -17,6 +17,8 @@ Public Class BehavEntryCtl
 
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not IsPostBack Then SetupUI()
+        ' SD is a percentage. Set on every request: FrequencyEntryCtl clears it on its first load.
+        freqSD.IsPercentType = True
     End Sub
 
     Private Sub SetupUI()
@@ -95,6 +97,7 @@ Public Class BehavEntryCtl
             If i < 0 Then Continue For
             Dim level As String = String.Empty
             If Not IsDBNull(m("db_level")) AndAlso CInt(m("db_level")) <> -999 Then level = m("db_level").ToString
+            If i = 8 AndAlso Not IsDBNull(m("percentage_correct")) Then level = m("percentage_correct").ToString
             CType(slots(i + 1), FrequencyEntryCtl).Bind(level, m("db_level_qualifier").ToString, m("masked").ToString = "Y")
         Next
     End Sub
