@@ -96,7 +96,8 @@ BEGIN
     SELECT e.id, e.baby_id, e.facility_id, e.medical_person_id, e.event_status_code,
            IFNULL(e.stage_code, IF(b.baby_discharge IS NULL OR e.event_date <= b.baby_discharge,
                   'BBBBBBBB-FA1C-4398-9230-045D3CE59643', 'BBBBBBBB-FA1C-4398-9230-045D3CE59652')) AS stage_code,
-           e.nursery_level_code, e.event_date, e.change_user_id, e.change_datetime, e.event_type
+           e.nursery_level_code, e.event_date, e.change_user_id, e.change_datetime, e.event_type,
+           funcPartyFullName(e.medical_person_id) AS FullName
     FROM Event e LEFT JOIN Baby b ON b.id = e.baby_id
     WHERE e.baby_id = baby_id AND (event_type IS NULL OR e.event_type = event_type)
     ORDER BY e.event_date;
@@ -245,11 +246,13 @@ BEGIN
     FROM Audiogram a WHERE a.baby_id = baby_id ORDER BY a.date_created;
 END$$
 
+-- procAudiogramInsert: an audiogram shares its id with its event (saved first), whose baby it is
+-- when no baby_id is given.
 DROP PROCEDURE IF EXISTS procAudiogramInsert$$
 CREATE PROCEDURE procAudiogramInsert(IN id CHAR(36), IN baby_id CHAR(36), IN title VARCHAR(64), IN date_created DATETIME, IN change_datetime DATETIME, IN change_user_id VARCHAR(50))
 BEGIN
     INSERT INTO Audiogram (id, baby_id, title, date_created, change_datetime, change_user_id)
-    VALUES (id, baby_id, title, IFNULL(date_created, NOW()), NOW(), change_user_id);
+    VALUES (id, IFNULL(baby_id, (SELECT e.baby_id FROM Event e WHERE e.id = id)), title, IFNULL(date_created, NOW()), NOW(), change_user_id);
 END$$
 
 DROP PROCEDURE IF EXISTS procAudiogramModify$$

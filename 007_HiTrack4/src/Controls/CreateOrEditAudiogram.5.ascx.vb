@@ -177,7 +177,8 @@ Namespace Controls
                     Dim masked As String
                     masked = dsEventTestFreq.Tables("procFrequencyMeasurementListForBaby").Rows(i)("masked")
                     If Not import Then ' no responses will come from Inteli-audiogram --> keep this field empty
-                        response_type_desc = dsEventTestFreq.Tables("procFrequencyMeasurementListForBaby").Rows(i)("Response_Type_desc")
+                        ' The grids take "" for a response, whose stored description is "Response".
+                        response_type_desc = If(dsEventTestFreq.Tables("procFrequencyMeasurementListForBaby").Rows(i)("Response_Type_desc").ToString = "No Response", "No Response", "")
                     Else
                         ' On import the qualifier, not the description column, decides whether the
                         ' level counts as a response or a no response.
@@ -512,7 +513,7 @@ Namespace Controls
             If import Then
                 newTestId = AddTestRow(getEar(i), getConduction(i), screening_test, not_done)
             Else
-                Me.m_EventTestFreq.insertTest(test_id, event_id, screening_test, Guid.Empty, not_done, getAudiogramDate(), getEar(i), Nothing, Nothing, Nothing, _
+                Me.m_EventTestFreq.insertTest(test_id, event_id, screening_test, Guid.Empty, not_done, getAudiogramDate(), getEar(i), Nothing, Nothing, Nothing, Nothing, _
                 getConduction(i), 0, Nothing, -1, Nothing)
             End If
         End Sub

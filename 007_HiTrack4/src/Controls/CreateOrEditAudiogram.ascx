@@ -8,7 +8,55 @@
   <div><span>Audiologist</span> <uc:LockableDDL ID="lckAudiologist" runat="server" /></div>
   <div><span>Stage</span> <asp:DropDownList ID="ddlStage" runat="server" /></div>
   <div><span>Test Desc</span> <asp:DropDownList ID="ddlTestDesc" runat="server" /></div>
-  <div><asp:Button ID="btnSaveAudiogram" runat="server" Text="Save Audiogram" /></div>
+  <div><span>Title</span> <input type="text" id="audTitle" maxlength="64" /></div>
+  <div id="audEditor"></div>
+  <div><asp:Button ID="btnSaveAudiogram" runat="server" Text="Save Audiogram" OnClientClick="return audSave(this);" /></div>
+  <script type="text/javascript">
+    // The editor: a row per frequency, a column per symbol (ear, conduction, masking), a level in
+    // dB in a cell, NR ticked for no response. It starts from the f<frequency>s<symbol>[nr] fields
+    // the control fills when editing. Save posts what the control reads on its first request:
+    // ff<frequency>s<symbol>[nr], ssym<symbol> ("y" when used), audiologist, baby_stage, title and
+    // the date, as a plain form (no view state).
+    var audFreqs = ['125', '250', '500', '750', '1000', '1500', '2000', '3000', '4000', '6000', '8000'];
+    var audSyms = ['R air', 'L air', 'R air masked', 'L air masked', 'R bone', 'L bone', 'R bone masked', 'L bone masked', 'SF bone', 'SF air'];
+    function audField(id) { return document.querySelector('[id$="_' + id + '"]'); }
+    function audBuild() {
+      var h = '<table border="1" cellspacing="0"><tr><th>Hz</th>';
+      for (var s = 1; s <= 10; s++) h += '<th>' + audSyms[s - 1] + '</th>';
+      for (var f = 1; f <= 11; f++) {
+        h += '</tr><tr><th>' + audFreqs[f - 1] + '</th>';
+        for (var s = 1; s <= 10; s++) {
+          var v = audField('f' + f + 's' + s), nr = audField('f' + f + 's' + s + 'nr');
+          var val = v && v.value ? v.value : (nr && nr.value ? nr.value : '');
+          h += '<td><input id="aud' + f + '_' + s + '" size="3" value="' + val + '" /><input type="checkbox" id="audnr' + f + '_' + s + '" title="no response"' + (!(v && v.value) && nr && nr.value ? ' checked' : '') + ' /></td>';
+        }
+      }
+      document.getElementById('audEditor').innerHTML = h + '</tr></table>';
+      var t = audField('getTitle'); if (t) document.getElementById('audTitle').value = t.value;
+    }
+    function audSave(btn) {
+      var form = btn.form;
+      function add(n, v) { var i = document.createElement('input'); i.type = 'hidden'; i.name = n; i.value = v; form.appendChild(i); }
+      for (var s = 1; s <= 10; s++) {
+        var used = 'n';
+        for (var f = 1; f <= 11; f++) {
+          var v = document.getElementById('aud' + f + '_' + s).value.trim();
+          if (v != '') { add('ff' + f + 's' + s + (document.getElementById('audnr' + f + '_' + s).checked ? 'nr' : ''), v); used = 'y'; }
+        }
+        add('ssym' + s, used);
+      }
+      var d = audField('CreateDate_field').value.split('/');
+      add('hidBirthMonthSubmit', d[0]); add('hidBirthDaySubmit', d[1]); add('hidBirthYearSubmit', d[2]);
+      add('audiologist', audField('lckAudiologist_ddlList').value);
+      add('baby_stage', audField('ddlStage').value);
+      add('title', document.getElementById('audTitle').value);
+      add('CreateOrEditAudiogram', 'CreateOrEditAudiogram');
+      ['__VIEWSTATE', '__EVENTTARGET', '__EVENTARGUMENT', '__EVENTVALIDATION'].forEach(function (n) { var e = form.elements[n]; if (e) e.parentNode.removeChild(e); });
+      form.submit();
+      return false;
+    }
+    window.addEventListener('load', audBuild);
+  </script>
   <div><input type="hidden" id="f1s1" runat="server" /></div>
   <div><input type="hidden" id="f2s1" runat="server" /></div>
   <div><input type="hidden" id="f3s1" runat="server" /></div>

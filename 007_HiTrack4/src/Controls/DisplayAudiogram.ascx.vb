@@ -317,11 +317,10 @@ Namespace Controls
 
             Try
                 getImage(imgUrl, pta_left, pta_right, pta_soundF, index, audiogram_id, baby_id)
-                ' The archive directory is stripped up to the last backslash, and that backslash
-                ' is kept. A path without a backslash makes Remove throw, which ends in the popup
-                ' below. The ?X= query changes with the current millisecond (0–999), so the
-                ' browser refetches the regenerated file under its reused name.
-                Me.AudiogramImgBtn.ImageUrl = System.Web.Configuration.WebConfigurationManager.AppSettings("URLAudiogramImagesArchive") & imgUrl.Remove(0, imgUrl.LastIndexOf("\")) & "?X=" & System.DateTime.Now.Millisecond
+                ' The file's name follows the archive's URL. The ?X= query changes with the current
+                ' millisecond (0–999), so the browser refetches the regenerated file under its
+                ' reused name.
+                Me.AudiogramImgBtn.ImageUrl = System.Web.Configuration.WebConfigurationManager.AppSettings("URLAudiogramImagesArchive") & System.IO.Path.GetFileName(imgUrl) & "?X=" & System.DateTime.Now.Millisecond
                 displayPtaValues(pta_left, pta_right, pta_soundF)
 
             Catch e As Exception
