@@ -10,6 +10,11 @@
     ['txtRespLastName', 'txtRespFirstName'].forEach(function (id) { var e = document.querySelector('[id$="' + id + '"]'); if (e) e.disabled = org; });
     var d = document.querySelector('[id$="ddlRespOrg_ddlList"]'); if (d) d.disabled = !org;
   }
+  function findPerson(hid) {
+    // ProviderPopup writes the chosen person's id into the field named hid.
+    window.open('ProviderPopup.aspx?hid=' + hid, 'ProviderPopup', 'width=520,height=480,scrollbars=yes');
+    return false;
+  }
 </script>
 </head>
 <body>
@@ -23,11 +28,11 @@
     <div><span>Notes</span> <asp:TextBox ID="txtNotes" runat="server" /></div>
     <div><asp:RadioButton ID="optPerson" runat="server" Text="Person" GroupName="respType" /></div>
     <div><span>Resp Last Name</span> <asp:TextBox ID="txtRespLastName" runat="server" /></div>
-    <div><span>Resp First Name</span> <asp:TextBox ID="txtRespFirstName" runat="server" /></div>
+    <div><span>Resp First Name</span> <asp:TextBox ID="txtRespFirstName" runat="server" /> <a href="#" onclick="return findPerson('hidRespPersonID')">Find</a></div>
     <div><asp:RadioButton ID="optOrganization" runat="server" Text="Organization" GroupName="respType" /></div>
     <div><span>Resp Org</span> <uc:LockableDDL ID="ddlRespOrg" runat="server" /></div>
     <div><span>Med Last Name</span> <asp:TextBox ID="txtMedLastName" runat="server" /></div>
-    <div><span>Med First Name</span> <asp:TextBox ID="txtMedFirstName" runat="server" /></div>
+    <div><span>Med First Name</span> <asp:TextBox ID="txtMedFirstName" runat="server" /> <a href="#" onclick="return findPerson('hidMedPersonID')">Find</a></div>
     <div><span>Recom Date</span> <uc:HTDateBox ID="RecomDate" runat="server" /></div>
     <div><asp:Button ID="btnApplySave" runat="server" Text="Apply Save" /></div>
     <div><asp:Button ID="btnCancelClose" runat="server" Text="Cancel Close" /></div>
