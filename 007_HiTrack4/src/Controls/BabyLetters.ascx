@@ -13,6 +13,11 @@
     </Columns>
   </asp:DataGrid>
   <div><asp:Button ID="btnPrint" runat="server" Text="Print Selected" /> <asp:Button ID="btnNeverPrint" runat="server" Text="Never Print Selected" /></div>
+  <asp:Panel ID="panelVerifyPrint" runat="server" Visible="False">
+    <span>Did the letters print correctly?</span>
+    <asp:Button ID="btnYes" runat="server" Text="Yes" />
+    <asp:Button ID="btnNo" runat="server" Text="No" />
+  </asp:Panel>
   <h4>Request letters</h4>
   <asp:DataGrid ID="dgRequests" runat="server" AutoGenerateColumns="False" DataKeyField="letter_id">
     <Columns>

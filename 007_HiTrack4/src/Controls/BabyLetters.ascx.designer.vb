@@ -31,6 +31,9 @@ Partial Public Class BabyLetters
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
     Protected WithEvents btnNeverPrint As Global.System.Web.UI.WebControls.Button
+    Protected WithEvents panelVerifyPrint As Global.System.Web.UI.WebControls.Panel
+    Protected WithEvents btnYes As Global.System.Web.UI.WebControls.Button
+    Protected WithEvents btnNo As Global.System.Web.UI.WebControls.Button
 
     '''<summary>
     '''dgRequests control.

@@ -49,6 +49,20 @@ Public Class BabyLetters
         End If
         Dim gen As LetterGenerator = sc.Facility.LetterGen
         Common.GenerateAndLaunchSelectedLetters(Response, sc.Facility.Id, False, ids, New ArrayList, gen.RTFMode, New Hashtable, gen, sc.Baby.Id)
+        ' As in the print queue: the letters count as printed only once the user says they printed.
+        ViewState("printed") = ids
+        panelVerifyPrint.Visible = True
+    End Sub
+
+    Private Sub btnYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnYes.Click
+        For Each id As Object In CType(ViewState("printed"), ArrayList)
+            sc.Facility.LetterGen.PendingLetterStateChange(CType(id, Guid), "Y")
+        Next
+        btnNo_Click(sender, e)
+    End Sub
+
+    Private Sub btnNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNo.Click
+        panelVerifyPrint.Visible = False
         BindLetters()
     End Sub
 
