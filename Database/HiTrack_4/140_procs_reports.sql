@@ -300,9 +300,9 @@ END$$
 -- The babies a report covers
 -- ---------------------------------------------------------------------------------------------
 
--- procRptSelectBabies: runs the launcher's where clause over vwBabyFullForFacility (with the MCR,
--- screening site, birth site and primary contact views beside it), limited to the facility or
--- group g_or_f when given, into tmpRptBaby (id, sort_order by sortBy) and its copy tmpRptBaby2.
+-- procRptSelectBabies: runs the launcher's where clause over vwBabyFullForFacility (with the baby's
+-- id as baby.id, the MCR, screening site, birth site and primary contact views beside it), limited to the facility or
+-- group g_or_f when given, into tmpRptBaby (id, sort_order by sortBy, else the child's name) and its copy tmpRptBaby2.
 DROP PROCEDURE IF EXISTS procRptSelectBabies$$
 CREATE PROCEDURE procRptSelectBabies(IN whereClause TEXT, IN sortBy VARCHAR(200), IN g_or_f CHAR(36))
 BEGIN
@@ -310,8 +310,8 @@ BEGIN
     SET @ht_g = g_or_f;
     SET @ht_sql = CONCAT(
         'CREATE TEMPORARY TABLE tmpRptAll SELECT vwBabyFullForFacility.id, ROW_NUMBER() OVER (ORDER BY ',
-        IF(IFNULL(TRIM(sortBy), '') = '', '', CONCAT(sortBy, ', ')), 'vwBabyFullForFacility.id) AS rn ',
-        'FROM vwBabyFullForFacility ',
+        IF(IFNULL(TRIM(sortBy), '') = '', 'vwBabyFullForFacility.last_name, vwBabyFullForFacility.first_name, ', CONCAT(sortBy, ', ')), 'vwBabyFullForFacility.id) AS rn ',
+        'FROM vwBabyFullForFacility JOIN (SELECT id FROM Baby) baby ON baby.id = vwBabyFullForFacility.id ',
         'LEFT JOIN vwMCRRpt ON vwMCRRpt.baby_id = vwBabyFullForFacility.id ',
         'LEFT JOIN vwBabyScreenedAtFacilityOrGroup ON vwBabyScreenedAtFacilityOrGroup.baby_id = vwBabyFullForFacility.id ',
         'LEFT JOIN vwBabyBornAtFacilityOrGroup ON vwBabyBornAtFacilityOrGroup.baby_id = vwBabyFullForFacility.id ',
@@ -429,7 +429,7 @@ CREATE PROCEDURE procPhysicianRpt(IN protocol_id CHAR(36), IN InpStage_id CHAR(3
     IN whereClause TEXT, IN includeContact CHAR(1), IN sortBy VARCHAR(200))
 BEGIN
     CALL procRptScreening(InpStage_id, OutpStage_id, whereClause,
-        CONCAT('funcGetPhysicianLastName(vwBabyFullForFacility.id)', IF(IFNULL(TRIM(sortBy), '') = '', '', CONCAT(', ', sortBy))), NULL);
+        CONCAT('funcGetPhysicianLastName(vwBabyFullForFacility.id)', IF(IFNULL(TRIM(sortBy), '') = '', ', vwBabyFullForFacility.last_name, vwBabyFullForFacility.first_name', CONCAT(', ', sortBy))), NULL);
 END$$
 
 -- The classifications of a stage for the protocol's report status list (code, label).
@@ -801,7 +801,7 @@ END$$
 DROP PROCEDURE IF EXISTS procCustomDuplicatesRpt$$
 CREATE PROCEDURE procCustomDuplicatesRpt(IN whereClause TEXT, IN matchfields TEXT)
 BEGIN
-    DECLARE fields TEXT DEFAULT REPLACE(REPLACE(IFNULL(matchfields, ''), ' ', ''), '''', '');
+    DECLARE fields TEXT DEFAULT TRIM(BOTH ',' FROM REPLACE(REPLACE(IFNULL(matchfields, ''), ' ', ''), '''', ''));
     IF fields = '' OR fields NOT REGEXP '^[A-Za-z0-9_]+(,[A-Za-z0-9_]+)*$' THEN
         SIGNAL SQLSTATE '45000' SET MYSQL_ERRNO = 52225, MESSAGE_TEXT = 'No fields to match on';
     END IF;
@@ -904,14 +904,18 @@ BEGIN
 END$$
 
 -- procRptSectionCount: (label, bcount, g_or_f_id) of the grouped babies per box of a section, by
--- facility then box order (boxes nobody is in are left out; the report classes add them).
+-- facility then box order (boxes nobody is in are left out; the report classes add them). A baby
+-- in none of the section's boxes counts as no inpatient information where the section has that box.
 DROP PROCEDURE IF EXISTS procRptSectionCount$$
 CREATE PROCEDURE procRptSectionCount(IN section VARCHAR(10))
 BEGIN
     SELECT l.label, COUNT(DISTINCT t.id) AS bcount, t.g_or_f_id
       FROM vwRptSummaryLabel l
-      JOIN Baby_Classification bc ON bc.classf_code = l.classf_code
-      JOIN tmpRptBaby t ON t.id = bc.baby_id
+      JOIN (SELECT t1.id, t1.g_or_f_id, bc.classf_code FROM tmpRptBaby t1 JOIN Baby_Classification bc ON bc.baby_id = t1.id
+            UNION ALL
+            SELECT t2.id, t2.g_or_f_id, 'A1D54BAB-E500-0000-0000-00000000003E' FROM tmpRptBaby2 t2
+             WHERE NOT EXISTS (SELECT 1 FROM Baby_Classification bc2 JOIN vwRptSummaryLabel l2 ON l2.classf_code = bc2.classf_code
+                                WHERE bc2.baby_id = t2.id AND l2.section = section)) t ON t.classf_code = l.classf_code
      WHERE l.section = section
      GROUP BY t.g_or_f_id, l.ord, l.label
      ORDER BY t.g_or_f_id, l.ord;
@@ -979,21 +983,62 @@ BEGIN
     CALL procRptGOrF('Y');
 END$$
 
+-- The flow chart's boxes under the labels FlowChartReport looks them up by, in the order it reads
+-- them by position: inpatient (deceased, then the screened: passed, inconclusive, referred, then
+-- the not screened, NICU being the missed or no-information babies of a NICU nursery), outpatient
+-- (passed, inconclusive, referred, straight to evaluation, then the not screened), evaluation
+-- (normal, four not evaluated, in process, confirmed loss, out of jurisdiction) and the
+-- recommended actions of the babies in process.
+CREATE OR REPLACE VIEW vwRptFlowChartLabel AS
+SELECT 'FC_INP' AS section, 0 AS ord, 'A1D54BAB-E500-0000-0000-000000000040' AS classf_code, 'Deceased' AS label
+UNION ALL SELECT 'FC_INP', 1, 'A1D54BAB-E500-0000-0000-00000000001A', 'Passed'
+UNION ALL SELECT 'FC_INP', 2, 'A1D54BAB-E500-0000-0000-00000000003B', 'Inconclusive'
+UNION ALL SELECT 'FC_INP', 3, 'A1D54BAB-E500-0000-0000-00000000001B', 'Referred'
+UNION ALL SELECT 'FC_INP', 4, 'A1D54BAB-E500-0000-0000-00000000003C', 'Refused'
+UNION ALL SELECT 'FC_INP', 5, 'A1D54BAB-E500-0000-0000-00000000003D', 'Transferred Out'
+UNION ALL SELECT 'FC_INP', 6, 'A1D54BAB-E500-0000-0000-00000000003A', 'Missed'
+UNION ALL SELECT 'FC_INP', 7, 'A1D54BAB-E500-0000-0000-00000000003E', 'No Info.'
+UNION ALL SELECT 'FC_INP', 8, 'NICU', 'NICU'
+UNION ALL SELECT 'FC_OUTP', 0, 'A1D54BAB-E500-0000-0000-000000000061', 'Passed'
+UNION ALL SELECT 'FC_OUTP', 1, 'A1D54BAB-E500-0000-0000-000000000063', 'Inconclusive'
+UNION ALL SELECT 'FC_OUTP', 2, 'A1D54BAB-E500-0000-0000-000000000062', 'Referred'
+UNION ALL SELECT 'FC_OUTP', 3, 'A1D54BAB-E500-0000-0000-00000000006A', 'No Out. Scrn->Eval'
+UNION ALL SELECT 'FC_OUTP', 4, 'A1D54BAB-E500-0000-0000-000000000065', 'Broken Appt.'
+UNION ALL SELECT 'FC_OUTP', 5, 'A1D54BAB-E500-0000-0000-000000000066', 'Refused'
+UNION ALL SELECT 'FC_OUTP', 6, 'A1D54BAB-E500-0000-0000-000000000067', 'Scheduled'
+UNION ALL SELECT 'FC_OUTP', 7, 'A1D54BAB-E500-0000-0000-000000000068', 'Deceased'
+UNION ALL SELECT 'FC_OUTP', 8, 'A1D54BAB-E500-0000-0000-000000000064', 'Discontinued'
+UNION ALL SELECT 'FC_OUTP', 9, 'A1D54BAB-E500-0000-0000-000000000069', 'No Info.'
+UNION ALL SELECT 'FC_EVAL', 0, 'A1D54BAB-E500-0000-0000-000000000081', 'Normal Hearing'
+UNION ALL SELECT 'FC_EVAL', 1, 'A1D54BAB-E500-0000-0000-000000000083', 'Need to Locate'
+UNION ALL SELECT 'FC_EVAL', 2, 'A1D54BAB-E500-0000-0000-000000000082', 'Discontinued'
+UNION ALL SELECT 'FC_EVAL', 3, 'A1D54BAB-E500-0000-0000-000000000084', 'Refused Dx'
+UNION ALL SELECT 'FC_EVAL', 4, 'A1D54BAB-E500-0000-0000-000000000096', 'Out of Jurisdiction'
+UNION ALL SELECT 'FC_EVAL', 5, 'A1D54BAB-E500-0000-0000-000000000085', 'Evaluation In Process'
+UNION ALL SELECT 'FC_EVAL', 6, 'A1D54BAB-E500-0000-0000-000000000086', 'Confirmed Loss'
+UNION ALL SELECT 'FC_EVAL', 7, 'A1D54BAB-E500-0000-0000-000000000088', 'Deceased'
+UNION ALL SELECT 'FC_RECOM', 0, '00C0BBBB-FA1C-4398-9230-045D3CE59603', 'Needs DxABR'
+UNION ALL SELECT 'FC_RECOM', 1, '00C0BBBB-FA1C-4398-9230-045D3CE59604', 'Needs Behavioral'
+UNION ALL SELECT 'FC_RECOM', 2, '00C0BBBB-FA1C-4398-9230-045D3CE59606', 'Needs OAE(Dx)'
+UNION ALL SELECT 'FC_RECOM', 3, '00C0BBBB-FA1C-4398-9230-045D3CE59605', 'Medical Follow up'
+UNION ALL SELECT 'FC_RECOM', 4, '00C0BBBB-FA1C-4398-9230-045D3CE59607', 'Monitor Risks'
+UNION ALL SELECT 'FC_RECOM', 5, '00C0BBBB-FA1C-4398-9230-045D3CE59601', 'Amplification prescription'$$
+
 -- The flow chart's boxes: InpScreening, OutpScreening, Evaluation (label), RecommendedActions
 -- (the action types), HearingLosses (the disposition types).
 DROP PROCEDURE IF EXISTS procGetFlowChartMetaData$$
 CREATE PROCEDURE procGetFlowChartMetaData()
 BEGIN
-    SELECT l.label, l.classf_code AS code FROM vwRptSummaryLabel l WHERE l.section = 'FC_INP' ORDER BY l.ord;
-    SELECT l.label, l.classf_code AS code FROM vwRptSummaryLabel l WHERE l.section = 'FC_OUTP' ORDER BY l.ord;
-    SELECT l.label, l.classf_code AS code FROM vwRptSummaryLabel l WHERE l.section = 'HS_EVAL' ORDER BY l.ord;
-    SELECT a.description AS label, a.code FROM Action_Type a WHERE a.date_obsoleted IS NULL ORDER BY a.list_order, a.description;
+    SELECT l.label, l.classf_code AS code FROM vwRptFlowChartLabel l WHERE l.section = 'FC_INP' ORDER BY l.ord;
+    SELECT l.label, l.classf_code AS code FROM vwRptFlowChartLabel l WHERE l.section = 'FC_OUTP' ORDER BY l.ord;
+    SELECT l.label, l.classf_code AS code FROM vwRptFlowChartLabel l WHERE l.section = 'FC_EVAL' ORDER BY l.ord;
+    SELECT l.label, l.classf_code AS code FROM vwRptFlowChartLabel l WHERE l.section = 'FC_RECOM' ORDER BY l.ord;
     SELECT d.description AS label, d.code FROM Disposition_Type d WHERE d.date_obsoleted IS NULL ORDER BY d.list_order, d.description;
 END$$
 
--- procFlowChartReport: InpLeafCount, OutpLeftLeafCount, OutpRightLeafCount (the outpatient box of
--- each ear: its outpatient result, else the baby's outpatient classification, for the babies who
--- did not pass inpatient), EvalLeafCount, RecomCount (babies per recommended action type),
+-- procFlowChartReport: InpLeafCount (a baby with no inpatient box counts as no information),
+-- OutpLeftLeafCount, OutpRightLeafCount (the babies of each outpatient column by their outpatient
+-- box, no information when none), EvalLeafCount, RecomCount (babies in process per recommended action type),
 -- ConfirmedCount (babies per confirmed disposition type), RiskIndicatorCount (g_or_f_id,
 -- monitored_pass, bcount: babies with a risk indicator, passed and monitored or not), g_or_f,
 -- AllBabies (g_or_f_id, id).
@@ -1002,36 +1047,40 @@ CREATE PROCEDURE procFlowChartReport(IN whereClause TEXT, IN GROUP_MODE TINYINT,
 BEGIN
     CALL procRptSelectBabies(whereClause, NULL, GROUP_ID);
     CALL procRptGroupBabies(GROUP_MODE, GROUP_ID);
-    CALL procRptSectionCount('FC_INP');
-    DROP TEMPORARY TABLE IF EXISTS tmpRptEar;
-    CREATE TEMPORARY TABLE tmpRptEar
-    SELECT t.id, t.g_or_f_id, e.ear,
-           (SELECT CASE WHEN tt.result = 'FAD0BBBB-FA1C-4398-9230-045D3CE59601' THEN 'A1D54BAB-E500-0000-0000-000000000061'
-                        WHEN tt.result = 'FAD0BBBB-FA1C-4398-9230-045D3CE59602' THEN 'A1D54BAB-E500-0000-0000-000000000062'
-                        ELSE 'A1D54BAB-E500-0000-0000-000000000063' END
-              FROM Most_Conclusive_Result mc JOIN Test tt ON tt.ID = mc.test_id
-             WHERE mc.baby_id = t.id AND mc.date_obsoleted IS NULL AND LEFT(mc.for_ear, 1) = e.ear
-               AND mc.for_stage_code = 'BBBBBBBB-FA1C-4398-9230-045D3CE59652' LIMIT 1) AS result_code,
-           (SELECT bc.classf_code FROM Baby_Classification bc
-             WHERE bc.baby_id = t.id AND bc.classf_code IN ('A1D54BAB-E500-0000-0000-00000000006A', 'A1D54BAB-E500-0000-0000-000000000064',
-                   'A1D54BAB-E500-0000-0000-000000000065', 'A1D54BAB-E500-0000-0000-000000000066', 'A1D54BAB-E500-0000-0000-000000000067',
-                   'A1D54BAB-E500-0000-0000-000000000068') LIMIT 1) AS other_code
-      FROM tmpRptBaby t CROSS JOIN (SELECT 'L' AS ear UNION ALL SELECT 'R') e
-     WHERE NOT EXISTS (SELECT 1 FROM Baby_Classification p WHERE p.baby_id = t.id AND p.classf_code = 'A1D54BAB-E500-0000-0000-00000000001A');
+    DROP TEMPORARY TABLE IF EXISTS tmpRptFC;
+    CREATE TEMPORARY TABLE tmpRptFC
+    SELECT t.id, t.g_or_f_id,
+           IFNULL((SELECT bc.classf_code FROM Baby_Classification bc JOIN vwRptFlowChartLabel l ON l.classf_code = bc.classf_code
+                    WHERE bc.baby_id = t.id AND l.section = 'FC_INP' LIMIT 1), 'A1D54BAB-E500-0000-0000-00000000003E') AS inp,
+           IFNULL((SELECT bc.classf_code FROM Baby_Classification bc JOIN vwRptFlowChartLabel l ON l.classf_code = bc.classf_code
+                    WHERE bc.baby_id = t.id AND l.section = 'FC_OUTP' LIMIT 1), 'A1D54BAB-E500-0000-0000-000000000069') AS outp,
+           (SELECT bc.classf_code FROM Baby_Classification bc JOIN vwRptFlowChartLabel l ON l.classf_code = bc.classf_code
+             WHERE bc.baby_id = t.id AND l.section = 'FC_EVAL' LIMIT 1) AS eval,
+           IFNULL(b.nursery_level_code = '5241E709-B9F6-512A-8CD1-90E8E82E54E4', 0) AS nicu
+      FROM tmpRptBaby t JOIN Baby b ON b.id = t.id;
     SELECT l.label, COUNT(*) AS bcount, x.g_or_f_id
-      FROM tmpRptEar x JOIN vwRptSummaryLabel l ON l.section = 'FC_OUTP'
-       AND l.classf_code = COALESCE(x.result_code, x.other_code, 'A1D54BAB-E500-0000-0000-000000000069')
-     WHERE x.ear = 'L' GROUP BY x.g_or_f_id, l.ord, l.label ORDER BY x.g_or_f_id, l.ord;
-    DROP TEMPORARY TABLE IF EXISTS tmpRptEar2;
-    CREATE TEMPORARY TABLE tmpRptEar2 SELECT * FROM tmpRptEar WHERE ear = 'R';
-    SELECT l.label, COUNT(*) AS bcount, x.g_or_f_id
-      FROM tmpRptEar2 x JOIN vwRptSummaryLabel l ON l.section = 'FC_OUTP'
-       AND l.classf_code = COALESCE(x.result_code, x.other_code, 'A1D54BAB-E500-0000-0000-000000000069')
+      FROM tmpRptFC x JOIN vwRptFlowChartLabel l ON l.section = 'FC_INP'
+       AND l.classf_code = IF(x.nicu = 1 AND x.inp IN ('A1D54BAB-E500-0000-0000-00000000003A', 'A1D54BAB-E500-0000-0000-00000000003E'), 'NICU', x.inp)
      GROUP BY x.g_or_f_id, l.ord, l.label ORDER BY x.g_or_f_id, l.ord;
-    CALL procRptSectionCount('HS_EVAL');
-    SELECT a.description AS label, COUNT(DISTINCT t.id) AS bcount, t.g_or_f_id
-      FROM Action_Type a JOIN Recommended_Action ra ON ra.type = a.code JOIN tmpRptBaby t ON t.id = ra.baby_id
-     GROUP BY t.g_or_f_id, a.list_order, a.description ORDER BY t.g_or_f_id, a.list_order;
+    -- the outpatient columns: the babies referred or inconclusive at inpatient screening (left)
+    -- and those not screened there (right), by their outpatient box
+    SELECT l.label, COUNT(*) AS bcount, x.g_or_f_id
+      FROM tmpRptFC x JOIN vwRptFlowChartLabel l ON l.section = 'FC_OUTP' AND l.classf_code = x.outp
+     WHERE x.inp IN ('A1D54BAB-E500-0000-0000-00000000001B', 'A1D54BAB-E500-0000-0000-00000000003B')
+     GROUP BY x.g_or_f_id, l.ord, l.label ORDER BY x.g_or_f_id, l.ord;
+    SELECT l.label, COUNT(*) AS bcount, x.g_or_f_id
+      FROM tmpRptFC x JOIN vwRptFlowChartLabel l ON l.section = 'FC_OUTP' AND l.classf_code = x.outp
+     WHERE x.inp IN ('A1D54BAB-E500-0000-0000-00000000003C', 'A1D54BAB-E500-0000-0000-00000000003D',
+                     'A1D54BAB-E500-0000-0000-00000000003A', 'A1D54BAB-E500-0000-0000-00000000003E')
+     GROUP BY x.g_or_f_id, l.ord, l.label ORDER BY x.g_or_f_id, l.ord;
+    SELECT l.label, COUNT(*) AS bcount, x.g_or_f_id
+      FROM tmpRptFC x JOIN vwRptFlowChartLabel l ON l.section = 'FC_EVAL' AND l.classf_code = x.eval
+     GROUP BY x.g_or_f_id, l.ord, l.label ORDER BY x.g_or_f_id, l.ord;
+    SELECT l.label, COUNT(DISTINCT x.id) AS bcount, x.g_or_f_id
+      FROM tmpRptFC x JOIN Recommended_Action ra ON ra.baby_id = x.id
+      JOIN vwRptFlowChartLabel l ON l.section = 'FC_RECOM' AND l.classf_code = ra.type
+     WHERE x.eval = 'A1D54BAB-E500-0000-0000-000000000085'
+     GROUP BY x.g_or_f_id, l.ord, l.label ORDER BY x.g_or_f_id, l.ord;
     SELECT d.description AS label, COUNT(DISTINCT t2.id) AS bcount, t2.g_or_f_id
       FROM Disposition_Type d JOIN vwRptHearingDisposition hd ON hd.disposition_type = d.code AND hd.confirmed = 'Y' AND hd.is_loss = 'Y'
       JOIN tmpRptBaby2 t2 ON t2.id = hd.baby_id
@@ -1089,15 +1138,25 @@ END$$
 
 -- procScreenerProfileReport: the screening results of the babies' tests at the facility (or the
 -- group's facilities) per facility, screener, stage and result; INCLUDE_MODE 2 counts only the
--- most conclusive results.
+-- most conclusive results. The launcher's clause ("where test_type ... AND ...") is on the tests
+-- and the babies' views.
 DROP PROCEDURE IF EXISTS procScreenerProfileReport$$
 CREATE PROCEDURE procScreenerProfileReport(IN whereClause TEXT, IN INCLUDE_MODE TINYINT, IN g_or_f_id CHAR(36))
 BEGIN
-    CALL procRptSelectBabies(whereClause, NULL, g_or_f_id);
+    DROP TEMPORARY TABLE IF EXISTS tmpRptTest;
+    SET @ht_sql = CONCAT('CREATE TEMPORARY TABLE tmpRptTest SELECT DISTINCT vwTestListForBaby.test_id FROM vwTestListForBaby ',
+        'JOIN vwBabyFullForFacility ON vwBabyFullForFacility.id = vwTestListForBaby.baby_id ',
+        'LEFT JOIN vwMCRRpt ON vwMCRRpt.baby_id = vwBabyFullForFacility.id ',
+        'LEFT JOIN vwBabyScreenedAtFacilityOrGroup ON vwBabyScreenedAtFacilityOrGroup.baby_id = vwBabyFullForFacility.id ',
+        'LEFT JOIN vwBabyBornAtFacilityOrGroup ON vwBabyBornAtFacilityOrGroup.baby_id = vwBabyFullForFacility.id ',
+        'LEFT JOIN vwRptContact ON vwRptContact.contact_baby_id = vwBabyFullForFacility.id ', IFNULL(whereClause, ''));
+    PREPARE ht_stmt FROM @ht_sql;
+    EXECUTE ht_stmt;
+    DEALLOCATE PREPARE ht_stmt;
     SELECT IFNULL(f.party_name, 'Unknown') AS facility_name, l.screener_id, pf.FullName AS Tester_FullName, l.stage_code,
            l.test_result_desc AS Test_Result_desc, COUNT(*) AS Test_result_count
-      FROM tmpRptBaby t
-      JOIN vwTestListForBaby l ON l.baby_id = t.id
+      FROM tmpRptTest t
+      JOIN vwTestListForBaby l ON l.test_id = t.test_id
       LEFT JOIN Party f ON f.id = l.facility_id
       LEFT JOIN vwPersonFull pf ON pf.id = l.screener_id
      WHERE l.stage_code IN ('BBBBBBBB-FA1C-4398-9230-045D3CE59643', 'BBBBBBBB-FA1C-4398-9230-045D3CE59652')
@@ -1393,8 +1452,8 @@ END$$
 -- ---------------------------------------------------------------------------------------------
 
 -- procCDCSelectBabies: the babies of the CDC report into tmpCDCBaby: born between the dates, known
--- to the facility or group (or to homebirth_gorf_id for home births), in the user's basket when
--- ht_user_id is given; with per-baby facts (FullName, pass date, first screening, normal hearing,
+-- to the facility or group (or to homebirth_gorf_id for home births), whoever the user ht_user_id
+-- (the report's babies go to that user's basket from the report); with per-baby facts (FullName, pass date, first screening, normal hearing,
 -- hearing loss identified, enrollments) and the hearing loss ears (tmpCDCEar: the latest confirmed
 -- loss per ear, a fluctuating conductive loss counted as conductive when IncludeFluctuating = 'Y').
 DROP PROCEDURE IF EXISTS procCDCSelectBabies$$
@@ -1425,8 +1484,7 @@ BEGIN
      WHERE IFNULL(b.deleted, 'N') <> 'Y'
        AND b.birth_datetime >= start_date AND b.birth_datetime < DATE(end_date) + INTERVAL 1 DAY
        AND (b.id IN (SELECT k.party_id FROM vwPartyInFacilityOrGroup k WHERE k.g_or_f_id = g_or_f_id)
-            OR (homebirth_gorf_id IS NOT NULL AND b.id IN (SELECT k.party_id FROM vwPartyInFacilityOrGroup k WHERE k.g_or_f_id = homebirth_gorf_id)))
-       AND (ht_user_id IS NULL OR b.id IN (SELECT bb.baby_id FROM Baby_Basket bb WHERE bb.ht_user_id = ht_user_id));
+            OR (homebirth_gorf_id IS NOT NULL AND b.id IN (SELECT k.party_id FROM vwPartyInFacilityOrGroup k WHERE k.g_or_f_id = homebirth_gorf_id)));
     CREATE TEMPORARY TABLE tmpCDCEar
     SELECT hd.baby_id, LEFT(IFNULL(hd.ear, ''), 1) AS ear,
            IF(hd.disposition_type = '0DD0BBBB-FA1C-4398-9230-045D3CE59601', '0DD0BBBB-FA1C-4398-9230-045D3CE59604', hd.disposition_type) AS type,

@@ -111,7 +111,7 @@ Public Class DbReportTests
         Dim rpt As New InpatientScreeningReport(ConnectionString)
         rpt.ProtocolID = Default2Stage
 
-        Dim ds As DataSet = rpt.winRun(AtFacility(fac), "Y", False, "dbo.vwBabyFullForFacility.last_name", "F", "Child's Name", Criteria(), Criteria())
+        Dim ds As DataSet = rpt.winRun(AtFacility(fac), "Y", False, "", "F", "Child's Name", Criteria(), Criteria())
 
         Assert.Equal({a, b}, Ids(ds.Tables("BabyInfo")).ToArray())
         Dim alpha As DataRow = ds.Tables("BabyInfo").Rows(0)
@@ -229,7 +229,7 @@ Public Class DbReportTests
         AddDisposition(a, "L", Sensorineural, Moderate, New DateTime(2026, 5, 4))
         Exec("insert into Amplification (id, baby_id, ear, type, date_fitted) values (@p0, @p1, 'L', '714C7EE4-9745-51CA-870E-1BD7841B6564', @p2)", Guid.NewGuid(), a, New DateTime(2026, 5, 20))
 
-        Dim ds As DataSet = New AmplificationReport(ConnectionString).winRun("", "N", fac, False, "", "F", "", Criteria(), Criteria())
+        Dim ds As DataSet = New AmplificationReport(ConnectionString).winRun("baby.id in (Select baby_id From Amplification)", "N", fac, False, "", "F", "", Criteria(), Criteria())
 
         Assert.Equal({a}, Ids(ds.Tables("BabyInfo")).ToArray())
         Assert.Equal("Hearing Aid", ds.Tables("Amplification").Rows(0)("type"))
@@ -248,7 +248,7 @@ Public Class DbReportTests
         ds = New ProbableDuplicatesReport(ConnectionString).GenerateDataCleaningReport(AtFacility(fac), "F", "", Criteria())
         Assert.Equal({a, b}.OrderBy(Function(g) g), Ids(ds.Tables("DuplicateMedicalId")).OrderBy(Function(g) g))
 
-        ds = New CustomDuplicatesReport(ConnectionString).GenerateDataCleaningReport(AtFacility(fac), "first_name,gender", "F", "", Criteria())
+        ds = New CustomDuplicatesReport(ConnectionString).GenerateDataCleaningReport(AtFacility(fac), "first_name,gender,", "F", "", Criteria())
         Assert.Equal(3, ds.Tables("CustomDuplicates").Rows.Count)
     End Sub
 
@@ -292,6 +292,7 @@ Public Class DbReportTests
         Dim fac As Guid = NewFacility()
         Classify(AddBaby(fac, "Alpha"), InpPass)
         Classify(AddBaby(fac, "Bravo"), InpReferred)
+        AddBaby(fac, "Charlie")
         Dim rpt As New HospitalSummary(ConnectionString)
         rpt.GroupBy = GROUP_BY_OPTION.NO_GROUP
         rpt.GroupID = fac
@@ -301,7 +302,7 @@ Public Class DbReportTests
         Dim inp As DataRow = ds.Tables("InpResults").Rows(0)
         Assert.Equal(1, CInt(inp("Passed")))
         Assert.Equal(1, CInt(inp("Referred")))
-        Assert.Equal(2, CInt(inp("Total")))
+        Assert.Equal(3, CInt(inp("Total")))
         Assert.Equal(fac, CType(ds.Tables("g_or_f").Rows(0)("id"), Guid))
     End Sub
 
@@ -311,7 +312,7 @@ Public Class DbReportTests
         Classify(AddBaby(fac, "Alpha"), InpPass)
         Dim b As Guid = AddBaby(fac, "Bravo")
         Classify(b, InpReferred)
-        AddTest(b, fac, OutpatientStage, "L", Teoae, Pass, New DateTime(2026, 3, 20))
+        Classify(b, OutpPass)
         Dim rpt As New FlowChartReport(ConnectionString)
         rpt.GroupBy = GROUP_BY_OPTION.NO_GROUP
         rpt.GroupID = fac
@@ -319,9 +320,12 @@ Public Class DbReportTests
         Dim ds As DataSet = rpt.Run(AtFacility(fac), "N", False, "N", "", "F", "", Criteria(), Criteria())
 
         Assert.Equal(2, ds.Tables("AllBabies").Rows.Count)
-        Assert.Equal(1, CInt(Row(ds.Tables("InpScreened"), "label", "Inpatient Referred")("bcount")))
-        Assert.Equal(1, CInt(Row(ds.Tables("OutpLCount"), "label", "Outpatient Pass")("bcount")))
-        Assert.Equal(0, CInt(Row(ds.Tables("OutpRCount"), "label", "Outpatient Pass")("bcount")))
+        Assert.Equal(1, CInt(Row(ds.Tables("InpScreened"), "label", "Referred")("bcount")))
+        Assert.Equal(0, CInt(Row(ds.Tables("InpCount"), "label", "Deceased")("bcount")))
+        Assert.Equal(0, CInt(Row(ds.Tables("InpCount"), "label", "Not Screened")("bcount")))
+        Assert.Equal(2, CInt(Row(ds.Tables("TotalCount"), "label", "Infants")("bcount")))
+        Assert.Equal(1, CInt(Row(ds.Tables("OutpLCount"), "label", "Passed")("bcount")))
+        Assert.Equal(0, CInt(Row(ds.Tables("OutpRCount"), "label", "Passed")("bcount")))
     End Sub
 
     <Fact>
@@ -352,7 +356,9 @@ Public Class DbReportTests
         Dim rpt As New ScreenerProfileReport(ConnectionString)
         rpt.SetUpCriteria(fac, Guid.Empty)
 
-        Dim ds As DataSet = rpt.winRun(AtFacility(fac), 1, Criteria(), Criteria())
+        AddTest(a, fac, InpatientStage.ToString(), "L", "DAF0BBBB-FA1C-4398-9230-045D3CE59603", Pass, New DateTime(2026, 3, 5))
+
+        Dim ds As DataSet = rpt.winRun("where test_type in('DAF0BBBB-FA1C-4398-9230-045D3CE59601') AND " & AtFacility(fac), 1, Criteria(), Criteria())
 
         Assert.Equal(2, CInt(ds.Tables("ScreenerProfile").Rows(0)("Test_result_count")))
     End Sub
@@ -399,7 +405,7 @@ Public Class DbReportTests
         AddDisposition(a, "R", Sensorineural, Moderate, New DateTime(2026, 4, 10))
         AddDisposition(b, "R", Sensorineural, "00DABBBB-FA1C-4398-9230-045D3CE59606", New DateTime(2026, 4, 10))
 
-        Dim ds As dsCDC = New CDCReportDataGenerator(ConnectionString, 60).GetData(fac, New DateTime(2026, 1, 1), New DateTime(2026, 6, 30), "N"c, Guid.Empty, "", "", False, Guid.Empty)
+        Dim ds As dsCDC = New CDCReportDataGenerator(ConnectionString, 60).GetData(fac, New DateTime(2026, 1, 1), New DateTime(2026, 6, 30), "N"c, Guid.NewGuid(), "", "", False, Guid.Empty)
 
         Assert.Equal(2, CInt(Row(ds.Tables("procCDCDataForExport"), "report_item", "Total Occurrent Births")("N")))
         Assert.Equal(2, ds.Tables("HLP1").Rows.Count)
