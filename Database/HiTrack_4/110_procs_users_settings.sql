@@ -1143,11 +1143,11 @@ BEGIN
 END$$
 
 -- procGetSettingRequestForForm: the setting asked for by id; without one, the newest setting of
--- the form for that facility (or group) and user.
+-- the form for that facility (or group) and user (its name also as setting_name, as SettingsManager reads it).
 DROP PROCEDURE IF EXISTS procGetSettingRequestForForm$$
 CREATE PROCEDURE procGetSettingRequestForForm(IN setting_id CHAR(36), IN g_or_f_id CHAR(36), IN user_id CHAR(36), IN form_id INT)
 BEGIN
-    SELECT s.id, s.form_id, s.g_or_f_id, s.user_id, s.name, s.content, s.change_datetime
+    SELECT s.id, s.form_id, s.g_or_f_id, s.user_id, s.name, s.name AS setting_name, s.content, s.change_datetime
       FROM Form_Settings s
      WHERE (setting_id IS NOT NULL AND s.id = setting_id)
         OR (setting_id IS NULL AND (form_id IS NULL OR s.form_id = form_id)

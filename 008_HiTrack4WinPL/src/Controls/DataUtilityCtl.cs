@@ -11,6 +11,8 @@ namespace HiTrack_4_Win_PL.Controls {
     public partial class DataUtilityCtl : System.Windows.Forms.UserControl {
         public DataUtilityCtl() {
             InitializeComponent();
+            // Mono's DataGrid throws in OnLeave when it has no data source to end the edit on.
+            dgResults.DataSource = new DataTable();
             this.Resize += new EventHandler(DataUtilityCtl_Resize);
 
             CommonFunctions.ApplyButtonTemplate(ref btnClose);
@@ -92,7 +94,7 @@ namespace HiTrack_4_Win_PL.Controls {
             MainForm.ShowUserWaitUI(true);
             txtQuery.Text = txtQuery.Text.Trim();
             dsResults = new DataSet();
-            dgResults.DataSource = null;
+            dgResults.DataSource = new DataTable();
             dgResults.Invalidate();
 
             SqlTransaction t = null;

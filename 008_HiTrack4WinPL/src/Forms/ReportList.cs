@@ -273,7 +273,10 @@ namespace HiTrack_4_Win_PL.Forms
             if (dgTableClicked.CurrentCellAddress.Y < 0)
                 return;
 
-            InvokeReportSelectionCriteriaScreen(dgTableClicked.Rows[dgTableClicked.CurrentCellAddress.Y].Cells[1].Value.ToString()); //the 2nd column contains the Id
+            string report_id = dgTableClicked.Rows[dgTableClicked.CurrentCellAddress.Y].Cells[1].Value.ToString(); //the 2nd column contains the Id
+            // Opened once the grid's double-click is over: the launcher replaces this form, and
+            // Mono's grid goes on using itself after its DoubleClick handlers return.
+            BeginInvoke((MethodInvoker)delegate { InvokeReportSelectionCriteriaScreen(report_id); });
           
         }
 

@@ -512,14 +512,13 @@ namespace HiTrack_4_Win_PL.Forms
                 {
                     MainForm.ShowUserWaitUI(true);
 
-                    if (!Directory.Exists(Application.StartupPath + "\\Temp\\")) Directory.CreateDirectory(Application.StartupPath + "\\Temp\\");
+                    if (!Directory.Exists(Path.Combine(Application.StartupPath, "Temp"))) Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Temp"));
 
                     string tempFilePath =
-                        Application.StartupPath + "\\Temp\\" +
-                        GetFileNameFromPath(strSourcePath);
+                        Path.Combine(Application.StartupPath, "Temp", GetFileNameFromPath(strSourcePath));
 
                     string schemaFilePath =
-                        Application.StartupPath + "\\Temp\\Schema.ini";
+                        Path.Combine(Application.StartupPath, "Temp", "Schema.ini");
 
                     if (File.Exists(tempFilePath)) File.Delete(tempFilePath);
                     File.Copy(strSourcePath, tempFilePath);
@@ -607,22 +606,22 @@ namespace HiTrack_4_Win_PL.Forms
         }
 
         /// <summary>
-        /// Returns everything after the last backslash. With no backslash, the whole string is
+        /// Returns everything after the last path separator. With none, the whole string is
         /// returned, for example "data.csv" gives "data.csv".
         /// </summary>
         private string GetFileNameFromPath(string filewithpath)
         {
-            string filename = filewithpath.Substring(filewithpath.LastIndexOf(@"\") + 1);
+            string filename = filewithpath.Substring(filewithpath.LastIndexOf(Path.DirectorySeparatorChar) + 1);
             return filename;
         }
 
         /// <summary>
-        /// Keeps the trailing backslash, for example "C:\Temp\a.csv" gives "C:\Temp\". With no
-        /// backslash, the result is "".
+        /// Keeps the trailing separator, for example "C:\Temp\a.csv" gives "C:\Temp\". With no
+        /// separator, the result is "".
         /// </summary>
         private string GetPathFromPathWithFileName(string filewithpath)
         {
-            string path = filewithpath.Substring(0, filewithpath.LastIndexOf(@"\") + 1);
+            string path = filewithpath.Substring(0, filewithpath.LastIndexOf(Path.DirectorySeparatorChar) + 1);
             return path;
         }
 

@@ -416,7 +416,8 @@ namespace HiTrack_4_Win_PL.Controls.Contact
         /// </summary>
         private void EditBtn_Click(object sender, EventArgs e)
         {
-            if (contacts_grid.CurrentRowIndex >= 0)
+            // Mono's DataGrid gives row 0 as current on an empty list too.
+            if (contacts_grid.CurrentRowIndex >= 0 && HTCurrencyManager.Count > 0)
             {
                 DataRowView dataView = (DataRowView) HTCurrencyManager.Current;
 

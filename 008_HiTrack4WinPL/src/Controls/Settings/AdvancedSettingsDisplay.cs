@@ -7,8 +7,8 @@ using HiTrack_4_Win_PL.Forms;
 namespace HiTrack_4_Win_PL.Controls.Settings
 {
     /// <summary>
-    /// Settings' Advanced page (System): every site-level parameter ("S" settings of the site),
-    /// shown and saved through SettingsList.
+    /// Settings' Advanced page (System): every site-level parameter ("S" settings, which
+    /// SettingsList stores against the signed-in facility), shown and saved through SettingsList.
     /// </summary>
     public partial class AdvancedSettingsDisplay : UserControl
     {
@@ -21,7 +21,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
             if (MainForm.Session == null || MainForm.Session.Facility == null) return;
             CommonFunctions.ApplyButtonTemplate(ref btnSave);
             HiTrack_4.BusinessLayer.Settings settings = MainForm.Session.Facility.Settings;
-            DataTable all = settings.GetSettingsDataSet(MainForm.Session.Site.Id, SITE_OBJECT_TYPE).Tables["NiceParameters"];
+            DataTable all = settings.GetSettingsDataSet(MainForm.Session.Facility.Id, SITE_OBJECT_TYPE).Tables["NiceParameters"];
             settingsList1.LoadData(settings.FilterExistingNiceParametersDataTable(ref all, string.Empty, "P"), SITE_OBJECT_TYPE);
             HTStateManager.StoreState(this);
         }

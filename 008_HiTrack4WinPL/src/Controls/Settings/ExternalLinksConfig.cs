@@ -31,6 +31,8 @@ namespace HiTrack_4_Win_PL.Controls.Settings
             links.Fill(p, TABLE);
             DataTable t = links.Tables[TABLE];
             t.Columns["g_or_f_id"].DefaultValue = MainForm.Session.Facility.Id;
+            // Mono's grid commits the new row when it is clicked, before anything is typed in it.
+            t.Columns["Link_Name"].DefaultValue = t.Columns["Link_URL"].DefaultValue = string.Empty;
             t.TableNewRow -= new DataTableNewRowEventHandler(t_TableNewRow);
             t.TableNewRow += new DataTableNewRowEventHandler(t_TableNewRow);
             dgvLinks.DataSource = t;

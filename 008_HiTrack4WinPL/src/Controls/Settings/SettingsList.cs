@@ -609,13 +609,9 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 					case "COLOR":
 					case "DATETIME":
 					case "FOLDER_PATH":
+					case "BOOLEAN":
 						//Value is used when checking newness, so as not to round standard values
 						if (this.Value != drData["NiceValue"].ToString()) NewValue = true;
-						break;
-					case "BOOLEAN":
-						// Boolean rows are always treated as changed, so every Boolean setting
-						// goes through remove-or-write on each save.
-						NewValue = true;
 						break;
 					case "FACILITY":
 					case "VWSCREENINGTESTTYPES":

@@ -306,7 +306,8 @@ namespace HiTrack_4_Win_PL.Controls.Setup
 				this.btnAddOrganization.Enabled = true;
 			else
 				this.btnAddOrganization.Enabled = false;
-			this.dgdMedicalPerson.Focus();
+			// Mono's DataGrid throws on Focus() when it has no rows.
+			if (dv.Count > 0) this.dgdMedicalPerson.Focus();
 		}
 		#endregion
 		#region Method 'ddlPersonType_SelectedIndexChanged'
