@@ -38,6 +38,24 @@ namespace WinPL.Tests
             Assert.False(manager.PendingChanges);
         }
 
+        // The report screens' saved criteria: stored for a user and facility, then brought back
+        // onto the screen by their id.
+        [Fact]
+        public void SavedCriteriaComeBackOntoTheScreen()
+        {
+            string server = Environment.GetEnvironmentVariable("HT4_TEST_SERVER");
+            string connection = "Data Source=" + (string.IsNullOrEmpty(server) ? "127.0.0.1,1433" : server) + ";Initial Catalog=HiTrack_4;User ID=sa;Password=HiTrack4";
+            TextBox box;
+            SettingsManager saving = new SettingsManager(new SettingRequest(Screen(out box), new IgnoreControlTypeRequest(), connection, Guid.NewGuid(), Guid.NewGuid(), Guid.Empty, 1));
+            Assert.False(saving.LoadSettings());
+            box.Text = "60";
+            Guid id = saving.StoreSettings("Sixty days");
+
+            SettingsManager loading = new SettingsManager(new SettingRequest(Screen(out box), new IgnoreControlTypeRequest(), connection, id, 1));
+            Assert.True(loading.LoadSettings());
+            Assert.Equal("60", box.Text);
+        }
+
         [Fact]
         public void StoringBeforeLoadingIsRefused()
         {
