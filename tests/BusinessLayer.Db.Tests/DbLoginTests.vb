@@ -225,4 +225,16 @@ Public Class DbLoginTests
         again.RequestSettingValue("Show_Audiograms", Guid.Empty, Guid.Empty, Guid.Empty, user, found)
         Assert.True(found)
     End Sub
+
+    ' The facility's settings pages (Milestones, Default Paths, Other) list their task areas' parameters.
+    <Fact>
+    Public Sub FacilitySettingsPagesFindTheirParameters()
+        Dim st As New Settings(ConnectionString, "admin", 60)
+        Assert.True(st.LoadData(), st.ErrorMessages)
+        Dim facility As New Guid("115A570F-AA48-547A-B5AE-B920032BB189")
+        Dim page = Function(areas As String) st.GetFilteredSettingsDataSet(facility, "F", areas, "P").Tables("NiceParameters").Rows.Cast(Of DataRow).Select(Function(r) r("nice_param_name").ToString()).ToList()
+        Assert.Contains("Screened by Age (months)", page("Milestone Settings"))
+        Assert.Contains("Transfer path", page("Tools"))
+        Assert.Contains("Include IP Babies in Reports", page("Advanced Settings|Baby Demographics|Baby List"))
+    End Sub
 End Class
