@@ -35,7 +35,14 @@ namespace HiTrack_4_Win_PL.Controls.Settings
             t.Columns["Link_Name"].DefaultValue = t.Columns["Link_URL"].DefaultValue = string.Empty;
             t.TableNewRow -= new DataTableNewRowEventHandler(t_TableNewRow);
             t.TableNewRow += new DataTableNewRowEventHandler(t_TableNewRow);
+            // Mono's grid makes its columns only once it is shown: they are hidden as they come.
+            dgvLinks.DataBindingComplete -= new DataGridViewBindingCompleteEventHandler(dgvLinks_DataBindingComplete);
+            dgvLinks.DataBindingComplete += new DataGridViewBindingCompleteEventHandler(dgvLinks_DataBindingComplete);
             dgvLinks.DataSource = t;
+        }
+
+        private void dgvLinks_DataBindingComplete(object sender, DataGridViewBindingCompleteEventArgs e)
+        {
             foreach (DataGridViewColumn c in dgvLinks.Columns)
                 c.Visible = c.Name == "Link_Name" || c.Name == "Link_URL" || c.Name == "Baby_ID_Parameter_Name" || c.Name == "Additional_parameters" || c.Name == "list_order";
         }
@@ -43,6 +50,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
         private void t_TableNewRow(object sender, DataTableNewRowEventArgs e)
         {
             e.Row["ID"] = Guid.NewGuid();
+            e.Row["list_order"] = ((DataTable)sender).Rows.Count + 1;
         }
 
         /// <summary>Names of the links that lack a name or an address.</summary>
@@ -62,6 +70,9 @@ namespace HiTrack_4_Win_PL.Controls.Settings
         {
             dgvLinks.EndEdit();
             BindingContext[dgvLinks.DataSource].EndCurrentEdit();
+            // the rows Mono's grid added from a click alone, with nothing typed in them
+            foreach (DataRow r in links.Tables[TABLE].Select("", "", DataViewRowState.Added))
+                if (r["Link_Name"].ToString().Trim().Length == 0 && r["Link_URL"].ToString().Trim().Length == 0) r.Delete();
             string problems = Problems(links.Tables[TABLE]);
             if (problems.Length > 0)
             {
