@@ -318,7 +318,11 @@ namespace HiTrack_4_Win_PL.Controls.Contact
             // Clearing the data source first makes the grid rebind even when the same table object
             // comes back.
             contacts_grid.DataSource = null;  // force a data refresh
-            contacts_grid.DataSource = contacts_data_source.Tables[CONTACT_ROLE_DATA_TABLE_NAME];
+            // Contacts are added with Add: Mono's DataGrid otherwise edits a new row 0 that an
+            // empty list does not show when it gets the focus.
+            DataView contacts_view = new DataView(contacts_data_source.Tables[CONTACT_ROLE_DATA_TABLE_NAME]);
+            contacts_view.AllowNew = false;
+            contacts_grid.DataSource = contacts_view;
             contacts_grid.Refresh();                                   
             
             // The currency manager is fetched again after rebinding because the old one belongs to
