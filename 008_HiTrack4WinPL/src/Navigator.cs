@@ -15,7 +15,7 @@ namespace HiTrack_4_Win_PL
 	{
 		private Guid GuidToPass = Guid.Empty;
 		public HTProgressBar HTProgBar = null;
-		private Thread thrdProgBar = null;
+		private Form ProgBarForm = null;
 		private bool bShowProgressBar = false;
 		private bool bFormAlreadyValidated = false;
 
@@ -128,9 +128,9 @@ namespace HiTrack_4_Win_PL
 		}
 
 		/// <summary>
-		/// The progress dialog runs its own message loop on a background thread. Hiding it only
-		/// clears the flag that HTProgressBar polls through ShouldShowProgressBar, then waits for
-		/// that thread to end.
+		/// The progress dialog is shown on the UI thread, without a loop of its own: Mono's Windows
+		/// Forms run on one thread, and a dialog shown from a second one corrupts them (the main
+		/// window stays disabled). Hiding it clears the flag HTProgressBar polls and closes it.
 		/// </summary>
 		public void ShowProgressBar(bool ShowBar)
 		{
@@ -142,37 +142,17 @@ namespace HiTrack_4_Win_PL
 				{
 					MainForm.Cursor = Cursors.WaitCursor;
 
-					if (thrdProgBar == null)
-					{
-						thrdProgBar = new Thread(new ThreadStart(ThreadStart));
-						thrdProgBar.IsBackground = true;
-						thrdProgBar.Priority = ThreadPriority.BelowNormal;				
-						thrdProgBar.Start();
-					}
-					else
-					{
-						// A thread that is being aborted is joined before its state is tested, so
-						// a second dialog thread is not started while the first is still alive.
-						if (thrdProgBar.ThreadState == ThreadState.AbortRequested)
-						{
-							thrdProgBar.Join();
-						}
-
-						if (!thrdProgBar.IsAlive)
-						{
-							thrdProgBar = new Thread(new ThreadStart(ThreadStart));
-							thrdProgBar.IsBackground = true;
-							thrdProgBar.Start();
-						}
-					}
+					if (ProgBarForm == null)
+						ThreadStart();
 				}
 				else
 				{
 					try
 					{
 						MainForm.Cursor = Cursors.Default;
-						if (thrdProgBar != null)
-                            thrdProgBar.Join();
+						if (ProgBarForm != null)
+							ProgBarForm.Close();
+						ProgBarForm = null;
 					}
 				catch 
 				{
@@ -187,19 +167,17 @@ namespace HiTrack_4_Win_PL
 			try
 			{
 				frmProgBar  ThreadForm = new frmProgBar();
-				// The progress bar gets a delegate instead of the flag, so it can read
-				// bShowProgressBar from this thread and close itself.
+				// The progress bar gets a delegate instead of the flag; ShowProgressBar(false)
+				// closes the form before the bar's timer reads it again.
 				HTProgBar = new HTProgressBar(new ProgressBarStatusDelegate(ShouldShowProgressBar),true);
 				HTProgBar.LauncherForm = MainForm;
 				ThreadForm.Icon = MainForm.Icon;
 				ThreadForm.Controls.Add(HTProgBar);
 				// The extra 32 pixels allow for the form's caption and border around the bar.
 				ThreadForm.Height = HTProgBar.Height + 32;
-				ThreadForm.ShowDialog();
-			}
-			catch (ThreadAbortException)
-			{
-				//ok
+				ProgBarForm = ThreadForm;
+				ThreadForm.Show();
+				ThreadForm.Refresh();
 			}
 			catch (Exception ex)
 			{
@@ -1715,14 +1693,11 @@ namespace HiTrack_4_Win_PL
 
 
 		/// <summary>
-		/// The thread is joined only when it is not aborting, aborted or waiting. Joining in those
-		/// states could hang disposal.
+		/// A progress dialog still shown is closed with the main form.
 		/// </summary>
 		private void MainForm_Disposed(object sender, System.EventArgs e)
 		{
-			if (thrdProgBar != null && thrdProgBar.ThreadState != ThreadState.AbortRequested
-				&& thrdProgBar.ThreadState != ThreadState.Aborted
-				&& thrdProgBar.ThreadState != ThreadState.WaitSleepJoin)
+			if (ProgBarForm != null)
 			{
 				ShowProgressBar(false);			
 			}

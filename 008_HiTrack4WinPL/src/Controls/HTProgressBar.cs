@@ -150,6 +150,7 @@ namespace HiTrack_4_Win_PL.Controls
 		{
 			if( disposing )
 			{
+				MyTimer.Dispose(); // its tick would end the UI thread's loop once the bar is gone
 				if(components != null)
 				{
 					components.Dispose();
