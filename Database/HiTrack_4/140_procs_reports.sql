@@ -1039,7 +1039,7 @@ END$$
 -- procFlowChartReport: InpLeafCount (a baby with no inpatient box counts as no information),
 -- OutpLeftLeafCount, OutpRightLeafCount (the babies of each outpatient column by their outpatient
 -- box, no information when none), EvalLeafCount, RecomCount (babies in process per recommended action type),
--- ConfirmedCount (babies per confirmed disposition type), RiskIndicatorCount (g_or_f_id,
+-- ConfirmedCount (babies with a confirmed loss per disposition type), RiskIndicatorCount (g_or_f_id,
 -- monitored_pass, bcount: babies with a risk indicator, passed and monitored or not), g_or_f,
 -- AllBabies (g_or_f_id, id).
 DROP PROCEDURE IF EXISTS procFlowChartReport$$
@@ -1081,10 +1081,11 @@ BEGIN
       JOIN vwRptFlowChartLabel l ON l.section = 'FC_RECOM' AND l.classf_code = ra.type
      WHERE x.eval = 'A1D54BAB-E500-0000-0000-000000000085'
      GROUP BY x.g_or_f_id, l.ord, l.label ORDER BY x.g_or_f_id, l.ord;
-    SELECT d.description AS label, COUNT(DISTINCT t2.id) AS bcount, t2.g_or_f_id
+    SELECT d.description AS label, COUNT(DISTINCT x.id) AS bcount, x.g_or_f_id
       FROM Disposition_Type d JOIN vwRptHearingDisposition hd ON hd.disposition_type = d.code AND hd.confirmed = 'Y' AND hd.is_loss = 'Y'
-      JOIN tmpRptBaby2 t2 ON t2.id = hd.baby_id
-     GROUP BY t2.g_or_f_id, d.list_order, d.description ORDER BY t2.g_or_f_id, d.list_order;
+      JOIN tmpRptFC x ON x.id = hd.baby_id
+     WHERE x.eval = 'A1D54BAB-E500-0000-0000-000000000086'
+     GROUP BY x.g_or_f_id, d.list_order, d.description ORDER BY x.g_or_f_id, d.list_order;
     SELECT t.g_or_f_id,
            IF(EXISTS (SELECT 1 FROM Recommended_Action ra WHERE ra.baby_id = t.id AND ra.type = '00C0BBBB-FA1C-4398-9230-045D3CE59607'), 'Y', 'N') AS monitored_pass,
            COUNT(*) AS bcount
