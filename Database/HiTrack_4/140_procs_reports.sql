@@ -797,7 +797,8 @@ BEGIN
 END$$
 
 -- procCustomDuplicatesRpt: the babies sharing every field of matchfields (a comma-separated list
--- of CustomDuplicatesReport.MatchFields names) with another.
+-- of CustomDuplicatesReport.MatchFields names) with another: id, duplicate_group, then the match
+-- fields in their order, as the launcher's grid reads them by position.
 DROP PROCEDURE IF EXISTS procCustomDuplicatesRpt$$
 CREATE PROCEDURE procCustomDuplicatesRpt(IN whereClause TEXT, IN matchfields TEXT)
 BEGIN
@@ -807,7 +808,14 @@ BEGIN
     END IF;
     CALL procRptSelectBabies(whereClause, NULL, NULL);
     CALL procRptDuplicateRows(CONCAT('CONCAT_WS(''|'', d.', REPLACE(fields, ',', ', d.'), ')'));
-    CALL procRptDuplicateResult();
+    DROP TEMPORARY TABLE IF EXISTS tmpRptDupKeys;
+    CREATE TEMPORARY TABLE tmpRptDupKeys SELECT k.match_key FROM tmpRptDupKey k GROUP BY k.match_key HAVING COUNT(DISTINCT k.id) > 1;
+    SET @ht_sql = CONCAT('SELECT d.id, DENSE_RANK() OVER (ORDER BY k.match_key) AS duplicate_group, d.', REPLACE(fields, ',', ', d.'),
+        ' FROM tmpRptDupKey k JOIN tmpRptDupKeys s ON s.match_key = k.match_key JOIN vwRptDuplicateFields d ON d.id = k.id',
+        ' ORDER BY duplicate_group, d.last_name, d.first_name');
+    PREPARE ht_stmt FROM @ht_sql;
+    EXECUTE ht_stmt;
+    DEALLOCATE PREPARE ht_stmt;
 END$$
 
 -- ---------------------------------------------------------------------------------------------

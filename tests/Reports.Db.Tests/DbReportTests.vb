@@ -250,6 +250,7 @@ Public Class DbReportTests
 
         ds = New CustomDuplicatesReport(ConnectionString).GenerateDataCleaningReport(AtFacility(fac), "first_name,gender,", "F", "", Criteria())
         Assert.Equal(3, ds.Tables("CustomDuplicates").Rows.Count)
+        Assert.Equal({"id", "duplicate_group", "first_name", "gender"}, ds.Tables("CustomDuplicates").Columns.Cast(Of DataColumn).Select(Function(col) col.ColumnName).ToArray())
     End Sub
 
     <Fact>
@@ -427,7 +428,7 @@ Public Class DbReportTests
 
         Dim t As DataTable = gen.GenerateReport(New UserDefinedReportGenerationRequest(AtFacility(fac), "col1 ASC", "1,5", "ASC,ASC"))
 
-        Assert.Equal({"Last Name", "Gender"}, t.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToArray())
+        Assert.Equal({"Last Name", "Gender"}, t.Columns.Cast(Of DataColumn).Select(Function(col) col.ColumnName).ToArray())
         Assert.Equal({"Alpha", "Bravo"}, t.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()).ToArray())
         ' the Baby parent element offers its eight columns
         Assert.Equal(8, gen.GetUserDefinedReportElements(1).Select("", "", DataViewRowState.CurrentRows).Length)
