@@ -234,15 +234,12 @@ namespace HiTrack_4_Database_Manager
 		{
 			if(MyDelegate != null)
 			{
-				// A false answer from the status delegate ends this thread's message loop and
-				// skips any further drawing.
+				// A false answer from the status delegate closes the bar's form and skips any
+				// further drawing.
 				if(!MyDelegate())
 				{
-					try
-					{
-						Application.ExitThread();
-					}
-					catch(System.Threading.ThreadAbortException) {} // this will still happen, some instances unknown.
+					MyTimer.Enabled = false;
+					if (FindForm() != null) FindForm().Close();
 					return;
 				}
 			}

@@ -171,7 +171,7 @@ namespace HiTrack_4_Database_Manager
         private frmPassword HTPasswordDialog = new frmPassword();
         private FirstStartForm HTFirstStartDialog = new FirstStartForm();
 
-        private Thread thrdProgBar = null;
+        private Form frmPB = null;
         private bool bShowProgressBar = false;
         public HTProgressBar HTProgBar = null;
         
@@ -450,11 +450,13 @@ namespace HiTrack_4_Database_Manager
         /// </summary>
         private void btnClose_Click(object sender, System.EventArgs e)
         {
-            // The progress bar's thread ends first: closing the forms while it still runs
-            // waits on it from inside the close, which never finishes on Mono
+            bool bShown = this.Visible;
             ShowProgressBar(false);
             Application.ExitThread();
             Application.Exit();
+            // Before the form shows (a failed start, or /c), Mono's message loop starts after the exit, on the closed form, and never ends
+            if (!bShown)
+                Environment.Exit(1);
         }
 
         /// <summary>
@@ -541,7 +543,7 @@ namespace HiTrack_4_Database_Manager
         /// </summary>
         private void MainForm_Disposed(object sender, System.EventArgs e)
         {
-            if ((thrdProgBar != null) && (thrdProgBar.ThreadState != System.Threading.ThreadState.AbortRequested) && (thrdProgBar.ThreadState != System.Threading.ThreadState.Aborted) && (thrdProgBar.ThreadState != System.Threading.ThreadState.WaitSleepJoin))
+            if (frmPB != null)
             {
                 ShowProgressBar(false);
             }
@@ -1413,24 +1415,8 @@ namespace HiTrack_4_Database_Manager
                 if (ShowBar)
                 {
                     this.Cursor = Cursors.WaitCursor;
-                    if (thrdProgBar == null)
-                    {
-                        thrdProgBar = new System.Threading.Thread(new System.Threading.ThreadStart(ThreadStart));
-                        thrdProgBar.IsBackground = true;
-                        thrdProgBar.Start();
-                    }
-                    else
-                    {
-                        if (thrdProgBar.ThreadState == System.Threading.ThreadState.AbortRequested)
-                            thrdProgBar.Join();
-
-                        if (!thrdProgBar.IsAlive)
-                        {
-                            thrdProgBar = new System.Threading.Thread(new System.Threading.ThreadStart(ThreadStart));
-                            thrdProgBar.IsBackground = true;
-                            thrdProgBar.Start();
-                        }
-                    }
+                    if (frmPB == null || frmPB.IsDisposed)
+                        ThreadStart();
                 }
                 else
                 {
@@ -1438,8 +1424,8 @@ namespace HiTrack_4_Database_Manager
                     {
                         this.Cursor = Cursors.Default;
 
-                        if (thrdProgBar != null)
-                            thrdProgBar.Join();
+                        if (frmPB != null)
+                            frmPB.Close();
                     }
                     catch { }
                 }
@@ -1463,23 +1449,23 @@ namespace HiTrack_4_Database_Manager
         }
 
         /// <summary>
-        /// Thread Starting point for the HI*TRACK logo progress bar
+        /// Shows the HI*TRACK logo progress bar, on the UI thread (Mono's Windows Forms keeps one)
         /// </summary>
         private void ThreadStart()
         {
             try
             {
                 // Initialize UI elements
-                frmProgBar frmPB = new frmProgBar();
+                frmPB = new frmProgBar();
                 HTProgBar = new HTProgressBar(new ProgressBarStatusDelegate(ShouldShowProgressBar), true);
                 HTProgBar.LauncherForm = this;
 
                 frmPB.Icon = this.Icon;
                 frmPB.Controls.Add(this.HTProgBar);
                 frmPB.Height = this.HTProgBar.Height + 32;
-                // The bar runs its own thread's message loop; as a modal dialog it would also
-                // disable the main form, which lives on another thread
-                Application.Run(frmPB);
+                // Not modal, so the main form stays enabled; it paints now, as the job blocks the loop
+                frmPB.Show();
+                frmPB.Refresh();
             }
             catch (ThreadAbortException) { }
             catch (Exception e)
