@@ -110,8 +110,7 @@ namespace HiTrack_4_Database_Toolkit {
 		private string[] strCustomSQLScriptFiles;
 
         /// <summary>
-        /// The connection is passed by ref and kept. It is disposed once setup is done, so the
-        /// caller must not reuse it.
+        /// The connection is passed by ref and only used for setup; it stays open for the caller.
         /// </summary>
         public Database_Updater(ref DatabaseConnection MasterConnection, string TempFilePath, string LogFilePath, string[] CustomSQLScriptFiles, bool IsSQLServer2000, bool WriteUpdateScript, string instance_name) {
 			this.IsSQLServer2000 = IsSQLServer2000;
@@ -239,9 +238,8 @@ namespace HiTrack_4_Database_Toolkit {
 					TargetDBConnections.Add(dbname, new DatabaseConnection(ConnectionString + ";database=" + dbname + "_TEMP"));
 				}
 
-				// The master connection is disposed here. After this, only the per-database
-				// connections are used.
-				dcMasterConnection.Dispose();
+				// After this, only the per-database connections are used; the master connection
+				// stays the caller's.
 			}
 			catch (Exception ex) {
 				GenerateError("Error Initializing Database Connections", ex.Message);

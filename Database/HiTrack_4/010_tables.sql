@@ -1419,7 +1419,7 @@ CREATE TABLE `User_Defined_Report_Element` (
     `parent_element_id` INT NULL,
     `description` VARCHAR(255) NULL,
     `select_by_default` VARCHAR(1) NULL,
-    `parent_classification_code` CHAR(36) NULL,
+    `parent_classification_code` VARCHAR(36) NULL,
     `select_list` VARCHAR(1024) NULL,
     `list_order` INT NULL,
     PRIMARY KEY (`id`)

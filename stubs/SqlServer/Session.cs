@@ -317,6 +317,9 @@ namespace SqlServerStandIn
         /// <summary>SQL text from the client: system statements are done here, the rest translated and run on MariaDB.</summary>
         int RunText(TdsWriter w, string text, bool inProc, MySqlParameter[] ps)
         {
+            int done = -1;
+            if (CatalogBatch(w, text, inProc, ref done)) return done;
+            text = Regex.Replace(text, @"^(\s*)(sp_\w+\s+[A-Za-z_#])", "$1EXEC $2", RegexOptions.IgnoreCase); // sp_helptext name: a bare name argument
             var t = TSql.Translate(text);
             if (Trace) Console.WriteLine($"[{curDb}] {text.Replace('\n', ' ')}\n    -> {t.Sql.Replace('\n', ' ')}");
             if (t.NoCount.HasValue) nocount = t.NoCount.Value;

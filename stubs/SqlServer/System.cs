@@ -200,7 +200,7 @@ namespace SqlServerStandIn
                 case "sp_columns":
                     SendRows(w, inProc, new[] { "TABLE_QUALIFIER", "TABLE_OWNER", "TABLE_NAME", "COLUMN_NAME", "TYPE_NAME", "PRECISION", "LENGTH", "NULLABLE", "IS_NULLABLE", "ORDINAL_POSITION" },
                         new[] { TdsType.NVarChar(128), TdsType.NVarChar(128), TdsType.NVarChar(128), TdsType.NVarChar(128), TdsType.NVarChar(128), TdsType.Int(4), TdsType.Int(4), TdsType.Int(2), TdsType.NVarChar(3), TdsType.Int(4) },
-                        Rows("SELECT TABLE_SCHEMA, 'dbo', TABLE_NAME, COLUMN_NAME, DATA_TYPE, IFNULL(CHARACTER_MAXIMUM_LENGTH, NUMERIC_PRECISION), IFNULL(CHARACTER_OCTET_LENGTH, NUMERIC_PRECISION), IS_NULLABLE, ORDINAL_POSITION FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @t ORDER BY ORDINAL_POSITION",
+                        Rows("SELECT TABLE_SCHEMA, 'dbo', TABLE_NAME, COLUMN_NAME, DATA_TYPE, IFNULL(CHARACTER_MAXIMUM_LENGTH, IFNULL(NUMERIC_PRECISION, IF(DATA_TYPE = 'date', 10, 23))), IFNULL(CHARACTER_OCTET_LENGTH, IFNULL(NUMERIC_PRECISION, IF(DATA_TYPE = 'date', 3, 16))), IS_NULLABLE, ORDINAL_POSITION FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @t ORDER BY ORDINAL_POSITION",
                             new MySqlParameter("@t", A(0))).Select(r => new object[] { r[0], r[1], r[2], r[3], r[4], r[5] == null ? null : (object)Convert.ToInt32(Math.Min(Convert.ToInt64(r[5]), int.MaxValue)), r[6] == null ? null : (object)Convert.ToInt32(Math.Min(Convert.ToInt64(r[6]), int.MaxValue)), (short)((string)r[7] == "YES" ? 1 : 0), r[7], Convert.ToInt32(r[8]) }));
                     return true;
                 case "sp_helptext":
@@ -211,9 +211,11 @@ namespace SqlServerStandIn
                             try { var r = Rows($"SHOW CREATE {kind} {Q(A(0))}"); if (r.Count > 0) { text = Str(r[0][kind == "VIEW" ? 1 : 2]); break; } }
                             catch (MySqlException) { }
                         }
+                        // the definition as written, as SQL Server keeps it: MariaDB's DEFINER / ALGORITHM / SQL SECURITY clauses left out
+                        if (text != null) text = Regex.Replace(text, @"^CREATE\s+(ALGORITHM=\w+\s+)?(DEFINER=\S+\s+)?(SQL\s+SECURITY\s+\w+\s+)?", "CREATE ");
                         if (text == null) throw new SqlError(15009, $"The object '{A(0)}' does not exist in database '{curDb}' or is invalid for this operation.");
                         SendRows(w, inProc, new[] { "Text" }, new[] { TdsType.NVarChar(4000) },
-                            Regex.Split(text, "(?<=\n)").Where(l => l.Length > 0).Select(l => new object[] { l }));
+                            Regex.Split(text, @"(?<=\n)|(?<=\G[^\n]{4000})").Where(l => l.Length > 0).Select(l => new object[] { l })); // rows of at most 4000 characters
                         return true;
                     }
                 case "sp_rename":
@@ -236,7 +238,7 @@ namespace SqlServerStandIn
                     Run("DROP USER IF EXISTS @u@'%'", new MySqlParameter("@u", A(0)));
                     return true;
             }
-            return false;
+            return CatalogProc(w, name, a, inProc);
         }
     }
 }

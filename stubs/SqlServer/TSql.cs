@@ -58,7 +58,9 @@ namespace SqlServerStandIn
             code = Regex.Replace(code, @"\bmaster\.sys\.databases\b|\bsys\.databases\b", "master.sysdatabases", I);
             code = Regex.Replace(code, @"(?<![.\w`])(sysdatabases)\b", "master.sysdatabases", I);
             code = Regex.Replace(code, @"\bsys\.server_principals\b", "master.server_principals", I);
-            code = Regex.Replace(code, @"(?<![.\w`])(sysobjects|sysusers|sysfiles|sysfilegroups)\b", "master.$1", I);
+            code = Regex.Replace(code, @"(?<![.\w`])(sysobjects|sysusers|sysfiles|sysfilegroups|sysindexes|systypes)\b|(?<![.\w])`(systypes|sysindexes)`", "master.$1$2", I);
+            code = Regex.Replace(code, @"\bOBJECT_ID\s*\(([^()]*)\)", "(SELECT id FROM master.sysobjects WHERE name = $1)", I);
+            code = Regex.Replace(code, @"\bIDENT_INCR\s*\(", "master.ident_incr(DATABASE(), ", I);
             code = Regex.Replace(code, @"\bOBJECTPROPERTY\s*\([^()]*\)", "0", I);
             code = Regex.Replace(code, @"\bUSER_NAME\s*\([^()]*\)", "'dbo'", I);
             code = Regex.Replace(code, $@"\bWAITFOR\s+DELAY\s+({Lit})", m => "DO SLEEP(" + TimeSpan.Parse(Unmask(m.Groups[1].Value, lits).Trim('\'')).TotalSeconds.ToString(System.Globalization.CultureInfo.InvariantCulture) + ")", I);
@@ -96,7 +98,8 @@ namespace SqlServerStandIn
 
             if (!fragment && !routine && !Regex.IsMatch(code, @"^\s*(CREATE|ALTER)\s+(OR\s+REPLACE\s+)?VIEW\b", I)) code = Separate(code);
             t.ChangesDb = Regex.IsMatch(code, @"\bUSE\b", I);
-            t.Sql = Unmask(code, lits).Trim();
+            // a routine or view definition is MariaDB's own text: its backslashes are escapes already
+            t.Sql = Unmask(code, lits, routine || Regex.IsMatch(code, @"^\s*(CREATE|ALTER)\s+(OR\s+REPLACE\s+)?VIEW\b", I)).Trim();
             return t;
         }
 
@@ -158,7 +161,7 @@ namespace SqlServerStandIn
             return sb.ToString();
         }
         // a backslash is plain text in T-SQL but an escape in MariaDB strings
-        static string Unmask(string s, List<string> lits) => Regex.Replace(s, "\u0001(\\d+)\u0001", m => Literal(lits[int.Parse(m.Groups[1].Value)]).Replace("\\", "\\\\"));
+        static string Unmask(string s, List<string> lits, bool raw = false) => Regex.Replace(s, "\u0001(\\d+)\u0001", m => raw ? lits[int.Parse(m.Groups[1].Value)] : Literal(lits[int.Parse(m.Groups[1].Value)]).Replace("\\", "\\\\"));
 
         /// <summary>SQL Server reads '{guid}' as a uniqueidentifier and 'm/d/yyyy [time]' as a datetime; MariaDB reads neither, so they are written as it does.</summary>
         static string Literal(string l)

@@ -108,6 +108,19 @@ namespace DatabaseToolkit.Tests
         }
 
         [Fact]
+        public void Update_BuildsTheScriptsDatabasesAndLeavesTheConnectionOpenWithItsUsers()
+        {
+            // CREATEHT4.sql, as the build writes it beside the Database Manager
+            string script = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../004_HiTrack4DatabaseManager/src/bin/Debug/CREATEHT4.sql"));
+            Database_Updater updater = new Database_Updater(ref dc, Path.Combine(folder, "Temp"), Path.Combine(folder, "Logs"), new string[0], false, false, "");
+            bool updated = updater.UpdateDatabases(script);
+            updater.Dispose();
+
+            Assert.True(updated, updater.Messages);
+            Assert.True(Common.AreUsersInHiTrackDatabases(ref dc));
+        }
+
+        [Fact]
         public void RebuildIndexes_RunsWithoutErrors()
         {
             Assert.Equal(string.Empty, Common.RebuildIndexes(dc.ConnectionString, false));
