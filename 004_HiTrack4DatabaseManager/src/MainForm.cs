@@ -1463,9 +1463,9 @@ namespace HiTrack_4_Database_Manager
                 frmPB.Icon = this.Icon;
                 frmPB.Controls.Add(this.HTProgBar);
                 frmPB.Height = this.HTProgBar.Height + 32;
-                // Not modal, so the main form stays enabled; it paints now, as the job blocks the loop
+                // Not modal, so the main form stays enabled; it shows and paints now, as the job then blocks the loop
                 frmPB.Show();
-                frmPB.Refresh();
+                Application.DoEvents();
             }
             catch (ThreadAbortException) { }
             catch (Exception e)
