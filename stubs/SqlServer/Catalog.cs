@@ -135,6 +135,17 @@ namespace SqlServerStandIn
                 Run($"CREATE {m.Groups[1].Value}{m.Groups[3].Value}INDEX {m.Groups[2].Value}{m.Groups[4].Value}");
                 return true;
             }
+            if (Regex.IsMatch(sql, @"^(CREATE\s+TABLE|ALTER\s+TABLE\s+\S+\s+ALTER\s+COLUMN)\b|^ALTER\s+TABLE\s+\S+\s+ADD\s+\S+\s+\w+(\s*\(\d+\))?\s+(null|IDENTITY)\b", CI)
+                && Regex.IsMatch(sql, @"\b(uniqueidentifier|identity)\b|\bALTER\s+COLUMN\b", CI))
+            {
+                // the table DDL's T-SQL column types (as sp_columns gives them): uniqueidentifier is CHAR(36); an identity
+                // column is AUTO_INCREMENT, with a key of its own (standin_identity) until its primary key is added
+                string ddl = Regex.Replace(Regex.Replace(sql, @"\buniqueidentifier\b", "CHAR(36)", CI), @"\bALTER\s+COLUMN\b", "MODIFY COLUMN", CI), identity = null;
+                ddl = Regex.Replace(ddl, @"`?(\w+)`?(\s+\w+\s+)identity\b(\s*\(\s*\d+\s*,\s*\d+\s*\))?", x => { identity = x.Groups[1].Value; return x.Groups[1].Value + x.Groups[2].Value + "AUTO_INCREMENT"; }, CI);
+                if (identity != null) ddl = Regex.IsMatch(ddl, @"^CREATE", CI) ? Regex.Replace(ddl, @"\)\s*;?\s*$", $", KEY standin_identity ({Q(identity)}))") : ddl + $", ADD KEY standin_identity ({Q(identity)})";
+                Run(ddl);
+                return true;
+            }
             if ((m = Regex.Match(sql, $@"^DROP\s+INDEX\s+{Name}\.{Name}\s*;?$", CI)).Success) { Run($"DROP INDEX {Q(m.Groups[2].Value)} ON {Q(m.Groups[1].Value)}"); return true; }
             if ((m = Regex.Match(sql, $@"^BULK\s+INSERT\s+(?:{Name}\.)?{Name}\s+FROM\s+N?'((?:[^']|'')*)'\s*;?$", CI)).Success)
             {

@@ -54,6 +54,8 @@ namespace SqlServerStandIn
             {
                 affected = Exec(w, sql, inProc); // and forget its SINGLE_USER mark
                 Run("DELETE FROM master.standin_db_state WHERE name = LOWER(@n)", new MySqlParameter("@n", m.Groups[1].Value));
+                Run("DELETE FROM master.standin_types WHERE db = @n", new MySqlParameter("@n", m.Groups[1].Value)); // and its user types and view times
+                Run("DELETE FROM master.standin_created WHERE db = @n", new MySqlParameter("@n", m.Groups[1].Value));
                 return true;
             }
             if ((m = Regex.Match(sql, $@"^DROP\s+LOGIN\s+{Name}\s*;?$", I)).Success) { Run("DROP USER @u@'%'", new MySqlParameter("@u", m.Groups[1].Value)); return true; }
@@ -200,7 +202,7 @@ namespace SqlServerStandIn
                 case "sp_columns":
                     SendRows(w, inProc, new[] { "TABLE_QUALIFIER", "TABLE_OWNER", "TABLE_NAME", "COLUMN_NAME", "TYPE_NAME", "PRECISION", "LENGTH", "NULLABLE", "IS_NULLABLE", "ORDINAL_POSITION" },
                         new[] { TdsType.NVarChar(128), TdsType.NVarChar(128), TdsType.NVarChar(128), TdsType.NVarChar(128), TdsType.NVarChar(128), TdsType.Int(4), TdsType.Int(4), TdsType.Int(2), TdsType.NVarChar(3), TdsType.Int(4) },
-                        Rows("SELECT TABLE_SCHEMA, 'dbo', TABLE_NAME, COLUMN_NAME, DATA_TYPE, IFNULL(CHARACTER_MAXIMUM_LENGTH, IFNULL(NUMERIC_PRECISION, IF(DATA_TYPE = 'date', 10, 23))), IFNULL(CHARACTER_OCTET_LENGTH, IFNULL(NUMERIC_PRECISION, IF(DATA_TYPE = 'date', 3, 16))), IS_NULLABLE, ORDINAL_POSITION FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @t ORDER BY ORDINAL_POSITION",
+                        Rows("SELECT TABLE_SCHEMA, 'dbo', TABLE_NAME, COLUMN_NAME, CONCAT(IF(COLUMN_TYPE = 'char(36)', 'uniqueidentifier', DATA_TYPE), IF(EXTRA LIKE '%auto_increment%', ' identity', '')), IFNULL(CHARACTER_MAXIMUM_LENGTH, IFNULL(NUMERIC_PRECISION, IF(DATA_TYPE = 'date', 10, 23))), IFNULL(CHARACTER_OCTET_LENGTH, IFNULL(NUMERIC_PRECISION, IF(DATA_TYPE = 'date', 3, 16))), IS_NULLABLE, ORDINAL_POSITION FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @t ORDER BY ORDINAL_POSITION",
                             new MySqlParameter("@t", A(0))).Select(r => new object[] { r[0], r[1], r[2], r[3], r[4], r[5] == null ? null : (object)Convert.ToInt32(Math.Min(Convert.ToInt64(r[5]), int.MaxValue)), r[6] == null ? null : (object)Convert.ToInt32(Math.Min(Convert.ToInt64(r[6]), int.MaxValue)), (short)((string)r[7] == "YES" ? 1 : 0), r[7], Convert.ToInt32(r[8]) }));
                     return true;
                 case "sp_helptext":
