@@ -3,14 +3,15 @@
 # Database/HiTrack_4 and Database/HT4Merge: a first line "-- DATABASE VERSION:<n>" (one above the
 # seed's), then per database a USE line and each statement or routine as its own GO batch, with no
 # DELIMITER lines. Seed rows stay INSERTs, so no .bcp file is needed. The tables whose seed rows
-# are the site's own (its users, facility, settings, history) are excluded from the static data
-# the update rewrites (--^ lines).
+# are the site's own (its users, facility, settings, history, custom letter templates, risk
+# indicators) are excluded from the static data the update rewrites (--^ lines).
 # Usage: CreateHT4.py <Database folder> <output file>
 import os, re, sys
 
 SITE_TABLES = {"HITRACK_4": ["Database_History", "Setting", "Facility", "Party", "Person", "HT_User",
                              "HT_User_In_User_Group", "Contact_Role", "Party_Known_To_Facility",
-                             "Protocol_Used_By_Facility", "Letter_Usage", "Equipment", "Equipment_Used_At_Facility"]}
+                             "Protocol_Used_By_Facility", "Letter_Usage", "Equipment", "Equipment_Used_At_Facility",
+                             "Letter_Template_Custom", "Merge_Fields_for_Letter_Templates_Custom", "Risk_Indicator_Group", "Risk_Indicator"]}
 
 
 ROUTINE = re.compile(r"CREATE\s+(OR\s+REPLACE\s+)?(PROCEDURE|FUNCTION|TRIGGER|VIEW)\b", re.I)
