@@ -454,7 +454,8 @@ namespace HiTrack_4_Database_Manager
             ShowProgressBar(false);
             Application.ExitThread();
             Application.Exit();
-            // Before the form shows (a failed start, or /c), Mono's message loop starts after the exit, on the closed form, and never ends
+            // Closed before the form shows (a failed start, or /c), Mono's message loop starts after the
+            // exit, on the closed form, and never ends
             if (!bShown)
                 Environment.Exit(1);
         }
@@ -1463,7 +1464,8 @@ namespace HiTrack_4_Database_Manager
                 frmPB.Icon = this.Icon;
                 frmPB.Controls.Add(this.HTProgBar);
                 frmPB.Height = this.HTProgBar.Height + 32;
-                // Not modal, so the main form stays enabled; it shows and paints now, as the job then blocks the loop
+                // Not modal, so the main form stays enabled; it shows and paints now, as the job then
+                // blocks the loop
                 frmPB.Show();
                 Application.DoEvents();
             }
