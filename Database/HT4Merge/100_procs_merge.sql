@@ -695,6 +695,8 @@ INSERT IGNORE INTO Translation_Action_Parameter (ID, Action_ID, Source_Field, De
   (30045, 3004, NULL, 'Event', 'event_type', 'S', 'String', NULL, 5),
   -- an equipment's screening is an inpatient one (the stage its most conclusive results count in)
   (30046, 3004, NULL, 'Event', 'stage_code', 'BBBBBBBB-FA1C-4398-9230-045D3CE59643', 'String', NULL, 6),
+  -- a screening the equipment recorded is complete (the screening page's save reads every event's status)
+  (30047, 3004, NULL, 'Event', 'event_status_code', 'EE00BBBB-FA1C-4398-9230-045D3CE59604', 'String', NULL, 7),
   (30051, 3005, 'NEWID', 'Test', 'ID', NULL, NULL, NULL, 1),
   (30052, 3005, 'PARENTID', 'Test', 'event_id', NULL, NULL, NULL, 2),
   (30053, 3005, 'TestType', 'Test', 'test_type', NULL, NULL, NULL, 3),

@@ -115,6 +115,18 @@ Public Class DbMergeTests
         Assert.NotEqual("BBBBBBBB-FA1C-4398-9230-045D3CE59643", Scalar("select baby_state from Baby where last_name = @p0", last).ToString.ToUpper)
     End Sub
 
+    ' The screening page saves a merged baby's screening: its save reads every event's status.
+    <Fact>
+    Public Sub AMergedBabysScreeningSavesOnTheScreeningPage()
+        Dim last As String = UniqueName()
+        Dim batch As Guid = Import(ScreeningFile({last & "1", last, "Ida", "2026-07-01T08:30:00", "L", "Refer", "2026-07-02T09:00:00"}))
+        Dim msg As String = ""
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(batch, False, False, Level, msg))
+        Dim etf As New EventTestFreq(ConnectionString, "admin", 60)
+        etf.getFreshEventTestFreqDataSet(New Guid(Scalar("select id from Baby where last_name = @p0", last).ToString), "S")
+        Assert.True(etf.SaveData(), etf.GetErrorMessages())
+    End Sub
+
     ' A baby with another's last name and birth date but another first name is only a possible
     ' match (80 of 100): the batch waits, and the merge staff add it as a baby of its own.
     <Fact>
