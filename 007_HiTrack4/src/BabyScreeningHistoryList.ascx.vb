@@ -148,7 +148,9 @@ Partial Public Class BabyScreeningHistoryList
         Me.guidTestID = CType(rows(0)("test_id"), Guid)
         Me.guidEventID = CType(rows(0)("event_id"), Guid)
         Dim tests_for_event As Long = dst.Tables("procTestListForBaby").Select("event_id = '" & Me.guidEventID.ToString() & "'").Length
-        RaiseEvent EventTestSelected(rows(0), tests_for_event)
+        ' A local row: the event takes it ByRef, and an element of Select's typed row array can't be passed so.
+        Dim drwSelected As DataRow = rows(0)
+        RaiseEvent EventTestSelected(drwSelected, tests_for_event)
     End Sub
 
 End Class
