@@ -30,9 +30,9 @@ Public Class FixBabyState
         If Not Common.ValidateSessionForPopUp(False, sc, Response) Then Exit Sub
 
 
-        ' Created on every load, postbacks included, because Load runs before click handlers and
-        ' btnSave_Click uses this object.
-        myProtEngine = Common.GetBLObject("BabyTransitions", Session, sc.Baby.ResponsibleFacility.Id)
+        ' Taken on every load, postbacks included, because Load runs before click handlers and
+        ' btnSave_Click uses this object: the engine Common.updateProtocol sets to this baby.
+        myProtEngine = sc.Facility.ProtocolEngine
 
 
         'Get the current transition state and enable actions according to it
