@@ -88,7 +88,9 @@ Public Class codeTable
         End Try
 
         If CodeTableDataView1 Is Nothing Then
+            ' Called before this control's Load (the setup page's first load): the grid gets the view here.
             CodeTableDataView1 = New DataView
+            dgCodeTable.DataSource = CodeTableDataView1
         End If
         CodeTableDataView1.Table = CodeTableDataSet1.Tables(0)
 
