@@ -155,6 +155,28 @@ Public Class DbMergeTests
         Assert.Equal(1, TestsOfBaby(last, "Ella"))
     End Sub
 
+    ' The merge staff take a possible match's candidate (Use This Candidate): the baby is the first
+    ' batch's, and the next merge of the batch gives it the screening.
+    <Fact>
+    Public Sub APossibleMatchMergedIntoItsCandidateTakesItsScreening()
+        Dim last As String = UniqueName()
+        Dim msg As String = ""
+        Dim first As Guid = Import(ScreeningFile({last & "1", last, "Dana", "2026-09-01T08:30:00", "L", "Pass", "2026-09-02T09:00:00"}))
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(first, False, False, Level, msg))
+        Dim twin As Guid = Import(ScreeningFile({last & "2", last, "Ella", "2026-09-01T08:30:00", "R", "Pass", "2026-09-02T09:30:00"}))
+        Dim staff As Merger = NewMerger()
+        Assert.Equal(Merger.BatchStatus.WaitingForManualResolution, staff.ExecuteBatchMerge(twin, False, False, Level, msg))
+
+        Dim waiting As HT4MergeDataSet = staff.GetMergeDataSetByStatus(twin, Merger.MergeRowStatus.WaitingForManualResolution, 0, msg, False, "Baby")
+        Dim missing As Long
+        Assert.True(staff.LoadMatchCandidatesForObject(waiting.Tables("Baby").Rows(0), 0, missing, "id", msg), msg)
+        Dim match As Guid = CType(staff.Match_CandidateDataSet.Tables(Merger.TemporaryCandidateTableName).Rows(0)("match_id"), Guid)
+        ' matched; the baby's screening waits for the next merge of the batch
+        Assert.Equal(Merger.MergeRowStatus.WaitingForManualResolution, staff.ManualMergeFromMatchCandidate(twin, waiting.Tables("Baby").Rows(0), match, Merger.MergeViews.Baby, Level, msg, New Hashtable))
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(twin, False, False, Level, msg))
+        Assert.Equal(2, TestsOfBaby(last, "Dana"))
+    End Sub
+
     ' The silent merge (the client's MERGE command line) copies the merge source's file into the
     ' program's Merge folder, imports and merges it, and renames both copies .old.
     <Fact>
