@@ -603,7 +603,8 @@ INSERT IGNORE INTO Merge_View_SQLCommand (ID, view_id, command_text, command_typ
   (52, 5, 'insert into party (id, is_person, party_name, alt_id, change_datetime, change_user_id, entered_on) values (@id , ''N'', @party_name , @alt_id , getdate(), ''merger_process'', getdate())', 'I', 1, 'N', NULL, NULL),
   (53, 5, 'insert into facility (id, is_person, party_name, alt_id, facility_type, facility_code, change_datetime, change_user_id) values (@id , ''N'', @party_name , @alt_id , @facility_type , @facility_code , getdate(), ''merger_process'')', 'I', 2, 'N', NULL, NULL),
   (54, 5, 'CSF,facility,party_name', 'U', 1, 'N', NULL, NULL),
-  (31, 3, 'select * from baby', 'S', 1, 'N', 'select baby.* from baby where 1=1 ', NULL),
+  -- a baby candidate brings its medical id at its birth facility (the manual merge keeps the site's)
+  (31, 3, 'select * from baby', 'S', 1, 'N', 'select baby.*, IDNumber from baby left join person_assigned_medical_id_for_birth_at_facility on person_id = baby.id and facility_id = birthing_facility_id where 1=1 ', NULL),
   (32, 3, 'insert into party (id, is_person, party_name, visibility, deleted, change_datetime, change_user_id, entered_on) values (@id , ''Y'', @party_name , 1, ''N'', @change_datetime , @change_user_id , getdate())', 'I', 1, 'N', NULL, NULL),
   (33, 3, 'insert into baby (id, is_person, person_type, last_name, first_name, middle_names, gender, birth_datetime, weight, brn, multiple, birth_order, nursery_level_code, parent_screening_consent, parent_data_sharing_consent, consent_given_verbally, deceased, visibility, deleted, responsible_facility, birthing_facility_id, protocol_used, baby_state, tracking_status, baby_ehdi_stage, change_datetime, change_user_id, entered_on) values (@id , ''Y'', ''B'', @last_name , @first_name , @middle_names , @gender , @birth_datetime , @weight , @brn , @multiple , @birth_order , @nursery_level_code , isnull(@parent_screening_consent , ''N''), isnull(@parent_data_sharing_consent , ''N''), isnull(@consent_given_verbally , ''N''), isnull(@deceased , ''N''), isnull(@visibility , 1), isnull(@deleted , ''N''), isnull(@responsible_facility , @source_facility ), @birthing_facility_id , @protocol_used , @baby_state , @tracking_status , @baby_ehdi_stage , @change_datetime , @change_user_id , getdate())', 'I', 2, 'N', NULL, NULL),
   (34, 3, 'insert into baby_computed_data (baby_id, change_datetime, change_user_id) values (@id , getdate(), ''merger_process'')', 'I', 3, 'Y', NULL, NULL),
@@ -695,6 +696,8 @@ INSERT IGNORE INTO Translation_Action_Parameter (ID, Action_ID, Source_Field, De
   (30045, 3004, NULL, 'Event', 'event_type', 'S', 'String', NULL, 5),
   -- an equipment's screening is an inpatient one (the stage its most conclusive results count in)
   (30046, 3004, NULL, 'Event', 'stage_code', 'BBBBBBBB-FA1C-4398-9230-045D3CE59643', 'String', NULL, 6),
+  -- a screening the equipment recorded is complete (the screening page's save reads every event's status)
+  (30047, 3004, NULL, 'Event', 'event_status_code', 'EE00BBBB-FA1C-4398-9230-045D3CE59604', 'String', NULL, 7),
   (30051, 3005, 'NEWID', 'Test', 'ID', NULL, NULL, NULL, 1),
   (30052, 3005, 'PARENTID', 'Test', 'event_id', NULL, NULL, NULL, 2),
   (30053, 3005, 'TestType', 'Test', 'test_type', NULL, NULL, NULL, 3),

@@ -115,6 +115,18 @@ Public Class DbMergeTests
         Assert.NotEqual("BBBBBBBB-FA1C-4398-9230-045D3CE59643", Scalar("select baby_state from Baby where last_name = @p0", last).ToString.ToUpper)
     End Sub
 
+    ' The screening page saves a merged baby's screening: its save reads every event's status.
+    <Fact>
+    Public Sub AMergedBabysScreeningSavesOnTheScreeningPage()
+        Dim last As String = UniqueName()
+        Dim batch As Guid = Import(ScreeningFile({last & "1", last, "Ida", "2026-07-01T08:30:00", "L", "Refer", "2026-07-02T09:00:00"}))
+        Dim msg As String = ""
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(batch, False, False, Level, msg))
+        Dim etf As New EventTestFreq(ConnectionString, "admin", 60)
+        etf.getFreshEventTestFreqDataSet(New Guid(Scalar("select id from Baby where last_name = @p0", last).ToString), "S")
+        Assert.True(etf.SaveData(), etf.GetErrorMessages())
+    End Sub
+
     ' A baby with another's last name and birth date but another first name is only a possible
     ' match (80 of 100): the batch waits, and the merge staff add it as a baby of its own.
     <Fact>
@@ -141,6 +153,28 @@ Public Class DbMergeTests
         Assert.Equal(1, CInt(Scalar("select count(*) from Baby where last_name = @p0 and first_name = 'Ella'", last)))
         Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(twin, False, False, Level, msg))
         Assert.Equal(1, TestsOfBaby(last, "Ella"))
+    End Sub
+
+    ' The merge staff take a possible match's candidate (Use This Candidate): the baby is the first
+    ' batch's, and the next merge of the batch gives it the screening.
+    <Fact>
+    Public Sub APossibleMatchMergedIntoItsCandidateTakesItsScreening()
+        Dim last As String = UniqueName()
+        Dim msg As String = ""
+        Dim first As Guid = Import(ScreeningFile({last & "1", last, "Dana", "2026-09-01T08:30:00", "L", "Pass", "2026-09-02T09:00:00"}))
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(first, False, False, Level, msg))
+        Dim twin As Guid = Import(ScreeningFile({last & "2", last, "Ella", "2026-09-01T08:30:00", "R", "Pass", "2026-09-02T09:30:00"}))
+        Dim staff As Merger = NewMerger()
+        Assert.Equal(Merger.BatchStatus.WaitingForManualResolution, staff.ExecuteBatchMerge(twin, False, False, Level, msg))
+
+        Dim waiting As HT4MergeDataSet = staff.GetMergeDataSetByStatus(twin, Merger.MergeRowStatus.WaitingForManualResolution, 0, msg, False, "Baby")
+        Dim missing As Long
+        Assert.True(staff.LoadMatchCandidatesForObject(waiting.Tables("Baby").Rows(0), 0, missing, "id", msg), msg)
+        Dim match As Guid = CType(staff.Match_CandidateDataSet.Tables(Merger.TemporaryCandidateTableName).Rows(0)("match_id"), Guid)
+        ' matched; the baby's screening waits for the next merge of the batch
+        Assert.Equal(Merger.MergeRowStatus.WaitingForManualResolution, staff.ManualMergeFromMatchCandidate(twin, waiting.Tables("Baby").Rows(0), match, Merger.MergeViews.Baby, Level, msg, New Hashtable))
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(twin, False, False, Level, msg))
+        Assert.Equal(2, TestsOfBaby(last, "Dana"))
     End Sub
 
     ' The silent merge (the client's MERGE command line) copies the merge source's file into the
