@@ -11,6 +11,7 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
         public System.Windows.Forms.TextBox txtDbnhl;
         public System.Windows.Forms.ComboBox ddlResponse;
         bool bIsPercentType = false;
+        bool wasEnabled = true;
         public System.Windows.Forms.CheckBox cbMasked;
 
         private System.ComponentModel.Container components = null;
@@ -214,8 +215,11 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
 
         private void FrequencyEntryCtl_EnabledChanged(object sender, EventArgs e)
         {
-            // Any change to Enabled, whether enabling or disabling, clears the entered value and
-            // the masked flag and selects the first response type.
+            // A change to Enabled, whether enabling or disabling, clears the entered value and
+            // the masked flag and selects the first response type. Mono disables (and then
+            // enables) every open form while a dialog is shown: that change keeps the entry.
+            if ((TopLevelControl != null && !TopLevelControl.Enabled) || Enabled == wasEnabled) return;
+            wasEnabled = Enabled;
             this.Reset();
         }
     }
