@@ -56,7 +56,7 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
                 pnlSession.Visible = false;
 
             SetFixedList(ddlEar, new string[] { "L", "R", "Blank" }, new string[] { "Left", "Right", "[Blank]" }, false);
-            SetFixedList(ddlConduction, new string[] { "Air", "Bone", "Soundfield" }, new string[] { "Air", "Bone", "Soundfield" }, true);
+            SetFixedList(ddlConduction, new string[] { "A", "B", "S" }, new string[] { "Air", "Bone", "Soundfield" }, true);
 
             DataTable responses = dxdata.Tables["Response_Type"].Copy();
             DataRow none = responses.NewRow();
