@@ -1,6 +1,7 @@
 using System;
 using System.Windows.Forms;
 using HiTrack_4_Win_PL.Common;
+using HiTrack_4_Win_PL.Controls;
 using Xunit;
 
 namespace WinPL.Tests
@@ -54,6 +55,36 @@ namespace WinPL.Tests
             SettingsManager loading = new SettingsManager(new SettingRequest(Screen(out box), new IgnoreControlTypeRequest(), connection, id, 1));
             Assert.True(loading.LoadSettings());
             Assert.Equal("60", box.Text);
+        }
+
+        // A date criterion the user unticked comes back unticked, not with the screen's default date.
+        [Fact]
+        public void AnUntickedDateComesBackUnticked()
+        {
+            string server = Environment.GetEnvironmentVariable("HT4_TEST_SERVER");
+            string connection = "Data Source=" + (string.IsNullOrEmpty(server) ? "127.0.0.1,1433" : server) + ";Initial Catalog=HiTrack_4;User ID=sa;Password=HiTrack4";
+            HTCalendar date;
+            SettingsManager saving = new SettingsManager(new SettingRequest(DateScreen(out date), new IgnoreControlTypeRequest(), connection, Guid.NewGuid(), Guid.NewGuid(), Guid.Empty, 1));
+            saving.LoadSettings();
+            date.Checked = false;
+            Guid id = saving.StoreSettings("No start date");
+
+            SettingsManager loading = new SettingsManager(new SettingRequest(DateScreen(out date), new IgnoreControlTypeRequest(), connection, id, 1));
+            Assert.True(loading.LoadSettings());
+            Assert.False(date.Checked);
+        }
+
+        private static Panel DateScreen(out HTCalendar date)
+        {
+            Display.Ensure();
+            Panel panel = new Panel();
+            panel.Name = "pnlScreen";
+            date = new HTCalendar();
+            date.Name = "HTDBStartDate";
+            date.MustEnterDate = false;
+            date.Checked = true;
+            panel.Controls.Add(date);
+            return panel;
         }
 
         [Fact]

@@ -70,8 +70,8 @@ namespace HiTrack_4_Win_PL.Controls
 
 		/// <summary>
 		/// The chosen date without time, or NO_DATE_CHECKED when unchecked. Setting a date outside
-		/// MinDate..MaxDate keeps it at the nearest bound; setting NO_DATE_CHECKED leaves the
-		/// shown date as it is.
+		/// MinDate..MaxDate keeps it at the nearest bound; setting NO_DATE_CHECKED unchecks it
+		/// (unless a date must be entered) and leaves the shown date as it is.
 		/// </summary>
 		public DateTime Date
 		{
@@ -79,7 +79,10 @@ namespace HiTrack_4_Win_PL.Controls
 			set
 			{
 				if (value == NO_DATE_CHECKED)
+				{
+					if (!mustEnterDate) Checked = false;
 					return;
+				}
 				if (value < dtpDate.MinDate) value = dtpDate.MinDate;
 				if (value > dtpDate.MaxDate) value = dtpDate.MaxDate;
 				dtpDate.Value = value;
