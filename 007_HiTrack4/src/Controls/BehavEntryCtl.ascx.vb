@@ -55,7 +55,8 @@ Public Class BehavEntryCtl
         ddl.Items.Clear()
         ddl.Items.Add(New ListItem(String.Empty, String.Empty))
         For Each v As String In values
-            ddl.Items.Add(New ListItem(v, v))
+            ' valued by the letter the test stores (A, B, S; C, T)
+            ddl.Items.Add(New ListItem(v, v.Substring(0, 1)))
         Next
     End Sub
 

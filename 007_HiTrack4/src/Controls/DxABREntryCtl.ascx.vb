@@ -53,7 +53,8 @@ Public Class DxABREntryCtl
         ddl.Items.Clear()
         ddl.Items.Add(New ListItem(String.Empty, String.Empty))
         For Each v As String In values
-            ddl.Items.Add(New ListItem(v, v))
+            ' valued by the letter the test stores (A, B, S; C, T)
+            ddl.Items.Add(New ListItem(v, v.Substring(0, 1)))
         Next
     End Sub
 
