@@ -51,9 +51,13 @@ Public Class FacilityList
         ' to that state.
         If Not IsNothing(ViewState("m_GridIdx")) Then _
             m_GridIdx = CType(ViewState("m_GridIdx"), Integer) Else m_GridIdx = -1
-        ' Binds on every request, postbacks included, so later handlers can read DataSource as a
-        ' DataSet with the "Facility" table.
-        BindGrid()
+        ' Binds on the first request only: binding again on a postback drops the posted select
+        ' command. Later handlers still read DataSource as a DataSet with the "Facility" table.
+        If Not IsPostBack Then
+            BindGrid()
+        Else
+            grdFacility.DataSource = m_Facility.FacilityList()
+        End If
     End Sub
     Private Sub BindDropDownList()
         Dim ds As DataSet = m_Facility.GetFacilityTypes
@@ -130,9 +134,9 @@ Public Class FacilityList
                 CType(e.Item.FindControl("ImgBtnSelect"), ImageButton).ImageUrl = "../../Images/ClipboardSelected.gif"
                 With grdFacility
                     .SelectedIndex = e.Item.ItemIndex
-                    ' Columns are read by position: 2 is the name and 0 is the id. DataSetIndex is
+                    ' The name is read by its column, the id by position 0. DataSetIndex is
                     ' the absolute row, so this works on any page.
-                    ViewState.Add("m_FacilityName", CType(.DataSource, DataSet).Tables("Facility").Rows(.SelectedItem.DataSetIndex).Item(2))
+                    ViewState.Add("m_FacilityName", CType(.DataSource, DataSet).Tables("Facility").Rows(.SelectedItem.DataSetIndex).Item("party_name"))
                     ViewState.Add("m_GridIdx", .SelectedIndex)
                     ViewState.Add("m_SelectedFacilityId", CType(.DataSource, DataSet).Tables("Facility").Rows(.SelectedItem.DataSetIndex).Item(0))
                     enableButtons(True)
