@@ -10,7 +10,7 @@
   <div><b>Facility Equip</b><br /><asp:DataGrid ID="grdFacilityEquip" runat="server" AllowPaging="True">
       <SelectedItemStyle BackColor="#C8D8F0" />
       <Columns>
-        <asp:TemplateColumn HeaderText="Img Btn Select"><ItemTemplate><asp:ImageButton ID="ImgBtnSelect" runat="server" AlternateText="Img Btn Select" /></ItemTemplate></asp:TemplateColumn>
+        <asp:TemplateColumn HeaderText="Img Btn Select"><ItemTemplate><asp:ImageButton ID="ImgBtnSelect" runat="server" CommandName="SEL" AlternateText="Img Btn Select" /></ItemTemplate></asp:TemplateColumn>
       </Columns>
     </asp:DataGrid></div>
 </div>

@@ -58,6 +58,8 @@ Partial Public Class Equipment
     ''' <summary>
     ''' The facility comes from the host (FacilityId), kept per control in the session across
     ''' postbacks; the selection and page come back from view state before the grid is loaded.
+    ''' The grid is bound on the first request and after a change: binding it again on a postback
+    ''' drops the posted select command. A postback only reloads the rows its handlers read.
     ''' </summary>
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         sc = CType(Session("sessionContext"), SessionContext)
@@ -65,7 +67,13 @@ Partial Public Class Equipment
             m_FacilityId = CType(Session("m_FacilityId_" & Me.ID), Guid)
         End If
         GetViewState("current_page", "m_DataSetIdx", "m_EquipId", "m_GridIdx")
-        LoadGrid(Not IsPostBack)
+        If Not IsPostBack Then
+            LoadGrid(True)
+        Else
+            m_Equip = CType(Common.GetBLObject("Equipment", Session, m_FacilityId), BusinessLayer.Equipment)
+            m_Equip.LoadData(m_FacilityId)
+            grdFacilityEquip.DataSource = m_Equip.MyDataSet()
+        End If
     End Sub
 
     Public Sub LoadGrid(ByVal first_time As Boolean)
