@@ -271,8 +271,8 @@ Public Class NurseryGroup
             Me.SaveNurseries(gdGroupId)
             Me.BindDSForNurseryGroupDDL(True)
             If boolAdd Then
-                ' Selecting the last item relies on the new group being listed last.
-                Me.DropDownList1.SelectedIndex = Me.DropDownList1.Items.Count - 1
+                ' The new group is selected by its id, wherever the list sorts it.
+                Me.DropDownList1.SelectedIndex = Me.DropDownList1.Items.IndexOf(Me.DropDownList1.Items.FindByValue(gdGroupId.ToString))
             Else
                 ' nIndex was read before the rebind, which would otherwise lose the selection.
                 Me.DropDownList1.SelectedIndex = nIndex
