@@ -26,7 +26,7 @@
   }
   function fucList() {
     fucGet('petition=L', function (xml) {
-      var rows = xml ? xml.getElementsByTagName('SPL') : [], html = '';
+      var rows = xml ? xml.documentElement.getElementsByTagName('SPL') : [], html = '';
       for (var i = 0; i < rows.length; i++) {
         var r = rows[i];
         html += '<tr style="cursor:pointer" onclick="fucPick(this)" data-id="' + fucText(r, 'id') + '" data-type="' + fucText(r, 'system_use_type') +
@@ -42,7 +42,7 @@
     fucSel = { id: tr.getAttribute('data-id'), type: tr.getAttribute('data-type'), view: tr.getAttribute('data-view'), alt: tr.getAttribute('data-alt') };
     fucGet('petition=U,' + fucSel.id + ',' + fucSel.view, function (xml) { document.getElementById('fucMsg').innerHTML = fucMessage(xml); });
     fucGet('petition=F,' + fucSel.type + ',' + fucSel.view, function (xml) {
-      var ddl = document.querySelector('[id$="dllReplaceWithItem"]'), rows = xml ? xml.getElementsByTagName('SPL') : [];
+      var ddl = document.querySelector('[id$="dllReplaceWithItem"]'), rows = xml ? xml.documentElement.getElementsByTagName('SPL') : [];
       ddl.options.length = 0;
       for (var i = 0; i < rows.length; i++)
         if (fucText(rows[i], 'id') != fucSel.id) ddl.options.add(new Option(fucText(rows[i], 'party_name'), fucText(rows[i], 'id')));
