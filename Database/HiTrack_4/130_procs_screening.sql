@@ -1223,7 +1223,8 @@ END$$
 -- Recommended actions (DsRecomAction)
 -- ---------------------------------------------------------------------------------------------
 
--- procRecomActionSelect: the baby's recommended actions as DsRecomAction reads them.
+-- procRecomActionSelect: the baby's recommended actions as DsRecomAction reads them; resp_party_name
+-- names the responsible organization, else the responsible person.
 DROP PROCEDURE IF EXISTS procRecomActionSelect$$
 CREATE PROCEDURE procRecomActionSelect(IN baby_id CHAR(36))
 BEGIN
@@ -1238,7 +1239,8 @@ BEGIN
            r.target_dy, r.target_mo, r.target_yr, r.date_status_changed, r.change_datetime, r.change_user_id,
            CONCAT_WS('/', r.target_mo, r.target_dy, r.target_yr) AS target_date_str,
            r.status AS status_code, rs.description AS status, at.description AS action_type,
-           CONCAT_WS(', ', b.last_name, b.first_name) AS baby_name, op.party_name AS resp_party_name, r.resp_party_id, r.contact_type
+           CONCAT_WS(', ', b.last_name, b.first_name) AS baby_name,
+           COALESCE(op.party_name, NULLIF(CONCAT_WS(', ', NULLIF(rp.last_name, ''), NULLIF(rp.first_name, '')), '')) AS resp_party_name, r.resp_party_id, r.contact_type
     FROM Recommended_Action r
     LEFT JOIN Person rp ON rp.id = r.resp_person_id
     LEFT JOIN Person mp ON mp.id = r.medical_person_id

@@ -276,6 +276,19 @@ Public Class DbScreeningTests
         Assert.False(IsDBNull(done("date_status_changed")))
     End Sub
 
+    ' The web list's Responsible column (resp_party_name) names a person chosen through Find.
+    <Fact>
+    Public Sub RecommendedActionNamesItsResponsiblePerson()
+        Dim baby As Guid = AddBaby()
+        Dim ra As New RecomAction(ConnectionString, "admin", 60)
+        ra.getRecomAction(baby)
+        ra.addRecomAction(baby, Guid.Empty, New Guid("00C0BBBB-FA1C-4398-9230-045D3CE59603"), "Needs Diagnostic ABR", New DateTime(2026, 6, 1), New DateTime(1900, 1, 1),
+                          New Guid("0E00BBBB-FA1C-4398-9230-045D3CE59608"), "Pending", "Book an ABR", True, "", "", New Guid("F066E1A3-4091-4F04-A595-E4346D0BCF17"),
+                          "", "", Guid.Empty, DateTime.Today, Guid.Empty, Guid.Empty, -1, -1, "")
+        Dim added As DataRow = New RecomAction(ConnectionString, "admin", 60).getRecomAction(baby).Tables(0).Rows.Cast(Of DataRow).Single()
+        Assert.Equal("Audiologist, Staff", added("resp_party_name").ToString())
+    End Sub
+
     <Fact>
     Public Sub RiskAssessmentIsRecordedAndFlagsTheBaby()
         Dim baby As Guid = AddBaby()
