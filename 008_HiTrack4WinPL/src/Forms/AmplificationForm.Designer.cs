@@ -59,6 +59,7 @@ namespace HiTrack_4_Win_PL.Forms
             this.grdAmplification.Name = "grdAmplification";
             this.grdAmplification.ReadOnly = true;
             this.grdAmplification.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect;
+            this.grdAmplification.DataBindingComplete += new System.Windows.Forms.DataGridViewBindingCompleteEventHandler(this.grdAmplification_DataBindingComplete);
             this.grdAmplification.Size = new System.Drawing.Size(744, 200);
             this.grdAmplification.TabIndex = 0;
             this.grdAmplification.CellDoubleClick += new System.Windows.Forms.DataGridViewCellEventHandler(this.grdAmplification_CellDoubleClick);

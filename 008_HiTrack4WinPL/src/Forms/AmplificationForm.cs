@@ -80,12 +80,19 @@ namespace HiTrack_4_Win_PL.Forms
             dsAmplification.Fill(ht, "Amplification");
 
             grdAmplification.DataSource = dsAmplification.Tables["Amplification"];
+        }
+
+        // Mono's grid makes its columns again when the form is shown: they are hidden each time it has bound,
+        // and laid out again, as Mono fills the grid's width only on a layout.
+        private void grdAmplification_DataBindingComplete(object sender, DataGridViewBindingCompleteEventArgs e)
+        {
             foreach (DataGridViewColumn col in grdAmplification.Columns)
             {
                 col.Visible = (col.Name == "ear" || col.Name == "type_desc" || col.Name == "style_desc" || col.Name == "processing_type_desc"
                     || col.Name == "date_fitted" || col.Name == "discontinued_date" || col.Name == "manufacturer"
                     || col.Name == "model_number" || col.Name == "FullName");
             }
+            grdAmplification.PerformLayout();
         }
 
         private void ClearEntry()

@@ -70,6 +70,7 @@ namespace HiTrack_4_Win_PL.Forms
             this.grdEnrollment.Name = "grdEnrollment";
             this.grdEnrollment.ReadOnly = true;
             this.grdEnrollment.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect;
+            this.grdEnrollment.DataBindingComplete += new System.Windows.Forms.DataGridViewBindingCompleteEventHandler(this.grdEnrollment_DataBindingComplete);
             this.grdEnrollment.Size = new System.Drawing.Size(744, 240);
             this.grdEnrollment.TabIndex = 0;
             this.grdEnrollment.CellDoubleClick += new System.Windows.Forms.DataGridViewCellEventHandler(this.grdEnrollment_CellDoubleClick);

@@ -66,11 +66,18 @@ namespace HiTrack_4_Win_PL.Forms
             dsEnrollment.Fill(ht, "Enrollment");
 
             grdEnrollment.DataSource = dsEnrollment.Tables["Enrollment"];
+        }
+
+        // Mono's grid makes its columns again when the form is shown: they are hidden each time it has bound,
+        // and laid out again, as Mono fills the grid's width only on a layout.
+        private void grdEnrollment_DataBindingComplete(object sender, DataGridViewBindingCompleteEventArgs e)
+        {
             foreach (DataGridViewColumn col in grdEnrollment.Columns)
             {
                 col.Visible = (col.Name == "date_enrolled" || col.Name == "EnrolledWithName" || col.Name == "ServiceDesc"
                     || col.Name == "StatusDesc" || col.Name == "private_fund" || col.Name == "activities");
             }
+            grdEnrollment.PerformLayout();
         }
 
         private void ClearEntry()

@@ -134,6 +134,7 @@ namespace HiTrack_4_Win_PL.Forms
             this.grdHistory.MultiSelect = false;
             this.grdHistory.ReadOnly = true;
             this.grdHistory.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect;
+            this.grdHistory.DataBindingComplete += new System.Windows.Forms.DataGridViewBindingCompleteEventHandler(this.grdHistory_DataBindingComplete);
             this.grdHistory.CellDoubleClick += new System.Windows.Forms.DataGridViewCellEventHandler(this.grdHistory_CellDoubleClick);
             this.grdHistory.Name = "grdHistory";
             this.grdHistory.TabIndex = 3;
@@ -386,6 +387,7 @@ namespace HiTrack_4_Win_PL.Forms
             this.grdAudiograms.MultiSelect = false;
             this.grdAudiograms.ReadOnly = true;
             this.grdAudiograms.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect;
+            this.grdAudiograms.DataBindingComplete += new System.Windows.Forms.DataGridViewBindingCompleteEventHandler(this.grdAudiograms_DataBindingComplete);
             this.grdAudiograms.Name = "grdAudiograms";
             this.grdAudiograms.TabIndex = 30;
             // 

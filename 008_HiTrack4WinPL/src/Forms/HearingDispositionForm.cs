@@ -106,12 +106,6 @@ namespace HiTrack_4_Win_PL.Forms
         {
             DataSet ds = BLHearingDisposition[MainForm.Session.Baby.Id];
             grdHistory.DataSource = ds.Tables["Hearing_Disposition"];
-            foreach (DataGridViewColumn col in grdHistory.Columns)
-            {
-                col.Visible = (col.Name == "ear" || col.Name == "confirmed" || col.Name == "Disposition_Type_description"
-                    || col.Name == "Degree_of_Loss_description" || col.Name == "Configuration_of_Loss_description"
-                    || col.Name == "date_confirmed" || col.Name == "date_evaluated" || col.Name == "confirmed_by_person_FullName");
-            }
 
             // The most conclusive choice per ear is made among that ear's dispositions.
             BindMostConclusive(ddlLeftMC, "L");
@@ -121,6 +115,19 @@ namespace HiTrack_4_Win_PL.Forms
             SelectIfPresent(ddlLeftMC, BLMcrs.SelectedDispositionLeftID);
             SelectIfPresent(ddlRightMC, BLMcrs.SelectedDispositionRightID);
             SelectIfPresent(ddlSoundFieldMC, BLMcrs.SelectedDispositionSoundFieldID);
+        }
+
+        // Mono's grid makes its columns again when the form is shown: they are hidden each time it has bound,
+        // and laid out again, as Mono fills the grid's width only on a layout.
+        private void grdHistory_DataBindingComplete(object sender, DataGridViewBindingCompleteEventArgs e)
+        {
+            foreach (DataGridViewColumn col in grdHistory.Columns)
+            {
+                col.Visible = (col.Name == "ear" || col.Name == "confirmed" || col.Name == "Disposition_Type_description"
+                    || col.Name == "Degree_of_Loss_description" || col.Name == "Configuration_of_Loss_description"
+                    || col.Name == "date_confirmed" || col.Name == "date_evaluated" || col.Name == "confirmed_by_person_FullName");
+            }
+            grdHistory.PerformLayout();
         }
 
         private void BindMostConclusive(ComboBox ddl, string ear)
@@ -146,9 +153,16 @@ namespace HiTrack_4_Win_PL.Forms
             ht.Add("baby_id", MainForm.Session.Baby.Id);
             dacAudiogram.Fill(dsAudiograms, ht, "Audiogram");
             grdAudiograms.DataSource = dsAudiograms.Tables["Audiogram"];
+            btnDeleteAudiogram.Enabled = dsAudiograms.Tables["Audiogram"].Rows.Count > 0 && MainForm.Session.User.AccessRights.Contains("Edit Existing Records");
+        }
+
+        // Mono's grid makes its columns again when the form is shown: they are hidden each time it has bound,
+        // and laid out again, as Mono fills the grid's width only on a layout.
+        private void grdAudiograms_DataBindingComplete(object sender, DataGridViewBindingCompleteEventArgs e)
+        {
             foreach (DataGridViewColumn col in grdAudiograms.Columns)
                 col.Visible = (col.Name == "title" || col.Name == "date_created" || col.Name == "change_user_id");
-            btnDeleteAudiogram.Enabled = dsAudiograms.Tables["Audiogram"].Rows.Count > 0 && MainForm.Session.User.AccessRights.Contains("Edit Existing Records");
+            grdAudiograms.PerformLayout();
         }
 
         private void ClearEntry()

@@ -194,6 +194,7 @@ namespace HiTrack_4_Win_PL.Forms
             this.grdBatches.MultiSelect = false;
             this.grdBatches.ReadOnly = true;
             this.grdBatches.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect;
+            this.grdBatches.DataBindingComplete += new System.Windows.Forms.DataGridViewBindingCompleteEventHandler(this.grdBatches_DataBindingComplete);
             this.grdBatches.Name = "grdBatches";
             this.grdBatches.TabIndex = 12;
             // 

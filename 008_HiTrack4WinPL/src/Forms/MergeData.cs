@@ -218,10 +218,17 @@ namespace HiTrack_4_Win_PL.Forms
         {
             HiTrack_4.ImportBatchDataSet batches = merger.GetFacilityBatchPendingCounts(DateTime.Now.Subtract(new TimeSpan(300, 0, 0, 0)));
             grdBatches.DataSource = batches.Tables["Import_Batch"];
+            btnMergeBatch.Enabled = btnResolveBatch.Enabled = btnDeleteBatch.Enabled = batches.Tables["Import_Batch"].Rows.Count > 0;
+        }
+
+        // Mono's grid makes its columns again when the form is shown: they are hidden each time it has bound,
+        // and laid out again, as Mono fills the grid's width only on a layout.
+        private void grdBatches_DataBindingComplete(object sender, DataGridViewBindingCompleteEventArgs e)
+        {
             foreach (DataGridViewColumn col in grdBatches.Columns)
                 col.Visible = (col.Name == "start_datetime" || col.Name == "data_source" || col.Name == "source_file"
                     || col.Name == "pending_rows" || col.Name == "error_count" || col.Name == "warning_count");
-            btnMergeBatch.Enabled = btnResolveBatch.Enabled = btnDeleteBatch.Enabled = batches.Tables["Import_Batch"].Rows.Count > 0;
+            grdBatches.PerformLayout();
         }
 
         private bool SelectedBatch(out Guid batchID, out Merger.MergeLevel level)

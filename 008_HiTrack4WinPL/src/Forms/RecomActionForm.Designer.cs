@@ -88,6 +88,7 @@ namespace HiTrack_4_Win_PL.Forms
             this.grdRecomAction.Name = "grdRecomAction";
             this.grdRecomAction.ReadOnly = true;
             this.grdRecomAction.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect;
+            this.grdRecomAction.DataBindingComplete += new System.Windows.Forms.DataGridViewBindingCompleteEventHandler(this.grdRecomAction_DataBindingComplete);
             this.grdRecomAction.Size = new System.Drawing.Size(744, 200);
             this.grdRecomAction.TabIndex = 0;
             this.grdRecomAction.CellDoubleClick += new System.Windows.Forms.DataGridViewCellEventHandler(this.grdRecomAction_CellDoubleClick);

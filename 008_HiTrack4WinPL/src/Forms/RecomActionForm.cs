@@ -85,12 +85,19 @@ namespace HiTrack_4_Win_PL.Forms
         {
             dsRecomAction = BLRecomAction.getRecomAction(MainForm.Session.Baby.Id);
             grdRecomAction.DataSource = dsRecomAction.Tables[0];
+        }
+
+        // Mono's grid makes its columns again when the form is shown: they are hidden each time it has bound,
+        // and laid out again, as Mono fills the grid's width only on a layout.
+        private void grdRecomAction_DataBindingComplete(object sender, DataGridViewBindingCompleteEventArgs e)
+        {
             foreach (DataGridViewColumn col in grdRecomAction.Columns)
             {
                 col.Visible = (col.Name == "recom_date" || col.Name == "action_type" || col.Name == "status"
                     || col.Name == "target_date_str" || col.Name == "confirm_date" || col.Name == "resp_person_name"
                     || col.Name == "med_person_name" || col.Name == "shortNotes");
             }
+            grdRecomAction.PerformLayout();
         }
 
         private void ClearEntry()

@@ -82,6 +82,7 @@ namespace HiTrack_4_Win_PL.Forms
             this.grdHistory.MultiSelect = false;
             this.grdHistory.ReadOnly = true;
             this.grdHistory.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect;
+            this.grdHistory.DataBindingComplete += new System.Windows.Forms.DataGridViewBindingCompleteEventHandler(this.grdHistory_DataBindingComplete);
             this.grdHistory.Name = "grdHistory";
             this.grdHistory.TabIndex = 0;
             // 

@@ -117,12 +117,19 @@ namespace HiTrack_4_Win_PL.Forms
             DataTable tests = BLEventTests.getCurrentEventTestFreqDataSet().Tables["procTestListForBaby"];
             DataView dv = new DataView(tests, "event_type = '" + EventType + "'", "test_date DESC", DataViewRowState.CurrentRows);
             grdHistory.DataSource = dv;
+        }
+
+        // Mono's grid makes its columns again when the form is shown: they are hidden each time it has bound,
+        // and laid out again, as Mono fills the grid's width only on a layout.
+        private void grdHistory_DataBindingComplete(object sender, DataGridViewBindingCompleteEventArgs e)
+        {
             foreach (DataGridViewColumn col in grdHistory.Columns)
             {
                 col.Visible = (col.Name == "test_date" || col.Name == "EHDI_Stage_desc" || col.Name == "test_type_desc"
                     || col.Name == "ear_desc" || col.Name == "Test_Result_desc" || col.Name == "Tester_FullName"
                     || col.Name == "facility_name");
             }
+            grdHistory.PerformLayout();
         }
 
         private void ClearEntry()

@@ -166,6 +166,7 @@ namespace HiTrack_4_Win_PL.Forms
             this.grdTransfers.Name = "grdTransfers";
             this.grdTransfers.ReadOnly = true;
             this.grdTransfers.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect;
+            this.grdTransfers.DataBindingComplete += new System.Windows.Forms.DataGridViewBindingCompleteEventHandler(this.grdTransfers_DataBindingComplete);
             this.grdTransfers.Size = new System.Drawing.Size(700, 240);
             this.grdTransfers.TabIndex = 2;
             // 

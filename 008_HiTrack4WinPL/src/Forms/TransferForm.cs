@@ -51,12 +51,19 @@ namespace HiTrack_4_Win_PL.Forms
         private void LoadTransfers()
         {
             grdTransfers.DataSource = BLTransfer.getBabyTransferDataSet(MainForm.Session.Baby.Id).Tables["procBabyTransferSelect"];
+            btnDelete.Enabled = grdTransfers.Rows.Count > 0 && MainForm.Session.User.AccessRights.Contains("Edit Existing Records");
+        }
+
+        // Mono's grid makes its columns again when the form is shown: they are hidden each time it has bound,
+        // and laid out again, as Mono fills the grid's width only on a layout.
+        private void grdTransfers_DataBindingComplete(object sender, DataGridViewBindingCompleteEventArgs e)
+        {
             foreach (DataGridViewColumn col in grdTransfers.Columns)
             {
                 col.Visible = (col.Name == "from_facility_name" || col.Name == "to_facility_name"
                     || col.Name == "transfered_date" || col.Name == "reason");
             }
-            btnDelete.Enabled = grdTransfers.Rows.Count > 0 && MainForm.Session.User.AccessRights.Contains("Edit Existing Records");
+            grdTransfers.PerformLayout();
         }
 
         private void btnTransfer_Click(object sender, EventArgs e)
