@@ -107,6 +107,7 @@ namespace HiTrack_4_Win_PL.Forms
             this.grdBabies.MultiSelect = false;
             this.grdBabies.ReadOnly = true;
             this.grdBabies.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect;
+            this.grdBabies.DataBindingComplete += new System.Windows.Forms.DataGridViewBindingCompleteEventHandler(this.grdBabies_DataBindingComplete);
             this.grdBabies.Name = "grdBabies";
             this.grdBabies.TabIndex = 6;
             // 

@@ -77,6 +77,15 @@ namespace HiTrack_4_Win_PL.Forms
             }
         }
 
+        // The baby list's table holds its codes and ids too: the babies are listed by the columns the baby list names.
+        private void grdBabies_DataBindingComplete(object sender, DataGridViewBindingCompleteEventArgs e)
+        {
+            foreach (DataGridViewColumn col in grdBabies.Columns)
+                col.Visible = (col.Name == "FullName" || col.Name == "IDNumber" || col.Name == "birth_datetime"
+                    || col.Name == "gender" || col.Name == "birth_facility" || col.Name == "tracking_status");
+            grdBabies.PerformLayout();
+        }
+
         /// <summary>
         /// Every baby listed (baby basket, add all).
         /// </summary>
