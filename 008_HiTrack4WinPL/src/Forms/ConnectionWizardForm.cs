@@ -1383,7 +1383,7 @@ namespace HiTrack_4_Win_PL.Forms
             }
             else
             {
-                this.Dispose();
+                this.Close();
             }
 		}
 
