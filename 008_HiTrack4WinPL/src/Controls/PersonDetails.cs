@@ -65,7 +65,7 @@ namespace HiTrack_4_Win_PL.Controls
 				Label label = new Label();
 				label.Text = caption;
 				label.Location = new Point(x, 8 + row * 28 + 3);
-				label.Size = new Size(90, 20);
+				label.Size = new Size(90, 17);
 				this.Controls.Add(label);
 				control.Tag = label;
 			}
@@ -103,16 +103,16 @@ namespace HiTrack_4_Win_PL.Controls
 			this.cbxGender.Name = "cbxGender";
 			this.cbxGender.DropDownStyle = ComboBoxStyle.DropDownList;
 			this.cbxGender.Items.AddRange(new object[] { "", "F", "M", "U" });
-			row++;
-			this.chkDeceased = Add(new CheckBox(), null, 8, 90);
+			this.chkDeceased = Add(new CheckBox(), null, 378, 90);
 			this.chkDeceased.Name = "chkDeceased";
 			this.chkDeceased.Text = "Deceased";
 			this.chkDeceased.CheckedChanged += new EventHandler(chkDeceased_CheckedChanged);
-			this.calDeceased = Add(new HTCalendar(), null, 110, 112);
+			this.calDeceased = Add(new HTCalendar(), null, 478, 112);
 			this.calDeceased.Name = "calDeceased";
 			this.calDeceased.MustEnterDate = true;
 			this.calDeceased.Enabled = false;
-			row++;
+			// Row 4 stays free: a baby's Demographics puts its Birth Mother box there.
+			row += 2;
 			this.txtAddress1 = Add(new TextBox(), "Address", 8, 300);
 			this.txtAddress1.Name = "txtAddress1";
 			row++;
@@ -124,18 +124,21 @@ namespace HiTrack_4_Win_PL.Controls
 			this.txtState = Add(new TextBox(), "State", 260, 40);
 			this.txtState.Name = "txtState";
 			this.txtState.MaxLength = 2;
-			row++;
-			this.txtZip = Add(new TextBox(), "Zip", 8, 80);
+			// Zip, phone and e-mail stand in a third column beside the address, so the entry fits
+			// the 704 x 224 its hosts give it.
+			row = 5;
+			this.txtZip = Add(new TextBox(), "Zip", 410, 80);
 			this.txtZip.Name = "txtZip";
-			this.txtPhone = Add(new TextBox(), "Phone", 260, 120);
+			row++;
+			this.txtPhone = Add(new TextBox(), "Phone", 410, 120);
 			this.txtPhone.Name = "txtPhone";
 			row++;
-			this.txtEmail = Add(new TextBox(), "E-mail", 8, 300);
+			this.txtEmail = Add(new TextBox(), "E-mail", 410, 190);
 			this.txtEmail.Name = "txtEmail";
 			row++;
 			this.lblMedicalPerson = new Label();
-			this.lblMedicalPerson.Location = new Point(8, 8 + row * 28);
-			this.lblMedicalPerson.Size = new Size(480, 32);
+			this.lblMedicalPerson.Location = new Point(470, 8);
+			this.lblMedicalPerson.Size = new Size(230, 48);
 			this.lblMedicalPerson.Text = "This contact is a medical person. Edit the name and code under Settings, Medical People.";
 			this.lblMedicalPerson.Visible = false;
 			this.Controls.Add(this.lblMedicalPerson);
@@ -144,7 +147,7 @@ namespace HiTrack_4_Win_PL.Controls
 			this.organizationOnly = new Control[] { txtOrganization };
 			this.BackColor = CommonFunctions.GetHITRACKColor(CommonFunctions.HITRACKColors.formbackground);
 			this.Name = "PersonDetails";
-			this.Size = new Size(500, 8 + (row + 1) * 28 + 8);
+			this.Size = new Size(704, row * 28);
 			this.ResumeLayout(false);
 		}
 		#endregion
