@@ -1,3 +1,5 @@
+using System;
+using System.Data;
 using System.Drawing;
 using System.Windows.Forms;
 using HiTrack_4_Win_PL.Controls;
@@ -20,6 +22,32 @@ namespace WinPL.Tests
             details.Size = new Size(704, 224);
             foreach (Control c in details.Controls)
                 Assert.True(c.Right <= 704 && c.Bottom <= 224, c.Name + " " + c.Bounds);
+        }
+
+        // The save swaps the boxes' tables into the contacts' data set, which the list's reload
+        // then clears; the boxes still on screen must keep their roles.
+        [Fact]
+        public void RolesStayReadableAfterTheSavedTablesAreReloaded()
+        {
+            Display.Ensure();
+            DataTable roles = new DataTable("RoleGroup1");
+            roles.Columns.Add("contact_role_type", typeof(Guid));
+            roles.Columns.Add("description");
+            roles.Columns.Add("selected");
+            roles.Rows.Add(Guid.NewGuid(), "Head Nurse", "Y");
+            roles.Rows.Add(Guid.NewGuid(), "Employee", "N");
+            DataBoundCheckedListBox box = new DataBoundCheckedListBox();
+            box.ValueMember = "contact_role_type";
+            box.DisplayMember = "description";
+            box.BooleanMember = "selected";
+            box.DataSource = roles;
+            box.BindData(DataBoundCheckedListBox.CheckingLogic.Internal);
+            DataSet contacts = new DataSet();
+
+            contacts.Tables.Add(box.RefreshDataSetWithChanges());
+            contacts.Tables["RoleGroup1"].Clear();
+
+            Assert.Equal(new[] { "Head Nurse" }, box.CheckedTextContents);
         }
     }
 }

@@ -168,7 +168,8 @@ namespace HiTrack_4_Win_PL.Controls
 		}
 
 		/// <summary>
-		/// Writes the check marks into BooleanMember and returns the table.
+		/// Writes the check marks into BooleanMember and returns a copy of the table: the caller's
+		/// data set clears and refills what it holds, and the box's own rows must stay in place.
 		/// </summary>
 		public DataTable RefreshDataSetWithChanges()
 		{
@@ -181,7 +182,7 @@ namespace HiTrack_4_Win_PL.Controls
 					RowAt(i)[booleanMember] = isBool ? (object)check : (object)(check ? "Y" : "N");
 				}
 			}
-			return table;
+			return table == null ? null : table.Copy();
 		}
 
 		private void DataBoundCheckedListBox_MouseMove(object sender, MouseEventArgs e)
