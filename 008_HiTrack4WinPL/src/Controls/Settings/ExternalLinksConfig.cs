@@ -16,6 +16,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
     public partial class ExternalLinksConfig : UserControl
     {
         public const string TABLE = "procExternalLinkSelect";
+        private static readonly string[] COLUMNS = { "Link_Name", "Link_URL", "Baby_ID_Parameter_Name", "Additional_parameters", "list_order" };
         private ExternalLinksDataSet links;
 
         public ExternalLinksConfig()
@@ -31,20 +32,50 @@ namespace HiTrack_4_Win_PL.Controls.Settings
             links.Fill(p, TABLE);
             DataTable t = links.Tables[TABLE];
             t.Columns["g_or_f_id"].DefaultValue = MainForm.Session.Facility.Id;
-            // Mono's grid commits the new row when it is clicked, before anything is typed in it.
+            // a link without a name or URL is told by Problems, not refused by the not-null columns
             t.Columns["Link_Name"].DefaultValue = t.Columns["Link_URL"].DefaultValue = string.Empty;
             t.TableNewRow -= new DataTableNewRowEventHandler(t_TableNewRow);
             t.TableNewRow += new DataTableNewRowEventHandler(t_TableNewRow);
-            // Mono's grid makes its columns only once it is shown: they are hidden as they come.
-            dgvLinks.DataBindingComplete -= new DataGridViewBindingCompleteEventHandler(dgvLinks_DataBindingComplete);
-            dgvLinks.DataBindingComplete += new DataGridViewBindingCompleteEventHandler(dgvLinks_DataBindingComplete);
-            dgvLinks.DataSource = t;
+            // Mono's grid bound to the table makes and splits its own new rows, so the grid keeps
+            // its own rows (each existing one tagged with its link) and GridToTable writes them back.
+            dgvLinks.Rows.Clear();
+            dgvLinks.Columns.Clear();
+            foreach (string c in COLUMNS)
+                dgvLinks.Columns[dgvLinks.Columns.Add(c, c)].ValueType = t.Columns[c].DataType;
+            foreach (DataRow r in t.Rows)
+            {
+                DataGridViewRow g = dgvLinks.Rows[dgvLinks.Rows.Add()];
+                foreach (string c in COLUMNS) g.Cells[c].Value = r[c];
+                g.Tag = r;
+            }
+            dgvLinks.UserDeletedRow -= new DataGridViewRowEventHandler(dgvLinks_UserDeletedRow);
+            dgvLinks.UserDeletedRow += new DataGridViewRowEventHandler(dgvLinks_UserDeletedRow);
         }
 
-        private void dgvLinks_DataBindingComplete(object sender, DataGridViewBindingCompleteEventArgs e)
+        private void dgvLinks_UserDeletedRow(object sender, DataGridViewRowEventArgs e)
         {
-            foreach (DataGridViewColumn c in dgvLinks.Columns)
-                c.Visible = c.Name == "Link_Name" || c.Name == "Link_URL" || c.Name == "Baby_ID_Parameter_Name" || c.Name == "Additional_parameters" || c.Name == "list_order";
+            if (e.Row.Tag is DataRow) ((DataRow)e.Row.Tag).Delete();
+        }
+
+        /// <summary>Writes the grid's rows into the table; a new row with nothing typed in it is left out.</summary>
+        private void GridToTable()
+        {
+            dgvLinks.EndEdit();
+            DataTable t = links.Tables[TABLE];
+            foreach (DataGridViewRow g in dgvLinks.Rows)
+            {
+                DataRow r = g.Tag as DataRow;
+                if (g.IsNewRow || (r == null && Convert.ToString(g.Cells["Link_Name"].Value).Trim().Length == 0 && Convert.ToString(g.Cells["Link_URL"].Value).Trim().Length == 0)) continue;
+                bool added = r == null;
+                if (added) r = t.NewRow();
+                foreach (string c in COLUMNS)
+                {
+                    object v = g.Cells[c].Value == null ? DBNull.Value : g.Cells[c].Value;
+                    // a new link keeps its defaults (the order TableNewRow gave it) where nothing was typed
+                    if (!r[c].Equals(v) && !(v == DBNull.Value && added)) r[c] = v;
+                }
+                if (added) { t.Rows.Add(r); g.Tag = r; }
+            }
         }
 
         private void t_TableNewRow(object sender, DataTableNewRowEventArgs e)
@@ -68,11 +99,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 
         private bool Save()
         {
-            dgvLinks.EndEdit();
-            BindingContext[dgvLinks.DataSource].EndCurrentEdit();
-            // the rows Mono's grid added from a click alone, with nothing typed in them
-            foreach (DataRow r in links.Tables[TABLE].Select("", "", DataViewRowState.Added))
-                if (r["Link_Name"].ToString().Trim().Length == 0 && r["Link_URL"].ToString().Trim().Length == 0) r.Delete();
+            GridToTable();
             string problems = Problems(links.Tables[TABLE]);
             if (problems.Length > 0)
             {
@@ -102,7 +129,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
         public bool ValidateSelf()
         {
             if (links == null) return true;
-            dgvLinks.EndEdit();
+            GridToTable();
             if (links.GetChanges() == null) return true;
             switch (MessageBox.Show("Save the changes to the external links?", "HI*TRACK", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question))
             {
