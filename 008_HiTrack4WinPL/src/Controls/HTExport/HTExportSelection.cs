@@ -60,7 +60,8 @@ namespace HiTrack_4_Win_PL.Controls.HTExport
         public string ExportData(HTBabyInfoExporter exporter)
         {
             exporter.PlainXMLFormat = chkPlainXML.Checked;
-            string folder = fdFolder.Path;
+            // the business layer joins the folder and the file name as text
+            string folder = fdFolder.Path.TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar;
             DateTime from = dtpFrom.Value.Date;
             DateTime to = dtpTo.Value.Date.AddDays(1).AddSeconds(-1);
             switch (SelectedExportType)

@@ -1,0 +1,35 @@
+using System;
+using System.IO;
+using HiTrack_4.BusinessLayer;
+using HiTrack_4_Win_PL.Controls.HTExport;
+using Xunit;
+
+namespace WinPL.Tests
+{
+    /// <summary>Tools, State/Regional Transfer: the transfer file is written where the user chose.</summary>
+    public class TransferTests
+    {
+        [Fact]
+        public void TheTransferFileLiesInTheChosenFolder()
+        {
+            Display.Ensure();
+            string server = Environment.GetEnvironmentVariable("HT4_TEST_SERVER");
+            string connection = "Data Source=" + (string.IsNullOrEmpty(server) ? "127.0.0.1,1433" : server) + ";Initial Catalog=HiTrack_4;User ID=sa;Password=HiTrack4";
+            string root = Path.Combine(Path.GetTempPath(), "ht4-transfer-" + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(Path.Combine(root, "Transfer"));
+            Settings settings = new Settings(connection, "admin", 60);
+            HTBabyInfoExporter exporter = new HTBabyInfoExporter(connection, root, new Guid("115A570F-AA48-547A-B5AE-B920032BB189"), "Main Facility",
+                new Guid("B7CC33E8-1D38-53AB-8357-F456BE15A8C6"), "admin", ref settings, 60);
+            exporter.ApplicationRootPath = root;
+            exporter.PlainXMLFormat = true;
+            HTExportSelection selection = new HTExportSelection();
+            // as Tools does it: the screen offers the program's Transfer folder, without a trailing separator
+            selection.LoadExportSelectionUI(exporter);
+
+            string made = selection.ExportData(exporter);
+
+            Assert.Equal(Path.Combine(root, "Transfer"), Path.GetDirectoryName(made));
+            Assert.True(File.Exists(made));
+        }
+    }
+}
