@@ -64,19 +64,20 @@ Public Class WebPLTests
         Assert.Equal("/tmp/HiTrack4/Screening/", HiTrack_4.Common.Strip("/tmp/HiTrack4/Screening/", Nothing))
     End Sub
 
-    ' A summary by facility shows its figures, not the facility list.
+    ' A summary by facility shows its figures, not the facility list, each row named by its table.
     <Fact>
     Public Sub MainTable_OfASummaryByFacilityHoldsItsFigures()
         Dim ds As New DataSet
         ds.Tables.Add("g_or_f").Columns.Add("total_babies", GetType(Integer))
         For Each name As String In New String() {"InpResults", "OutpResults"}
-            Dim t As DataTable = ds.Tables.Add(name)
-            t.Columns.Add("label", GetType(String))
-            t.Rows.Add(name)
+            ds.Tables.Add(name).Columns.Add("Passed", GetType(Integer))
+            ds.Tables(name).Rows.Add(1)
         Next
         Dim figures As DataTable = ReportLauncherBase.MainTable(ds)
         Assert.Equal(2, figures.Rows.Count)
         Assert.False(figures.Columns.Contains("total_babies"))
+        Assert.Equal("Figures", figures.Columns(0).ColumnName)
+        Assert.Equal("OutpResults", figures.Rows(1)("Figures"))
     End Sub
 
     ' A report's list filter adds nothing when every item (or none) is ticked, else keeps the

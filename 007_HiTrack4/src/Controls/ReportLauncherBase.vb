@@ -245,7 +245,8 @@ Public MustInherit Class ReportLauncherBase
     End Sub
 
     ''' <summary>The report's own table in ds: the first that is not a criteria or header table; for a
-    ''' summary by facility (its g_or_f table lists the facilities) its figure tables in one.</summary>
+    ''' summary by facility (its g_or_f table lists the facilities) its figure tables in one, each
+    ''' row named by its table in a first column, Figures.</summary>
     Public Shared Function MainTable(ByVal ds As DataSet) As DataTable
         Dim figures As DataTable = Nothing
         For Each t As DataTable In ds.Tables
@@ -253,7 +254,12 @@ Public MustInherit Class ReportLauncherBase
                 Case "criteria", "advcriteria", "header", "g_or_f"
                 Case Else
                     If Not ds.Tables.Contains("g_or_f") Then Return t
-                    If figures Is Nothing Then figures = t.Copy Else figures.Merge(t, False, MissingSchemaAction.Add)
+                    Dim part As DataTable = t.Copy
+                    part.Columns.Add("Figures", GetType(String)).SetOrdinal(0)
+                    For Each r As DataRow In part.Rows
+                        r("Figures") = t.TableName
+                    Next
+                    If figures Is Nothing Then figures = part Else figures.Merge(part, False, MissingSchemaAction.Add)
             End Select
         Next
         Return figures
