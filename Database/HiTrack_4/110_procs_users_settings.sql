@@ -42,18 +42,19 @@ END$$
 
 -- procSettingList: every setting. NiceValue is the value as the settings screens show it: for
 -- the code and facility domains (data_domain) the description or name the stored code or id
--- stands for, otherwise the value itself. code_id is the parameter code followed by the setting
+-- stands for (none for an id that stands for nothing, such as the "-Blank-" entry's empty Guid),
+-- otherwise the value itself. code_id is the parameter code followed by the setting
 -- id (as Settings.AddSetting builds it).
 DROP PROCEDURE IF EXISTS procSettingList$$
 CREATE PROCEDURE procSettingList()
 BEGIN
     SELECT s.id, s.parameter_code, s.obj_id, s.obj_type, s.value,
-           COALESCE(CASE UPPER(p.data_domain)
+           CASE UPPER(p.data_domain)
                         WHEN 'NURSERY_LEVEL' THEN (SELECT n.description FROM Nursery_Level n WHERE n.code = s.value)
                         WHEN 'INSURANCE_TYPE' THEN (SELECT i.description FROM Insurance_Type i WHERE i.code = s.value)
                         WHEN 'VWSCREENINGTESTTYPES' THEN (SELECT t.description FROM Test_Type t WHERE t.code = s.value)
                         WHEN 'FACILITY' THEN (SELECT f.party_name FROM Facility f WHERE f.id = s.value)
-                    END, s.value) AS NiceValue,
+                        ELSE s.value END AS NiceValue,
            s.change_datetime, s.change_user_id, CONCAT(s.parameter_code, s.id) AS code_id
       FROM Setting s
       LEFT JOIN HT_Parameter p ON p.code = s.parameter_code

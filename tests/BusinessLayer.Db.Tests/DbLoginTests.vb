@@ -226,6 +226,29 @@ Public Class DbLoginTests
         Assert.True(found)
     End Sub
 
+    ' An auto-fill saved with the settings list's "-Blank-" entry (the empty Guid) fills in nothing,
+    ' one saved with a facility fills in that facility's name (Add Baby looks the name up).
+    <Fact>
+    Public Sub BlankAutoFillFillsInNothingAndAFacilityItsName()
+        Dim birthFacility As New Guid("CD0A8F3B-02D7-5EBF-8852-D75BDB38D938")
+        Dim blank As Guid = Guid.NewGuid(), chosen As Guid = Guid.NewGuid()
+        Dim found As Boolean
+        ' (a new setting's id is taken on a connection made from the open one, as the program's are)
+        Dim st As New Settings(ConnectionString & ";Persist Security Info=True", "admin", 60)
+        Assert.True(st.LoadData(), st.ErrorMessages)
+        Assert.True(st.AddorModifySetting(birthFacility, "U", blank, Guid.Empty.ToString(), "-Blank-"))
+        Assert.True(st.AddorModifySetting(birthFacility, "U", chosen, MainFacility.ToString(), "Main Facility"))
+        Assert.True(st.SaveSettings(), st.ErrorMessages)
+
+        Dim again As New Settings(ConnectionString, "admin", 60)
+        Assert.True(again.LoadData(), again.ErrorMessages)
+        Assert.Equal("", again.RequestSettingValue("Birth_Facility_Auto-Fill", Guid.Empty, Guid.Empty, Guid.Empty, blank, found))
+        Assert.Equal("Main Facility", again.RequestSettingValue("Birth_Facility_Auto-Fill", Guid.Empty, Guid.Empty, Guid.Empty, chosen, found))
+        Assert.True(again.RemoveSetting(again.GetExistingSettingIDForParameter("U", birthFacility, blank)))
+        Assert.True(again.RemoveSetting(again.GetExistingSettingIDForParameter("U", birthFacility, chosen)))
+        Assert.True(again.SaveSettings(), again.ErrorMessages)
+    End Sub
+
     ' The facility's settings pages (Milestones, Default Paths, Other) list their task areas' parameters.
     <Fact>
     Public Sub FacilitySettingsPagesFindTheirParameters()
