@@ -249,13 +249,13 @@ BEGIN
     FROM Audiogram a WHERE a.baby_id = baby_id ORDER BY a.date_created;
 END$$
 
--- procAudiogramInsert: an audiogram shares its id with its event (saved first), whose baby it is
--- when no baby_id is given.
+-- procAudiogramInsert: an audiogram shares its id with its event (saved first), which is its
+-- event_id and whose baby it is when no baby_id is given.
 DROP PROCEDURE IF EXISTS procAudiogramInsert$$
 CREATE PROCEDURE procAudiogramInsert(IN id CHAR(36), IN baby_id CHAR(36), IN title VARCHAR(64), IN date_created DATETIME, IN change_datetime DATETIME, IN change_user_id VARCHAR(50))
 BEGIN
-    INSERT INTO Audiogram (id, baby_id, title, date_created, change_datetime, change_user_id)
-    VALUES (id, IFNULL(baby_id, (SELECT e.baby_id FROM Event e WHERE e.id = id)), title, IFNULL(date_created, NOW()), NOW(), change_user_id);
+    INSERT INTO Audiogram (id, baby_id, title, date_created, change_datetime, change_user_id, event_id)
+    VALUES (id, IFNULL(baby_id, (SELECT e.baby_id FROM Event e WHERE e.id = id)), title, IFNULL(date_created, NOW()), NOW(), change_user_id, id);
 END$$
 
 DROP PROCEDURE IF EXISTS procAudiogramModify$$

@@ -244,6 +244,31 @@ Public Class DbMergeTests
         Assert.Equal("N", back.Tables("Baby").Select("last_name = '" & last & "'").Single()("consent_given_verbally"))
     End Sub
 
+    ' A baby with an audiogram made as the audiogram editor makes it (its event, then the audiogram
+    ' of the same id) goes to a transfer file, whose audiogram names its event.
+    <Fact>
+    Public Sub ABabysAudiogramGoesToATransferFileWithItsEvent()
+        Dim last As String = UniqueName()
+        Dim born As DateTime = New DateTime(1960, 1, 1, 8, 30, 0).AddDays(New Random().Next(0, 7000))
+        Dim bd As New babyDetail(Main, "admin", 60)
+        Dim baby As Guid = bd.GetNextGuid()
+        bd.BabyDetailInsert(baby, last, "Ann", "", "", New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), MainFacility, Guid.Empty, -1, "",
+                            "N"c, "N"c, 38, "", 3200, "N"c, -1, MainFacility, born, "N"c, "", "", "", "F"c, "admin", Default2Stage,
+                            New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
+        Dim etf As New EventTestFreq(Main, "admin", 60)
+        etf.getFreshEventTestFreqDataSet(baby, "A")
+        Dim ev As Guid
+        Assert.True(etf.insertEvent(ev, MainFacility, Guid.Empty, Guid.Empty, New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59652"), Guid.Empty, born.AddDays(20), "A"))
+        Assert.True(etf.insertAudiogram(ev, born.AddDays(20), "First"))
+        Assert.True(etf.SaveData(), etf.GetErrorMessages())
+
+        Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
+        exporter.PlainXMLFormat = True
+        Dim back As New HT4MergeDataSet("", HT4MergeDataSet.State.Merge, 0)
+        back.ReadXml(exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder), XmlReadMode.IgnoreSchema)
+        Assert.Equal(ev.ToString(), back.Tables("Audiogram").Select("baby_id = '" & baby.ToString & "'").Single()("Event_id").ToString())
+    End Sub
+
     ' The program's set-up a facility sends along (its dBase files need OleDb, which Mono lacks).
     <Fact>
     Public Sub AFacilitysProgramInfoHoldsItsCodeListsAndTheFacility()
