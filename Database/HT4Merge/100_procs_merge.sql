@@ -600,8 +600,8 @@ INSERT IGNORE INTO Merge_View_Dependency (id, view_id, dependant_on_view, dep_or
 
 INSERT IGNORE INTO Merge_View_SQLCommand (ID, view_id, command_text, command_type, command_order, fail_ok, real_command_text, merge_level) VALUES
   (51, 5, 'select * from facility', 'S', 1, 'N', 'select facility.* from facility where 1=1 ', NULL),
-  (52, 5, 'insert into party (id, is_person, party_name, alt_id, change_datetime, change_user_id, entered_on) values (@id , ''N'', @party_name , @alt_id , getdate(), ''merger_process'', getdate())', 'I', 1, 'N', NULL, NULL),
-  (53, 5, 'insert into facility (id, is_person, party_name, alt_id, facility_type, facility_code, change_datetime, change_user_id) values (@id , ''N'', @party_name , @alt_id , @facility_type , @facility_code , getdate(), ''merger_process'')', 'I', 2, 'N', NULL, NULL),
+  (52, 5, 'insert into party (id, is_person, party_name, alt_id, visibility, deleted, change_datetime, change_user_id, entered_on) values (@id , ''N'', @party_name , @alt_id , 1, ''N'', getdate(), ''merger_process'', getdate())', 'I', 1, 'N', NULL, NULL),
+  (53, 5, 'insert into facility (id, is_person, party_name, alt_id, visibility, deleted, facility_type, facility_code, change_datetime, change_user_id) values (@id , ''N'', @party_name , @alt_id , 1, ''N'', @facility_type , @facility_code , getdate(), ''merger_process'')', 'I', 2, 'N', NULL, NULL),
   (54, 5, 'CSF,facility,party_name', 'U', 1, 'N', NULL, NULL),
   -- a baby candidate brings its medical id at its birth facility (the manual merge keeps the site's)
   (31, 3, 'select * from baby', 'S', 1, 'N', 'select baby.*, IDNumber from baby left join person_assigned_medical_id_for_birth_at_facility on person_id = baby.id and facility_id = birthing_facility_id where 1=1 ', NULL),

@@ -269,6 +269,36 @@ Public Class DbMergeTests
         Assert.Equal(ev.ToString(), back.Tables("Audiogram").Select("baby_id = '" & baby.ToString & "'").Single()("Event_id").ToString())
     End Sub
 
+    ' A transfer file holding a baby that moved to a facility the receiving database lacks adds that
+    ' facility when it merges, visible and not deleted as Setup's facility list reads it.
+    <Fact>
+    Public Sub AFacilityATransferFileAddsIsListedVisible()
+        Dim other As Guid = Guid.NewGuid(), name As String = UniqueName()
+        Dim born As DateTime = New DateTime(1940, 1, 1, 8, 30, 0).AddDays(New Random().Next(0, 7000))
+        Scalar("insert into Party (id, is_person, party_name, deleted, visibility) values (@p0, 'N', @p1, 'N', 1)", other, name)
+        Scalar("insert into Facility (id, is_person, party_name, deleted, visibility) values (@p0, 'N', @p1, 'N', 1)", other, name)
+        Dim bd As New babyDetail(Main, "admin", 60)
+        bd.BabyDetailInsert(bd.GetNextGuid(), name, "Ann", "", "", New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), other, Guid.Empty, -1, "",
+                            "N"c, "N"c, 38, "", 3200, "N"c, -1, MainFacility, born, "N"c, "", "", "", "F"c, "admin", Default2Stage,
+                            New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
+        Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
+        exporter.PlainXMLFormat = True
+        Dim transfer As String = exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder)
+        Scalar("delete from Facility where id = @p0", other)
+        Scalar("delete from Party where id = @p0", other)
+
+        Dim msg As String = ""
+        Dim importer As New DataTranslator(Main, Merge, MainFacility, Folder & "import.log", MainFacility)
+        importer.SetSessionVariables(AdminId, "admin", 60)
+        Dim fileFacility As Guid = MainFacility, protocol As Guid = Default2Stage
+        Dim batch As Guid = importer.ImportHT4Data(transfer, 0, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, False, False, AdminId, Folder, Folder, fileFacility, New Settings(Main, "admin", 60), protocol)
+        NewMerger().ExecuteBatchMerge(batch, False, False, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, msg)
+
+        Dim listed As DataRow = New Facility(Main, "admin", 60).FacilityList().Tables("Facility").Select("id = '" & other.ToString & "'").Single()
+        Assert.Equal(1S, CShort(listed("visibility")))
+        Assert.Equal("N", Scalar("select deleted from Party where id = @p0", other))
+    End Sub
+
     ' The program's set-up a facility sends along (its dBase files need OleDb, which Mono lacks).
     <Fact>
     Public Sub AFacilitysProgramInfoHoldsItsCodeListsAndTheFacility()
