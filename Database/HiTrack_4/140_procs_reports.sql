@@ -1372,7 +1372,7 @@ BEGIN
            MAX(CASE WHEN fm.frequency = 1000 THEN fm.db_level END) AS description_1K,
            MAX(CASE WHEN fm.frequency = 2000 THEN fm.db_level END) AS description_2K,
            MAX(CASE WHEN fm.frequency = 4000 THEN fm.db_level END) AS description_4K,
-           IFNULL(MAX(fm.wave_v), t.wave_v) AS description_waveV,
+           MAX(CASE WHEN fm.frequency_type = 'W' THEN fm.db_level END) AS description_waveV,
            DATE_FORMAT(l.test_date, '%m/%d/%Y') AS test_date, l.facility_name, pf.FullName AS Tester_FullName
       FROM tmpRptIdx x
       JOIN vwTestListForBaby l ON l.baby_id = x.id AND l.test_type = 'DAF0BBBB-FA1C-4398-9230-045D3CE59604'

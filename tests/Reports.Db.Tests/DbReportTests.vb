@@ -451,6 +451,19 @@ Public Class DbReportTests
         Assert.Equal("Inpatient Pass", ds.Tables("Classifications").Rows(0)("label"))
     End Sub
 
+    ' A diagnostic ABR's click level (its measurement of type "W", as the Dx entries save it) is its Wave V.
+    <Fact>
+    Public Sub IndividualDxReportShowsTheAbrWaveV()
+        Dim fac As Guid = NewFacility()
+        Dim a As Guid = AddBaby(fac, "Alpha")
+        Dim abr As Guid = AddTest(a, fac, OutpatientStage, "L", "DAF0BBBB-FA1C-4398-9230-045D3CE59604", Pass, New DateTime(2026, 4, 5), False)
+        Exec("insert into Frequency_Measurement (id, test_id, frequency, db_level, frequency_type) values (@p0, @p1, -999, 35, 'W')", Guid.NewGuid(), abr)
+
+        Dim ds As DataSet = ReportCommon.IndividualDxReport(a, fac, ConnectionString, Guid.Empty, False)
+
+        Assert.Equal("35", ds.Tables("DxABRResult").Rows(0)("description_waveV").ToString())
+    End Sub
+
     <Fact>
     Public Sub ReportListsOfferTheReportsAndChoices()
         Dim list As DataSet = ReportCommon.GetReportCompleteList(ConnectionString)
