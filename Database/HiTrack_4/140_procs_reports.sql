@@ -1549,7 +1549,8 @@ END$$
 -- procCDCDataForExport: procCDCDataForExport (N, report_item, report_section: the counts of the
 -- report's sections; 4 is the babies not screened), LtFUList (id, FullName, clue: lost to follow-up
 -- after not passing), HLP1 (id, FullName: the babies with a confirmed loss), categorized (id and the
--- section of each baby per browse column).
+-- section of each baby per browse column: a baby not passing has its diagnosis in 30 normal hearing,
+-- 40 loss, 51 in process or 52 lost; a baby that passed and has a loss is in 500).
 DROP PROCEDURE IF EXISTS procCDCDataForExport$$
 CREATE PROCEDURE procCDCDataForExport(IN start_date DATETIME, IN end_date DATETIME, IN g_or_f_id CHAR(36),
     IN IncludeFluctuating CHAR(1), IN ht_user_id CHAR(36), IN stateabbr VARCHAR(20), IN statename VARCHAR(20),
@@ -1563,15 +1564,15 @@ BEGIN
                 WHEN t.screened_on IS NULL THEN 4
                 WHEN t.passed_on IS NOT NULL THEN 5 ELSE 6 END AS scr_section,
            CASE WHEN t.passed_on IS NOT NULL OR t.screened_on IS NULL THEN NULL
-                WHEN t.loss_on IS NOT NULL THEN 31
+                WHEN t.loss_on IS NOT NULL THEN 40
                 WHEN t.normal_on IS NOT NULL THEN 30
-                WHEN t.tracking_status = 'AD105D1A-B10F-ACE0-0000-000000000005' THEN 33
-                ELSE 32 END AS dx_report_section,
+                WHEN t.tracking_status = 'AD105D1A-B10F-ACE0-0000-000000000005' THEN 52
+                ELSE 51 END AS dx_report_section,
            IF(t.loss_on IS NOT NULL AND EXISTS (SELECT 1 FROM Recommended_Action ra WHERE ra.baby_id = t.id
                 AND ra.type = '00C0BBBB-FA1C-4398-9230-045D3CE59602'), 100, NULL) AS eiref_report_section,
            IF(t.partc_on IS NOT NULL, 206, NULL) AS ei_report_section,
            CAST(NULL AS SIGNED) AS eirec_report_section,
-           CAST(NULL AS SIGNED) AS hlpass_report_section,
+           IF(t.passed_on IS NOT NULL AND t.loss_on IS NOT NULL, 500, NULL) AS hlpass_report_section,
            CAST(NULL AS SIGNED) AS eipass_report_section,
            CAST(NULL AS SIGNED) AS einohl_report_section
       FROM tmpCDCBaby t;
@@ -1581,10 +1582,11 @@ BEGIN
     UNION ALL SELECT (SELECT COUNT(*) FROM tmpCDCBaby t WHERE t.screened_on IS NULL), 'Not Screened', 4
     UNION ALL SELECT (SELECT COUNT(*) FROM tmpCDCBaby t WHERE t.passed_on IS NOT NULL), 'Pass', 5
     UNION ALL SELECT (SELECT COUNT(*) FROM tmpCDCBaby t WHERE t.screened_on IS NOT NULL AND t.passed_on IS NULL), 'Not Pass', 6
-    UNION ALL SELECT (SELECT COUNT(*) FROM tmpCDCBaby t WHERE t.normal_on IS NOT NULL AND t.loss_on IS NULL), 'Normal Hearing', 30
-    UNION ALL SELECT (SELECT COUNT(*) FROM tmpCDCBaby t WHERE t.loss_on IS NOT NULL), 'Hearing Loss', 31
-    UNION ALL SELECT SUM(c.dx_report_section = 32), 'Diagnosis in Process', 32 FROM tmpCDCCat c
-    UNION ALL SELECT SUM(c.dx_report_section = 33), 'Lost to Follow-up / Unable to Contact', 33 FROM tmpCDCCat c
+    UNION ALL SELECT SUM(c.dx_report_section = 30), 'Normal Hearing', 30 FROM tmpCDCCat c
+    UNION ALL SELECT SUM(c.dx_report_section = 40), 'Hearing Loss', 40 FROM tmpCDCCat c
+    UNION ALL SELECT SUM(c.dx_report_section = 51), 'Diagnosis in Process', 51 FROM tmpCDCCat c
+    UNION ALL SELECT SUM(c.dx_report_section = 52), 'Lost to Follow-up / Unable to Contact', 52 FROM tmpCDCCat c
+    UNION ALL SELECT SUM(c.hlpass_report_section = 500), 'Hearing Loss after Passing', 500 FROM tmpCDCCat c
     UNION ALL SELECT SUM(c.eiref_report_section = 100), 'Referred to Part C Early Intervention', 100 FROM tmpCDCCat c
     UNION ALL SELECT (SELECT COUNT(*) FROM tmpCDCBaby t WHERE t.partc_on IS NOT NULL), 'Enrolled in Part C Early Intervention', 206;
     SELECT t.id, t.FullName,

@@ -418,6 +418,32 @@ Public Class DbReportTests
         Assert.Equal(14, ds.Tables("Demographics").Columns.Count - 1)
     End Sub
 
+    ' Each diagnosis count lists the babies it counts, as the CDC Report Data screen lists them: the
+    ' not-passing babies by their diagnosis, a passed baby with a loss under its own count.
+    <Fact>
+    Public Sub CdcReportDataListsTheBabiesEachDiagnosisCounts()
+        Dim fac As Guid = NewFacility()
+        Dim passed As Guid = AddBaby(fac, "Alpha"), loss As Guid = AddBaby(fac, "Bravo"), normal As Guid = AddBaby(fac, "Charlie")
+        For Each b In {passed, loss, normal}
+            AddTest(b, fac, InpatientStage.ToString(), "L", Teoae, Pass, New DateTime(2026, 3, 5))
+            Classify(b, If(b = passed, InpPass, InpReferred))
+        Next
+        AddDisposition(passed, "L", Sensorineural, Moderate, New DateTime(2026, 5, 10))
+        AddDisposition(loss, "L", Sensorineural, Moderate, New DateTime(2026, 5, 10))
+        AddDisposition(normal, "L", Sensorineural, NoLoss, New DateTime(2026, 5, 10))
+        Dim gen As New CDCReportDataGenerator(ConnectionString, 60)
+        Dim ds As DataSet = gen.GetData(fac, New DateTime(2026, 1, 1), New DateTime(2026, 6, 30), "N"c, Guid.NewGuid(), "", "", False, Guid.Empty)
+        gen.AddBrowseableCountInfo(ds)
+
+        For Each item In {Tuple.Create("Normal Hearing", normal), Tuple.Create("Hearing Loss", loss), Tuple.Create("Hearing Loss after Passing", passed)}
+            Dim count As DataRow = Row(ds.Tables("procCDCDataForExport"), "report_item", item.Item1)
+            Dim f() As String = count("filterexpression").ToString().Split("|"c)
+            Dim listed As DataRow() = ds.Tables("categorized").Select("[" & f(0) & "] >= " & f(1) & " AND [" & f(0) & "] <= " & f(f.Length - 1))
+            Assert.Equal(1, CInt(count("N")))
+            Assert.Equal(item.Item2, CType(listed.Single()("id"), Guid))
+        Next
+    End Sub
+
     ' ---- user-defined, individual, lists ------------------------------------------------------
 
     <Fact>
