@@ -418,6 +418,32 @@ Public Class DbReportTests
         Assert.Equal(14, ds.Tables("Demographics").Columns.Count - 1)
     End Sub
 
+    ' Each diagnosis count lists the babies it counts, as the CDC Report Data screen lists them: the
+    ' not-passing babies by their diagnosis, a passed baby with a loss under its own count.
+    <Fact>
+    Public Sub CdcReportDataListsTheBabiesEachDiagnosisCounts()
+        Dim fac As Guid = NewFacility()
+        Dim passed As Guid = AddBaby(fac, "Alpha"), loss As Guid = AddBaby(fac, "Bravo"), normal As Guid = AddBaby(fac, "Charlie")
+        For Each b In {passed, loss, normal}
+            AddTest(b, fac, InpatientStage.ToString(), "L", Teoae, Pass, New DateTime(2026, 3, 5))
+            Classify(b, If(b = passed, InpPass, InpReferred))
+        Next
+        AddDisposition(passed, "L", Sensorineural, Moderate, New DateTime(2026, 5, 10))
+        AddDisposition(loss, "L", Sensorineural, Moderate, New DateTime(2026, 5, 10))
+        AddDisposition(normal, "L", Sensorineural, NoLoss, New DateTime(2026, 5, 10))
+        Dim gen As New CDCReportDataGenerator(ConnectionString, 60)
+        Dim ds As DataSet = gen.GetData(fac, New DateTime(2026, 1, 1), New DateTime(2026, 6, 30), "N"c, Guid.NewGuid(), "", "", False, Guid.Empty)
+        gen.AddBrowseableCountInfo(ds)
+
+        For Each item In {Tuple.Create("Normal Hearing", normal), Tuple.Create("Hearing Loss", loss), Tuple.Create("Hearing Loss after Passing", passed)}
+            Dim count As DataRow = Row(ds.Tables("procCDCDataForExport"), "report_item", item.Item1)
+            Dim f() As String = count("filterexpression").ToString().Split("|"c)
+            Dim listed As DataRow() = ds.Tables("categorized").Select("[" & f(0) & "] >= " & f(1) & " AND [" & f(0) & "] <= " & f(f.Length - 1))
+            Assert.Equal(1, CInt(count("N")))
+            Assert.Equal(item.Item2, CType(listed.Single()("id"), Guid))
+        Next
+    End Sub
+
     ' ---- user-defined, individual, lists ------------------------------------------------------
 
     <Fact>
@@ -449,6 +475,19 @@ Public Class DbReportTests
         Assert.Equal("Pass", ds.Tables("InpResult").Rows(0)("test_result_desc"))
         Assert.Equal("Sensorineural", ds.Tables("HearingLossResult").Rows(0)("Disposition_Type"))
         Assert.Equal("Inpatient Pass", ds.Tables("Classifications").Rows(0)("label"))
+    End Sub
+
+    ' A diagnostic ABR's click level (its measurement of type "W", as the Dx entries save it) is its Wave V.
+    <Fact>
+    Public Sub IndividualDxReportShowsTheAbrWaveV()
+        Dim fac As Guid = NewFacility()
+        Dim a As Guid = AddBaby(fac, "Alpha")
+        Dim abr As Guid = AddTest(a, fac, OutpatientStage, "L", "DAF0BBBB-FA1C-4398-9230-045D3CE59604", Pass, New DateTime(2026, 4, 5), False)
+        Exec("insert into Frequency_Measurement (id, test_id, frequency, db_level, frequency_type) values (@p0, @p1, -999, 35, 'W')", Guid.NewGuid(), abr)
+
+        Dim ds As DataSet = ReportCommon.IndividualDxReport(a, fac, ConnectionString, Guid.Empty, False)
+
+        Assert.Equal("35", ds.Tables("DxABRResult").Rows(0)("description_waveV").ToString())
     End Sub
 
     <Fact>
