@@ -2126,7 +2126,7 @@ namespace HiTrack_4_Win_PL.Controls
                                 // is set yet.
                                 if (MainForm.Session.Protocol.Id.Equals(System.Guid.Empty)) MainForm.Session.Protocol.Id = primaryprotocolID;
                             }
-                            MainForm.Session.Baby.ProtocolUsed = MainForm.Session.Protocol;
+                            MainForm.Session.Baby.ProtocolUsed = new HiTrack_4.BusinessLayer.Context.ProtocolContext(MainForm.Session.Protocol.Name, MainForm.Session.Protocol.Id);
 
                             this.babyDetail.BabyDetailInsert(tID, sLast, sFirst, sMiddle, sMedicalId, starting_status_code
                                 , realFacilityID, nurseryCode, iICUDays, strLocation, 'N', 'N', iGestAge, sAltId, iWeight, bMultBirth, bBirthOrder, responsibleFacilityGuid, dtDOB, isdeceased
