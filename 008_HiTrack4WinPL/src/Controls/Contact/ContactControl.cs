@@ -310,14 +310,15 @@ namespace HiTrack_4_Win_PL.Controls.Contact
         /// </summary>
         private void RefreshDataGrid()
         {
+            // Clearing the data source first makes the grid rebind even when the same table object
+            // comes back. It goes before the reload: Mono's grid left bound to the table being
+            // refilled locks its current cell, and a click on a row no longer moves the selection.
+            contacts_grid.DataSource = null;  // force a data refresh
             // Reloads from the database, so the grid also shows changes made through the BL since
             // the last load.
             contacts.LoadData(for_party_id);
             contacts_data_source = (ContactsDataSet)contacts.GetDataSet();
 
-            // Clearing the data source first makes the grid rebind even when the same table object
-            // comes back.
-            contacts_grid.DataSource = null;  // force a data refresh
             // Contacts are added with Add: Mono's DataGrid otherwise edits a new row 0 that an
             // empty list does not show when it gets the focus.
             DataView contacts_view = new DataView(contacts_data_source.Tables[CONTACT_ROLE_DATA_TABLE_NAME]);
