@@ -964,10 +964,10 @@ namespace HiTrack_4_Win_PL.Controls
 			blnEditGrpName = false;
 			PopulateGroupsList();
 
-			// The new group is selected by taking the last item, which relies on the reloaded
-			// table listing it last.
+			// The new group is selected by its name, as the reloaded table is sorted by
+			// description and need not list it last.
 			if(action == Action.Add)
-				cbBoxGroups.SelectedIndex = cbBoxGroups.Items.Count - 1;
+				cbBoxGroups.SelectedIndex = cbBoxGroups.FindStringExact(CommonFunctions.Strip(txtNewGroup.Text));
 			
 			action = Action.Edit;
 
