@@ -466,7 +466,7 @@ Public Class MergeData
             End If
             ' The import runs asynchronously. Its IAsyncResult and the importer are kept in
             ' session for the redirect that follows in btnStartImport_Click.
-            mImportResult = mImporter.BeginImportData(strFileName, CType(Session("merger_mintDataSourceID"), Int16), mintBatchML, strWarning, Nothing, CType(Session("ClientFileName"), String), Nothing, Nothing)
+            mImportResult = mImporter.BeginImportData(strFileName, CType(Session("merger_mintDataSourceID"), Int16), mintBatchML, strWarning, Nothing, If(CType(Session("ClientFileName"), String), strFileName), Nothing, Nothing)
             Session("ImportStarted") = mImportResult
             Session("Importer") = mImporter
         Else
