@@ -549,6 +549,7 @@ Partial Public Class Merger
             CloseLogFile()
             Return bsResult
         Else
+            Try
             vm = New SubjectViewMerger(Me, mblnCaptureEvents)
             ' This one view is merged before code translation and before facility and protocol
             ' are set on the data, and its queued SQL is flushed at once. The loaded views
@@ -628,6 +629,14 @@ Partial Public Class Merger
                     End If
                 End If
             End If
+            Catch ex As Exception
+                ' A merge that throws ends as an error, as a failed view does: its history row and
+                ' its log are closed before the exception goes on to the caller.
+                LogMergeError("Merge failed", 0, ex.Message)
+                mCurrentMergeResult = BatchStatus.ErrorOccured
+                CleanUpMergeProcess(False)
+                Throw
+            End Try
         End If
     End Function
 

@@ -32,13 +32,13 @@ Public Class DbMergeTests
         Return name
     End Function
 
-    Private Shared Function Import(file_name As String) As Guid
+    Private Shared Function Import(file_name As String, Optional unnamed As Boolean = False) As Guid
         Dim msg As String = ""
         Dim importer As New DataTranslator(Main, Merge, MainFacility, Folder & "import.log", MainFacility)
         importer.SetSessionVariables(AdminId, "admin", 60)
         Assert.True(importer.LoadTranslationRules(ScreeningXml, CShort(importer.GetCurrentStrategyForDataModel(ScreeningXml)), msg), msg)
         Dim batch As Guid
-        Assert.True(importer.ImportData(Folder, file_name, 0, Level, msg, batch, file_name), msg)
+        Assert.True(importer.ImportData(Folder, file_name, 0, Level, msg, batch, If(unnamed, Nothing, file_name)), msg)
         Return batch
     End Function
 
@@ -102,6 +102,18 @@ Public Class DbMergeTests
         Assert.Equal(1, CInt(Scalar("select count(*) from Baby where last_name = @p0", last)))
         Assert.Equal(2, TestsOfBaby(last, "Cara"))
         Assert.Equal(baby, Scalar("select primary_key from Match_History_Record where batch_id = @p0 and merge_view_id = 3", rescreen.ToString).ToString)
+    End Sub
+
+    ' A batch imported without its source file's name fails in the merge; the failed merge still ends
+    ' its merge history row and lets go of its log, which the next import writes to.
+    <Fact>
+    Public Sub AFailedMergeEndsItsMergeHistoryAndClosesItsLog()
+        Dim last As String = UniqueName()
+        Dim batch As Guid = Import(ScreeningFile({last & "1", last, "Gil", "2026-08-01T08:30:00", "L", "Pass", "2026-08-02T09:00:00"}), True)
+        Dim msg As String = ""
+        Assert.ThrowsAny(Of Exception)(Function() NewMerger().ExecuteBatchMerge(batch, False, False, Level, msg))
+        File.Open(Folder & "merge.log", FileMode.Append, FileAccess.Write, FileShare.None).Close()
+        Assert.IsType(Of Date)(Scalar("select finished_datetime from merge_history_for_facility where batch_id = @p0", batch.ToString))
     End Sub
 
     ' A baby merged with a pass in both ears takes the protocol's automatic transitions on.
