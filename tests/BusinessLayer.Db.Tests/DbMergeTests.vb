@@ -239,29 +239,13 @@ Public Class DbMergeTests
         Assert.True(New HTExportHistoryManager(Main, MainFacility, "admin").GetLastTransferDateForFacilityFromDatabase() >= born.Date.AddDays(1).AddSeconds(-1))
     End Sub
 
-    ' A baby added on the baby screen goes to a transfer file (Tools → Transfer) as well.
+    ' A baby added on the baby screen goes to a transfer file (Tools → Transfer) as well, with an
+    ' audiogram made as the audiogram editor makes it (its event, then the audiogram of the same id)
+    ' naming its event.
     <Fact>
     Public Sub ABabyAddedInTheProgramGoesToATransferFile()
         Dim last As String = UniqueName()
         Dim born As DateTime = New DateTime(1980, 1, 1, 8, 30, 0).AddDays(New Random().Next(0, 7000))
-        Dim bd As New babyDetail(Main, "admin", 60)
-        bd.BabyDetailInsert(bd.GetNextGuid(), last, "Ann", "", "", New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), MainFacility, Guid.Empty, -1, "",
-                            "N"c, "N"c, 38, "", 3200, "N"c, -1, MainFacility, born, "N"c, "", "", "", "F"c, "admin", Default2Stage,
-                            New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
-
-        Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
-        exporter.PlainXMLFormat = True
-        Dim back As New HT4MergeDataSet("", HT4MergeDataSet.State.Merge, 0)
-        back.ReadXml(exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder), XmlReadMode.IgnoreSchema)
-        Assert.Equal("N", back.Tables("Baby").Select("last_name = '" & last & "'").Single()("consent_given_verbally"))
-    End Sub
-
-    ' A baby with an audiogram made as the audiogram editor makes it (its event, then the audiogram
-    ' of the same id) goes to a transfer file, whose audiogram names its event.
-    <Fact>
-    Public Sub ABabysAudiogramGoesToATransferFileWithItsEvent()
-        Dim last As String = UniqueName()
-        Dim born As DateTime = New DateTime(1960, 1, 1, 8, 30, 0).AddDays(New Random().Next(0, 7000))
         Dim bd As New babyDetail(Main, "admin", 60)
         Dim baby As Guid = bd.GetNextGuid()
         bd.BabyDetailInsert(baby, last, "Ann", "", "", New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), MainFacility, Guid.Empty, -1, "",
@@ -278,6 +262,7 @@ Public Class DbMergeTests
         exporter.PlainXMLFormat = True
         Dim back As New HT4MergeDataSet("", HT4MergeDataSet.State.Merge, 0)
         back.ReadXml(exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder), XmlReadMode.IgnoreSchema)
+        Assert.Equal("N", back.Tables("Baby").Select("last_name = '" & last & "'").Single()("consent_given_verbally"))
         Assert.Equal(ev.ToString(), back.Tables("Audiogram").Select("baby_id = '" & baby.ToString & "'").Single()("Event_id").ToString())
     End Sub
 

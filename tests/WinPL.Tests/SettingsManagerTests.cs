@@ -44,8 +44,7 @@ namespace WinPL.Tests
         [Fact]
         public void SavedCriteriaComeBackOntoTheScreen()
         {
-            string server = Environment.GetEnvironmentVariable("HT4_TEST_SERVER");
-            string connection = "Data Source=" + (string.IsNullOrEmpty(server) ? "127.0.0.1,1433" : server) + ";Initial Catalog=HiTrack_4;User ID=sa;Password=HiTrack4";
+            string connection = TestDb.ConnectionString;
             TextBox box;
             SettingsManager saving = new SettingsManager(new SettingRequest(Screen(out box), new IgnoreControlTypeRequest(), connection, Guid.NewGuid(), Guid.NewGuid(), Guid.Empty, 1));
             Assert.False(saving.LoadSettings());
@@ -61,8 +60,7 @@ namespace WinPL.Tests
         [Fact]
         public void AnUntickedDateComesBackUnticked()
         {
-            string server = Environment.GetEnvironmentVariable("HT4_TEST_SERVER");
-            string connection = "Data Source=" + (string.IsNullOrEmpty(server) ? "127.0.0.1,1433" : server) + ";Initial Catalog=HiTrack_4;User ID=sa;Password=HiTrack4";
+            string connection = TestDb.ConnectionString;
             HTCalendar date;
             SettingsManager saving = new SettingsManager(new SettingRequest(DateScreen(out date), new IgnoreControlTypeRequest(), connection, Guid.NewGuid(), Guid.NewGuid(), Guid.Empty, 1));
             saving.LoadSettings();

@@ -13,8 +13,7 @@ namespace WinPL.Tests
         public void TheTransferFileLiesInTheChosenFolder()
         {
             Display.Ensure();
-            string server = Environment.GetEnvironmentVariable("HT4_TEST_SERVER");
-            string connection = "Data Source=" + (string.IsNullOrEmpty(server) ? "127.0.0.1,1433" : server) + ";Initial Catalog=HiTrack_4;User ID=sa;Password=HiTrack4";
+            string connection = TestDb.ConnectionString;
             string root = Path.Combine(Path.GetTempPath(), "ht4-transfer-" + Guid.NewGuid().ToString("N"));
             Directory.CreateDirectory(Path.Combine(root, "Transfer"));
             Settings settings = new Settings(connection, "admin", 60);
