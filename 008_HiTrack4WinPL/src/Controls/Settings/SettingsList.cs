@@ -496,7 +496,9 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 							{
 								if (cmbFacility.Items.Count > 0)
 								{
-									cmbFacility.SelectedValue = value;
+									// The stored id is text and the list's values are Guids, which Mono's
+									// SelectedValue matches to nothing, so the item is found by its text.
+									CommonFunctions.SetDDLIndexForValue(ref cmbFacility, cmbFacility.ValueMember, value, 0);
 									// If no item matches, the first item is selected, which keeps
 									// the list from being left with no selection.
 									if (cmbFacility.SelectedIndex == -1) cmbFacility.SelectedIndex = 0;
