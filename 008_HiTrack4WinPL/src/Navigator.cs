@@ -1459,11 +1459,7 @@ namespace HiTrack_4_Win_PL
 
 			try
 			{
-				// Mono (6.6 on) no longer hands a URL to the desktop's browser; xdg-open does.
-				if (Environment.OSVersion.Platform == PlatformID.Unix)
-					System.Diagnostics.Process.Start("xdg-open", "\"" + linkurl + "\"");
-				else
-				System.Diagnostics.Process.Start(linkurl);
+				CommonFunctions.OpenOnDesktop(linkurl);
 			}
 			catch (Exception ex)
 			{

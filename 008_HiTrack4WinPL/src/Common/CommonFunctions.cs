@@ -3170,6 +3170,23 @@ namespace HiTrack_4_Win_PL.Common
 		}
 
 		/// <summary>
+		/// How a file, folder or link is opened with the desktop's program for it. Mono's
+		/// Process.Start tries to run a file itself ("Access denied") and no longer hands a link
+		/// to the browser, so on Unix xdg-open is handed it.
+		/// </summary>
+		public static System.Diagnostics.ProcessStartInfo DesktopStartInfo(string path)
+		{
+			if (Environment.OSVersion.Platform == PlatformID.Unix)
+				return new System.Diagnostics.ProcessStartInfo("xdg-open", "\"" + path + "\"");
+			return new System.Diagnostics.ProcessStartInfo(path);
+		}
+
+		public static System.Diagnostics.Process OpenOnDesktop(string path)
+		{
+			return System.Diagnostics.Process.Start(DesktopStartInfo(path));
+		}
+
+		/// <summary>
 		/// This method does nothing if the path passed is invalid, partial or not found.
 		/// It just opens paths, no guarantees on success!
 		/// </summary>
@@ -3182,7 +3199,7 @@ namespace HiTrack_4_Win_PL.Common
 			{
 				try
 				{
-					System.Diagnostics.Process.Start(path);
+					OpenOnDesktop(path);
 				}
 				catch (Exception exc)
 				{

@@ -199,10 +199,10 @@ namespace HiTrack_4_Win_PL.Controls
 
             int exitCode = 0;
 
-            // Process.Start opens the .docx with its associated program. It returns null when no
+            // OpenOnDesktop opens the .docx with its associated program. It returns null when no
             // new process was started, and exitCode then stays 0, so the change check below runs
             // at once.
-            Process wordProcess = Process.Start(WordEditingTemplateFile);
+            Process wordProcess = CommonFunctions.OpenOnDesktop(WordEditingTemplateFile);
             if (wordProcess != null)
             {
                 // This blocks the UI thread until Word exits. The change check and save happen

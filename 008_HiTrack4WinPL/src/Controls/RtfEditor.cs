@@ -1241,7 +1241,7 @@ namespace HiTrack_4_Win_PL.Controls
                 }
                 m_textBox.SaveFile(rtfPreviewPath);
                 // Opens the file with whatever program Windows associates with .rtf.
-                System.Diagnostics.Process.Start(rtfPreviewPath);
+                CommonFunctions.OpenOnDesktop(rtfPreviewPath);
             }
             catch (Exception ex)
             {

@@ -398,7 +398,7 @@ namespace HiTrack_4_Win_PL.Forms
                 {
                     string file = HiTrack_4_Reports.ReportCommon.WriteReportToFile((generate_mode == REPORT_GENERATE_MODE.CSV), ref ds,
                         System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "Temp", "Amplification"), "");
-                    System.Diagnostics.Process.Start(file);
+                    HiTrack_4_Win_PL.Common.CommonFunctions.OpenOnDesktop(file);
                     MainForm.ShowUserWaitUI(false);
                     return;
                 }

@@ -122,7 +122,7 @@ namespace HiTrack_4_Win_PL.Forms
             DataSet ds = dsReport;
             string file = HiTrack_4_Reports.ReportCommon.WriteReportToFile(true, ref ds,
                 System.IO.Path.Combine(Application.StartupPath, "Temp", "CDCReportData"), "procCDCDataForExport");
-            System.Diagnostics.Process.Start(file);
+            CommonFunctions.OpenOnDesktop(file);
         }
 
         private void btnCancel_Click(object sender, EventArgs e)

@@ -872,7 +872,7 @@ namespace HiTrack_4_Win_PL.Forms
                         // extension.
                         string savedFileName = ReportCommon.WriteReportToFile((this.generate_mode == REPORT_GENERATE_MODE.CSV ? true : false), ref ds, System.IO.Path.Combine(Application.StartupPath, "Temp", "DupMedID"), "");
 
-                        System.Diagnostics.Process.Start(savedFileName);
+                        CommonFunctions.OpenOnDesktop(savedFileName);
                         MainForm.ShowUserWaitUI(false);
                         return;
                     }
@@ -918,7 +918,7 @@ namespace HiTrack_4_Win_PL.Forms
                     {
 
                         string savedFileName = ReportCommon.WriteReportToFile((this.generate_mode == REPORT_GENERATE_MODE.CSV ? true : false), ref ds, System.IO.Path.Combine(Application.StartupPath, "Temp", "ProbableDup"), "");
-                        System.Diagnostics.Process.Start(savedFileName);
+                        CommonFunctions.OpenOnDesktop(savedFileName);
                         MainForm.ShowUserWaitUI(false);
                         return;
                     }

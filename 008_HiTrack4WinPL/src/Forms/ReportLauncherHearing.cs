@@ -153,7 +153,7 @@ namespace HiTrack_4_Win_PL.Forms
                 {
                     string file = HiTrack_4_Reports.ReportCommon.WriteReportToFile((generate_mode == REPORT_GENERATE_MODE.CSV), ref ds,
                         System.IO.Path.Combine(Application.StartupPath, "Temp", "HearingStatus"), "");
-                    System.Diagnostics.Process.Start(file);
+                    CommonFunctions.OpenOnDesktop(file);
                     MainForm.ShowUserWaitUI(false);
                     return;
                 }

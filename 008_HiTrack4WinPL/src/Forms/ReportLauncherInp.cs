@@ -501,7 +501,7 @@ namespace HiTrack_4_Win_PL.Forms
                             ref InpScrnData,
 						System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "Temp", "Screening"), "");
 					
-					System.Diagnostics.Process.Start( uniqueFile);
+					CommonFunctions.OpenOnDesktop(uniqueFile);
 					MainForm.ShowUserWaitUI( false);
 					return;
 				}

@@ -703,7 +703,7 @@ namespace HiTrack_4_Win_PL.Forms
 						ref reportDS,
 						System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "Temp", "LabTesting"),
 						"");
-					System.Diagnostics.Process.Start(szFileFullPath);
+					CommonFunctions.OpenOnDesktop(szFileFullPath);
 					MainForm.ShowUserWaitUI(false);
 					return;
 				}

@@ -705,7 +705,7 @@ namespace HiTrack_4_Win_PL.Forms
       if (this.generate_mode != REPORT_GENERATE_MODE.PAPER)
       {
         tempOutputPath = ReportCommon.WriteReportToFile(this.generate_mode == REPORT_GENERATE_MODE.CSV, ref resources, System.IO.Path.Combine(Application.StartupPath, "Temp", "NeedingEval"),"");
-        Process.Start(tempOutputPath);
+        CommonFunctions.OpenOnDesktop(tempOutputPath);
         MainForm.ShowUserWaitUI(false);
         return;
       }

@@ -384,7 +384,7 @@ namespace HiTrack_4_Win_PL.Forms
                         System.IO.Path.Combine(Application.StartupPath, "Temp", "NeedingOP"), "");
 					
 					// Open the app for viewing.
-					Process.Start(filepath);
+					CommonFunctions.OpenOnDesktop(filepath);
 			
 					MainForm.ShowUserWaitUI(false);
 					return;

@@ -432,8 +432,7 @@ namespace HiTrack_4_Win_PL.Forms
 				if (generate_mode != REPORT_GENERATE_MODE.PAPER)
 				{
 					string strFile = ReportCommon.WriteReportToFile(generate_mode == REPORT_GENERATE_MODE.CSV, ref returnReportData, System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "Temp", "Outpatient"), "");
-					System.Diagnostics 
-						.Process.Start(strFile);
+					CommonFunctions.OpenOnDesktop(strFile);
 					MainForm.ShowUserWaitUI(false);
 					return;
 				}

@@ -514,7 +514,7 @@ namespace HiTrack_4_Win_PL.Forms
 					string fileLocation =	ReportCommon.WriteReportToFile((generate_mode == REPORT_GENERATE_MODE.CSV),
 						ref ds, System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "Temp", "Physician"), "");
 
-					System.Diagnostics.Process.Start(fileLocation);
+					CommonFunctions.OpenOnDesktop(fileLocation);
 					MainForm.ShowUserWaitUI(false);
 					return;
 				}

@@ -253,7 +253,7 @@ namespace HiTrack_4_Win_PL.Forms
 				if (this.generate_mode != REPORT_GENERATE_MODE.PAPER)
 				{
 					string path = ReportCommon.WriteReportToFile(this.generate_mode == REPORT_GENERATE_MODE.CSV, ref reportData, System.IO.Path.Combine(Application.StartupPath, "Temp", "RiskIndicatorRpt"), "");
-					System.Diagnostics.Process.Start(path);
+					HiTrack_4_Win_PL.Common.CommonFunctions.OpenOnDesktop(path);
 					MainForm.ShowUserWaitUI(false);
 					return;
 				}

@@ -164,7 +164,7 @@ namespace HiTrack_4_Win_PL.Forms
 					file_full_path = HiTrack_4_Reports.ReportCommon.WriteReportToFile(generate_mode == HiTrack_4_Win_PL.Forms.ReportLaucherBaseForm.REPORT_GENERATE_MODE.CSV, ref data_in_ds, 
 						System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "Temp", "ScreenerProfile"), "");
 
-					System.Diagnostics.Process.Start(file_full_path);
+					CommonFunctions.OpenOnDesktop(file_full_path);
 					MainForm.ShowUserWaitUI(false);
 					return;
 				}

@@ -168,7 +168,7 @@ namespace HiTrack_4_Win_PL.Forms
                 {
                     string file = ReportCommon.WriteReportToFile((generate_mode == REPORT_GENERATE_MODE.CSV), ref ds,
                         System.IO.Path.Combine(Application.StartupPath, "Temp", viewMode.ToString()), "");
-                    System.Diagnostics.Process.Start(file);
+                    CommonFunctions.OpenOnDesktop(file);
                     MainForm.ShowUserWaitUI(false);
                     return;
                 }

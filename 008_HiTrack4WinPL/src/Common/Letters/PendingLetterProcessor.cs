@@ -182,8 +182,7 @@ namespace HiTrack_4_Win_PL.Common.Letters
 		private static void LaunchWord(string filetoopen)		{
 			Process wordprocess = new Process();
 			wordprocess.EnableRaisingEvents = false;
-			wordprocess.StartInfo = new ProcessStartInfo();
-			wordprocess.StartInfo.FileName = filetoopen;
+			wordprocess.StartInfo = CommonFunctions.DesktopStartInfo(filetoopen);
 			try	{
 				// Start returns false when no new process is started. In that case the code waits
 				// 3 seconds and treats the result as success.

@@ -606,7 +606,7 @@ namespace HiTrack_4_Win_PL.Forms.ReportDisplay
                     try
                     {
                         // Opens the PDF with whatever program the shell associates with the file.
-                        System.Diagnostics.Process.Start(PDFFileName);
+                        HiTrack_4_Win_PL.Common.CommonFunctions.OpenOnDesktop(PDFFileName);
                     }
                     catch (Exception exc)
                     {
