@@ -17,7 +17,7 @@
   </asp:DataGrid>
   <div>
     <asp:Button ID="btnNew" runat="server" Text="New Facility" />
-    <asp:Button ID="btnEdit" runat="server" Text="Edit Facility" />
-    <asp:Button ID="btnAddEquip" runat="server" Text="Equipment" />
+    <asp:Button ID="btnEdit" runat="server" Text="Edit Facility" Enabled="False" />
+    <asp:Button ID="btnAddEquip" runat="server" Text="Equipment" Enabled="False" />
   </div>
 </div>
