@@ -294,8 +294,10 @@ Partial Public Class Equipment
             btnEquipEdit.Enabled = False
             btnEquipDel.Enabled = False
             grdFacilityEquip.SelectedIndex = -1
-            ' Reset before LoadGrid so that the deleted row's grid index is not selected again.
+            ' Reset before LoadGrid, and in view state for the next requests, so that the deleted
+            ' row's grid index is not selected again.
             m_GridIdx = -1
+            ViewState.Remove("m_GridIdx")
             LoadGrid(False)
         End If
     End Sub
