@@ -67,8 +67,10 @@ Public Class HiTrackSetup
             Case PICK_LISTS
                 CType(m_Section, Controls.codeTable).InitializeDataSource(ddlPickList.SelectedValue, ddlPickList.SelectedItem.Text)
             Case NURSERY_GROUPS
-                ' After the control's own Load, which gives it its business object.
+                ' After the control's own Load, which gives it its business object; the first
+                ' group's nurseries too, which Save reads.
                 AddHandler m_Section.Load, Sub(s As Object, e As EventArgs) CType(m_Section, Controls.NurseryGroup).BindDSForNurseryGroupDDL(True)
+                AddHandler m_Section.Load, Sub(s As Object, e As EventArgs) CType(m_Section, Controls.NurseryGroup).BindDSForNurseryGroups()
             Case FACILITY_SETTINGS
                 Dim sc As SessionContext = CType(Session("sessionContext"), SessionContext)
                 CType(m_Section, GenericSettingsUsage).LoadData("Facility Settings", sc.Facility.Settings.GetSettingsDataSet(sc.Facility.Id, "F").Tables("NiceParameters"), "F")
