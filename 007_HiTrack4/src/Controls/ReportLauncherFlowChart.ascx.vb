@@ -13,6 +13,11 @@ Public Class ReportLauncherFlowChart
         Return New FlowChartReport(Common.ConnectionString)
     End Function
 
+    ''' <summary>Preselects the summary chosen in the report list.</summary>
+    Protected Overrides Sub SetupSpecific(ByVal ddl As DataSet)
+        ReportGeneralCondition1.SelectSummaryReport = CType(CInt(Session("SelectedReportType")), ReportGeneralCondition.SUMMARY_TYPE)
+    End Sub
+
     Private Function Prepared(ByVal rpt As IReport) As IReport
         rpt.SetUpCriteria(sc.Facility.Id, sc.User.Id, sc.Facility.FacilityDoctors)
         Return rpt
