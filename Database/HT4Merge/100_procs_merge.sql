@@ -355,7 +355,7 @@ END$$
 DROP PROCEDURE IF EXISTS procGetNextGuid$$
 CREATE PROCEDURE procGetNextGuid(OUT NextID CHAR(36))
 BEGIN
-    SET NextID = UPPER(UUID());
+    SET NextID = master.newid();
 END$$
 
 -- Sets merge_status on the parent rows (the view a child view depends on) of the batch whose

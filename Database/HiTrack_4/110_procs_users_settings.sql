@@ -1138,7 +1138,7 @@ CREATE PROCEDURE procInsertOrUpdateFormSetting(IN g_or_f_id CHAR(36), IN user_id
     IN content LONGBLOB, INOUT id CHAR(36), IN name VARCHAR(100))
 BEGIN
     IF id IS NULL THEN
-        SET id = UPPER(UUID());
+        SET id = master.newid();
     END IF;
     INSERT INTO Form_Settings (id, form_id, g_or_f_id, user_id, name, content, change_datetime)
     VALUES (id, form_id, g_or_f_id, user_id, name, content, NOW())

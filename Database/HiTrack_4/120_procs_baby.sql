@@ -35,7 +35,7 @@ DELIMITER $$
 DROP PROCEDURE IF EXISTS procGetNextGuid$$
 CREATE PROCEDURE procGetNextGuid(OUT NextID CHAR(36))
 BEGIN
-    SET NextID = UPPER(UUID());
+    SET NextID = master.newid();
 END$$
 
 -- ---------------------------------------------------------------------------------------------
@@ -1190,7 +1190,7 @@ BEGIN
          WHERE h.baby_id = baby_id AND h.exited_datetime IS NULL;
         INSERT INTO Tracking_Status_History_Record (id, baby_id, entered_datetime, reason, from_tstatus, to_tstatus,
                                                     change_datetime, change_user_id, during_state)
-        SELECT UPPER(UUID()), b.id, NOW(), CONCAT('Transferred out of ', IFNULL(f.party_name, 'the system')), b.tracking_status,
+        SELECT master.newid(), b.id, NOW(), CONCAT('Transferred out of ', IFNULL(f.party_name, 'the system')), b.tracking_status,
                'AD105D1A-B10F-ACE0-0000-000000000003', NOW(), b.change_user_id, b.baby_state
           FROM Baby b LEFT JOIN Party f ON f.id = facility_id
          WHERE b.id = baby_id;
@@ -1209,7 +1209,7 @@ BEGIN
      WHERE h.baby_id = baby_id AND h.exited_datetime IS NULL;
     INSERT INTO Tracking_Status_History_Record (id, baby_id, entered_datetime, reason, from_tstatus, to_tstatus,
                                                 change_datetime, change_user_id, during_state)
-    SELECT UPPER(UUID()), b.id, NOW(), CONCAT('Transferred back into ', IFNULL(f.party_name, 'the system')), b.tracking_status,
+    SELECT master.newid(), b.id, NOW(), CONCAT('Transferred back into ', IFNULL(f.party_name, 'the system')), b.tracking_status,
            'AD105D1A-B10F-ACE0-0000-000000000001', NOW(), b.change_user_id, b.baby_state
       FROM Baby b LEFT JOIN Party f ON f.id = facility_id
      WHERE b.id = baby_id;
@@ -1320,7 +1320,7 @@ CREATE PROCEDURE procPropertyInsertForBasketBabies(IN ht_user_id CHAR(36), IN pr
 BEGIN
     INSERT INTO Property (id, obj_id, for_party_id, obj_type, property_name, value, date_created, change_nbr,
                           obj_property_name_code, change_datetime, change_user_id)
-    SELECT UPPER(UUID()), bb.baby_id, bb.baby_id, '12121212-FA1C-4398-9230-045D3CE59602', property_name, value,
+    SELECT master.newid(), bb.baby_id, bb.baby_id, '12121212-FA1C-4398-9230-045D3CE59602', property_name, value,
            NOW(), 0, obj_property_name_code, NOW(), change_user_id
       FROM Baby_Basket bb
      WHERE bb.ht_user_id = ht_user_id;

@@ -1017,7 +1017,7 @@ BEGIN
      ORDER BY r.change_datetime DESC LIMIT 1;
     SET v_done = 0;
     IF v_assess IS NULL THEN
-        SET v_assess = UPPER(UUID());
+        SET v_assess = master.newid();
         INSERT INTO Risk_Indicators (id, baby_id, date_frozen, change_datetime, change_user_id) VALUES (v_assess, baby_id, NULL, NOW(), user_id);
     END IF;
     SET @ht_baby = baby_id;

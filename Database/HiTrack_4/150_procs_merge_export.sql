@@ -155,7 +155,7 @@ BEGIN
         SET conversion_facility = (SELECT f.id FROM Facility f WHERE f.party_name = CONCAT('Conversion ', conversion_type) LIMIT 1);
     END IF;
     IF conversion_facility IS NULL THEN
-        SET conversion_facility = UPPER(UUID());
+        SET conversion_facility = master.newid();
         INSERT INTO Party (id, is_person, party_name, change_datetime, change_user_id)
         VALUES (conversion_facility, 'N', CONCAT('Conversion ', conversion_type), NOW(), user_name);
         INSERT INTO Facility (id, party_name, change_datetime, change_user_id)

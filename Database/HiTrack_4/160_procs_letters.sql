@@ -133,7 +133,7 @@ BEGIN
        AND IFNULL(NEW.deceased, 'N') <> 'Y' AND NEW.responsible_facility IS NOT NULL THEN
         INSERT INTO Letter_Copy (id, letter_id, contact_id, baby_id, language_code, generated_on, printed_on,
                                  facility_id, inQueue, manual_request, change_datetime, change_user_id)
-        SELECT UPPER(UUID()), r.letter_id, NULL, NEW.id, NULL, NULL, NULL,
+        SELECT master.newid(), r.letter_id, NULL, NEW.id, NULL, NULL, NULL,
                u.facility_id, 'Y', 'N', NOW(), NEW.change_user_id
           FROM (SELECT DISTINCT x.letter_id FROM Letter_Is_For_State_And_Baby_Role x WHERE x.state_code = NEW.baby_state) r
           JOIN Letter_Usage u ON u.letter_id = r.letter_id AND u.facility_id = NEW.responsible_facility
@@ -297,7 +297,7 @@ DROP PROCEDURE IF EXISTS procLetterBatchCreate$$
 CREATE PROCEDURE procLetterBatchCreate(IN printed_on DATETIME, IN change_user_id VARCHAR(50), IN facility_id CHAR(36))
 BEGIN
     INSERT INTO Letter_Batch (id, facility_id, printed_on, change_datetime, change_user_id)
-    VALUES (UPPER(UUID()), facility_id, IFNULL(printed_on, NOW()), NOW(), change_user_id);
+    VALUES (master.newid(), facility_id, IFNULL(printed_on, NOW()), NOW(), change_user_id);
 END$$
 
 -- procLetterHistory: the copies out of the queue (printed or never to print) of a facility
@@ -710,7 +710,7 @@ BEGIN
             SET v_end = LOCATE(']]', v_text, v_start);
             SET v_label = SUBSTRING(v_text, v_start + 2, v_end - v_start - 2);
             INSERT INTO Merge_Fields_for_Letter_Templates_Custom (id, template_id, merge_field_id, merge_field_position)
-            SELECT UPPER(UUID()), p_template_id, f.id, v_start - 1 FROM Letter_Merge_Fields f WHERE f.merge_field = v_label;
+            SELECT master.newid(), p_template_id, f.id, v_start - 1 FROM Letter_Merge_Fields f WHERE f.merge_field = v_label;
             SET v_text = CONCAT(LEFT(v_text, v_start - 1), SUBSTRING(v_text, v_end + 2));
             SET v_start = LOCATE('[[', v_text);
         END WHILE;

@@ -18,7 +18,7 @@ BEGIN
     IF NOT (BINARY original_value <=> BINARY new_value) THEN
         INSERT INTO Change_Log (id, party_id, change_field, original_value, new_value, change_datetime, change_user_id,
                                 orig_change_datetime, merge_view_id, orig_change_user, test_id)
-        VALUES (UPPER(UUID()), party_id, change_field, original_value, new_value, NOW(), change_user_id,
+        VALUES (master.newid(), party_id, change_field, original_value, new_value, NOW(), change_user_id,
                 orig_change_datetime, merge_view_id, orig_change_user, test_id);
     END IF;
 END$$

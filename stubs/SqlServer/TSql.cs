@@ -70,7 +70,7 @@ namespace SqlServerStandIn
             code = Regex.Replace(code, @"\bWITH\s*\(\s*NOLOCK\s*\)|\(\s*NOLOCK\s*\)", " ", I);
             code = Regex.Replace(code, @"\bISNULL\s*\(", "IFNULL(", I);
             code = Regex.Replace(code, @"\bGETDATE\s*\(\s*\)", "NOW()", I);
-            code = Regex.Replace(code, @"\bNEWID\s*\(\s*\)", "UUID()", I);
+            code = Regex.Replace(code, @"(?<!\.)\bNEWID\s*\(\s*\)", "master.newid()", I);
             code = Regex.Replace(code, @"\bLEN\s*\(", "CHAR_LENGTH(", I);
             code = Regex.Replace(code, @"\bDATALENGTH\s*\(", "LENGTH(", I);
             code = Regex.Replace(code, @"\bGETUTCDATE\s*\(\s*\)", "UTC_TIMESTAMP()", I);

@@ -110,3 +110,9 @@ SELECT u.name, b.xtype, u.length, u.allownulls, u.usertype
 CREATE OR REPLACE FUNCTION master.ident_incr(db VARCHAR(64), t VARCHAR(64)) RETURNS INT READS SQL DATA
 RETURN (SELECT IF(COUNT(*) > 0, @@auto_increment_increment, NULL) FROM information_schema.COLUMNS c
          WHERE c.TABLE_SCHEMA = db AND c.TABLE_NAME = t AND c.EXTRA LIKE '%auto_increment%');
+
+-- NEWID(): a random id (version 4) in upper case, as SQL Server's NEWID() is random; MariaDB's UUID() is time-based and
+-- ends alike for every id. The translator's NEWID() and the procedures of Database/ make their ids with it.
+CREATE OR REPLACE FUNCTION master.newid() RETURNS CHAR(36) NOT DETERMINISTIC NO SQL
+RETURN CONCAT(HEX(RANDOM_BYTES(4)), '-', HEX(RANDOM_BYTES(2)), '-4', SUBSTR(HEX(RANDOM_BYTES(2)), 2), '-',
+              HEX(8 + ORD(RANDOM_BYTES(1)) % 4), SUBSTR(HEX(RANDOM_BYTES(2)), 2), '-', HEX(RANDOM_BYTES(6)));

@@ -129,6 +129,18 @@ namespace SqlServer.Tests
             }
         }
 
+        // NEWID() is random to its last part, as a facility's merge log is named by its id's last five characters
+        [Fact]
+        public void NewIdsDifferInTheirLastPart()
+        {
+            using (var c = Open())
+            using (var r = new SqlCommand("SELECT NEWID(), NEWID()", c).ExecuteReader())
+            {
+                r.Read();
+                Assert.NotEqual(r.GetGuid(0).ToString().Substring(24), r.GetGuid(1).ToString().Substring(24));
+            }
+        }
+
         // The manual merge's candidates and their results: two SELECTs run together, as T-SQL allows.
         [Fact]
         public void SelectsRunTogetherGiveTwoResults()
