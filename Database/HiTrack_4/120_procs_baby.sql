@@ -518,18 +518,17 @@ BEGIN
     SET RowCount = FOUND_ROWS();
 END$$
 
--- procContact_RoleCreateForParty: the role; a contact already in the role is an error.
+-- procContact_RoleCreateForParty: the role; a contact already in the role keeps the role it has.
 DROP PROCEDURE IF EXISTS procContact_RoleCreateForParty$$
 CREATE PROCEDURE procContact_RoleCreateForParty(IN contact_id CHAR(36), IN for_party_id CHAR(36), IN contact_role_type CHAR(36), IN role_start DATETIME, IN role_end DATETIME, IN change_datetime DATETIME, IN change_user_id VARCHAR(30), OUT RowCount INT)
 BEGIN
-    IF EXISTS (SELECT 1 FROM Contact_Role cr
+    IF NOT EXISTS (SELECT 1 FROM Contact_Role cr
                 WHERE cr.contact_id = contact_id AND cr.for_party_id = for_party_id
                   AND cr.contact_role_type = contact_role_type AND cr.role_end IS NULL) THEN
-        SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'This contact role is already present for the party.';
+        INSERT INTO Contact_Role (contact_id, for_party_id, contact_role_type, role_start, role_end,
+                                  change_datetime, change_user_id)
+        VALUES (contact_id, for_party_id, contact_role_type, IFNULL(role_start, NOW()), role_end, NOW(), change_user_id);
     END IF;
-    INSERT INTO Contact_Role (contact_id, for_party_id, contact_role_type, role_start, role_end,
-                              change_datetime, change_user_id)
-    VALUES (contact_id, for_party_id, contact_role_type, IFNULL(role_start, NOW()), role_end, NOW(), change_user_id);
     SET RowCount = ROW_COUNT();
 END$$
 

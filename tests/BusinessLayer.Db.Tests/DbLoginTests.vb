@@ -249,6 +249,24 @@ Public Class DbLoginTests
         Assert.True(again.SaveSettings(), again.ErrorMessages)
     End Sub
 
+    ' Facility Groups adds its contact's primary-contact role on every save: a second save
+    ' succeeds and the group keeps one role.
+    <Fact>
+    Public Sub FacilityGroupContactSavedAgainKeepsOneRole()
+        Dim primaryContact As New Guid("CAAABBBB-FA1C-4398-9230-045D3CE59657")
+        Dim group As Guid = Guid.NewGuid()
+        Dim contact As Guid = New PersonInfo(ConnectionString, "admin", 60).AddPerson(Common.Hash("last_name", "Northcott", "first_name", "Nora", "is_person", "Y", "deleted", "N", "gender", "F", "change_user_id", "admin"), MainFacility)
+        For i As Integer = 1 To 2
+            Dim con As New Contacts(ConnectionString, group, "F", "A")
+            con.SetSessionVariables("admin", 60)
+            Dim msg As String = ""
+            Assert.True(con.AddContactRole(contact, primaryContact, msg), msg)
+        Next
+        Dim roles As New Contacts(ConnectionString, "F", "A")
+        roles.LoadData(group, False)
+        Assert.Single(roles.GetDataSet().Tables("procContact_RoleListForParty").Rows)
+    End Sub
+
     ' The facility's settings pages (Milestones, Default Paths, Other) list their task areas' parameters.
     <Fact>
     Public Sub FacilitySettingsPagesFindTheirParameters()
