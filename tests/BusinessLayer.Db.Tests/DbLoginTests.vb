@@ -249,6 +249,26 @@ Public Class DbLoginTests
         Assert.True(again.SaveSettings(), again.ErrorMessages)
     End Sub
 
+    ' Key Maintenance stores the state's encryption key as a facility setting; a new session reads
+    ' the whole key back, as Transfer encrypts with it.
+    <Fact>
+    Public Sub EncryptionKeySettingReadsBackWhole()
+        Dim encryptionKey As New Guid("76FDD550-42E6-51B7-AA6F-DFC224FDD524")
+        Dim facility As Guid = Guid.NewGuid()
+        Dim key As String = String.Concat(Enumerable.Repeat("0602000000A40000525341310004", 10))
+        Dim found As Boolean
+        Dim st As New Settings(ConnectionString & ";Persist Security Info=True", "admin", 60)
+        Assert.True(st.LoadData(), st.ErrorMessages)
+        Assert.True(st.AddorModifySetting(encryptionKey, "F", facility, key, key))
+        Assert.True(st.SaveSettings(), st.ErrorMessages)
+
+        Dim again As New Settings(ConnectionString, "admin", 60)
+        Assert.True(again.LoadData(), again.ErrorMessages)
+        Assert.Equal(key, again.RequestSettingValue("Encryption_Key", Guid.Empty, facility, Guid.Empty, Guid.NewGuid(), found))
+        Assert.True(again.RemoveSetting(again.GetExistingSettingIDForParameter("F", encryptionKey, facility)))
+        Assert.True(again.SaveSettings(), again.ErrorMessages)
+    End Sub
+
     ' Facility Groups adds its contact's primary-contact role on every save: a second save
     ' succeeds and the group keeps one role.
     <Fact>

@@ -71,7 +71,7 @@ Namespace DataAccess
             Me.SqlInsertCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@parameter_code", System.Data.SqlDbType.UniqueIdentifier, 16, "parameter_code"))
             Me.SqlInsertCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@obj_id", System.Data.SqlDbType.UniqueIdentifier, 16, "obj_id"))
             Me.SqlInsertCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@obj_type", System.Data.SqlDbType.VarChar, 50, "obj_type"))
-            Me.SqlInsertCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@value", System.Data.SqlDbType.VarChar, 50, "value"))
+            Me.SqlInsertCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@value", System.Data.SqlDbType.VarChar, 4096, "value"))
             Me.SqlInsertCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@change_datetime", System.Data.SqlDbType.DateTime, 8, "change_datetime"))
             Me.SqlInsertCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@change_user_id", System.Data.SqlDbType.NVarChar, 30, "change_user_id"))
             '
@@ -85,7 +85,7 @@ Namespace DataAccess
             Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@parameter_code", System.Data.SqlDbType.UniqueIdentifier, 16, "parameter_code"))
             Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@obj_id", System.Data.SqlDbType.UniqueIdentifier, 16, "obj_id"))
             Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@obj_type", System.Data.SqlDbType.VarChar, 50, "obj_type"))
-            Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@value", System.Data.SqlDbType.VarChar, 50, "value"))
+            Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@value", System.Data.SqlDbType.VarChar, 4096, "value"))
             Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@change_datetime", System.Data.SqlDbType.DateTime, 8, "change_datetime"))
             Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@change_user_id", System.Data.SqlDbType.NVarChar, 30, "change_user_id"))
             '
