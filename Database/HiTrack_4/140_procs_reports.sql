@@ -1550,7 +1550,8 @@ END$$
 -- report's sections; 4 is the babies not screened), LtFUList (id, FullName, clue: lost to follow-up
 -- after not passing), HLP1 (id, FullName: the babies with a confirmed loss), categorized (id and the
 -- section of each baby per browse column: a baby not passing has its diagnosis in 30 normal hearing,
--- 40 loss, 51 in process or 52 lost; a baby that passed and has a loss is in 500).
+-- 40 loss, 51 in process or 52 lost; a baby that passed and has a loss is in 500; a baby not
+-- screened is in alltnp 4, the column the Not Screened count lists).
 DROP PROCEDURE IF EXISTS procCDCDataForExport$$
 CREATE PROCEDURE procCDCDataForExport(IN start_date DATETIME, IN end_date DATETIME, IN g_or_f_id CHAR(36),
     IN IncludeFluctuating CHAR(1), IN ht_user_id CHAR(36), IN stateabbr VARCHAR(20), IN statename VARCHAR(20),
@@ -1563,6 +1564,7 @@ BEGIN
            CASE WHEN t.tracking_status = 'AD105D1A-B10F-ACE0-0000-000000000004' THEN 2
                 WHEN t.screened_on IS NULL THEN 4
                 WHEN t.passed_on IS NOT NULL THEN 5 ELSE 6 END AS scr_section,
+           IF(t.screened_on IS NULL, 4, NULL) AS alltnp,
            CASE WHEN t.passed_on IS NOT NULL OR t.screened_on IS NULL THEN NULL
                 WHEN t.loss_on IS NOT NULL THEN 40
                 WHEN t.normal_on IS NOT NULL THEN 30
@@ -1577,17 +1579,17 @@ BEGIN
            CAST(NULL AS SIGNED) AS einohl_report_section
       FROM tmpCDCBaby t;
     SELECT COUNT(*) AS N, 'Total Occurrent Births' AS report_item, 1 AS report_section FROM tmpCDCBaby
-    UNION ALL SELECT SUM(c.scr_section = 2), 'Deceased', 2 FROM tmpCDCCat c
+    UNION ALL SELECT IFNULL(SUM(c.scr_section = 2), 0), 'Deceased', 2 FROM tmpCDCCat c
     UNION ALL SELECT (SELECT COUNT(*) FROM tmpCDCBaby t WHERE t.screened_on IS NOT NULL), 'Screened', 3
     UNION ALL SELECT (SELECT COUNT(*) FROM tmpCDCBaby t WHERE t.screened_on IS NULL), 'Not Screened', 4
     UNION ALL SELECT (SELECT COUNT(*) FROM tmpCDCBaby t WHERE t.passed_on IS NOT NULL), 'Pass', 5
     UNION ALL SELECT (SELECT COUNT(*) FROM tmpCDCBaby t WHERE t.screened_on IS NOT NULL AND t.passed_on IS NULL), 'Not Pass', 6
-    UNION ALL SELECT SUM(c.dx_report_section = 30), 'Normal Hearing', 30 FROM tmpCDCCat c
-    UNION ALL SELECT SUM(c.dx_report_section = 40), 'Hearing Loss', 40 FROM tmpCDCCat c
-    UNION ALL SELECT SUM(c.dx_report_section = 51), 'Diagnosis in Process', 51 FROM tmpCDCCat c
-    UNION ALL SELECT SUM(c.dx_report_section = 52), 'Lost to Follow-up / Unable to Contact', 52 FROM tmpCDCCat c
-    UNION ALL SELECT SUM(c.hlpass_report_section = 500), 'Hearing Loss after Passing', 500 FROM tmpCDCCat c
-    UNION ALL SELECT SUM(c.eiref_report_section = 100), 'Referred to Part C Early Intervention', 100 FROM tmpCDCCat c
+    UNION ALL SELECT IFNULL(SUM(c.dx_report_section = 30), 0), 'Normal Hearing', 30 FROM tmpCDCCat c
+    UNION ALL SELECT IFNULL(SUM(c.dx_report_section = 40), 0), 'Hearing Loss', 40 FROM tmpCDCCat c
+    UNION ALL SELECT IFNULL(SUM(c.dx_report_section = 51), 0), 'Diagnosis in Process', 51 FROM tmpCDCCat c
+    UNION ALL SELECT IFNULL(SUM(c.dx_report_section = 52), 0), 'Lost to Follow-up / Unable to Contact', 52 FROM tmpCDCCat c
+    UNION ALL SELECT IFNULL(SUM(c.hlpass_report_section = 500), 0), 'Hearing Loss after Passing', 500 FROM tmpCDCCat c
+    UNION ALL SELECT IFNULL(SUM(c.eiref_report_section = 100), 0), 'Referred to Part C Early Intervention', 100 FROM tmpCDCCat c
     UNION ALL SELECT (SELECT COUNT(*) FROM tmpCDCBaby t WHERE t.partc_on IS NOT NULL), 'Enrolled in Part C Early Intervention', 206;
     SELECT t.id, t.FullName,
            IF(t.tracking_status = 'AD105D1A-B10F-ACE0-0000-000000000005', 'Lost to follow-up', 'No diagnosis after not passing') AS clue
@@ -1596,7 +1598,7 @@ BEGIN
        AND IFNULL(t.tracking_status, '') <> 'AD105D1A-B10F-ACE0-0000-000000000004'
      ORDER BY t.FullName;
     SELECT t.id, t.FullName FROM tmpCDCBaby t WHERE t.loss_on IS NOT NULL ORDER BY t.FullName;
-    SELECT c.id, c.FullName, c.scr_section, c.dx_report_section, c.eiref_report_section, c.ei_report_section,
+    SELECT c.id, c.FullName, c.scr_section, c.alltnp, c.dx_report_section, c.eiref_report_section, c.ei_report_section,
            c.eirec_report_section, c.hlpass_report_section, c.eipass_report_section, c.einohl_report_section
       FROM tmpCDCCat c ORDER BY c.FullName;
 END$$

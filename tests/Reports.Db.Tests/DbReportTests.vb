@@ -444,6 +444,23 @@ Public Class DbReportTests
         Next
     End Sub
 
+    ' Not Screened lists the baby it counts, and a count with no babies (Referred to Part C) reads 0.
+    <Fact>
+    Public Sub CdcReportDataListsTheBabyNotScreenedAndCountsNoneAsZero()
+        Dim fac As Guid = NewFacility()
+        Dim screened As Guid = AddBaby(fac, "Alpha"), unscreened As Guid = AddBaby(fac, "Bravo")
+        AddTest(screened, fac, InpatientStage.ToString(), "L", Teoae, Pass, New DateTime(2026, 3, 5))
+        Dim gen As New CDCReportDataGenerator(ConnectionString, 60)
+        Dim ds As DataSet = gen.GetData(fac, New DateTime(2026, 1, 1), New DateTime(2026, 6, 30), "N"c, Guid.NewGuid(), "", "", False, Guid.Empty)
+        gen.AddBrowseableCountInfo(ds)
+
+        Dim count As DataRow = Row(ds.Tables("procCDCDataForExport"), "report_item", "Not Screened")
+        Dim f() As String = count("filterexpression").ToString().Split("|"c)
+        Assert.Equal(1, CInt(count("N")))
+        Assert.Equal(unscreened, CType(ds.Tables("categorized").Select("[" & f(0) & "] = " & f(1)).Single()("id"), Guid))
+        Assert.Equal(0, CInt(Row(ds.Tables("procCDCDataForExport"), "report_item", "Referred to Part C Early Intervention")("N")))
+    End Sub
+
     ' ---- user-defined, individual, lists ------------------------------------------------------
 
     <Fact>
