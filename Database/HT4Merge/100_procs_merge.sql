@@ -448,6 +448,15 @@ BEGIN
         WHERE q.batch_id = batch_id AND (view_id = 0 OR q.view_id = view_id) ORDER BY q.id LIMIT 1;
         IF qid IS NULL OR n >= lim THEN LEAVE l; END IF;
         SET @sql_q = REGEXP_REPLACE(REPLACE(qtext, '..', '.'), '''\\{([0-9A-Fa-f-]{36})\\}''', '''\\1''');
+        -- 'if exists (query) delete ... else update ...' (the merger's key change of a person's
+        -- races and ethnicities) deletes when the query finds a row, else updates.
+        IF @sql_q REGEXP '^if exists \\(' THEN
+            SET @sql_ex = CONCAT('SELECT EXISTS ', REGEXP_REPLACE(@sql_q, '^if exists (\\(.*\\)) (delete from .*) else (update .*)$', '\\1'), ' INTO @ex_q');
+            PREPARE st FROM @sql_ex;
+            EXECUTE st;
+            DEALLOCATE PREPARE st;
+            SET @sql_q = REGEXP_REPLACE(@sql_q, '^if exists (\\(.*\\)) (delete from .*) else (update .*)$', IF(@ex_q, '\\2', '\\3'));
+        END IF;
         PREPARE st FROM @sql_q;
         EXECUTE st;
         DEALLOCATE PREPARE st;
@@ -579,15 +588,16 @@ DELIMITER ;
 -- the 'I' (insert, in command_order) and 'U' commands ("CSF,table,fields": the fields of
 -- Merge_View_Field an update may overwrite). @field is the merge row's value, written with a
 -- space after it.
+-- The rest of a baby's record: 110_seed_merge_views_record.sql.
 -- ---------------------------------------------------------------------------------------------
 INSERT IGNORE INTO Merge_View (ID, view_name, min_threshold, high_conf_threshold, view_sequence, is_end_view, primary_keys, MVDeps, mergedb_select_filter, base_table, alias_for) VALUES
   (5, 'Facility', 50, 100, 1, 'N', 'id', 0, ' where facility.batch_id = @batch_id', NULL, NULL),
   (3, 'Baby', 50, 100, 2, 'N', 'id', 0, ' where baby.batch_id = @batch_id', NULL, NULL),
-  (7, 'Event', 50, 100, 3, 'N', 'id', 0, ' where event.batch_id = @batch_id', NULL, NULL),
-  (8, 'Test', 50, 100, 4, 'Y', 'ID', 0, ' where test.batch_id = @batch_id', NULL, NULL),
+  (7, 'Event', 50, 100, 16, 'N', 'id', 0, ' where event.batch_id = @batch_id', NULL, NULL),
+  (8, 'Test', 50, 100, 17, 'N', 'ID', 0, ' where test.batch_id = @batch_id', NULL, NULL),
   -- The merger keeps its counts in arrays indexed up to the highest view id it loads, and reads
   -- them for every Merger.MergeViews id (the highest: Change_log, 44); this view has no commands.
-  (44, 'Change_log', 50, 100, 5, 'Y', 'id', 1, ' where change_log.batch_id = @batch_id', NULL, NULL);
+  (44, 'Change_log', 50, 100, 28, 'Y', 'id', 1, ' where change_log.batch_id = @batch_id', NULL, NULL);
 
 -- A baby matched to another baby's id takes its events along, an event its tests, and a facility
 -- its babies and events (status dependencies: the merger rewrites the staged children's keys, and
@@ -606,14 +616,14 @@ INSERT IGNORE INTO Merge_View_SQLCommand (ID, view_id, command_text, command_typ
   -- a baby candidate brings its medical id at its birth facility (the manual merge keeps the site's)
   (31, 3, 'select * from baby', 'S', 1, 'N', 'select baby.*, IDNumber from baby left join person_assigned_medical_id_for_birth_at_facility on person_id = baby.id and facility_id = birthing_facility_id where 1=1 ', NULL),
   (32, 3, 'insert into party (id, is_person, party_name, visibility, deleted, change_datetime, change_user_id, entered_on) values (@id , ''Y'', @party_name , 1, ''N'', @change_datetime , @change_user_id , getdate())', 'I', 1, 'N', NULL, NULL),
-  (33, 3, 'insert into baby (id, is_person, person_type, last_name, first_name, middle_names, gender, birth_datetime, weight, brn, multiple, birth_order, nursery_level_code, parent_screening_consent, parent_data_sharing_consent, consent_given_verbally, deceased, visibility, deleted, responsible_facility, birthing_facility_id, protocol_used, baby_state, tracking_status, baby_ehdi_stage, change_datetime, change_user_id, entered_on) values (@id , ''Y'', ''B'', @last_name , @first_name , @middle_names , @gender , @birth_datetime , @weight , @brn , @multiple , @birth_order , @nursery_level_code , isnull(@parent_screening_consent , ''N''), isnull(@parent_data_sharing_consent , ''N''), isnull(@consent_given_verbally , ''N''), isnull(@deceased , ''N''), isnull(@visibility , 1), isnull(@deleted , ''N''), isnull(@responsible_facility , @source_facility ), @birthing_facility_id , @protocol_used , @baby_state , @tracking_status , @baby_ehdi_stage , @change_datetime , @change_user_id , getdate())', 'I', 2, 'N', NULL, NULL),
+  (33, 3, 'insert into baby (id, is_person, person_type, last_name, first_name, middle_names, gender, birth_datetime, weight, brn, multiple, birth_order, nursery_level_code, parent_screening_consent, parent_data_sharing_consent, consent_given_verbally, deceased, visibility, deleted, responsible_facility, birthing_facility_id, protocol_used, baby_state, tracking_status, baby_ehdi_stage, gestation_period, total_days_in_any_nicu, current_location, last_coalesce_date, data_entry_complete, deceased_date_dy, deceased_date_mo, deceased_date_yr, national_id, birthdate_dy, birthdate_mo, birthdate_yr, suffix, honorific, preferred_name, job_title, preferred_language_code, system_use_type, party_name, alt_id, preferred_locator, mom_admission, duration_of_labor, delivery_type, baby_discharge, mom_discharge, birth_datetime_option, ht35_UniqueID, change_datetime, change_user_id, entered_on) values (@id , ''Y'', isnull(@person_type , ''B''), @last_name , @first_name , @middle_names , @gender , @birth_datetime , @weight , @brn , @multiple , @birth_order , @nursery_level_code , isnull(@parent_screening_consent , ''N''), isnull(@parent_data_sharing_consent , ''N''), isnull(@consent_given_verbally , ''N''), isnull(@deceased , ''N''), isnull(@visibility , 1), isnull(@deleted , ''N''), isnull(@responsible_facility , @source_facility ), @birthing_facility_id , @protocol_used , @baby_state , @tracking_status , @baby_ehdi_stage , @gestation_period , @total_days_in_any_nicu , @current_location , @last_coalesce_date , @data_entry_complete , @deceased_date_dy , @deceased_date_mo , @deceased_date_yr , @national_id , @birthdate_dy , @birthdate_mo , @birthdate_yr , @suffix , @honorific , @preferred_name , @job_title , @preferred_language_code , @system_use_type , @party_name , @alt_id , @preferred_locator , @mom_admission , @duration_of_labor , @delivery_type , @baby_discharge , @mom_discharge , @birth_datetime_option , @ht35_UniqueID , @change_datetime , @change_user_id , getdate())', 'I', 2, 'N', NULL, NULL),
   (34, 3, 'insert into baby_computed_data (baby_id, change_datetime, change_user_id) values (@id , getdate(), ''merger_process'')', 'I', 3, 'Y', NULL, NULL),
-  (35, 3, 'CSF,baby,last_name,first_name,middle_names,gender,birth_datetime,weight,brn', 'U', 1, 'N', NULL, NULL),
+  (35, 3, 'CSF,baby,last_name,first_name,middle_names,gender,birth_datetime,weight,brn,gestation_period,total_days_in_any_nicu', 'U', 1, 'N', NULL, NULL),
   (71, 7, 'select * from event', 'S', 1, 'N', 'select event.* from event where 1=1 ', NULL),
   (72, 7, 'insert into event (id, baby_id, facility_id, medical_person_id, event_status_code, stage_code, nursery_level_code, event_date, event_type, change_datetime, change_user_id) values (@id , @baby_id , @facility_id , @medical_person_id , @event_status_code , @stage_code , @nursery_level_code , @event_date , @event_type , @change_datetime , @change_user_id )', 'I', 1, 'N', NULL, NULL),
   (73, 7, 'CSF,event,event_date,event_type', 'U', 1, 'N', NULL, NULL),
   (81, 8, 'select * from test', 'S', 1, 'N', 'select test.* from test where 1=1 ', NULL),
-  (82, 8, 'insert into test (ID, event_id, test_type, screener_id, ear, result, test_invalid, click_vs_tone, equip_test_id, merge_source_id, test_date, change_datetime, change_user_id) values (@ID , @event_id , @test_type , @screener_id , @ear , @result , @test_invalid , @click_vs_tone , @equip_test_id , @merge_source_id , @test_date , @change_datetime , @change_user_id )', 'I', 1, 'N', NULL, NULL),
+  (82, 8, 'insert into test (ID, event_id, test_type, screener_id, ear, result, test_invalid, reason_for_invalid, click_vs_tone, wave_v, conduction, tymp_probe_frequency, click_db_level, click_db_level_qualifier, equip_test_id, merge_source_id, test_date, scale, ht35_pkey, change_datetime, change_user_id) values (@ID , @event_id , @test_type , @screener_id , @ear , @result , @test_invalid , @reason_for_invalid , @click_vs_tone , @wave_v , @conduction , @tymp_probe_frequency , @click_db_level , @click_db_level_qualifier , @equip_test_id , @merge_source_id , @test_date , @scale , @ht35_pkey , @change_datetime , @change_user_id )', 'I', 1, 'N', NULL, NULL),
   (83, 8, 'CSF,test,ear,result,test_date', 'U', 1, 'N', NULL, NULL);
 
 INSERT IGNORE INTO Merge_View_Field (ID, view_id, merge_field, dest_field, conv_function, overwrite_option, UI_usage, UI_sequence, merge_level) VALUES
@@ -625,6 +635,8 @@ INSERT IGNORE INTO Merge_View_Field (ID, view_id, merge_field, dest_field, conv_
   (35, 3, 'birth_datetime', 'birth_datetime', NULL, 'N', 'U', 5, NULL),
   (36, 3, 'weight', 'weight', NULL, 'N', 'U', 6, NULL),
   (37, 3, 'brn', 'brn', NULL, 'N', 'U', 7, NULL),
+  (38, 3, 'gestation_period', 'gestation_period', NULL, 'N', 'U', 8, NULL),
+  (39, 3, 'total_days_in_any_nicu', 'total_days_in_any_nicu', NULL, 'N', 'U', 9, NULL),
   (71, 7, 'event_date', 'event_date', NULL, 'N', 'U', 1, NULL),
   (72, 7, 'event_type', 'event_type', NULL, 'N', 'P', 2, NULL),
   (81, 8, 'ear', 'ear', NULL, 'N', 'P', 1, NULL),

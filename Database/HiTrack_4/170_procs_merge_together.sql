@@ -10,8 +10,8 @@
 -- FixSystemPersonCtl and 007 FixUC (an unknown or duplicate physician, audiologist, screener...,
 -- view System_Person 38).
 
--- The system persons (persons with a system use type) as the System_Person merge view names them
--- (HT4Merge Merge_View 38): ReplaceItem deletes the replaced one from it.
+-- The system persons (persons with a system use type), as the System_Person merge view (HT4Merge
+-- Merge_View 38) takes them from Person.
 CREATE OR REPLACE VIEW System_Person AS
 SELECT p.* FROM Person p WHERE p.system_use_type IS NOT NULL;
 

@@ -296,6 +296,42 @@ Public Class DbMergeTests
         Assert.Equal("N", Scalar("select deleted from Party where id = @p0", other))
     End Sub
 
+    ' A baby's transfer file merged into a database without the baby (deleted once the file is
+    ' written) brings its contact, medical id, frequency levels and hearing disposition along.
+    <Fact>
+    Public Sub ATransferFileMergedElsewhereCarriesTheBabysContactMedicalIdLevelsAndHearingDisposition()
+        Dim last As String = UniqueName()
+        Dim born As DateTime = New DateTime(1960, 1, 1, 8, 30, 0).AddDays(New Random().Next(0, 7000))
+        Dim bd As New babyDetail(Main, "admin", 60)
+        Dim baby As Guid = bd.GetNextGuid(), contact As Guid = Guid.NewGuid(), ev As Guid = Guid.NewGuid(), test As Guid = Guid.NewGuid()
+        bd.BabyDetailInsert(baby, last, "Ann", "", "M" & last, New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), MainFacility, Guid.Empty, -1, "",
+                            "N"c, "N"c, 38, "", 3200, "N"c, -1, MainFacility, born, "N"c, "", "", "", "F"c, "admin", Default2Stage,
+                            New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
+        Scalar("insert into Party (id, is_person, party_name) values (@p0, 'Y', @p1)", contact, last & ", Mo")
+        Scalar("insert into Person (id, is_person, last_name, first_name, party_name) values (@p0, 'Y', @p1, 'Mo', @p1)", contact, last)
+        Scalar("insert into Contact_Role (contact_id, for_party_id, contact_role_type, role_start, change_datetime) values (@p0, @p1, 'CAAABBBB-FA1C-4398-9230-045D3CE59657', @p2, @p2)", contact, baby, born)
+        Scalar("insert into Event (id, baby_id, facility_id, event_date, event_type, change_datetime) values (@p0, @p1, @p2, @p3, 'D', @p3)", ev, baby, MainFacility, born)
+        Scalar("insert into Test (ID, event_id, test_type, ear, conduction, test_date, change_datetime) values (@p0, @p1, 'DAF0BBBB-FA1C-4398-9230-045D3CE59604', 'R', 'A', @p2, @p2)", test, ev, born)
+        Scalar("insert into Frequency_Measurement (id, test_id, frequency, db_level, frequency_type, masked, change_datetime) values (@p0, @p1, 1000, 40, 'N', 'N', @p2)", Guid.NewGuid(), test, born)
+        Scalar("insert into Hearing_Disposition (id, baby_id, confirmed, ear, disposition_type, degree_of_loss, date_evaluated, change_datetime) values (@p0, @p1, 'Y', 'L', '0DD0BBBB-FA1C-4398-9230-045D3CE59601', '00DABBBB-FA1C-4398-9230-045D3CE59602', @p2, @p2)", Guid.NewGuid(), baby, born)
+        Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
+        exporter.PlainXMLFormat = True
+        Dim transfer As String = exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder)
+        bd.BabyDetailDelete(baby)
+
+        Dim msg As String = ""
+        Dim importer As New DataTranslator(Main, Merge, MainFacility, Folder & "import.log", MainFacility)
+        importer.SetSessionVariables(AdminId, "admin", 60)
+        Dim fileFacility As Guid = MainFacility, protocol As Guid = Default2Stage
+        Dim batch As Guid = importer.ImportHT4Data(transfer, 0, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, False, False, AdminId, Folder, Folder, fileFacility, New Settings(Main, "admin", 60), protocol)
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(batch, False, True, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, msg))
+
+        Assert.Equal(contact.ToString, Scalar("select contact_id from Contact_Role where for_party_id = @p0", baby).ToString.ToLower)
+        Assert.Equal("M" & last, Scalar("select IDNumber from Person_Assigned_Medical_ID_for_Birth_at_Facility where person_id = @p0", baby))
+        Assert.Equal(40, CInt(Scalar("select db_level from Frequency_Measurement where test_id = @p0 and frequency = 1000", test)))
+        Assert.Equal("00DABBBB-FA1C-4398-9230-045D3CE59602", Scalar("select degree_of_loss from Hearing_Disposition where baby_id = @p0", baby).ToString.ToUpper)
+    End Sub
+
     ' The program's set-up a facility sends along (its dBase files need OleDb, which Mono lacks).
     <Fact>
     Public Sub AFacilitysProgramInfoHoldsItsCodeListsAndTheFacility()
