@@ -48,11 +48,13 @@ BEGIN
     SELECT a.* FROM Address a WHERE a.party_id = party_id ORDER BY a.change_datetime;
 END$$
 
+-- An address always has its type, use and CASS flag (dsHT4Merge, the transfer file, requires them):
+-- domestic, residential and not CASS certified unless given.
 DROP PROCEDURE IF EXISTS procAddressInsert$$
 CREATE PROCEDURE procAddressInsert(IN id CHAR(36), IN party_id CHAR(36), IN status_code VARCHAR(1), IN purpose VARCHAR(20), IN source VARCHAR(64), IN confidence_level DOUBLE, IN start_date_dy INT, IN start_date_mo INT, IN start_date_yr INT, IN end_date_dy INT, IN end_date_mo INT, IN end_date_yr INT, IN address_type VARCHAR(1), IN address_use VARCHAR(1), IN line_1 VARCHAR(64), IN line_2 VARCHAR(64), IN line_3 VARCHAR(64), IN city_state_zip_equiv VARCHAR(64), IN city VARCHAR(32), IN county VARCHAR(100), IN state VARCHAR(2), IN zip VARCHAR(10), IN country VARCHAR(64), IN po_box VARCHAR(32), IN zip4 VARCHAR(4), IN carrier_route_code VARCHAR(5), IN postal_country_code VARCHAR(6), IN postal_state_code VARCHAR(6), IN delivery_point VARCHAR(6), IN longitude DOUBLE, IN latitude DOUBLE, IN CASS_certified VARCHAR(1), IN CASS_certified_on DATETIME, IN change_user_id VARCHAR(30))
 BEGIN
     INSERT INTO Address (id, party_id, status_code, purpose, source, confidence_level, start_date_dy, start_date_mo, start_date_yr, end_date_dy, end_date_mo, end_date_yr, address_type, address_use, line_1, line_2, line_3, city_state_zip_equiv, city, county, state, zip, country, PO_Box, zip4, carrier_route_code, postal_country_code, postal_state_code, delivery_point, longitude, latitude, CASS_certified, CASS_certified_on, change_datetime, change_user_id)
-    VALUES (id, party_id, status_code, purpose, source, confidence_level, start_date_dy, start_date_mo, start_date_yr, end_date_dy, end_date_mo, end_date_yr, address_type, address_use, line_1, line_2, line_3, city_state_zip_equiv, city, county, state, zip, country, po_box, zip4, carrier_route_code, postal_country_code, postal_state_code, delivery_point, longitude, latitude, CASS_certified, CASS_certified_on, NOW(), change_user_id);
+    VALUES (id, party_id, status_code, purpose, source, confidence_level, start_date_dy, start_date_mo, start_date_yr, end_date_dy, end_date_mo, end_date_yr, COALESCE(address_type, 'D'), COALESCE(address_use, 'R'), line_1, line_2, line_3, city_state_zip_equiv, city, county, state, zip, country, po_box, zip4, carrier_route_code, postal_country_code, postal_state_code, delivery_point, longitude, latitude, COALESCE(CASS_certified, 'N'), CASS_certified_on, NOW(), change_user_id);
 END$$
 
 DROP PROCEDURE IF EXISTS procAddressModify$$
@@ -70,8 +72,8 @@ BEGIN
            t.end_date_dy = end_date_dy,
            t.end_date_mo = end_date_mo,
            t.end_date_yr = end_date_yr,
-           t.address_type = address_type,
-           t.address_use = address_use,
+           t.address_type = COALESCE(address_type, t.address_type, 'D'),
+           t.address_use = COALESCE(address_use, t.address_use, 'R'),
            t.line_1 = line_1,
            t.line_2 = line_2,
            t.line_3 = line_3,
@@ -89,7 +91,7 @@ BEGIN
            t.delivery_point = delivery_point,
            t.longitude = longitude,
            t.latitude = latitude,
-           t.CASS_certified = CASS_certified,
+           t.CASS_certified = COALESCE(CASS_certified, t.CASS_certified, 'N'),
            t.CASS_certified_on = CASS_certified_on,
            t.change_datetime = NOW(), t.change_user_id = change_user_id
      WHERE t.id = id;
