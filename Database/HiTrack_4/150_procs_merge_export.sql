@@ -190,31 +190,46 @@ BEGIN
         OR (retrieval_criteria = 1 AND b.birth_datetime BETWEEN start_date AND end_date)
         OR (retrieval_criteria = 2 AND COALESCE(b.record_change_datetime, b.change_datetime) BETWEEN start_date AND end_date));
     IF retrieval_criteria = 3 THEN DELETE FROM tmp_export_baby; END IF;
-    SELECT t.* FROM `address` t WHERE t.party_id IN (SELECT x.id FROM tmp_export_baby x); -- Address
+    -- The babies and the people and organisations their rows name (contacts, medical persons,
+    -- screeners, fitters, responsible persons and organisations, insurers, letter recipients).
+    DROP TEMPORARY TABLE IF EXISTS tmp_export_party;
+    CREATE TEMPORARY TABLE tmp_export_party (id CHAR(36) PRIMARY KEY);
+    INSERT IGNORE INTO tmp_export_party (id) SELECT x.id FROM tmp_export_baby x;
+    INSERT IGNORE INTO tmp_export_party (id) SELECT p.id FROM Party p JOIN Contact_Role t ON p.id = t.contact_id WHERE t.for_party_id IN (SELECT x.id FROM tmp_export_baby x);
+    INSERT IGNORE INTO tmp_export_party (id) SELECT p.id FROM Party p JOIN Recommended_Action t ON p.id IN (t.medical_person_id, t.resp_person_id, t.resp_party_id) WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x);
+    INSERT IGNORE INTO tmp_export_party (id) SELECT p.id FROM Party p JOIN Event t ON p.id = t.medical_person_id WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x);
+    INSERT IGNORE INTO tmp_export_party (id) SELECT p.id FROM Party p JOIN Test t ON p.id = t.screener_id JOIN Event e ON e.id = t.event_id WHERE e.baby_id IN (SELECT x.id FROM tmp_export_baby x);
+    INSERT IGNORE INTO tmp_export_party (id) SELECT p.id FROM Party p JOIN Amplification t ON p.id = t.fitter_id WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x);
+    INSERT IGNORE INTO tmp_export_party (id) SELECT p.id FROM Party p JOIN Hearing_Disposition t ON p.id = t.confirmed_by_person_id WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x);
+    INSERT IGNORE INTO tmp_export_party (id) SELECT p.id FROM Party p JOIN Enrollment t ON p.id = t.with_party_id WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x);
+    INSERT IGNORE INTO tmp_export_party (id) SELECT p.id FROM Party p JOIN Insurance_Policy t ON p.id IN (t.policy_holder_id, t.insurance_carrier_id) WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x);
+    INSERT IGNORE INTO tmp_export_party (id) SELECT p.id FROM Party p JOIN Letter_Copy t ON p.id = t.contact_id WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x);
+    INSERT IGNORE INTO tmp_export_party (id) SELECT p.id FROM Party p JOIN Risk_Indicator_Result t ON p.id = t.source_id JOIN Risk_Indicators r ON r.id = t.indicators_id WHERE r.baby_id IN (SELECT x.id FROM tmp_export_baby x);
+    SELECT t.* FROM `address` t WHERE t.party_id IN (SELECT y.id FROM tmp_export_party y); -- Address
     SELECT t.* FROM `alias` t WHERE t.person_id IN (SELECT x.id FROM tmp_export_baby x); -- Alias
     SELECT t.* FROM `amplification` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- Amplification
     SELECT t.* FROM `audiogram` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- Audiogram
     SELECT t.* FROM `baby` t WHERE t.id IN (SELECT x.id FROM tmp_export_baby x); -- Baby
     SELECT t.* FROM `contact_role` t WHERE t.for_party_id IN (SELECT x.id FROM tmp_export_baby x); -- Contact_Role
-    SELECT t.* FROM `e_mail` t WHERE t.party_id IN (SELECT x.id FROM tmp_export_baby x); -- E_mail
+    SELECT t.* FROM `e_mail` t WHERE t.party_id IN (SELECT y.id FROM tmp_export_party y); -- E_mail
     SELECT t.* FROM `event` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- Event
     SELECT t.* FROM `frequency_measurement` t WHERE t.test_id IN (SELECT s.id FROM Test s JOIN Event e ON e.id = s.event_id JOIN tmp_export_baby x ON x.id = e.baby_id); -- Frequency_Measurement
     SELECT t.* FROM `hearing_disposition` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- Hearing_Disposition
     SELECT t.* FROM `insurance_policy` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- Insurance_Policy
     SELECT t.* FROM `letter_copy` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- Letter_Copy
-    SELECT t.* FROM `party` t WHERE t.id IN (SELECT x.id FROM tmp_export_baby x); -- Party
-    SELECT t.* FROM `person` t WHERE t.id IN (SELECT x.id FROM tmp_export_baby x); -- Person
+    SELECT t.* FROM `party` t WHERE t.id IN (SELECT y.id FROM tmp_export_party y); -- Party
+    SELECT t.* FROM `person` t WHERE t.id IN (SELECT y.id FROM tmp_export_party y); -- Person
     SELECT t.* FROM `person_assigned_medical_id_for_birth_at_facility` t WHERE t.person_id IN (SELECT x.id FROM tmp_export_baby x); -- Person_Assigned_Medical_ID
     SELECT t.* FROM `person_has_ethnicity` t WHERE t.person_id IN (SELECT x.id FROM tmp_export_baby x); -- Person_Has_Ethnicity
     SELECT t.* FROM `person_has_race` t WHERE t.person_id IN (SELECT x.id FROM tmp_export_baby x); -- Person_Has_Race
     SELECT t.* FROM `person_reads_language` t WHERE t.person_id IN (SELECT x.id FROM tmp_export_baby x); -- Person_Reads_Language
-    SELECT t.* FROM `phone_number` t WHERE t.party_id IN (SELECT x.id FROM tmp_export_baby x); -- Phone_Number
+    SELECT t.* FROM `phone_number` t WHERE t.party_id IN (SELECT y.id FROM tmp_export_party y); -- Phone_Number
     SELECT t.* FROM `property` t WHERE t.for_party_id IN (SELECT x.id FROM tmp_export_baby x); -- Property
     SELECT t.* FROM `recommended_action` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- Recommended_Action
     SELECT t.* FROM `risk_indicator_result` t WHERE t.indicators_id IN (SELECT r.id FROM Risk_Indicators r JOIN tmp_export_baby x ON x.id = r.baby_id); -- Risk_Indicator_Result
     SELECT t.* FROM `risk_indicators` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- Risk_Indicators
     SELECT t.* FROM `state_history_record` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- State_History_Record
-    SELECT NULL AS id FROM DUAL WHERE 1 = 0; -- System_Person: no such table
+    SELECT t.* FROM `system_person` t WHERE t.id IN (SELECT y.id FROM tmp_export_party y); -- System_Person
     SELECT t.* FROM `test` t WHERE t.event_id IN (SELECT e.id FROM Event e JOIN tmp_export_baby x ON x.id = e.baby_id); -- Test
     SELECT t.* FROM `transfer` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- Transfer
     SELECT t.* FROM `tracking_status_history_record` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- Tracking_Status_History_Record
@@ -232,6 +247,7 @@ BEGIN
     SELECT t.* FROM `baby_classification` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- Baby_Classification
     SELECT t.* FROM `facility` t WHERE t.id = facility_id; -- Exporting_Facility
     DROP TEMPORARY TABLE IF EXISTS tmp_export_baby;
+    DROP TEMPORARY TABLE IF EXISTS tmp_export_party;
 END$$
 
 -- The core export (flag 1): the babies born between the dates at the facility (or group), with

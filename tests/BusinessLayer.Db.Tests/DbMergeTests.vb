@@ -152,6 +152,10 @@ Public Class DbMergeTests
         Dim staff As Merger = NewMerger()
         Assert.Equal(Merger.BatchStatus.WaitingForManualResolution, staff.ExecuteBatchMerge(twin, False, False, Level, msg))
         Assert.Equal(0, CInt(Scalar("select count(*) from Baby where last_name = @p0 and first_name = 'Ella'", last)))
+        ' listed with its rows to merge among the batches waiting to be resolved; the merged first batch is not
+        Dim listed As DataTable = NewMerger().GetFacilityBatchPendingCounts(Date.Now.AddDays(-300)).Tables("Import_Batch")
+        Assert.Empty(listed.Select("id = '" & first.ToString & "'"))
+        Assert.Equal(2, CInt(listed.Select("id = '" & twin.ToString & "'").Single()("pending_rows")))
 
         Dim waiting As HT4MergeDataSet = staff.GetMergeDataSetByStatus(twin, Merger.MergeRowStatus.WaitingForManualResolution, 0, msg, False, "Baby")
         Assert.Equal(1, waiting.Tables("Baby").Rows.Count)
@@ -264,6 +268,35 @@ Public Class DbMergeTests
         back.ReadXml(exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder), XmlReadMode.IgnoreSchema)
         Assert.Equal("N", back.Tables("Baby").Select("last_name = '" & last & "'").Single()("consent_given_verbally"))
         Assert.Equal(ev.ToString(), back.Tables("Audiogram").Select("baby_id = '" & baby.ToString & "'").Single()("Event_id").ToString())
+    End Sub
+
+    ' A baby's contact goes to the transfer file with the baby: the person the contact role names and
+    ' her address, which the file's data set takes only with its type, use and CASS flag.
+    <Fact>
+    Public Sub ABabysContactGoesToTheTransferFileWithHerAddress()
+        Dim last As String = UniqueName()
+        Dim born As DateTime = New DateTime(1960, 1, 1, 8, 30, 0).AddDays(New Random().Next(0, 7000))
+        Dim bd As New babyDetail(Main, "admin", 60)
+        Dim baby As Guid = bd.GetNextGuid()
+        bd.BabyDetailInsert(baby, last, "Ann", "", "", New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), MainFacility, Guid.Empty, -1, "",
+                            "N"c, "N"c, 38, "", 3200, "N"c, -1, MainFacility, born, "N"c, "", "", "", "F"c, "admin", Default2Stage,
+                            New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
+        Dim pi As New PersonInfo(Main, "admin", 60)
+        Dim mother As Guid = pi.AddPerson(Common.Hash("last_name", last, "first_name", "Mary", "is_person", "Y", "deleted", "N", "gender", "F", "change_user_id", "admin"), MainFacility)
+        pi.AddAddress(Common.Hash("party_id", mother, "line_1", "1 Main St", "city", "Logan", "state", "UT", "zip", "84321", "change_user_id", "admin"))
+        Dim contacts As New Contacts(Main, baby, "B", "A")
+        contacts.SetSessionVariables("admin", 60)
+        contacts.LoadData(baby)
+        Dim msg As String = ""
+        Assert.True(contacts.AddContactRole(mother, New Guid("CAAABBBB-FA1C-4398-9230-045D3CE59657"), msg), msg)
+        Assert.True(contacts.FinishTrans(msg), msg)
+
+        Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
+        exporter.PlainXMLFormat = True
+        Dim back As New HT4MergeDataSet("", HT4MergeDataSet.State.Merge, 0)
+        back.ReadXml(exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder), XmlReadMode.IgnoreSchema)
+        Assert.Equal("Mary", back.Tables("Person").Select("id = '" & mother.ToString & "'").Single()("first_name"))
+        Assert.Equal("Logan", back.Tables("Address").Select("party_id = '" & mother.ToString & "'").Single()("city"))
     End Sub
 
     ' A transfer file holding a baby that moved to a facility the receiving database lacks adds that
