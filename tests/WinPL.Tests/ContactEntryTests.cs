@@ -24,6 +24,15 @@ namespace WinPL.Tests
                 Assert.True(c.Right <= 704 && c.Bottom <= 224, c.Name + " " + c.Bounds);
         }
 
+        // A contact entered without a system role is saved with no system use type, as the person
+        // search's Other People and the transfer file's plain persons take it.
+        [Fact]
+        public void ANewContactIsSavedWithoutASystemUseType()
+        {
+            Display.Ensure();
+            Assert.Equal(DBNull.Value, new PersonDetails().GetPersonFields()["system_use_type"]);
+        }
+
         // The save swaps the boxes' tables into the contacts' data set, which the list's reload
         // then clears; the boxes still on screen must keep their roles.
         [Fact]

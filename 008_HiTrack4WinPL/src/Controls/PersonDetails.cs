@@ -546,7 +546,7 @@ namespace HiTrack_4_Win_PL.Controls
 			fields["alt_id"] = Value(txtAltCode.Text);
 			fields["gender"] = Value(cbxGender.Text);
 			fields["organization"] = DBNull.Value;
-			fields["system_use_type"] = m_system_use_type;
+			fields["system_use_type"] = m_system_use_type == Guid.Empty ? (object)DBNull.Value : m_system_use_type;
 			fields["deceased"] = chkDeceased.Checked ? "Y" : "N";
 			DateTime dob = DateOfBirth;
 			fields["birthdate_yr"] = dob == DateTime.MinValue ? (object)DBNull.Value : dob.Year;
@@ -567,7 +567,7 @@ namespace HiTrack_4_Win_PL.Controls
 			if (m_id != Guid.Empty) fields["id"] = m_id;
 			fields["party_name"] = Value(txtOrganization.Text);
 			fields["alt_id"] = Value(txtAltCode.Text);
-			fields["system_use_type"] = m_system_use_type;
+			fields["system_use_type"] = m_system_use_type == Guid.Empty ? (object)DBNull.Value : m_system_use_type;
 			fields["change_user_id"] = MainForm.Session.User.Name;
 			return fields;
 		}
