@@ -165,6 +165,8 @@ BEGIN
     FROM Import_Batch b
     WHERE (facility_id IS NULL OR b.facility_id = facility_id)
       AND (batch_id IS NULL OR b.id = batch_id)
+      -- the facility's list: the batches with work left (a merged batch's status is 0)
+      AND (batch_id IS NOT NULL OR b.batch_status <> 0)
       AND (oldest_startdate IS NULL OR b.start_datetime >= oldest_startdate)
     ORDER BY b.start_datetime DESC;
     -- The batches' facilities with their name and protocol (003 ImportBatch.AddFacilityInfo).
@@ -194,7 +196,10 @@ BEGIN
     UPDATE Import_Batch b SET b.id = id, b.facility_id = facility_id, b.data_source_id = data_source_id,
         b.start_datetime = start_datetime, b.stop_datetime = stop_datetime, b.error_count = error_count,
         b.warning_count = warning_count, b.batch_status = batch_status, b.source_file = source_file,
-        b.association_method = association_method
+        b.association_method = association_method,
+        -- the batch is saved when its import or merge ends: the rows it still holds to merge
+        b.pending_rows = (SELECT COUNT(*) FROM Baby x WHERE x.batch_id = b.id AND x.merge_status IN (0,2,4,6,11))
+                       + (SELECT COUNT(*) FROM Test x WHERE x.batch_id = b.id AND x.merge_status IN (0,2,4,6,11))
     WHERE b.id = Original_id;
 END$$
 
