@@ -229,7 +229,7 @@ BEGIN
     SELECT t.* FROM `risk_indicator_result` t WHERE t.indicators_id IN (SELECT r.id FROM Risk_Indicators r JOIN tmp_export_baby x ON x.id = r.baby_id); -- Risk_Indicator_Result
     SELECT t.* FROM `risk_indicators` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- Risk_Indicators
     SELECT t.* FROM `state_history_record` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- State_History_Record
-    SELECT t.* FROM `system_person` t WHERE t.id IN (SELECT y.id FROM tmp_export_party y); -- System_Person
+    SELECT NULL AS id FROM DUAL WHERE 1 = 0; -- System_Person: the system persons go as Person rows, where the merge takes them (view 38)
     SELECT t.* FROM `test` t WHERE t.event_id IN (SELECT e.id FROM Event e JOIN tmp_export_baby x ON x.id = e.baby_id); -- Test
     SELECT t.* FROM `transfer` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- Transfer
     SELECT t.* FROM `tracking_status_history_record` t WHERE t.baby_id IN (SELECT x.id FROM tmp_export_baby x); -- Tracking_Status_History_Record

@@ -330,7 +330,8 @@ Public Class DbMergeTests
     End Sub
 
     ' A baby's transfer file merged into a database without the baby (deleted once the file is
-    ' written) brings its contact, medical id, frequency levels and hearing disposition along.
+    ' written) brings its contact, medical id, frequency levels and hearing disposition along; its
+    ' screener, a system person, merges from the file's persons and leaves no staged row behind.
     <Fact>
     Public Sub ATransferFileMergedElsewhereCarriesTheBabysContactMedicalIdLevelsAndHearingDisposition()
         Dim last As String = UniqueName()
@@ -344,7 +345,7 @@ Public Class DbMergeTests
         Scalar("insert into Person (id, is_person, last_name, first_name, party_name) values (@p0, 'Y', @p1, 'Mo', @p1)", contact, last)
         Scalar("insert into Contact_Role (contact_id, for_party_id, contact_role_type, role_start, change_datetime) values (@p0, @p1, 'CAAABBBB-FA1C-4398-9230-045D3CE59657', @p2, @p2)", contact, baby, born)
         Scalar("insert into Event (id, baby_id, facility_id, event_date, event_type, change_datetime) values (@p0, @p1, @p2, @p3, 'D', @p3)", ev, baby, MainFacility, born)
-        Scalar("insert into Test (ID, event_id, test_type, ear, conduction, test_date, change_datetime) values (@p0, @p1, 'DAF0BBBB-FA1C-4398-9230-045D3CE59604', 'R', 'A', @p2, @p2)", test, ev, born)
+        Scalar("insert into Test (ID, event_id, test_type, screener_id, ear, conduction, test_date, change_datetime) values (@p0, @p1, 'DAF0BBBB-FA1C-4398-9230-045D3CE59604', 'F066E1A3-4091-4F04-A595-E4346D0BCF17', 'R', 'A', @p2, @p2)", test, ev, born)
         Scalar("insert into Frequency_Measurement (id, test_id, frequency, db_level, frequency_type, masked, change_datetime) values (@p0, @p1, 1000, 40, 'N', 'N', @p2)", Guid.NewGuid(), test, born)
         Scalar("insert into Hearing_Disposition (id, baby_id, confirmed, ear, disposition_type, degree_of_loss, date_evaluated, change_datetime) values (@p0, @p1, 'Y', 'L', '0DD0BBBB-FA1C-4398-9230-045D3CE59601', '00DABBBB-FA1C-4398-9230-045D3CE59602', @p2, @p2)", Guid.NewGuid(), baby, born)
         Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
@@ -363,6 +364,7 @@ Public Class DbMergeTests
         Assert.Equal("M" & last, Scalar("select IDNumber from Person_Assigned_Medical_ID_for_Birth_at_Facility where person_id = @p0", baby))
         Assert.Equal(40, CInt(Scalar("select db_level from Frequency_Measurement where test_id = @p0 and frequency = 1000", test)))
         Assert.Equal("00DABBBB-FA1C-4398-9230-045D3CE59602", Scalar("select degree_of_loss from Hearing_Disposition where baby_id = @p0", baby).ToString.ToUpper)
+        Assert.Equal(0, CInt(Scalar("select count(*) from HT4Merge..System_Person where batch_id = @p0", batch.ToString)))
     End Sub
 
     ' The program's set-up a facility sends along (its dBase files need OleDb, which Mono lacks).
