@@ -430,11 +430,15 @@ BEGIN
 END$$
 
 -- The batch's babies of a merge status, for Merger's read-ahead loop (exec procMergedbabySelect
--- 'batch', status).
+-- 'batch', status): the id is the HiTrack_4 baby the staged one merged into (a baby matched to
+-- another id keeps its own id here; its match history names the baby), which the loop processes.
 DROP PROCEDURE IF EXISTS procMergedbabySelect$$
 CREATE PROCEDURE procMergedbabySelect(IN batch_id CHAR(36), IN merge_status INT)
 BEGIN
-    SELECT b.* FROM Baby b WHERE b.batch_id = batch_id AND b.merge_status = merge_status ORDER BY b.last_name, b.first_name, b.id;
+    SELECT COALESCE((SELECT h.primary_key FROM HiTrack_4.Match_History_Record h WHERE h.merge_view_id = 3 AND h.batch_id = b.batch_id
+                     AND h.matched_to = b.id ORDER BY h.change_datetime DESC LIMIT 1), b.id) AS id,
+           b.baby_state, b.tracking_status, b.responsible_facility, b.protocol_used
+    FROM Baby b WHERE b.batch_id = batch_id AND b.merge_status = merge_status ORDER BY b.last_name, b.first_name, b.id;
 END$$
 
 -- Runs the SQL the merger queued for a view (view 0: every view) of the batch, oldest first,

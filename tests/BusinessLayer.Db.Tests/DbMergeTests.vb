@@ -367,6 +367,41 @@ Public Class DbMergeTests
         Assert.Equal(0, CInt(Scalar("select count(*) from HT4Merge..System_Person where batch_id = @p0", batch.ToString)))
     End Sub
 
+    ' A transfer file's baby that the receiving database holds under its own id (same name and
+    ' birth) is matched to it: the held baby takes the screening along and, both ears passed, the
+    ' protocol's transitions.
+    <Fact>
+    Public Sub ATransferredBabyHeldUnderAnotherIdTakesItsScreeningAndLeavesNeedInpatientScreening()
+        Dim last As String = UniqueName()
+        Dim born As DateTime = New DateTime(1960, 1, 1, 8, 30, 0).AddDays(New Random().Next(0, 7000))
+        Dim bd As New babyDetail(Main, "admin", 60)
+        Dim sent As Guid = bd.GetNextGuid(), held As Guid = bd.GetNextGuid(), ev As Guid = Guid.NewGuid()
+        bd.BabyDetailInsert(sent, last, "Ann", "", "", New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), MainFacility, Guid.Empty, -1, "",
+                            "N"c, "N"c, 38, "", 3200, "N"c, -1, MainFacility, born, "N"c, "", "", "", "F"c, "admin", Default2Stage,
+                            New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
+        Scalar("insert into Event (id, baby_id, facility_id, stage_code, event_date, event_type, change_datetime) values (@p0, @p1, @p2, 'BBBBBBBB-FA1C-4398-9230-045D3CE59643', @p3, 'S', @p3)", ev, sent, MainFacility, born)
+        For Each ear As String In {"L", "R"}
+            Scalar("insert into Test (ID, event_id, test_type, ear, result, test_invalid, test_date, change_datetime) values (@p0, @p1, 'DAF0BBBB-FA1C-4398-9230-045D3CE59601', @p2, 'FAD0BBBB-FA1C-4398-9230-045D3CE59601', 'N', @p3, @p3)", Guid.NewGuid(), ev, ear, born)
+        Next
+        Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
+        exporter.PlainXMLFormat = True
+        Dim transfer As String = exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder)
+        bd.BabyDetailDelete(sent)
+        bd.BabyDetailInsert(held, last, "Ann", "", "", New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), MainFacility, Guid.Empty, -1, "",
+                            "N"c, "N"c, 38, "", 3200, "N"c, -1, MainFacility, born, "N"c, "", "", "", "F"c, "admin", Default2Stage,
+                            New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
+
+        Dim msg As String = ""
+        Dim importer As New DataTranslator(Main, Merge, MainFacility, Folder & "import.log", MainFacility)
+        importer.SetSessionVariables(AdminId, "admin", 60)
+        Dim fileFacility As Guid = MainFacility, protocol As Guid = Default2Stage
+        Dim batch As Guid = importer.ImportHT4Data(transfer, 0, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, False, False, AdminId, Folder, Folder, fileFacility, New Settings(Main, "admin", 60), protocol)
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(batch, False, True, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, msg))
+
+        Assert.Equal(2, TestsOfBaby(last, "Ann"))
+        Assert.NotEqual("BBBBBBBB-FA1C-4398-9230-045D3CE59643", Scalar("select baby_state from Baby where id = @p0", held).ToString.ToUpper)
+    End Sub
+
     ' The program's set-up a facility sends along (its dBase files need OleDb, which Mono lacks).
     <Fact>
     Public Sub AFacilitysProgramInfoHoldsItsCodeListsAndTheFacility()
