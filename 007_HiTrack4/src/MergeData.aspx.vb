@@ -447,10 +447,10 @@ Public Class MergeData
         Dim strWarning As String = ""
         Dim strFileName As String = Session("MergeFilename").ToString
 
-        ' This is True when ".xml" is absent (IndexOf returns -1) or starts at index 0 or 1. For
-        ' example, "data.etf" gives -1 and takes the supplement path, while "batch.xml" gives 5
-        ' and takes the XML dump path.
-        Dim blImportSupplement As Boolean = (strFileName.ToLower.IndexOf(".xml") <= 1)
+        ' This is True when neither ".xml" nor ".etf4" (an encrypted transfer file) starts past
+        ' index 1. For example, "data.etf" gives -1 and takes the supplement path, while
+        ' "batch.xml" and "batch.etf4" give 5 and take the transfer file's dump path.
+        Dim blImportSupplement As Boolean = (strFileName.ToLower.IndexOf(".xml") <= 1 AndAlso strFileName.ToLower.IndexOf(".etf4") <= 1)
         If blImportSupplement Then
             If ddlMergeEquipment.SelectedItem Is Nothing Then Return False
             Dim shtModel As Int16 = Equipment.GetDataModel(ddlMergeEquipment.SelectedItem.Value)
