@@ -71,6 +71,29 @@ Public Class DbMergeTests
         Return "M" & Guid.NewGuid().ToString("N").Substring(0, 10)
     End Function
 
+    ' A baby as the baby screen adds it, born at the facility (Main Facility unless given); the same
+    ' babyDetail deletes it.
+    Private Shared Sub AddBaby(bd As babyDetail, id As Guid, last As String, born As DateTime, Optional brn As String = "", Optional facility As Guid? = Nothing)
+        bd.BabyDetailInsert(id, last, "Ann", "", brn, New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), If(facility, MainFacility), Guid.Empty, -1, "",
+                            "N"c, "N"c, 38, "", 3200, "N"c, -1, MainFacility, born, "N"c, "", "", "", "F"c, "admin", Default2Stage,
+                            New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
+    End Sub
+
+    ' Tools → Transfer of the babies born on a day, as plain XML.
+    Private Shared Function TransferFile(born As DateTime) As String
+        Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
+        exporter.PlainXMLFormat = True
+        Return exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder)
+    End Function
+
+    ' Merge Data with an XML transfer file source: the file's import into a batch.
+    Private Shared Function ImportTransfer(transfer As String) As Guid
+        Dim importer As New DataTranslator(Main, Merge, MainFacility, Folder & "import.log", MainFacility)
+        importer.SetSessionVariables(AdminId, "admin", 60)
+        Dim fileFacility As Guid = MainFacility, protocol As Guid = Default2Stage
+        Return importer.ImportHT4Data(transfer, 0, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, False, False, AdminId, Folder, Folder, fileFacility, New Settings(Main, "admin", 60), protocol)
+    End Function
+
     <Fact>
     Public Sub ImportedBabiesWithTheirTestsMergeIntoHiTrack4()
         Dim last As String = UniqueName()
@@ -245,42 +268,21 @@ Public Class DbMergeTests
 
     ' A baby added on the baby screen goes to a transfer file (Tools → Transfer) as well, with an
     ' audiogram made as the audiogram editor makes it (its event, then the audiogram of the same id)
-    ' naming its event.
+    ' naming its event, and with its contact: the person the contact role names and her address,
+    ' which the file's data set takes only with its type, use and CASS flag.
     <Fact>
     Public Sub ABabyAddedInTheProgramGoesToATransferFile()
         Dim last As String = UniqueName()
         Dim born As DateTime = New DateTime(1980, 1, 1, 8, 30, 0).AddDays(New Random().Next(0, 7000))
         Dim bd As New babyDetail(Main, "admin", 60)
         Dim baby As Guid = bd.GetNextGuid()
-        bd.BabyDetailInsert(baby, last, "Ann", "", "", New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), MainFacility, Guid.Empty, -1, "",
-                            "N"c, "N"c, 38, "", 3200, "N"c, -1, MainFacility, born, "N"c, "", "", "", "F"c, "admin", Default2Stage,
-                            New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
+        AddBaby(bd, baby, last, born)
         Dim etf As New EventTestFreq(Main, "admin", 60)
         etf.getFreshEventTestFreqDataSet(baby, "A")
         Dim ev As Guid
         Assert.True(etf.insertEvent(ev, MainFacility, Guid.Empty, Guid.Empty, New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59652"), Guid.Empty, born.AddDays(20), "A"))
         Assert.True(etf.insertAudiogram(ev, born.AddDays(20), "First"))
         Assert.True(etf.SaveData(), etf.GetErrorMessages())
-
-        Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
-        exporter.PlainXMLFormat = True
-        Dim back As New HT4MergeDataSet("", HT4MergeDataSet.State.Merge, 0)
-        back.ReadXml(exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder), XmlReadMode.IgnoreSchema)
-        Assert.Equal("N", back.Tables("Baby").Select("last_name = '" & last & "'").Single()("consent_given_verbally"))
-        Assert.Equal(ev.ToString(), back.Tables("Audiogram").Select("baby_id = '" & baby.ToString & "'").Single()("Event_id").ToString())
-    End Sub
-
-    ' A baby's contact goes to the transfer file with the baby: the person the contact role names and
-    ' her address, which the file's data set takes only with its type, use and CASS flag.
-    <Fact>
-    Public Sub ABabysContactGoesToTheTransferFileWithHerAddress()
-        Dim last As String = UniqueName()
-        Dim born As DateTime = New DateTime(1960, 1, 1, 8, 30, 0).AddDays(New Random().Next(0, 7000))
-        Dim bd As New babyDetail(Main, "admin", 60)
-        Dim baby As Guid = bd.GetNextGuid()
-        bd.BabyDetailInsert(baby, last, "Ann", "", "", New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), MainFacility, Guid.Empty, -1, "",
-                            "N"c, "N"c, 38, "", 3200, "N"c, -1, MainFacility, born, "N"c, "", "", "", "F"c, "admin", Default2Stage,
-                            New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
         Dim pi As New PersonInfo(Main, "admin", 60)
         Dim mother As Guid = pi.AddPerson(Common.Hash("last_name", last, "first_name", "Mary", "is_person", "Y", "deleted", "N", "gender", "F", "change_user_id", "admin"), MainFacility)
         pi.AddAddress(Common.Hash("party_id", mother, "line_1", "1 Main St", "city", "Logan", "state", "UT", "zip", "84321", "change_user_id", "admin"))
@@ -291,10 +293,10 @@ Public Class DbMergeTests
         Assert.True(contacts.AddContactRole(mother, New Guid("CAAABBBB-FA1C-4398-9230-045D3CE59657"), msg), msg)
         Assert.True(contacts.FinishTrans(msg), msg)
 
-        Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
-        exporter.PlainXMLFormat = True
         Dim back As New HT4MergeDataSet("", HT4MergeDataSet.State.Merge, 0)
-        back.ReadXml(exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder), XmlReadMode.IgnoreSchema)
+        back.ReadXml(TransferFile(born), XmlReadMode.IgnoreSchema)
+        Assert.Equal("N", back.Tables("Baby").Select("last_name = '" & last & "'").Single()("consent_given_verbally"))
+        Assert.Equal(ev.ToString(), back.Tables("Audiogram").Select("baby_id = '" & baby.ToString & "'").Single()("Event_id").ToString())
         Assert.Equal("Mary", back.Tables("Person").Select("id = '" & mother.ToString & "'").Single()("first_name"))
         Assert.Equal("Logan", back.Tables("Address").Select("party_id = '" & mother.ToString & "'").Single()("city"))
     End Sub
@@ -307,21 +309,13 @@ Public Class DbMergeTests
         Dim born As DateTime = New DateTime(1940, 1, 1, 8, 30, 0).AddDays(New Random().Next(0, 7000))
         Scalar("insert into Party (id, is_person, party_name, deleted, visibility) values (@p0, 'N', @p1, 'N', 1)", other, name)
         Scalar("insert into Facility (id, is_person, party_name, deleted, visibility) values (@p0, 'N', @p1, 'N', 1)", other, name)
-        Dim bd As New babyDetail(Main, "admin", 60)
-        bd.BabyDetailInsert(bd.GetNextGuid(), name, "Ann", "", "", New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), other, Guid.Empty, -1, "",
-                            "N"c, "N"c, 38, "", 3200, "N"c, -1, MainFacility, born, "N"c, "", "", "", "F"c, "admin", Default2Stage,
-                            New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
-        Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
-        exporter.PlainXMLFormat = True
-        Dim transfer As String = exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder)
+        AddBaby(New babyDetail(Main, "admin", 60), Guid.NewGuid(), name, born, facility:=other)
+        Dim transfer As String = TransferFile(born)
         Scalar("delete from Facility where id = @p0", other)
         Scalar("delete from Party where id = @p0", other)
 
         Dim msg As String = ""
-        Dim importer As New DataTranslator(Main, Merge, MainFacility, Folder & "import.log", MainFacility)
-        importer.SetSessionVariables(AdminId, "admin", 60)
-        Dim fileFacility As Guid = MainFacility, protocol As Guid = Default2Stage
-        Dim batch As Guid = importer.ImportHT4Data(transfer, 0, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, False, False, AdminId, Folder, Folder, fileFacility, New Settings(Main, "admin", 60), protocol)
+        Dim batch As Guid = ImportTransfer(transfer)
         NewMerger().ExecuteBatchMerge(batch, False, False, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, msg)
 
         Dim listed As DataRow = New Facility(Main, "admin", 60).FacilityList().Tables("Facility").Select("id = '" & other.ToString & "'").Single()
@@ -338,9 +332,7 @@ Public Class DbMergeTests
         Dim born As DateTime = New DateTime(1960, 1, 1, 8, 30, 0).AddDays(New Random().Next(0, 7000))
         Dim bd As New babyDetail(Main, "admin", 60)
         Dim baby As Guid = bd.GetNextGuid(), contact As Guid = Guid.NewGuid(), ev As Guid = Guid.NewGuid(), test As Guid = Guid.NewGuid()
-        bd.BabyDetailInsert(baby, last, "Ann", "", "M" & last, New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), MainFacility, Guid.Empty, -1, "",
-                            "N"c, "N"c, 38, "", 3200, "N"c, -1, MainFacility, born, "N"c, "", "", "", "F"c, "admin", Default2Stage,
-                            New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
+        AddBaby(bd, baby, last, born, "M" & last)
         Scalar("insert into Party (id, is_person, party_name) values (@p0, 'Y', @p1)", contact, last & ", Mo")
         Scalar("insert into Person (id, is_person, last_name, first_name, party_name) values (@p0, 'Y', @p1, 'Mo', @p1)", contact, last)
         Scalar("insert into Contact_Role (contact_id, for_party_id, contact_role_type, role_start, change_datetime) values (@p0, @p1, 'CAAABBBB-FA1C-4398-9230-045D3CE59657', @p2, @p2)", contact, baby, born)
@@ -348,16 +340,11 @@ Public Class DbMergeTests
         Scalar("insert into Test (ID, event_id, test_type, screener_id, ear, conduction, test_date, change_datetime) values (@p0, @p1, 'DAF0BBBB-FA1C-4398-9230-045D3CE59604', 'F066E1A3-4091-4F04-A595-E4346D0BCF17', 'R', 'A', @p2, @p2)", test, ev, born)
         Scalar("insert into Frequency_Measurement (id, test_id, frequency, db_level, frequency_type, masked, change_datetime) values (@p0, @p1, 1000, 40, 'N', 'N', @p2)", Guid.NewGuid(), test, born)
         Scalar("insert into Hearing_Disposition (id, baby_id, confirmed, ear, disposition_type, degree_of_loss, date_evaluated, change_datetime) values (@p0, @p1, 'Y', 'L', '0DD0BBBB-FA1C-4398-9230-045D3CE59601', '00DABBBB-FA1C-4398-9230-045D3CE59602', @p2, @p2)", Guid.NewGuid(), baby, born)
-        Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
-        exporter.PlainXMLFormat = True
-        Dim transfer As String = exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder)
+        Dim transfer As String = TransferFile(born)
         bd.BabyDetailDelete(baby)
 
         Dim msg As String = ""
-        Dim importer As New DataTranslator(Main, Merge, MainFacility, Folder & "import.log", MainFacility)
-        importer.SetSessionVariables(AdminId, "admin", 60)
-        Dim fileFacility As Guid = MainFacility, protocol As Guid = Default2Stage
-        Dim batch As Guid = importer.ImportHT4Data(transfer, 0, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, False, False, AdminId, Folder, Folder, fileFacility, New Settings(Main, "admin", 60), protocol)
+        Dim batch As Guid = ImportTransfer(transfer)
         Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(batch, False, True, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, msg))
 
         Assert.Equal(contact.ToString, Scalar("select contact_id from Contact_Role where for_party_id = @p0", baby).ToString.ToLower)
@@ -376,26 +363,17 @@ Public Class DbMergeTests
         Dim born As DateTime = New DateTime(1960, 1, 1, 8, 30, 0).AddDays(New Random().Next(0, 7000))
         Dim bd As New babyDetail(Main, "admin", 60)
         Dim sent As Guid = bd.GetNextGuid(), held As Guid = bd.GetNextGuid(), ev As Guid = Guid.NewGuid()
-        bd.BabyDetailInsert(sent, last, "Ann", "", "", New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), MainFacility, Guid.Empty, -1, "",
-                            "N"c, "N"c, 38, "", 3200, "N"c, -1, MainFacility, born, "N"c, "", "", "", "F"c, "admin", Default2Stage,
-                            New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
+        AddBaby(bd, sent, last, born)
         Scalar("insert into Event (id, baby_id, facility_id, stage_code, event_date, event_type, change_datetime) values (@p0, @p1, @p2, 'BBBBBBBB-FA1C-4398-9230-045D3CE59643', @p3, 'S', @p3)", ev, sent, MainFacility, born)
         For Each ear As String In {"L", "R"}
             Scalar("insert into Test (ID, event_id, test_type, ear, result, test_invalid, test_date, change_datetime) values (@p0, @p1, 'DAF0BBBB-FA1C-4398-9230-045D3CE59601', @p2, 'FAD0BBBB-FA1C-4398-9230-045D3CE59601', 'N', @p3, @p3)", Guid.NewGuid(), ev, ear, born)
         Next
-        Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
-        exporter.PlainXMLFormat = True
-        Dim transfer As String = exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder)
+        Dim transfer As String = TransferFile(born)
         bd.BabyDetailDelete(sent)
-        bd.BabyDetailInsert(held, last, "Ann", "", "", New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), MainFacility, Guid.Empty, -1, "",
-                            "N"c, "N"c, 38, "", 3200, "N"c, -1, MainFacility, born, "N"c, "", "", "", "F"c, "admin", Default2Stage,
-                            New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
+        AddBaby(bd, held, last, born)
 
         Dim msg As String = ""
-        Dim importer As New DataTranslator(Main, Merge, MainFacility, Folder & "import.log", MainFacility)
-        importer.SetSessionVariables(AdminId, "admin", 60)
-        Dim fileFacility As Guid = MainFacility, protocol As Guid = Default2Stage
-        Dim batch As Guid = importer.ImportHT4Data(transfer, 0, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, False, False, AdminId, Folder, Folder, fileFacility, New Settings(Main, "admin", 60), protocol)
+        Dim batch As Guid = ImportTransfer(transfer)
         Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(batch, False, True, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, msg))
 
         Assert.Equal(2, TestsOfBaby(last, "Ann"))
