@@ -4,7 +4,7 @@
 <html>
 <head runat="server"><title>Login</title></head>
 <body>
-  <form id="Form1" runat="server">
+  <form id="Form1" runat="server" action="Login.aspx">
     <h3>Login</h3>
     <div><asp:Label ID="lblErrorMsg" runat="server" /></div>
     <div><uc:Login ID="Login1" runat="server" /></div>
