@@ -72,6 +72,10 @@ Public Class HiTrackSetup
                 AddHandler m_Section.Load, Sub(s As Object, e As EventArgs) CType(m_Section, Controls.NurseryGroup).BindDSForNurseryGroupDDL(True)
                 AddHandler m_Section.Load, Sub(s As Object, e As EventArgs) CType(m_Section, Controls.NurseryGroup).BindDSForNurseryGroups()
             Case FACILITY_SETTINGS
+                ' Its Init rebuilt the list an earlier opening kept in the session: drop that and make it anew.
+                CType(m_Section, GenericSettingsUsage).ClearLastSessionVars()
+                phSection.Controls.Remove(m_Section)
+                Page_Init(Me, EventArgs.Empty)
                 Dim sc As SessionContext = CType(Session("sessionContext"), SessionContext)
                 CType(m_Section, GenericSettingsUsage).LoadData("Facility Settings", sc.Facility.Settings.GetSettingsDataSet(sc.Facility.Id, "F").Tables("NiceParameters"), "F")
         End Select
