@@ -222,16 +222,18 @@ Public MustInherit Class ReportLauncherBase
     End Function
 
     ''' <summary>
-    ''' Renders rpt with ds to a PDF in the temporary reports folder and opens it. The explanation is
-    ''' shown when asked for; contact_section (when named) is shown only when contacts are included.
+    ''' Renders rpt with ds to a PDF in the temporary reports folder and opens it. The explanation (of
+    ''' made, the report that gave ds, when it is not the launcher's own) is shown when asked for;
+    ''' contact_section (when named) is shown only when contacts are included.
     ''' </summary>
-    Protected Sub ShowCrystal(ByVal rpt As ReportClass, ByVal ds As DataSet, ByVal contact_section As String, Optional ByVal explanation_section As String = "ExplanationSection")
+    Protected Sub ShowCrystal(ByVal rpt As ReportClass, ByVal ds As DataSet, ByVal contact_section As String, Optional ByVal explanation_section As String = "ExplanationSection", Optional ByVal made As IReport = Nothing)
         Dim version As TextObject = TryCast(rpt.ReportDefinition.Sections(0).ReportObjects("HTVersionInfo"), TextObject)
         If version IsNot Nothing Then version.Text = "HI*TRACK Web 4.5.2"
         Dim explanation As System.Reflection.PropertyInfo = rpt.GetType.GetProperty(explanation_section)
         If explanation IsNot Nothing AndAlso ReportGeneralCondition1.getMethodDesc Then
             Dim section As Section = CType(explanation.GetValue(rpt, Nothing), Section)
-            Report.SetExplanationText(section)
+            If made Is Nothing Then made = Report
+            made.SetExplanationText(section)
         End If
         rpt.SetDataSource(ds)
         rpt.Refresh()

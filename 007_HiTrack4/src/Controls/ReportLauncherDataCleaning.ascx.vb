@@ -12,6 +12,11 @@ Public Class ReportLauncherDataCleaning
         Return New DuplicateMedicalIdReport(Common.ConnectionString)
     End Function
 
+    ''' <summary>Preselects the data cleaning report chosen in the report list.</summary>
+    Protected Overrides Sub SetupSpecific(ByVal ddl As DataSet)
+        ReportGeneralCondition1.SelectDataCleaningReport = CType(CInt(Session("SelectedReportType")), ReportGeneralCondition.DATACLEANING_TYPE)
+    End Sub
+
     Protected Overrides Sub RunReport(ByVal sortBy As String, ByVal sortByName As String)
         Dim ds As DataSet
         If ReportGeneralCondition1.SelectedDataCleaningReportType = ReportGeneralCondition.DATACLEANING_TYPE.PROBABLE_DUP Then
@@ -22,7 +27,7 @@ Public Class ReportLauncherDataCleaning
                 Common.PopupMessage(Response, "No Data Retrieved. Search criteria is too narrow. Please widen your criteria")
                 Exit Sub
             End If
-            ShowCrystal(New ProbableDuplicates, ds, Nothing)
+            ShowCrystal(New ProbableDuplicates, ds, Nothing, made:=rpt)
         Else
             Dim rpt As DuplicateMedicalIdReport = CType(Report, DuplicateMedicalIdReport)
             ds = rpt.GenerateDataCleaningReport(whereClause(), sc.Facility.Name, "Medical Id", criteria())
