@@ -133,4 +133,44 @@ Public Class WebPLTests
         Assert.Same(first, Common.GetBLObject("Contacts", context.Session, 1, party, "B", "A"))
         Assert.NotSame(first, Common.GetBLObject("Contacts", context.Session, 1, Guid.NewGuid, "B", "A"))
     End Sub
+
+    ' Every entry of the report list opens its launcher: none goes to the user defined report
+    ' launcher with an id that is not a saved report's (Guid).
+    <Fact>
+    Public Sub ReportList_EveryEntryOpensItsLauncher()
+        Common.ConnectionString = TestDb.ConnectionString
+        ' The test folder as the site's root, so the web settings the list reads can be read.
+        AppDomain.CurrentDomain.SetData(".appVPath", "/")
+        AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory)
+        Dim context As New System.Web.HttpContext(New System.Web.HttpRequest("", "http://localhost/", ""), New System.Web.HttpResponse(New IO.StringWriter))
+        System.Web.SessionState.SessionStateUtility.AddHttpSessionStateToContext(context, New System.Web.SessionState.HttpSessionStateContainer("s",
+            New System.Web.SessionState.SessionStateItemCollection, New System.Web.HttpStaticObjectsCollection, 20, True,
+            System.Web.HttpCookieMode.UseCookies, System.Web.SessionState.SessionStateMode.InProc, False))
+        System.Web.HttpContext.Current = context
+        Dim host As New System.Web.UI.Page
+        host.ProcessRequest(context)
+        Dim list As New ShownReportList(host)
+        For Each table As DataTable In CType(context.Session("dsReportCompleteList"), DataSet).Tables
+            For Each entry As DataRow In table.Rows
+                Dim target As String = list.Open(entry("ReportID").ToString)
+                Dim id As Guid
+                If target.Contains("ReportLauncherUserDefinedReport.aspx") Then Assert.True(Guid.TryParse(target.Split("="c)(1), id), entry("Report_Title").ToString & " opens " & target)
+            Next
+        Next
+    End Sub
+
+    ' The report list as its first request shows it; Open Report on an entry gives the page it goes to.
+    Private Class ShownReportList
+        Inherits Controls.ReportList
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            tabReportCategories = New Menu : mvReportGrids = New MultiView : hidSelectedReportID = New HiddenField
+            OnInit(EventArgs.Empty)
+        End Sub
+        Public Function Open(ByVal id As String) As String
+            hidSelectedReportID.Value = id
+            btnSelect_Click(Nothing, EventArgs.Empty)
+            Return Response.RedirectLocation
+        End Function
+    End Class
 End Class

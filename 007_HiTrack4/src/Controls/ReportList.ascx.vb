@@ -36,6 +36,12 @@ Partial Public Class ReportList
         'get report dataset on postback
         If Not IsPostBack Then
             dsReportCompleteList = ReportCommon.GetReportCompleteList(Common.ConnectionString)
+            ' Custom Duplicates (19) and Lab Testing (20) have launchers in the desktop client only.
+            For Each tbl As DataTable In dsReportCompleteList.Tables
+                For Each row As DataRow In tbl.Select()
+                    If row("ReportID").ToString = "19" OrElse row("ReportID").ToString = "20" Then tbl.Rows.Remove(row)
+                Next
+            Next
             Session("dsReportCompleteList") = dsReportCompleteList
         Else
             'retrieve report complete list in case we need it
