@@ -174,8 +174,9 @@ END$$
 -- Export (DACBabyExport, HTBabyInfoExporter, DacProgramInfoExport, HTExportHistoryManager)
 -- ---------------------------------------------------------------------------------------------
 -- The facility's babies (responsible or born there) born (retrieval_criteria 1) or changed (2)
--- between the dates, and their rows, one result set per dsHT4Merge table in DACBabyExport's
--- order; the code lists; the facility; the exporting facility.
+-- between the dates, narrowed by where_clause (SQL text on the table baby, " and baby.id in ...",
+-- as the baby basket's export gives it), and their rows, one result set per dsHT4Merge table in
+-- DACBabyExport's order; the code lists; the facility; the exporting facility.
 DROP PROCEDURE IF EXISTS procHTExportBabyInfo$$
 CREATE PROCEDURE procHTExportBabyInfo(IN retrieval_criteria INT, IN start_date DATETIME, IN end_date DATETIME, IN facility_id CHAR(36), IN where_clause VARCHAR(8000))
 BEGIN
@@ -190,6 +191,12 @@ BEGIN
         OR (retrieval_criteria = 1 AND b.birth_datetime BETWEEN start_date AND end_date)
         OR (retrieval_criteria = 2 AND COALESCE(b.record_change_datetime, b.change_datetime) BETWEEN start_date AND end_date));
     IF retrieval_criteria = 3 THEN DELETE FROM tmp_export_baby; END IF;
+    IF IFNULL(TRIM(where_clause), '') <> '' THEN
+        SET @ht_sql = CONCAT('DELETE FROM tmp_export_baby WHERE id NOT IN (SELECT baby.id FROM Baby baby WHERE 1 = 1 ', where_clause, ')');
+        PREPARE ht_stmt FROM @ht_sql;
+        EXECUTE ht_stmt;
+        DEALLOCATE PREPARE ht_stmt;
+    END IF;
     -- The babies and the people and organisations their rows name (contacts, medical persons,
     -- screeners, fitters, responsible persons and organisations, insurers, letter recipients).
     DROP TEMPORARY TABLE IF EXISTS tmp_export_party;

@@ -301,6 +301,28 @@ Public Class DbMergeTests
         Assert.Equal("Logan", back.Tables("Address").Select("party_id = '" & mother.ToString & "'").Single()("city"))
     End Sub
 
+    ' Baby Basket's transfer file holds the basket's babies alone, not one born between them.
+    <Fact>
+    Public Sub ABabyBasketsTransferFileHoldsTheBasketsBabiesAlone()
+        Dim last As String = UniqueName()
+        Dim born As DateTime = New DateTime(1920, 1, 1, 8, 30, 0).AddDays(New Random().Next(0, 7000))
+        Dim bd As New babyDetail(Main, "admin", 60)
+        Dim user As Guid = Guid.NewGuid(), basket As New BabyBasket(Main, user)
+        Dim ids As Guid() = {bd.GetNextGuid(), bd.GetNextGuid(), bd.GetNextGuid()}
+        For i As Integer = 0 To 2
+            AddBaby(bd, ids(i), last, born.AddDays(i))
+        Next
+        basket.AddBabyToBabyBasket(ids(0))
+        basket.AddBabyToBabyBasket(ids(2))
+        Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
+        exporter.PlainXMLFormat = True
+        Directory.CreateDirectory(Folder)
+
+        Dim back As New HT4MergeDataSet("", HT4MergeDataSet.State.Merge, 0)
+        back.ReadXml(exporter.ExportBabyInfoBasedBabyBasket(Folder, user), XmlReadMode.IgnoreSchema)
+        Assert.Equal({ids(0).ToString, ids(2).ToString}.OrderBy(Function(s) s), back.Tables("Baby").Rows.Cast(Of DataRow).Select(Function(r) r("id").ToString).OrderBy(Function(s) s))
+    End Sub
+
     ' A transfer file holding a baby that moved to a facility the receiving database lacks adds that
     ' facility when it merges, visible and not deleted as Setup's facility list reads it.
     <Fact>
