@@ -27,12 +27,13 @@ namespace HiTrack_4_Win_PL.Controls
 
 		/// --------------------------------------------------------------------------------
 		/// <summary>
-		/// Gets or sets the folder path.
+		/// Gets or sets the folder path. A path is given with a trailing separator, as the
+		///   callers join it to a file name as text.
 		/// </summary>
 		/// --------------------------------------------------------------------------------
 		public string Path
 		{
-			get {return txtPath.Text;}
+			get {return txtPath.Text.Length == 0 || txtPath.Text.EndsWith(System.IO.Path.DirectorySeparatorChar.ToString()) ? txtPath.Text : txtPath.Text + System.IO.Path.DirectorySeparatorChar;}
 			set {txtPath.Text = value;}
 		}
 
