@@ -2,32 +2,44 @@ using System;
 using System.IO;
 using HiTrack_4.BusinessLayer;
 using HiTrack_4_Win_PL.Controls.HTExport;
+using HiTrack_4_Win_PL.Forms;
 using Xunit;
 
 namespace WinPL.Tests
 {
-    /// <summary>Tools, State/Regional Transfer: the transfer file is written where the user chose.</summary>
+    /// <summary>
+    /// Tools, State/Regional Transfer: the transfer file is written in the folder the user chose,
+    /// starting from the Transfer path saved under Default Paths.
+    /// </summary>
     public class TransferTests
     {
         [Fact]
         public void TheTransferFileLiesInTheChosenFolder()
         {
             Display.Ensure();
-            string connection = TestDb.ConnectionString;
+            // as the program's saved connection: a new setting's id is read on a second connection
+            string connection = TestDb.ConnectionString + ";Persist Security Info=True";
             string root = Path.Combine(Path.GetTempPath(), "ht4-transfer-" + Guid.NewGuid().ToString("N"));
+            string saved = Path.Combine(root, "State");
             Directory.CreateDirectory(Path.Combine(root, "Transfer"));
+            Directory.CreateDirectory(saved);
+            Guid facility = new Guid("115A570F-AA48-547A-B5AE-B920032BB189"), admin = new Guid("B7CC33E8-1D38-53AB-8357-F456BE15A8C6");
             Settings settings = new Settings(connection, "admin", 60);
-            HTBabyInfoExporter exporter = new HTBabyInfoExporter(connection, root, new Guid("115A570F-AA48-547A-B5AE-B920032BB189"), "Main Facility",
-                new Guid("B7CC33E8-1D38-53AB-8357-F456BE15A8C6"), "admin", ref settings, 60);
+            settings.LoadData();
+            // the user's Transfer path as Settings, Default Paths keeps it, without a trailing separator
+            settings.AddorModifySetting(new Guid("4415242A-BBBB-4398-9230-045D3CE59632"), "U", admin, saved, saved);
+            MainForm.Session.Facility.Id = facility;
+            MainForm.Session.Facility.Settings = settings;
+            MainForm.Session.User.Id = admin;
+            HTBabyInfoExporter exporter = new HTBabyInfoExporter(connection, root, facility, "Main Facility", admin, "admin", ref settings, 60);
             exporter.ApplicationRootPath = root;
             exporter.PlainXMLFormat = true;
             HTExportSelection selection = new HTExportSelection();
-            // as Tools does it: the screen offers the program's Transfer folder, without a trailing separator
             selection.LoadExportSelectionUI(exporter);
 
             string made = selection.ExportData(exporter);
 
-            Assert.Equal(Path.Combine(root, "Transfer"), Path.GetDirectoryName(made));
+            Assert.Equal(saved, Path.GetDirectoryName(made));
             Assert.True(File.Exists(made));
         }
     }

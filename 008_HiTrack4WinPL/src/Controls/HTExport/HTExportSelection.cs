@@ -2,6 +2,7 @@ using System;
 using System.IO;
 using System.Windows.Forms;
 using HiTrack_4.BusinessLayer;
+using HiTrack_4_Win_PL.Forms;
 
 namespace HiTrack_4_Win_PL.Controls.HTExport
 {
@@ -22,14 +23,21 @@ namespace HiTrack_4_Win_PL.Controls.HTExport
             InitializeComponent();
         }
 
-        /// <summary>Shows the default choice and the exporter's folder for the facility.</summary>
+        /// <summary>
+        /// Shows the default choice and the folder: the Transfer path saved under Default Paths when
+        /// it exists (as the baby basket reads it), else Transfer beside the program.
+        /// </summary>
         public void LoadExportSelectionUI(HTBabyInfoExporter exporter)
         {
             rdoStandard.Checked = true;
             dtpFrom.Value = DateTime.Today.AddMonths(-1);
             dtpTo.Value = DateTime.Today;
             chkPlainXML.Checked = exporter.PlainXMLFormat;
-            if (fdFolder.Path == null || fdFolder.Path.Trim().Length == 0)
+            bool noSetting = false;
+            string saved = MainForm.Session.Facility.Settings.RequestSettingValue("Transfer_path", Guid.Empty, MainForm.Session.Facility.Id, Guid.Empty, MainForm.Session.User.Id, ref noSetting);
+            if (Directory.Exists(saved))
+                fdFolder.Path = saved;
+            else if (fdFolder.Path == null || fdFolder.Path.Trim().Length == 0)
                 fdFolder.Path = Path.Combine(exporter.ApplicationRootPath, "Transfer");
             lblEncryption.Visible = false;
             Enabled = true;
