@@ -323,9 +323,10 @@ Public Class DbMergeTests
         Assert.Equal("N", Scalar("select deleted from Party where id = @p0", other))
     End Sub
 
-    ' A baby's transfer file merged into a database without the baby (deleted once the file is
-    ' written) brings its contact, medical id, frequency levels and hearing disposition along; its
-    ' screener, a system person, merges from the file's persons and leaves no staged row behind.
+    ' A baby's transfer file merged into a database without the baby and its contact (deleted once
+    ' the file is written) brings its contact (deceased on the day sent), medical id, frequency
+    ' levels and hearing disposition along; its screener, a system person, merges from the file's
+    ' persons and leaves no staged row behind.
     <Fact>
     Public Sub ATransferFileMergedElsewhereCarriesTheBabysContactMedicalIdLevelsAndHearingDisposition()
         Dim last As String = UniqueName()
@@ -334,7 +335,7 @@ Public Class DbMergeTests
         Dim baby As Guid = bd.GetNextGuid(), contact As Guid = Guid.NewGuid(), ev As Guid = Guid.NewGuid(), test As Guid = Guid.NewGuid()
         AddBaby(bd, baby, last, born, "M" & last)
         Scalar("insert into Party (id, is_person, party_name) values (@p0, 'Y', @p1)", contact, last & ", Mo")
-        Scalar("insert into Person (id, is_person, last_name, first_name, party_name) values (@p0, 'Y', @p1, 'Mo', @p1)", contact, last)
+        Scalar("insert into Person (id, is_person, last_name, first_name, party_name, deceased, deceased_date_dy, deceased_date_mo, deceased_date_yr) values (@p0, 'Y', @p1, 'Mo', @p1, 'Y', 15, 12, 2020)", contact, last)
         Scalar("insert into Contact_Role (contact_id, for_party_id, contact_role_type, role_start, change_datetime) values (@p0, @p1, 'CAAABBBB-FA1C-4398-9230-045D3CE59657', @p2, @p2)", contact, baby, born)
         Scalar("insert into Event (id, baby_id, facility_id, event_date, event_type, change_datetime) values (@p0, @p1, @p2, @p3, 'D', @p3)", ev, baby, MainFacility, born)
         Scalar("insert into Test (ID, event_id, test_type, screener_id, ear, conduction, test_date, change_datetime) values (@p0, @p1, 'DAF0BBBB-FA1C-4398-9230-045D3CE59604', 'F066E1A3-4091-4F04-A595-E4346D0BCF17', 'R', 'A', @p2, @p2)", test, ev, born)
@@ -342,12 +343,16 @@ Public Class DbMergeTests
         Scalar("insert into Hearing_Disposition (id, baby_id, confirmed, ear, disposition_type, degree_of_loss, date_evaluated, change_datetime) values (@p0, @p1, 'Y', 'L', '0DD0BBBB-FA1C-4398-9230-045D3CE59601', '00DABBBB-FA1C-4398-9230-045D3CE59602', @p2, @p2)", Guid.NewGuid(), baby, born)
         Dim transfer As String = TransferFile(born)
         bd.BabyDetailDelete(baby)
+        Scalar("delete from Person where id = @p0", contact)
+        Scalar("delete from Party where id = @p0", contact)
 
         Dim msg As String = ""
         Dim batch As Guid = ImportTransfer(transfer)
         Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(batch, False, True, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, msg))
 
         Assert.Equal(contact.ToString, Scalar("select contact_id from Contact_Role where for_party_id = @p0", baby).ToString.ToLower)
+        Assert.Equal("Y", Scalar("select deceased from Person where id = @p0", contact))
+        Assert.Equal(15, CInt(Scalar("select deceased_date_dy from Person where id = @p0", contact)))
         Assert.Equal("M" & last, Scalar("select IDNumber from Person_Assigned_Medical_ID_for_Birth_at_Facility where person_id = @p0", baby))
         Assert.Equal(40, CInt(Scalar("select db_level from Frequency_Measurement where test_id = @p0 and frequency = 1000", test)))
         Assert.Equal("00DABBBB-FA1C-4398-9230-045D3CE59602", Scalar("select degree_of_loss from Hearing_Disposition where baby_id = @p0", baby).ToString.ToUpper)

@@ -1581,6 +1581,8 @@ Partial Public Class DacHT4Merge
         Me.SqlInsertCommand20.Parameters.Add(New System.Data.SqlClient.SqlParameter("@person_type", System.Data.SqlDbType.VarChar, 50, "person_type"))
         Me.SqlInsertCommand20.Parameters.Add(New System.Data.SqlClient.SqlParameter("@deceased_date_mo", System.Data.SqlDbType.TinyInt, 1, "deceased_date_mo"))
         Me.SqlInsertCommand20.Parameters.Add(New System.Data.SqlClient.SqlParameter("@deceased_date_yr", System.Data.SqlDbType.SmallInt, 2, "deceased_date_yr"))
+        Me.SqlInsertCommand20.Parameters.Add(New System.Data.SqlClient.SqlParameter("@deceased", System.Data.SqlDbType.VarChar, 50, "deceased"))
+        Me.SqlInsertCommand20.Parameters.Add(New System.Data.SqlClient.SqlParameter("@deceased_date_dy", System.Data.SqlDbType.TinyInt, 1, "deceased_date_dy"))
         Me.SqlInsertCommand20.Parameters.Add(New System.Data.SqlClient.SqlParameter("@last_name", System.Data.SqlDbType.VarChar, 50, "last_name"))
         Me.SqlInsertCommand20.Parameters.Add(New System.Data.SqlClient.SqlParameter("@first_name", System.Data.SqlDbType.VarChar, 50, "first_name"))
         Me.SqlInsertCommand20.Parameters.Add(New System.Data.SqlClient.SqlParameter("@middle_names", System.Data.SqlDbType.VarChar, 50, "middle_names"))

@@ -83,6 +83,10 @@ Partial Public Class dsHT4Merge
         
         Private columneducation_level As Global.System.Data.DataColumn
         
+        Private columndeceased As Global.System.Data.DataColumn
+        
+        Private columndeceased_date_dy As Global.System.Data.DataColumn
+        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New()
@@ -536,6 +540,8 @@ Partial Public Class dsHT4Merge
             Me.columnrole_end = MyBase.Columns("role_end")
             Me.columnht35_pkey = MyBase.Columns("ht35_pkey")
             Me.columneducation_level = MyBase.Columns("education_level")
+            Me.columndeceased = MyBase.Columns("deceased")
+            Me.columndeceased_date_dy = MyBase.Columns("deceased_date_dy")
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
@@ -611,6 +617,10 @@ Partial Public Class dsHT4Merge
             MyBase.Columns.Add(Me.columnht35_pkey)
             Me.columneducation_level = New Global.System.Data.DataColumn("education_level", GetType(Global.System.Guid), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columneducation_level)
+            Me.columndeceased = New Global.System.Data.DataColumn("deceased", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columndeceased)
+            Me.columndeceased_date_dy = New Global.System.Data.DataColumn("deceased_date_dy", GetType(Byte), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columndeceased_date_dy)
             Me.Constraints.Add(New Global.System.Data.UniqueConstraint("PersonPK", New Global.System.Data.DataColumn() {Me.columnid}, true))
             Me.columnid.AllowDBNull = false
             Me.columnid.Unique = true
