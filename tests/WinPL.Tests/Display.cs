@@ -3,6 +3,9 @@ using System.Diagnostics;
 using System.IO;
 using System.Threading;
 
+// Windows Forms under Mono takes one UI thread: the tests' controls and forms are made one test at a time.
+[assembly: Xunit.CollectionBehavior(DisableTestParallelization = true)]
+
 namespace WinPL.Tests
 {
     /// <summary>

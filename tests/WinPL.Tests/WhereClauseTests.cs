@@ -1,6 +1,9 @@
 using System;
 using System.Data;
+using System.Windows.Forms;
+using HiTrack_4_Reports.Reports;
 using HiTrack_4_Win_PL.Controls;
+using HiTrack_4_Win_PL.Controls.ReportCondition;
 using Xunit;
 
 namespace WinPL.Tests
@@ -43,6 +46,41 @@ namespace WinPL.Tests
         public void NothingTickedMatchesNoRow()
         {
             Assert.Equal("facility_id in (NULL)", List(false, false).GenerateWhereClause("facility_id"));
+        }
+
+        // The Advanced Selection Criteria grid: clicked while empty and left for the dates, then
+        // given two conditions (the second current), then emptied by deleting them.
+        [Fact]
+        public void TheEmptyCriteriaGridIsLeftAndTakesConditions()
+        {
+            Display.Ensure();
+            using (Form launcher = new Form())
+            {
+                ReportExtraConditionGrid criteria = new ReportExtraConditionGrid();
+                TextBox dates = new TextBox();
+                launcher.Controls.Add(criteria);
+                launcher.Controls.Add(dates);
+                launcher.Show();
+                DataGrid grid = (DataGrid)criteria.Controls["dgConditions"];
+                grid.Focus();
+                dates.Focus();
+                foreach (string gender in new[] { "M", "F" })
+                {
+                    FilterCondition condition = new FilterCondition();
+                    FilterElement element = new FilterElement("Gender", "gender", FilterType.StringFilter);
+                    element.OperatorText = "Equals";
+                    element.OperatorValue = "=";
+                    element.Value1 = gender;
+                    condition.arrFilterElements.Add(element);
+                    criteria.refreshGrid("new", condition);
+                }
+                Assert.Equal(1, grid.CurrentRowIndex);
+                criteria.refreshGrid("edit", new FilterCondition());
+                criteria.refreshGrid("edit", new FilterCondition());
+                grid.Focus();
+                dates.Focus();
+                Assert.Equal(0, criteria.AdvancedCriteriaData.Rows.Count);
+            }
         }
     }
 }

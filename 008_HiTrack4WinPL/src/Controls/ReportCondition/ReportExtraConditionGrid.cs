@@ -47,6 +47,7 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
 			dtAdvCriteria.Columns.Add("PrettySQL", Type.GetType("System.String"));
 			dtAdvCriteria.Columns.Add("Option", Type.GetType("System.String"));
 			dtAdvCriteria.Columns.Add("Condition", Type.GetType("System.String"));
+			refreshGrid("new", new FilterCondition());	// bound from the start: Mono's grid ends the program when an unbound one is left
 
             // setup buttons to have non-standard appearance
             CommonFunctions.ApplyButtonTemplate(ref btnAdd);
@@ -354,6 +355,7 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
 			int currRow = this.dgConditions.CurrentRowIndex;
 			// The row is removed from both the list and the table at the same index so that the
 			// two stay parallel.
+			this.dgConditions.DataSource = null;	// Mono's grid breaks on a row added or removed while bound; process_dgConditions binds again
 			this.m_Conditions.RemoveAt(currRow);
 			this.dtAdvCriteria.Rows.RemoveAt(currRow);
 			process_dgConditions("delete");
@@ -383,6 +385,7 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
                 newRow[2] = String.Empty;
                 newRow[3] = newCondition.Serialize();
                 this.m_Conditions.Add(newCondition);
+                this.dgConditions.DataSource = null;	// as in btnDelete_Click
                 this.dtAdvCriteria.Rows.Add(newRow);
                 process_dgConditions(mode);
             }
@@ -430,7 +433,7 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
             this.dgConditions.DataSource = this.dtAdvCriteria;
             if (mode == "new")  this.dgConditions.CurrentRowIndex = this.dtAdvCriteria.Rows.Count - 1;
             if (mode == "edit") this.dgConditions.CurrentRowIndex = tempRow;
-            if (this.dgConditions.CurrentRowIndex != -1) this.dgConditions.Select(this.dgConditions.CurrentRowIndex);
+            if (this.dgConditions.CurrentRowIndex != -1 && this.dtAdvCriteria.Rows.Count > 0) this.dgConditions.Select(this.dgConditions.CurrentRowIndex);
             process_Buttons();
         }
 
@@ -457,8 +460,9 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
 		private void dgConditions_DataSourceChanged(object sender, System.EventArgs e)
 		{
 			DataTable theTable = (DataTable) this.dgConditions.DataSource;
-			if (theTable == null) return;	// Mono raises this while the table styles are set up, before any source
+			if (theTable == null) return;	// Mono raises this while the table styles are set up, before any source, and when unbound for a row's change
 			dtAdvCriteria = theTable;
+			theTable.DefaultView.AllowNew = false;	// the grid is read-only: with no new row Mono's grid edits no cell of an empty table
 
 			// refresh the arraylist of conditions
 			m_Conditions.Clear();
@@ -498,7 +502,7 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
 
         private void dgConditions_DoubleClick(object sender, System.EventArgs e)
         {
-            if (this.dgConditions.CurrentRowIndex != -1)
+            if (this.dgConditions.CurrentRowIndex != -1 && this.dtAdvCriteria.Rows.Count > 0)	// Mono's row of an empty table is 0
             {
                 this.btnEdit_Click(null, null);
             }
