@@ -372,7 +372,11 @@ Public Class RecomAction
         End Try
     End Sub
 
-    Private Function checkName(ByVal lastName As String, ByVal firstName As String) As Guid
+    ''' <summary>
+    ''' The id of the person with this last and first name (procGetIDBasedOnName), Guid.Empty when no
+    ''' one has it: saveToDataBase and the desktop's Recommended Actions take typed names so.
+    ''' </summary>
+    Public Function checkName(ByVal lastName As String, ByVal firstName As String) As Guid
         Dim hash As Hashtable
 
         hash = New Hashtable

@@ -289,6 +289,22 @@ Public Class DbScreeningTests
         Assert.Equal("Audiologist, Staff", added("resp_party_name").ToString())
     End Sub
 
+    ' A typed Recommended By name is the person of that name (no person is added for it), as the
+    ' desktop's Recommended Actions take typed names; a name that is no one's finds nobody.
+    <Fact>
+    Public Sub RecommendedActionTakesATypedNamesPerson()
+        Dim baby As Guid = AddBaby()
+        Dim ra As New RecomAction(ConnectionString, "admin", 60)
+        ra.getRecomAction(baby)
+        Dim staff As Guid = ra.checkName("Audiologist", "Staff")
+        Assert.Equal(Guid.Empty, ra.checkName("Audiologist", "Nobody"))
+        ra.addRecomAction(baby, Guid.Empty, New Guid("00C0BBBB-FA1C-4398-9230-045D3CE59603"), "Needs Diagnostic ABR", New DateTime(2026, 6, 1), New DateTime(1900, 1, 1),
+                          New Guid("0E00BBBB-FA1C-4398-9230-045D3CE59608"), "Pending", "Book an ABR", True, "", "", Guid.Empty,
+                          "Audiologist", "Staff", staff, DateTime.Today, Guid.Empty, Guid.Empty, -1, -1, "")
+        Dim added As DataRow = New RecomAction(ConnectionString, "admin", 60).getRecomAction(baby).Tables(0).Rows.Cast(Of DataRow).Single()
+        Assert.Equal("Audiologist, Staff", added("med_person_name").ToString())
+    End Sub
+
     <Fact>
     Public Sub RiskAssessmentIsRecordedAndFlagsTheBaby()
         Dim baby As Guid = AddBaby()

@@ -27,11 +27,6 @@ namespace HiTrack_4_Win_PL.Forms
         /// Id of the action being edited; Guid.Empty while a new one is being made.
         /// </summary>
         private Guid editRecomID = Guid.Empty;
-        /// <summary>
-        /// Person ids of the action being edited, kept while their names are unchanged.
-        /// </summary>
-        private Guid editRespPersonID = Guid.Empty;
-        private Guid editMedPersonID = Guid.Empty;
 
         public RecomActionForm()
         {
@@ -103,7 +98,6 @@ namespace HiTrack_4_Win_PL.Forms
         private void ClearEntry()
         {
             editRecomID = Guid.Empty;
-            editRespPersonID = editMedPersonID = Guid.Empty;
             gbxEntry.Text = "Add Recommended Action";
             ddlStatus.SelectedValue = DEFAULT_STATUS;
             dtpRecomDate.Value = DateTime.Today;
@@ -146,7 +140,6 @@ namespace HiTrack_4_Win_PL.Forms
                 {
                     txtRespFirstName.Text = dr["resp_person_FName"].ToString();
                     txtRespLastName.Text = dr["resp_person_LName"].ToString();
-                    editRespPersonID = (Guid)dr["resp_person_id"];
                 }
                 else
                 {
@@ -156,7 +149,6 @@ namespace HiTrack_4_Win_PL.Forms
             }
             txtMedFirstName.Text = dr["med_person_FName"].ToString();
             txtMedLastName.Text = dr["med_person_LName"].ToString();
-            editMedPersonID = dr.IsNull("med_person_id") ? Guid.Empty : (Guid)dr["med_person_id"];
             btnSave.Enabled = btnDelete.Enabled = MainForm.Session.User.AccessRights.Contains("Edit Existing Records");
         }
 
@@ -200,27 +192,29 @@ namespace HiTrack_4_Win_PL.Forms
 
             bool isPerson = optPerson.Checked;
             Guid respOrg = (!isPerson && ddlRespOrg.SelectedValue != null) ? (Guid)ddlRespOrg.SelectedValue : Guid.Empty;
-            Guid respPerson = isPerson ? editRespPersonID : respOrg;
+            Guid respPerson = respOrg;
+            Guid medPerson = Guid.Empty;
             Guid actionType = (Guid)ddlActionType.SelectedValue;
             Guid status = (Guid)ddlStatus.SelectedValue;
 
             try
             {
-                // The action stores a person by id only, so a typed responsible person with no id yet is added as a person.
-                if (isPerson && respPerson == Guid.Empty && txtRespLastName.Text.Trim() != string.Empty)
-                    respPerson = new HiTrack_4.BusinessLayer.PersonInfo(MainForm.Session.DataConnection.ConnectString, MainForm.Session.User.Name, MainForm.Session.DatabaseTimeout).AddPerson(
-                        HiTrack_4.BusinessLayer.Common.Hash("is_person", "Y", "last_name", txtRespLastName.Text.Trim(), "first_name", txtRespFirstName.Text.Trim(), "gender", DBNull.Value, "deleted", "N", "change_user_id", MainForm.Session.User.Name), MainForm.Session.Facility.Id);
+                // The action keeps its persons by id: a typed name is the person of that name, as the
+                // business layer takes typed names (RecomAction.saveToDataBase).
+                if ((isPerson && !PersonNamed(txtRespLastName, txtRespFirstName, "responsible", ref respPerson))
+                    || !PersonNamed(txtMedLastName, txtMedFirstName, "recommended", ref medPerson))
+                    return;
                 if (editRecomID == Guid.Empty)
                     BLRecomAction.addRecomAction(MainForm.Session.Baby.Id, MainForm.Session.User.Id, actionType, ddlActionType.Text,
                         targetDate, confirmDate, status, ddlStatus.Text, txtNotes.Text.Trim(), isPerson,
                         txtRespLastName.Text.Trim(), txtRespFirstName.Text.Trim(), respPerson,
-                        txtMedLastName.Text.Trim(), txtMedFirstName.Text.Trim(), editMedPersonID, recomDate,
+                        txtMedLastName.Text.Trim(), txtMedFirstName.Text.Trim(), medPerson, recomDate,
                         respOrg, Guid.Empty, -1, -1, "");
                 else
                     BLRecomAction.editRecomAction(editRecomID, MainForm.Session.Baby.Id, MainForm.Session.User.Id, actionType, ddlActionType.Text,
                         targetDate, confirmDate, status, ddlStatus.Text, txtNotes.Text.Trim(), isPerson,
                         txtRespLastName.Text.Trim(), txtRespFirstName.Text.Trim(), respPerson,
-                        txtMedLastName.Text.Trim(), txtMedFirstName.Text.Trim(), editMedPersonID, recomDate,
+                        txtMedLastName.Text.Trim(), txtMedFirstName.Text.Trim(), medPerson, recomDate,
                         respOrg, "");
             }
             catch (Exception ex)
@@ -230,6 +224,19 @@ namespace HiTrack_4_Win_PL.Forms
             }
 
             AfterChange();
+        }
+
+        /// <summary>
+        /// The person of a typed name (left as is when none is typed); false, after saying so, when no
+        /// person has the name.
+        /// </summary>
+        private bool PersonNamed(TextBox last, TextBox first, string role, ref Guid person)
+        {
+            if (last.Text.Trim() == string.Empty && first.Text.Trim() == string.Empty) return true;
+            person = BLRecomAction.checkName(last.Text.Trim(), first.Text.Trim());
+            if (person != Guid.Empty) return true;
+            MessageBox.Show("The " + role + " name you entered-" + last.Text.Trim() + "," + first.Text.Trim() + ", is not in the database! Please verify the name!", "HI*TRACK");
+            return false;
         }
 
         private void btnDelete_Click(object sender, EventArgs e)
