@@ -1065,8 +1065,7 @@ namespace HiTrack_4_Win_PL.Forms
 
         private void facebookLogo_Click(object sender, EventArgs e)
         {
-            ProcessStartInfo startInfo = new ProcessStartInfo("https://www.facebook.com/example.page");
-            Process.Start(startInfo);
+            CommonFunctions.OpenOnDesktop("https://www.facebook.com/example.page");
         }
     }
 }

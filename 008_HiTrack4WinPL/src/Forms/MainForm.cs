@@ -548,7 +548,7 @@ namespace HiTrack_4_Win_PL.Forms
                             text = text.Replace("System.", "S.");
                             text = text.Replace(" at ", "@");
 
-                            Process.Start("mailto:helpdesk@support-desk.example?subject=" + msg + @"&body=" + text);
+                            CommonFunctions.OpenOnDesktop("mailto:helpdesk@support-desk.example?subject=" + msg + @"&body=" + text);
                         }
                     }
                 }
