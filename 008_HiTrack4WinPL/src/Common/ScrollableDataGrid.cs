@@ -27,6 +27,11 @@ namespace HiTrack_4_Win_PL.Common
 
         {
 
+            // Mono's grid scrolls past its last page, leaving the rows above out of sight with no
+            // scroll bar to bring them back; as on .NET, it scrolls no further than the last page.
+            if (!VertScrollBar.Visible) return;
+            RowNumber = System.Math.Min(RowNumber, VertScrollBar.Maximum - VertScrollBar.LargeChange + 1);
+
             // A synthetic scroll event with RowNumber as its new value is passed to the protected
             // handler.
             ScrollEventArgs e = new ScrollEventArgs(ScrollEventType.SmallIncrement, RowNumber);

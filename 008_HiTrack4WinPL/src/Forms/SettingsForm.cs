@@ -443,10 +443,12 @@ namespace HiTrack_4_Win_PL.Forms
                             // SetupUI runs before LoadData, and the change handler is attached
                             // after both.
                             UC_MedicalPerson.SetupUI();
-                            UC_MedicalPerson.LoadData();
-                            UC_MedicalPerson.System_Person_Changed += new MedicalPerson.Change_Made_to_System_Person(this.MedicalPersonControl_System_Person_Changed);
+                            // The page is shown before LoadData: its grid takes the first person as
+                            // current row, which Mono's DataGrid refuses before the grid has a handle.
                             ControlToShow = UC_MedicalPerson;
                             ChangeSettingsPage(ref ControlToShow);
+                            UC_MedicalPerson.LoadData();
+                            UC_MedicalPerson.System_Person_Changed += new MedicalPerson.Change_Made_to_System_Person(this.MedicalPersonControl_System_Person_Changed);
                             break;
                         case "Letters":
                             Contacts contacts = new Contacts(MainForm.Session.DataConnection.ConnectString);

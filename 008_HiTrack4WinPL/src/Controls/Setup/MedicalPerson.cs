@@ -281,6 +281,11 @@ namespace HiTrack_4_Win_PL.Controls.Setup
 			}
 
 			dv.RowFilter = filter;
+			// The list is read-only: Mono's DataGrid would edit a new row on a click into it when empty.
+			dv.AllowNew = false;
+			// Mono's DataGrid keeps the rows selected in the list it showed and fails on the next
+			// refresh when the new list is shorter: they are unselected first.
+			for (int i = 0; this.manager != null && i < this.manager.Count; i++) this.dgdMedicalPerson.UnSelect(i);
 			this.dgdMedicalPerson.DataSource = dv;
 			// The currency manager for this exact view is kept so EditButtonClicked and
 			// SetSelectedPerson read the row the grid is showing, in filtered order.
@@ -339,7 +344,8 @@ namespace HiTrack_4_Win_PL.Controls.Setup
 		#region Method 'EditButtonClicked'
 		private void EditButtonClicked()
 		{
-			if(this.dgdMedicalPerson.CurrentRowIndex==-1)
+			// Mono's DataGrid gives row 0 as current on an empty list too.
+			if(this.dgdMedicalPerson.CurrentRowIndex==-1 || this.manager.Count==0)
 			{
 				MainForm.Session.Person.Id = Guid.Empty;
 			}
@@ -368,7 +374,7 @@ namespace HiTrack_4_Win_PL.Controls.Setup
 		#region Method 'SetSessionPersonFromSelection'
 		private void SetSessionPersonFromSelection()
 		{
-			if(this.dgdMedicalPerson.CurrentRowIndex==-1)
+			if(this.dgdMedicalPerson.CurrentRowIndex==-1 || this.manager.Count==0)
 			{
 				MainForm.Session.Person.Id = Guid.Empty;
 			}
@@ -1009,7 +1015,7 @@ namespace HiTrack_4_Win_PL.Controls.Setup
 			//if there is one it highlights that row
 			DataView dv = (DataView)this.manager.List;
 			//first unselect the current row
-			if(this.dgdMedicalPerson.CurrentRowIndex>-1)
+			if(this.dgdMedicalPerson.CurrentRowIndex>-1 && dv.Count>0)
 				this.dgdMedicalPerson.UnSelect(this.dgdMedicalPerson.CurrentRowIndex);
 			
 			int i = 0;
