@@ -1,16 +1,81 @@
 using System;
 using System.Data;
+using System.IO;
+using System.Reflection;
 using System.Windows.Forms;
+using HiTrack_4.BusinessLayer;
 using HiTrack_4_Win_PL.Common;
+using HiTrack_4_Win_PL.Controls;
+using HiTrack_4_Win_PL.Forms;
 using Xunit;
 
 namespace WinPL.Tests
 {
     /// <summary>
-    /// Settings pages on screen: the Medical People list after a person is saved.
+    /// Settings pages on screen: a facility's Merge Sources grid after a Save, and the Medical
+    /// People list after a person is saved.
     /// </summary>
     public class SettingsScreenTests
     {
+        private static object Field(object owner, string name)
+        {
+            return owner.GetType().GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(owner);
+        }
+
+        private static object Call(object owner, string name)
+        {
+            return owner.GetType().GetMethod(name, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(owner, new object[] { null, EventArgs.Empty });
+        }
+
+        // Main Facility's page, Add, a name and a path, Save: the new source is in the grid, which
+        // takes a click.
+        [Fact]
+        public void ASavedMergeSourceIsShownInTheGrid()
+        {
+            Display.Ensure();
+            MainForm.Session.DataConnection.ConnectString = TestDb.ConnectionString;
+            MainForm.Session.User.Name = "admin";
+            Guid facility = new Guid("115A570F-AA48-547A-B5AE-B920032BB189");
+            string name = "Ward " + Guid.NewGuid().ToString("N").Substring(0, 8);
+            string folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), name)).FullName;
+            try
+            {
+                using (Form form = new Form())
+                {
+                    FacilityMaint page = new FacilityMaint();
+                    page.ShowMergeSourcesForFacilityExternal(facility, "Main Facility");
+                    page.Dock = DockStyle.Fill;
+                    form.Size = new System.Drawing.Size(900, 700);
+                    form.Controls.Add(page);
+                    form.Show();
+                    Application.DoEvents();
+
+                    Call(page, "btnAdd_Click");
+                    ((TextBox)Field(page, "txtSourceName")).Text = name;
+                    ((FolderDialog)Field(page, "fdMergeSourcePath")).Path = folder;
+                    Call(page, "btnSaveMS_Click");
+                    Application.DoEvents();
+
+                    DataGrid grid = (DataGrid)Field(page, "dgdMergeSources");
+                    CurrencyManager shown = (CurrencyManager)grid.BindingContext[grid.DataSource];
+                    int row = 0;
+                    while (!name.Equals(((DataRowView)shown.List[row])["EquipmentName"]))
+                        row++;
+                    Assert.True(row < grid.VisibleRowCount);
+                    grid.Focus();
+                }
+            }
+            finally
+            {
+                Equipment sources = new Equipment(TestDb.ConnectionString, "admin", 60);
+                sources.LoadData(facility);
+                string message = "";
+                foreach (DataRow saved in sources.MyDataSet().Tables["Equipment"].Select("EquipmentName = '" + name + "'"))
+                    sources.DeleteEquipment((int)saved["ID"], ref message);
+                Directory.Delete(folder);
+            }
+        }
+
         // Medical People selects the saved person by scrolling to it; both people fit the list.
         [Fact]
         public void TheOtherPeopleStayInSightWhenTheSavedOneIsSelected()

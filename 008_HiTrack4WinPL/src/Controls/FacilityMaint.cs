@@ -1098,7 +1098,12 @@ namespace HiTrack_4_Win_PL.Controls
 
 			msources.LoadData(m_FacilityId);
 			dsequip=(EquipmentDataSet)msources.MyDataSet();
-			dgdMergeSources.DataSource=dsequip.Equipment;
+			// Mono's DataGrid follows neither the refill of the table it shows nor a row a save adds
+			// to it (no rows shown, a click that fails or stays on the first row), and on a click
+			// into an empty list edits a new row: it shows a copy of each load, with no new row.
+			DataView sources=new DataView(dsequip.Equipment.Copy());
+			sources.AllowNew=false;
+			dgdMergeSources.DataSource=sources;
 			ddlEquipType.ValueMember="id";
 			ddlEquipType.DisplayMember="Equip_Type_Name";
 			ddlEquipType.DataSource=dsequip.Equipment_Type;
@@ -1530,7 +1535,8 @@ namespace HiTrack_4_Win_PL.Controls
 
 		private void dgdMergeSources_CurrentCellChanged(object sender, System.EventArgs e)
 		{
-			if(dgdMergeSources.CurrentRowIndex>-1)
+			// Mono's DataGrid gives row 0 as current on an empty list too.
+			if(dgdMergeSources.CurrentRowIndex>-1 && dsequip.Equipment.Rows.Count>0)
 			{
 				ShowMergeSourceEntryUI(true);
 				SetupMergeSourceEntryUI(SAVE_MODE.Edit);
