@@ -1,6 +1,7 @@
 using System;
 using System.Data;
 using System.Windows.Forms;
+using HiTrack_4_Reports;
 using HiTrack_4_Reports.Reports;
 using HiTrack_4_Win_PL.Controls;
 using HiTrack_4_Win_PL.Controls.ReportCondition;
@@ -80,6 +81,37 @@ namespace WinPL.Tests
                 grid.Focus();
                 dates.Focus();
                 Assert.Equal(0, criteria.AdvancedCriteriaData.Rows.Count);
+            }
+        }
+
+        // A second Advanced Selection Criteria condition: its field takes the first operator, as
+        // the first condition's did.
+        [Fact]
+        public void ASecondConditionTakesTheFieldsOperator()
+        {
+            Display.Ensure();
+            ReportElement.m_Elements = new System.Collections.ArrayList { ReportFilterElement.Gender_element() };
+            try
+            {
+                using (Form launcher = new Form())
+                {
+                    ReportExtraCondition editor = new ReportExtraCondition();
+                    launcher.Controls.Add(editor);
+                    launcher.Show();
+                    HiTrack_4_Reports.IReport report = null;
+                    editor.initializeVariables(ref report);
+                    ReportElement row = (ReportElement)editor.Controls["ReportElement1"];
+                    foreach (string condition in new[] { "first", "second" })
+                    {
+                        editor.setup("new", null);
+                        ((ComboBox)row.Controls["ddlElements"]).SelectedIndex = 1;
+                    }
+                    Assert.Equal("=", row.Element.OperatorValue);
+                }
+            }
+            finally
+            {
+                ReportElement.m_Elements = null;
             }
         }
     }

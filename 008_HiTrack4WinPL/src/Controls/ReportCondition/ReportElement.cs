@@ -672,6 +672,8 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
                         dtOperator.Rows.Add(new string[]{"No","Is Null"});
                         break;
                 }
+                // Mono's ComboBox keeps no selection when bound again to the same refilled table.
+                ddlOperators.DataSource = null;
                 ddlOperators.DisplayMember = "text";
                 ddlOperators.ValueMember = "value"; 
                 // Binding a new source usually moves the selection to the first row and fires the
