@@ -37,6 +37,14 @@ Public Class ReportsTests
         Assert.Equal("(dbo.vwBabyFullForFacility.gender = 'F' AND dbo.vwBabyFullForFacility.brn = 'O''Neil')", condition.SQL(Nothing))
     End Sub
 
+    ' A physician, like a facility, nursery or result, is chosen by its Guid.
+    <Fact>
+    Public Sub ChoiceFilter_ComparesAChosenGuid()
+        Dim doctor As FilterElement = ReportFilterElement.physician_element("", Guid.Empty, Nothing)
+        doctor.OperatorValue = "=" : doctor.Value1 = "Doc Abel" : doctor.Value2 = New Guid("DC73C745-1C04-4D0B-86FD-7BC7E8407C2B")
+        Assert.Equal("dbo.funcGetPhysicianID(vwBabyFullForFacility.id) = 'dc73c745-1c04-4d0b-86fd-7bc7e8407c2b'", doctor.SQL(Nothing))
+    End Sub
+
     ' A date range covers whole days: from the start of the first to the end of the last.
     <Fact>
     Public Sub DateBetween_CoversWholeDays()

@@ -223,7 +223,7 @@ Namespace Reports
                                 sSQL = ValueName & " >= '" & CStr(Value1).Replace("'", "''") & "' AND "
                                 sSQL &= ValueName & " <= '" & CStr(Value2).Replace("'", "''") & "'"
                             Else
-                                sSQL = ValueName & " " & OperatorValue & " '" & CStr(Value2).Replace("'", "''") & "'"
+                                sSQL = ValueName & " " & OperatorValue & " '" & Convert.ToString(Value2).Replace("'", "''") & "'"
                             End If
 
                         Case Else
