@@ -57,6 +57,9 @@ Public Class HiTrackSetup
         For Each t As String In PickLists
             ddlPickList.Items.Add(New ListItem(t.Replace("_", " "), t))
         Next
+        ' The list shown last, which the pick list pop-ups save into, stays chosen when they reload this page.
+        Dim kept As ListItem = ddlPickList.Items.FindByValue(CStr(Session("codeTableName_" & m_Section.ClientID)))
+        If kept IsNot Nothing Then ddlPickList.SelectedValue = kept.Value
         pnlPickList.Visible = SelectedSection = PICK_LISTS
         InitializeSection()
     End Sub
