@@ -159,6 +159,27 @@ Public Class WebPLTests
         Next
     End Sub
 
+    ' Setup shows the chosen pick list before the list's own Load: Edit then opens the entry
+    ' selected in it, by the grid's key of each entry.
+    <Fact>
+    Public Sub PickList_ShownBeforeItsLoad_KeysEachEntry()
+        Common.ConnectionString = TestDb.ConnectionString
+        AppDomain.CurrentDomain.SetData(".appVPath", "/")
+        AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory)
+        Dim context As New System.Web.HttpContext(New System.Web.HttpRequest("", "http://localhost/", ""), New System.Web.HttpResponse(New IO.StringWriter))
+        System.Web.SessionState.SessionStateUtility.AddHttpSessionStateToContext(context, New System.Web.SessionState.HttpSessionStateContainer("s",
+            New System.Web.SessionState.SessionStateItemCollection, New System.Web.HttpStaticObjectsCollection, 20, True,
+            System.Web.HttpCookieMode.UseCookies, System.Web.SessionState.SessionStateMode.InProc, False))
+        System.Web.HttpContext.Current = context
+        Dim host As New System.Web.UI.Page
+        host.ProcessRequest(context)
+        Dim list As New ShownPickList(host)
+        list.InitializeDataSource("Race", "Race")
+        Assert.NotEqual(0, list.Grid.Items.Count)
+        Assert.Equal(list.Grid.Items.Count, list.Grid.DataKeys.Count)
+        Assert.IsType(Of Guid)(list.Grid.DataKeys(0))
+    End Sub
+
     ' The report list as its first request shows it; Open Report on an entry gives the page it goes to.
     Private Class ShownReportList
         Inherits Controls.ReportList
@@ -172,5 +193,27 @@ Public Class WebPLTests
             btnSelect_Click(Nothing, EventArgs.Empty)
             Return Response.RedirectLocation
         End Function
+    End Class
+
+    ' A pick list with its grid's columns as its markup has them: the Shown box and the visibility fifth.
+    Private Class ShownPickList
+        Inherits Controls.codeTable
+        Implements System.Web.UI.ITemplate
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            lblError = New Label : dgCodeTable = New DataGrid With {.AutoGenerateColumns = False}
+            dgCodeTable.Columns.Add(New TemplateColumn With {.ItemTemplate = Me})
+            For Each field As String In New String() {"description", "alt_code", "date_obsoleted", "visibility"}
+                dgCodeTable.Columns.Add(New BoundColumn With {.DataField = field})
+            Next
+        End Sub
+        Public Sub InstantiateIn(ByVal container As System.Web.UI.Control) Implements System.Web.UI.ITemplate.InstantiateIn
+            container.Controls.Add(New CheckBox With {.ID = "chkShowed"})
+        End Sub
+        Public ReadOnly Property Grid As DataGrid
+            Get
+                Return dgCodeTable
+            End Get
+        End Property
     End Class
 End Class

@@ -88,9 +88,10 @@ Public Class codeTable
         End Try
 
         If CodeTableDataView1 Is Nothing Then
-            ' Called before this control's Load (the setup page's first load): the grid gets the view here.
+            ' Called before this control's Load (the setup page's first load): the grid gets the view and its key here.
             CodeTableDataView1 = New DataView
             dgCodeTable.DataSource = CodeTableDataView1
+            dgCodeTable.DataKeyField = "code"
         End If
         CodeTableDataView1.Table = CodeTableDataSet1.Tables(0)
 
