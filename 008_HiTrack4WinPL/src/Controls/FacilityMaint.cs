@@ -333,7 +333,9 @@ namespace HiTrack_4_Win_PL.Controls
 			// instance comes back.
 			dgdFacilities.DataSource=null;
 
-			dgdFacilities.DataSource=dtCheck;
+			// Mono's DataGrid does not follow the refill of the table it shows (its current cell
+			// stays on the first row): it shows a copy of each load.
+			dgdFacilities.DataSource=dtCheck.Copy();
 			if(dtCheck.Rows.Count>0)
 			{
 				// Selection can throw while the grid is still binding. Failures are ignored and
