@@ -696,7 +696,8 @@ BEGIN
      ORDER BY p.last_name, p.first_name, p.party_name;
 END$$
 
--- procGetMedicalPersons: the people of the system use type known to the facility.
+-- procGetMedicalPersons: the people of the system use type known to the facility, and its
+-- organizations (procPartyInsert: a Party row alone).
 DROP PROCEDURE IF EXISTS procGetMedicalPersons$$
 CREATE PROCEDURE procGetMedicalPersons(IN facility_id CHAR(36), IN sys_use_type CHAR(36))
 BEGIN
@@ -708,7 +709,14 @@ BEGIN
      WHERE (sys_use_type IS NULL OR p.system_use_type = sys_use_type)
        AND COALESCE(p.deleted, 'N') <> 'Y'
        AND EXISTS (SELECT 1 FROM Party_Known_To_Facility k WHERE k.party_id = p.id AND k.facility_id = facility_id)
-     ORDER BY p.last_name, p.first_name, p.party_name;
+    UNION ALL
+    SELECT o.id, o.is_person, NULL, NULL, NULL, NULL, o.party_name, o.alt_id, o.system_use_type, NULL, o.visibility,
+           'Organization', o.party_name
+      FROM Party o
+     WHERE o.is_person = 'N' AND o.system_use_type = sys_use_type AND COALESCE(o.deleted, 'N') <> 'Y'
+       AND NOT EXISTS (SELECT 1 FROM Person pe WHERE pe.id = o.id)
+       AND EXISTS (SELECT 1 FROM Party_Known_To_Facility k WHERE k.party_id = o.id AND k.facility_id = facility_id)
+     ORDER BY last_name, first_name, party_name;
 END$$
 
 -- procSystemPersonList: the medical people known to the facility (or to the facilities of the

@@ -1,8 +1,11 @@
 using System;
 using System.Data;
 using System.Drawing;
+using System.Reflection;
 using System.Windows.Forms;
+using HiTrack_4.BusinessLayer;
 using HiTrack_4_Win_PL.Controls;
+using HiTrack_4_Win_PL.Forms;
 using Xunit;
 
 namespace WinPL.Tests
@@ -31,6 +34,31 @@ namespace WinPL.Tests
         {
             Display.Ensure();
             Assert.Equal(DBNull.Value, new PersonDetails().GetPersonFields()["system_use_type"]);
+        }
+
+        // Medical People, Physician, Add Organization: the save takes the organization's fields and
+        // the role's list shows it.
+        [Fact]
+        public void AnAddedOrganizationIsSavedAndListed()
+        {
+            Display.Ensure();
+            MainForm.Session.User.Name = "admin";
+            Guid physician = new Guid("CCCCCCCC-FA1C-4398-9230-045D3CE59641"), facility = Guid.NewGuid();
+            PersonDetails details = new PersonDetails();
+            details.entry_type = DATA_ENTRY_TYPE.ORGANIZATION;
+            details.SystemUseType = physician;
+            ((TextBox)typeof(PersonDetails).GetField("txtOrganization", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(details)).Text = "Lakeside Pediatrics";
+            PartyInfo parties = new PartyInfo(TestDb.ConnectionString, "admin", 60);
+            Guid id = parties.AddParty(details.GetPartyFields(), facility);
+            try
+            {
+                DataTable listed = new MedicalPersons(TestDb.ConnectionString, 60).getMedicalPersons(physician, facility).Tables["MedicalPersons"];
+                Assert.Equal("Lakeside Pediatrics", listed.Rows[0]["FullName"]);
+            }
+            finally
+            {
+                parties.DeleteParty(id);
+            }
         }
 
         // The save swaps the boxes' tables into the contacts' data set, which the list's reload

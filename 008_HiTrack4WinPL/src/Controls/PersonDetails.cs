@@ -568,6 +568,8 @@ namespace HiTrack_4_Win_PL.Controls
 			fields["party_name"] = Value(txtOrganization.Text);
 			fields["alt_id"] = Value(txtAltCode.Text);
 			fields["system_use_type"] = m_system_use_type == Guid.Empty ? (object)DBNull.Value : m_system_use_type;
+			// The party row takes no null visibility; a new organization is shown, as a new person is.
+			if (m_id == Guid.Empty) fields["visibility"] = 1;
 			fields["change_user_id"] = MainForm.Session.User.Name;
 			return fields;
 		}
