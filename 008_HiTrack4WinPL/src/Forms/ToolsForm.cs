@@ -1893,6 +1893,7 @@ namespace HiTrack_4_Win_PL.Forms
                 {
                     MainForm.ShowUserWaitUI(false);
                     btnTransfer.Enabled = true;
+                    htExportSelection1.ShowEncryptionNotInstalledInfo(false);
                 }
             }
             else if (tabCtrlTools.SelectedTab == tabPgBackup)

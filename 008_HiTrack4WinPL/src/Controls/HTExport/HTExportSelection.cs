@@ -98,10 +98,10 @@ namespace HiTrack_4_Win_PL.Controls.HTExport
             if (end >= dtpTo.MinDate) dtpTo.Value = end;
         }
 
-        /// <summary>Tells the user that no state encryption key is installed, so no transfer can be made.</summary>
-        public void ShowEncryptionNotInstalledInfo()
+        /// <summary>Tells the user that no state encryption key is installed, so no transfer can be made (false: one is).</summary>
+        public void ShowEncryptionNotInstalledInfo(bool show = true)
         {
-            lblEncryption.Visible = true;
+            lblEncryption.Visible = show;
         }
 
         private void rdo_CheckedChanged(object sender, EventArgs e)
