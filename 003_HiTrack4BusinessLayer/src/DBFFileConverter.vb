@@ -37,6 +37,9 @@ Friend Class DBFFileConverter
     ' exports current dataset to dbf files
     Public Shared Sub ExportDataSet(ByVal contents As ProgramInfoDataSet, ByVal directory_path As String)
         Dim dBASE_string As String = GetConnectionString(directory_path)
+        ' The Jet provider is Windows' alone. Mono's OleDbConnection throws as it is made and again
+        ' when the garbage collector finalizes it, which ends the program, so none is made there.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Throw New NotSupportedException("The dBASE files need the Microsoft Jet OLE DB provider, which this machine lacks.")
         Dim dbf_connection As New System.Data.OleDb.OleDbConnection(dBASE_string)
 
         Try
