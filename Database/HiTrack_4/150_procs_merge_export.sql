@@ -290,7 +290,12 @@ END$$
 -- The program's set-up the facility (or group) sends along, one result set per table of
 -- ProgramInfoDataSet in DacProgramInfoExport's order: the code lists, the facilities, the risk
 -- indicators and the facility's early intervention coordinators, audiologists, screeners and
--- physicians (visible_only 'Y': only the visible ones).
+-- physicians (visible_only 'Y': only the visible ones), with every column DSProgramInfo and the text
+-- and dBase layouts (Text/DBFFileInfoElementFactory) read: a person's first address, first two phone
+-- numbers and first e-mail, as Medical People shows them; an audiologist's signing code (aud_sig,
+-- audsig: its code, as the print list signs with it); the facility's code of its state (state_code:
+-- facility_code); a screener's or physician's name for the equipment's files (hs_SCRNER_ID,
+-- hs_PE_NAME); 0 where the program keeps no value (list_order, marked).
 DROP PROCEDURE IF EXISTS procHTExportProgramInfo$$
 CREATE PROCEDURE procHTExportProgramInfo(IN g_or_f_id CHAR(36), IN ht_user_id CHAR(36), IN visible_only CHAR(1))
 BEGIN
@@ -302,7 +307,7 @@ BEGIN
     WHERE visible_only <> 'Y' OR COALESCE(t.visibility, 1) <> 0 ORDER BY t.list_order;
     SELECT t.code, t.alt_code, t.description, t.visibility, t.list_order FROM Nursery_Level t
     WHERE visible_only <> 'Y' OR COALESCE(t.visibility, 1) <> 0 ORDER BY t.list_order;
-    SELECT t.code, t.alt_code, t.description, t.visibility, t.list_order FROM Object_Property_Name t
+    SELECT t.code, t.alt_code, t.description, t.visibility, t.list_order, t.possible_values FROM Object_Property_Name t
     WHERE visible_only <> 'Y' OR COALESCE(t.visibility, 1) <> 0 ORDER BY t.list_order;
     SELECT t.code, t.alt_code, t.description, t.visibility, t.list_order FROM Race t
     WHERE visible_only <> 'Y' OR COALESCE(t.visibility, 1) <> 0 ORDER BY t.list_order;
@@ -314,20 +319,30 @@ BEGIN
     WHERE visible_only <> 'Y' OR COALESCE(t.visibility, 1) <> 0 ORDER BY t.list_order;
     SELECT t.code, t.alt_code, t.description, t.visibility, t.list_order FROM World_Language t
     WHERE visible_only <> 'Y' OR COALESCE(t.visibility, 1) <> 0 ORDER BY t.list_order;
-    SELECT f.id, f.party_name, f.alt_id, f.visibility FROM Facility f
+    SELECT f.id, f.party_name, f.alt_id, f.visibility, 0 AS list_order, f.facility_code AS state_code FROM Facility f
     WHERE (f.id = g_or_f_id OR f.id IN (SELECT g.facility_id FROM Facility_In_Group g WHERE g.group_id = g_or_f_id))
       AND (visible_only <> 'Y' OR COALESCE(f.visibility, 1) <> 0);
     SELECT r.* FROM Risk_Indicator r WHERE visible_only <> 'Y' OR COALESCE(r.visibility, 1) <> 0 ORDER BY r.list_order;
-    SELECT p.id, p.alt_id, p.last_name, p.first_name, p.organization, p.visibility, 0 AS list_order FROM Person p
+    SELECT p.id, p.alt_id, p.last_name, p.first_name, p.organization, p.visibility, 0 AS list_order, 0 AS marked,
+           a.line_1 AS Address_Line1, a.line_2 AS Address_Line2, a.city, a.state, a.zip,
+           (SELECT ph.ph_number FROM Phone_Number ph WHERE ph.party_id = p.id ORDER BY ph.change_datetime LIMIT 1) AS phone_number1,
+           (SELECT ph.ph_number FROM Phone_Number ph WHERE ph.party_id = p.id ORDER BY ph.change_datetime LIMIT 1 OFFSET 1) AS phone_number2,
+           (SELECT e.email_address FROM E_mail e WHERE e.party_id = p.id ORDER BY e.change_datetime LIMIT 1) AS email_address
+      FROM Person p LEFT JOIN Address a ON a.id = (SELECT a2.id FROM Address a2 WHERE a2.party_id = p.id ORDER BY a2.change_datetime LIMIT 1)
     WHERE p.system_use_type = 'CCCCCCCC-FA1C-4398-9230-045D3CE59651' AND p.id IN (SELECT k.party_id FROM Party_Known_To_Facility k WHERE k.facility_id = g_or_f_id
            OR k.facility_id IN (SELECT g.facility_id FROM Facility_In_Group g WHERE g.group_id = g_or_f_id)) AND (visible_only <> 'Y' OR COALESCE(p.visibility, 1) <> 0);
-    SELECT p.id, p.organization, p.party_name, p.alt_id, p.visibility, 0 AS list_order FROM Person p
+    SELECT p.id, p.organization, p.party_name, p.alt_id, p.alt_id AS aud_sig, p.alt_id AS audsig, p.visibility, 0 AS list_order FROM Person p
     WHERE p.system_use_type = 'CCCCCCCC-FA1C-4398-9230-045D3CE59642' AND p.id IN (SELECT k.party_id FROM Party_Known_To_Facility k WHERE k.facility_id = g_or_f_id
            OR k.facility_id IN (SELECT g.facility_id FROM Facility_In_Group g WHERE g.group_id = g_or_f_id)) AND (visible_only <> 'Y' OR COALESCE(p.visibility, 1) <> 0);
-    SELECT p.id, p.last_name, p.first_name, p.alt_id, p.visibility, 0 AS list_order FROM Person p
+    SELECT p.id, p.last_name, p.first_name, p.party_name, p.party_name AS hs_SCRNER_ID, p.alt_id, p.visibility, 0 AS list_order FROM Person p
     WHERE p.system_use_type = 'CCCCCCCC-FA1C-4398-9230-045D3CE59648' AND p.id IN (SELECT k.party_id FROM Party_Known_To_Facility k WHERE k.facility_id = g_or_f_id
            OR k.facility_id IN (SELECT g.facility_id FROM Facility_In_Group g WHERE g.group_id = g_or_f_id)) AND (visible_only <> 'Y' OR COALESCE(p.visibility, 1) <> 0);
-    SELECT p.id, p.last_name, p.first_name, p.organization, p.party_name, p.alt_id, p.visibility, 0 AS list_order FROM Person p
+    SELECT p.id, p.last_name, p.first_name, p.organization, p.party_name, p.party_name AS hs_PE_NAME, p.alt_id, p.visibility, 0 AS list_order, 0 AS marked,
+           a.line_1 AS Address_Line1, a.line_2 AS Address_Line2, a.city, a.state, a.zip,
+           (SELECT ph.ph_number FROM Phone_Number ph WHERE ph.party_id = p.id ORDER BY ph.change_datetime LIMIT 1) AS phone_number1,
+           (SELECT ph.ph_number FROM Phone_Number ph WHERE ph.party_id = p.id ORDER BY ph.change_datetime LIMIT 1 OFFSET 1) AS phone_number2,
+           (SELECT e.email_address FROM E_mail e WHERE e.party_id = p.id ORDER BY e.change_datetime LIMIT 1) AS email_address
+      FROM Person p LEFT JOIN Address a ON a.id = (SELECT a2.id FROM Address a2 WHERE a2.party_id = p.id ORDER BY a2.change_datetime LIMIT 1)
     WHERE p.system_use_type = 'CCCCCCCC-FA1C-4398-9230-045D3CE59641' AND p.id IN (SELECT k.party_id FROM Party_Known_To_Facility k WHERE k.facility_id = g_or_f_id
            OR k.facility_id IN (SELECT g.facility_id FROM Facility_In_Group g WHERE g.group_id = g_or_f_id)) AND (visible_only <> 'Y' OR COALESCE(p.visibility, 1) <> 0);
 END$$

@@ -414,4 +414,28 @@ Public Class DbMergeTests
         Assert.Equal("Main Facility", info.Tables("Facility").Rows(0)("party_name"))
         Assert.Single(info.Tables("Test_Type").Select("description = 'TEOAE'"))
     End Sub
+
+    ' Tools → Export Program Info writes the text files, a physician's with its address, phone and
+    ' e-mail, before the dBase step (Jet OLE DB, which this machine lacks) stops it.
+    <Fact>
+    Public Sub AFacilitysProgramInfoExportWritesItsPhysicianToTheTextFiles()
+        Dim code As String = Guid.NewGuid().ToString("N").Substring(0, 4)
+        Dim pi As New PersonInfo(ConnectionString, "admin", 60)
+        Dim id As Guid = pi.AddPerson(Common.Hash("last_name", "Pedi", "first_name", "Paul", "is_person", "Y", "deleted", "N", "gender", "M", "alt_id", code,
+                                                  "system_use_type", New Guid("CCCCCCCC-FA1C-4398-9230-045D3CE59641"), "change_user_id", "admin"), MainFacility)
+        pi.AddAddress(Common.Hash("party_id", id, "line_1", "1 Main St", "city", "Logan", "state", "UT", "zip", "84321", "change_user_id", "admin"))
+        pi.AddPhoneNumber(Common.Hash("party_id", id, "ph_number", "435-555-0101", "change_user_id", "admin"))
+        pi.AddEmail(Common.Hash("party_id", id, "email_address", "paul@example.org", "change_user_id", "admin"))
+        Dim out As String = Folder & "pi" & code & "/"
+        Directory.CreateDirectory(out)
+        Try
+            Dim exporter As New HTProgramInfoExporter(Main, MainFacility, "Main Facility", AdminId, 60)
+            Dim stop_ex As Exception = Record.Exception(Sub() exporter.Export(out, False))
+            Assert.IsType(Of NotSupportedException)(stop_ex)
+            Assert.Contains("""" & code & """,""Pedi"",""Paul"","""",""1 Main St"","""",""Logan"",""UT"",""84321"",""435-555-0101"","""",Y,0,""paul@example.org"",",
+                            File.ReadAllText(out & "Pednames.txt"))
+        Finally
+            pi.DeletePerson(id)
+        End Try
+    End Sub
 End Class
