@@ -1,19 +1,22 @@
 using System;
+using System.Collections;
 using System.Data;
 using System.IO;
+using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
 using HiTrack_4.BusinessLayer;
 using HiTrack_4_Win_PL.Common;
 using HiTrack_4_Win_PL.Controls;
+using HiTrack_4_Win_PL.Controls.Setup;
 using HiTrack_4_Win_PL.Forms;
 using Xunit;
 
 namespace WinPL.Tests
 {
     /// <summary>
-    /// Settings pages on screen: a facility's Merge Sources grid after a Save, and the Medical
-    /// People list after a person is saved.
+    /// Settings pages on screen: a facility's Merge Sources grid after a Save, the Medical
+    /// People list after a person is saved, and a person's Facility Assignment.
     /// </summary>
     public class SettingsScreenTests
     {
@@ -74,6 +77,37 @@ namespace WinPL.Tests
                     sources.DeleteEquipment((int)saved["ID"], ref message);
                 Directory.Delete(folder);
             }
+        }
+
+        // A person's Facility Assignment: Main Facility unchecked, another checked, Save: the
+        // person is known to the other facility alone.
+        [Fact]
+        public void APersonMovedToAnotherFacilityIsKnownToItAlone()
+        {
+            Display.Ensure();
+            MainForm.Session.DataConnection.ConnectString = TestDb.ConnectionString;
+            MainForm.Session.User.Name = "admin";
+            Guid main = new Guid("115A570F-AA48-547A-B5AE-B920032BB189"), other = Guid.NewGuid();
+            Hashtable fields = new Hashtable();
+            fields["id"] = other;
+            fields["party_name"] = "F " + other.ToString("N");
+            fields["facility_type"] = new Guid("FFF0BBBB-FA1C-4398-9230-045D3CE59601");
+            fields["visibility"] = (short)1;
+            fields["alt_id"] = fields["aggregate_site_id"] = DBNull.Value;
+            fields["change_user_id"] = "admin";
+            new Facility(TestDb.ConnectionString, "admin", 60).AddFacility(fields);
+            MedicalPersons people = new MedicalPersons(TestDb.ConnectionString, 60);
+            Guid person = Guid.NewGuid();
+            people.AddPersonKnownToFacility(person, main, Guid.Empty, "admin");
+            FacilityAssignment assignment = new FacilityAssignment();
+            assignment.LoadData();
+            assignment.LoadFacilityAssignmentForParty(person);
+
+            assignment.SetFacilityAssignment(main, false);
+            assignment.SetFacilityAssignment(other, true);
+            assignment.SaveFacilityAssignmentForParty(person, false, Guid.Empty);
+
+            Assert.Equal(new[] { other }, people.KnownToFacilities(person).Rows.Cast<DataRow>().Select(r => (Guid)r["facility_id"]));
         }
 
         // Medical People selects the saved person by scrolling to it; both people fit the list.

@@ -152,8 +152,11 @@ namespace HiTrack_4_Win_PL.Controls.Setup
 			if (!is_new) 
 			{
 				// Only an existing person has assignments to remove; every unchecked id, facility
-				// or group, is passed, and this must run before the add so the checked set is what
-				// remains afterwards.
+				// or group, is passed. A person is removed from a facility only while known to
+				// another, so the checked ones are added first; they are added again after, so
+				// the checked set is what remains afterwards.
+				mp.AddPersonKnownToFacilities(party_id, lstFacilities.CheckedValues, 
+					Guid.Empty, MainForm.Session.User.Name);
 				mp.RemoveFromFacilities(party_id, lstFacilities.UnCheckedValues);
 			}
 
