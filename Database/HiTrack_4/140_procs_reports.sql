@@ -1463,7 +1463,8 @@ END$$
 -- procCDCSelectBabies: the babies of the CDC report into tmpCDCBaby: born between the dates, known
 -- to the facility or group (or to homebirth_gorf_id for home births), whoever the user ht_user_id
 -- (the report's babies go to that user's basket from the report); with per-baby facts (FullName, pass date, first screening, normal hearing,
--- hearing loss identified, enrollments) and the hearing loss ears (tmpCDCEar: the latest confirmed
+-- hearing loss identified, enrollments, Part C's by an Early Intervention row neither Referred nor
+-- Declined) and the hearing loss ears (tmpCDCEar: the latest confirmed
 -- loss per ear, a fluctuating conductive loss counted as conductive when IncludeFluctuating = 'Y').
 DROP PROCEDURE IF EXISTS procCDCSelectBabies$$
 CREATE PROCEDURE procCDCSelectBabies(IN start_date DATETIME, IN end_date DATETIME, IN g_or_f_id CHAR(36),
@@ -1484,7 +1485,8 @@ BEGIN
              WHERE hd.baby_id = b.id AND hd.is_loss = 'Y' AND hd.confirmed = 'Y'
                AND (IncludeFluctuating = 'Y' OR hd.disposition_type <> '0DD0BBBB-FA1C-4398-9230-045D3CE59601')) AS loss_on,
            (SELECT MIN(en.date_enrolled) FROM Enrollment en WHERE en.baby_id = b.id
-             AND en.service = 'C3F9A070-C8F9-5F92-914F-8FF7DD619865') AS partc_on,
+             AND en.service = 'C3F9A070-C8F9-5F92-914F-8FF7DD619865'
+             AND IFNULL(en.status, '') NOT IN ('1EAF4ACF-A618-5EB6-86BB-A8521D8038F6', '29573DC3-3A56-52E7-80E1-7589731BBE16')) AS partc_on,
            (SELECT MIN(en.date_enrolled) FROM Enrollment en WHERE en.baby_id = b.id
              AND IFNULL(en.service, '') <> 'C3F9A070-C8F9-5F92-914F-8FF7DD619865') AS nonpartc_on,
            (SELECT cr.contact_id FROM Contact_Role cr WHERE cr.for_party_id = b.id
@@ -1570,8 +1572,9 @@ BEGIN
                 WHEN t.normal_on IS NOT NULL THEN 30
                 WHEN t.tracking_status = 'AD105D1A-B10F-ACE0-0000-000000000005' THEN 52
                 ELSE 51 END AS dx_report_section,
-           IF(t.loss_on IS NOT NULL AND EXISTS (SELECT 1 FROM Recommended_Action ra WHERE ra.baby_id = t.id
-                AND ra.type = '00C0BBBB-FA1C-4398-9230-045D3CE59602'), 100, NULL) AS eiref_report_section,
+           IF(t.loss_on IS NOT NULL AND (EXISTS (SELECT 1 FROM Recommended_Action ra WHERE ra.baby_id = t.id
+                AND ra.type = '00C0BBBB-FA1C-4398-9230-045D3CE59602') OR EXISTS (SELECT 1 FROM Enrollment en
+                WHERE en.baby_id = t.id AND en.service = 'C3F9A070-C8F9-5F92-914F-8FF7DD619865')), 100, NULL) AS eiref_report_section,
            IF(t.partc_on IS NOT NULL, 206, NULL) AS ei_report_section,
            CAST(NULL AS SIGNED) AS eirec_report_section,
            IF(t.passed_on IS NOT NULL AND t.loss_on IS NOT NULL, 500, NULL) AS hlpass_report_section,

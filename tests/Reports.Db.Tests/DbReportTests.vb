@@ -461,6 +461,28 @@ Public Class DbReportTests
         Assert.Equal(0, CInt(Row(ds.Tables("procCDCDataForExport"), "report_item", "Referred to Part C Early Intervention")("N")))
     End Sub
 
+    ' Babies with a loss and an Early Intervention row Referred, Enrolled or Declined, and one with
+    ' an Early Intervention Referral action alone: all four are referred to Part C, one enrolled.
+    <Fact>
+    Public Sub CdcReportDataCountsPartCByTheEnrollmentStatus()
+        Dim fac As Guid = NewFacility()
+        For Each status In {"1EAF4ACF-A618-5EB6-86BB-A8521D8038F6", "45FA4B66-5857-5FE9-B85A-19527D7C850E", "29573DC3-3A56-52E7-80E1-7589731BBE16", Nothing}
+            Dim b As Guid = AddBaby(fac, "Alpha")
+            AddDisposition(b, "L", Sensorineural, Moderate, New DateTime(2026, 4, 10))
+            If status Is Nothing Then
+                Exec("insert into Recommended_Action (id, baby_id, type, date_recommended) values (@p0, @p1, '00C0BBBB-FA1C-4398-9230-045D3CE59602', NOW())", Guid.NewGuid(), b)
+            Else
+                Exec("insert into Enrollment (id, baby_id, date_enrolled, service, status) values (@p0, @p1, @p2, 'C3F9A070-C8F9-5F92-914F-8FF7DD619865', @p3)",
+                     Guid.NewGuid(), b, New DateTime(2026, 5, 1), status)
+            End If
+        Next
+
+        Dim counts As DataTable = New CDCReportDataGenerator(ConnectionString, 60).GetData(fac, New DateTime(2026, 1, 1), New DateTime(2026, 6, 30), "N"c, Guid.NewGuid(), "", "", True, Guid.Empty).Tables("procCDCDataForExport")
+
+        Assert.Equal(4, CInt(Row(counts, "report_item", "Referred to Part C Early Intervention")("N")))
+        Assert.Equal(1, CInt(Row(counts, "report_item", "Enrolled in Part C Early Intervention")("N")))
+    End Sub
+
     ' ---- user-defined, individual, lists ------------------------------------------------------
 
     <Fact>
