@@ -24,6 +24,7 @@ pid $run/nginx.pid;
 error_log $run/nginx-error.log;
 events {}
 http {
+  include /etc/nginx/mime.types;
   access_log $run/nginx-access.log;
   client_max_body_size 100m;
   client_body_temp_path $run/body;
