@@ -3,8 +3,16 @@
 <div class="ObjProperty">
   <div><asp:Label ID="lblError" runat="server" /></div>
   <div><asp:Panel ID="notesdiv" runat="server"></asp:Panel></div>
-  <div><b>Property</b><br /><asp:DataGrid ID="dgProperty" runat="server">
-      <SelectedItemStyle BackColor="#C8D8F0" /></asp:DataGrid></div>
+  <div><b>Property</b><br /><asp:DataGrid ID="dgProperty" runat="server" AutoGenerateColumns="False">
+      <SelectedItemStyle BackColor="#C8D8F0" />
+      <Columns>
+        <asp:ButtonColumn CommandName="Select" Text="Select" />
+        <asp:BoundColumn DataField="property_name" HeaderText="Type" />
+        <asp:BoundColumn DataField="value" HeaderText="Value" />
+        <asp:BoundColumn DataField="date_created" HeaderText="Date Created" />
+        <asp:BoundColumn DataField="change_datetime" HeaderText="Modified on" />
+        <asp:BoundColumn DataField="change_user_id" HeaderText="User" />
+      </Columns></asp:DataGrid></div>
   <div><asp:Button ID="btnAddNew" runat="server" Text="Add New" /></div>
   <div><asp:Panel ID="PnlEdit" runat="server"></asp:Panel></div>
   <div><asp:Label ID="lblAction" runat="server" /></div>
