@@ -381,6 +381,29 @@ Public Class DbMergeTests
         Assert.Equal(0, CInt(Scalar("select count(*) from HT4Merge..System_Person where batch_id = @p0", batch.ToString)))
     End Sub
 
+    ' A contact the receiving database already holds, marked deceased since, is deceased on that day
+    ' once the baby's transfer file merges.
+    <Fact>
+    Public Sub AHeldContactMarkedDeceasedSinceIsDeceasedOnTheDayAfterTheMerge()
+        Dim last As String = UniqueName()
+        Dim born As DateTime = New DateTime(1960, 1, 1, 8, 30, 0).AddDays(New Random().Next(0, 7000))
+        Dim bd As New babyDetail(Main, "admin", 60)
+        Dim baby As Guid = bd.GetNextGuid(), contact As Guid = Guid.NewGuid()
+        AddBaby(bd, baby, last, born)
+        Scalar("insert into Party (id, is_person, party_name) values (@p0, 'Y', @p1)", contact, last & ", Mo")
+        Scalar("insert into Person (id, is_person, last_name, first_name, party_name, deceased, deceased_date_dy, deceased_date_mo, deceased_date_yr, change_datetime) values (@p0, 'Y', @p1, 'Mo', @p1, 'Y', 15, 12, 2020, now())", contact, last)
+        Scalar("insert into Contact_Role (contact_id, for_party_id, contact_role_type, role_start, change_datetime) values (@p0, @p1, 'CAAABBBB-FA1C-4398-9230-045D3CE59657', @p2, @p2)", contact, baby, born)
+        Dim transfer As String = TransferFile(born)
+        Scalar("update Person set deceased = 'N', deceased_date_dy = null, deceased_date_mo = null, deceased_date_yr = null, change_datetime = @p1 where id = @p0", contact, born)
+
+        Dim msg As String = ""
+        Dim batch As Guid = ImportTransfer(transfer)
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(batch, False, True, Merger.MergeLevel.HT4X_Upstream_Transfer_Data, msg))
+
+        Assert.Equal("Y", Scalar("select deceased from Person where id = @p0", contact))
+        Assert.Equal(15, CInt(Scalar("select deceased_date_dy from Person where id = @p0", contact)))
+    End Sub
+
     ' A transfer file's baby that the receiving database holds under its own id (same name and
     ' birth) is matched to it: the held baby takes the screening along and, both ears passed, the
     ' protocol's transitions.
