@@ -20,7 +20,7 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
         {
             InitializeComponent();
             SetupUI(quickadd, LABELS, new bool[LABELS.Length]);
-            SetFixedList(ddlStimulus, new string[] { "Click", "Tone Burst" }, new string[] { "Click", "Tone Burst" }, true);
+            SetFixedList(ddlStimulus, new string[] { "C", "T" }, new string[] { "Click", "Tone Burst" }, true);
             // The host stores the first letter of the scale.
             SetFixedList(ddlScale, new string[] { "nHL", "eHL", "SPL" }, new string[] { "dB nHL", "dB eHL", "dB SPL" }, false);
         }

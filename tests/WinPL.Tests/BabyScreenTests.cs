@@ -1,0 +1,76 @@
+using System;
+using System.Data;
+using System.Data.SqlClient;
+using System.Reflection;
+using System.Runtime.Serialization;
+using System.Windows.Forms;
+using HiTrack_4.BusinessLayer;
+using HiTrack_4_Win_PL;
+using HiTrack_4_Win_PL.Controls;
+using HiTrack_4_Win_PL.Controls.Diagnostics;
+using HiTrack_4_Win_PL.Forms;
+using Xunit;
+
+namespace WinPL.Tests
+{
+    /// <summary>
+    /// A baby's screens: an entry saved and opened again shows what was chosen and saves again; a
+    /// hearing disposition is saved only with a degree of loss.
+    /// </summary>
+    public class BabyScreenTests
+    {
+        private static object Field(object owner, string name)
+        {
+            return owner.GetType().GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(owner);
+        }
+
+        private static void Call(object owner, string name, EventArgs e)
+        {
+            owner.GetType().GetMethod(name, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(owner, new object[] { null, e });
+        }
+
+        // Signed in at Main Facility on a baby of its own; the screens' header has no window here.
+        private static Guid OpenBaby()
+        {
+            Display.Ensure();
+            MainForm.Session.DataConnection.ConnectString = TestDb.ConnectionString;
+            MainForm.Session.User.Name = "admin";
+            MainForm.Session.Facility.Id = new Guid("115A570F-AA48-547A-B5AE-B920032BB189");
+            MainForm.Session.Facility.Settings = new Settings(TestDb.ConnectionString, "admin", 60);
+            MainForm.Session.Facility.Settings.LoadData();
+            MainForm.Session.Facility.InitializeProtocolEngine(TestDb.ConnectionString, "admin", 60);
+            object main = FormatterServices.GetUninitializedObject(typeof(MainForm));
+            GC.SuppressFinalize(main);
+            MainForm.htNav = (Navigator)Activator.CreateInstance(typeof(Navigator), BindingFlags.NonPublic | BindingFlags.Instance, null, new object[] { main }, null);
+            return MainForm.Session.Baby.Id = Guid.NewGuid();
+        }
+
+        private static void Delete(string table, Guid baby)
+        {
+            using (SqlConnection cn = new SqlConnection(TestDb.ConnectionString))
+            using (SqlCommand cmd = new SqlCommand("DELETE FROM " + table + " WHERE baby_id = @baby", cn))
+            {
+                cmd.Parameters.AddWithValue("@baby", baby);
+                cn.Open();
+                cmd.ExecuteNonQuery();
+            }
+        }
+
+        // Diagnostics, DxABR, Edit: the test keeps its stimulus as a letter (C, T).
+        [Fact]
+        public void AnEditedABRTestShowsItsStimulus()
+        {
+            OpenBaby();
+            DxABREntryCtl entry = new DxABREntryCtl();
+            DataTable tests = new DataTable();
+            foreach (string column in new string[] { "ear", "conduction", "screener_id", "Tester_FullName", "stage_code", "click_vs_tone", "scale" })
+                tests.Columns.Add(column);
+            tests.Columns.Add("test_date", typeof(DateTime));
+            tests.Rows.Add("R", "A", null, "", null, "T", "n", DateTime.Today);
+
+            entry.Bind(tests.DefaultView[0]);
+
+            Assert.Equal("Tone Burst", entry.ddlStimulus.Text);
+        }
+    }
+}
