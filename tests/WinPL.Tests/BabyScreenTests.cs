@@ -72,5 +72,37 @@ namespace WinPL.Tests
 
             Assert.Equal("Tone Burst", entry.ddlStimulus.Text);
         }
+
+        // Amplification: a right ear's entry, opened again and saved, stays on the right ear.
+        [Fact]
+        public void AnEditedAmplificationEntryIsSavedAgain()
+        {
+            Guid baby = OpenBaby();
+            try
+            {
+                using (AmplificationForm form = new AmplificationForm())
+                {
+                    form.Show();
+                    ComboBox ear = (ComboBox)Field(form, "ddlEar");
+                    AddAmplificationControl entry = (AddAmplificationControl)Field(form, "ampEntry");
+                    ear.SelectedIndex = 1;
+                    entry.AmplificationTypeDDL.SelectedIndex = 1;
+                    entry.DateFitted.Checked = true;
+                    Call(form, "btnSave_Click", EventArgs.Empty);
+                    Application.DoEvents();
+
+                    Call(form, "grdAmplification_CellDoubleClick", new DataGridViewCellEventArgs(0, 0));
+                    Assert.Equal("Right", ear.Text);
+                    Call(form, "btnSave_Click", EventArgs.Empty);
+                }
+                AmplificationDataSet saved = new AmplificationDataSet(TestDb.ConnectionString);
+                saved.Fill(new System.Collections.Hashtable { { "babyID", baby } }, "Amplification");
+                Assert.Equal("R", saved.Tables["Amplification"].Rows[0]["ear"]);
+            }
+            finally
+            {
+                Delete("Amplification", baby);
+            }
+        }
     }
 }

@@ -39,7 +39,14 @@ namespace HiTrack_4_Win_PL.Forms
             dsAmplification = new AmplificationDataSet(MainForm.Session.DataConnection.ConnectString);
             dsAmplification.SetSessionVariables(MainForm.Session.User.Name, MainForm.Session.DatabaseTimeout);
 
-            ddlEar.Items.AddRange(new object[] { "Left", "Right" });
+            DataTable ears = new DataTable();
+            ears.Columns.Add("value");
+            ears.Columns.Add("description");
+            ears.Rows.Add("L", "Left");
+            ears.Rows.Add("R", "Right");
+            ddlEar.DisplayMember = "description";
+            ddlEar.ValueMember = "value";
+            ddlEar.DataSource = ears;
             BindDDLs();
             LoadAmplification();
             ClearEntry();
@@ -117,7 +124,7 @@ namespace HiTrack_4_Win_PL.Forms
             editRow = ((DataRowView)grdAmplification.Rows[e.RowIndex].DataBoundItem).Row;
 
             lblEntry.Text = "Edit Amplification Entry";
-            ddlEar.SelectedItem = editRow["ear"].ToString();
+            ddlEar.SelectedValue = editRow["ear"].ToString();
             ampEntry.AmplificationTypeDDL.SelectedValue = editRow.IsNull("type") ? Guid.Empty : editRow["type"];
             ampEntry.AmpStyleDDL.SelectedValue = editRow.IsNull("style") ? Guid.Empty : editRow["style"];
             ampEntry.ProcessTypeDDL.SelectedValue = editRow.IsNull("processing_type") ? Guid.Empty : editRow["processing_type"];
@@ -169,7 +176,7 @@ namespace HiTrack_4_Win_PL.Forms
                 R["id"] = BaseDataSet.GetNextGuid(ref conn);
                 R["baby_id"] = MainForm.Session.Baby.Id;
             }
-            R["ear"] = ddlEar.SelectedItem.ToString();
+            R["ear"] = ddlEar.SelectedValue;
             R["type"] = CodeValue(ampEntry.AmplificationTypeDDL);
             R["style"] = CodeValue(ampEntry.AmpStyleDDL);
             R["processing_type"] = CodeValue(ampEntry.ProcessTypeDDL);
