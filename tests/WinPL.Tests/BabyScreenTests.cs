@@ -104,5 +104,28 @@ namespace WinPL.Tests
                 Delete("Amplification", baby);
             }
         }
+
+        // Hearing Disposition, Save with Degree of Loss left [blank]: the program says it cannot be
+        // blank (the disposition's data set takes no row without one) and stores nothing.
+        [Fact]
+        public void ADispositionNeedsADegreeOfLoss()
+        {
+            Guid baby = OpenBaby();
+            Timer ok = new Timer();
+            ok.Interval = 200;
+            ok.Tick += delegate { foreach (Form open in Application.OpenForms) if (open.Modal) { open.Close(); return; } };
+            try
+            {
+                ok.Start();
+                using (HearingDispositionForm form = new HearingDispositionForm())
+                    Call(form, "btnSave_Click", EventArgs.Empty);
+                Assert.Equal(0, new HearingDisposition(TestDb.ConnectionString, "admin", 60)[baby].Tables["Hearing_Disposition"].Rows.Count);
+            }
+            finally
+            {
+                ok.Stop();
+                Delete("Hearing_Disposition", baby);
+            }
+        }
     }
 }

@@ -213,6 +213,11 @@ namespace HiTrack_4_Win_PL.Forms
                 MessageBox.Show("Please select the type of loss and the audiologist.", "HI*TRACK");
                 return;
             }
+            if ((Guid)ddlDegreeOfLoss.SelectedValue == Guid.Empty)
+            {
+                MessageBox.Show("Degree of Loss field cannot be [blank].", "HI*TRACK");
+                return;
+            }
 
             object config = ((Guid)ddlConfigurationOfLoss.SelectedValue == Guid.Empty) ? (object)DBNull.Value : ddlConfigurationOfLoss.SelectedValue;
             // Confirmed without a date leaves date_confirmed out, as unconfirmed does.
