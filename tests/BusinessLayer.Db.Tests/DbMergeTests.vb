@@ -81,6 +81,7 @@ Public Class DbMergeTests
 
     ' Tools → Transfer of the babies born on a day, as plain XML.
     Private Shared Function TransferFile(born As DateTime) As String
+        Directory.CreateDirectory(Folder)
         Dim exporter As New HTBabyInfoExporter(Main, Folder, MainFacility, "Main Facility", AdminId, "admin", New Settings(Main, "admin", 60), 60)
         exporter.PlainXMLFormat = True
         Return exporter.ExportBabyInfoBasedOnBirthDate(born, born, Folder)
