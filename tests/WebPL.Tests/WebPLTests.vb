@@ -180,6 +180,55 @@ Public Class WebPLTests
         Assert.IsType(Of Guid)(list.Grid.DataKeys(0))
     End Sub
 
+    ' Facility Assignment: a person's only facility unticked and another ticked, Save: the person
+    ' is known to the other facility alone.
+    <Fact>
+    Public Sub FacilityAssignment_MovesAPersonToTheTickedFacility()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim main As New Guid("115A570F-AA48-547A-B5AE-B920032BB189"), person As Guid = Guid.NewGuid
+        Dim other As Guid = New BusinessLayer.Facility(TestDb.ConnectionString, "admin", 60).AddFacility(BusinessLayer.Common.Hash("party_name", "F " & person.ToString("N"),
+            "facility_type", New Guid("FFF0BBBB-FA1C-4398-9230-045D3CE59601"), "visibility", 1S, "alt_id", DBNull.Value, "aggregate_site_id", DBNull.Value, "change_user_id", "admin"))
+        Dim people As New BusinessLayer.MedicalPersons(TestDb.ConnectionString, 60)
+        people.AddPersonKnownToFacility(person, main, Guid.Empty, "admin")
+        Dim assignment As New ShownFacilityAssignment(host)
+        assignment.LoadFacilityAssignmentForParty(person)
+        assignment.SetFacilityAssignment(main, False)
+        assignment.SetFacilityAssignment(other, True)
+        assignment.SaveFacilityAssignmentForParty(person, False, main)
+        Dim known As DataTable = people.KnownToFacilities(person)
+        Assert.Equal(1, known.Rows.Count)
+        Assert.Equal(other, CType(known.Rows(0)("facility_id"), Guid))
+    End Sub
+
+    ' A page of a request signed in as admin at the Main Facility, with its session.
+    Private Shared Function SignedInPage() As System.Web.UI.Page
+        Common.ConnectionString = TestDb.ConnectionString
+        AppDomain.CurrentDomain.SetData(".appVPath", "/")
+        AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory)
+        Dim context As New System.Web.HttpContext(New System.Web.HttpRequest("", "http://localhost/", ""), New System.Web.HttpResponse(New IO.StringWriter))
+        System.Web.SessionState.SessionStateUtility.AddHttpSessionStateToContext(context, New System.Web.SessionState.HttpSessionStateContainer("s",
+            New System.Web.SessionState.SessionStateItemCollection, New System.Web.HttpStaticObjectsCollection, 20, True,
+            System.Web.HttpCookieMode.UseCookies, System.Web.SessionState.SessionStateMode.InProc, False))
+        System.Web.HttpContext.Current = context
+        Dim sc As New SessionContext
+        sc.User.Name = "admin"
+        sc.Facility = New BusinessLayer.Context.FacilityContext(New Guid("115A570F-AA48-547A-B5AE-B920032BB189"), "Main Facility")
+        context.Session("sessionContext") = sc
+        Dim host As New System.Web.UI.Page
+        host.ProcessRequest(context)
+        Return host
+    End Function
+
+    ' Facility Assignment as its first request binds it: the facilities and groups listed.
+    Private Class ShownFacilityAssignment
+        Inherits Controls.FacilityAssignment
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            lstFacilities = New CheckBoxList
+            OnLoad(EventArgs.Empty)
+        End Sub
+    End Class
+
     ' The report list as its first request shows it; Open Report on an entry gives the page it goes to.
     Private Class ShownReportList
         Inherits Controls.ReportList

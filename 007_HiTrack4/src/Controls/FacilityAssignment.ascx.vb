@@ -149,8 +149,8 @@ Partial Public Class FacilityAssignment
     End Function
 
     ''' <summary>
-    ''' Makes the party known to the ticked facilities and groups; an existing party is first
-    ''' removed from the unticked ones. Failures come as exceptions from the business layer.
+    ''' Makes the party known to the ticked facilities and groups and removes an existing party
+    ''' from the unticked ones. Failures come as exceptions from the business layer.
     ''' </summary>
     Public Function SaveFacilityAssignmentForParty(ByVal party_id As Guid, ByVal is_new As Boolean, ByVal current_facility_id As Guid) As Boolean
         Dim mp As MedicalPersons = CType(Common.GetBLObject("MedicalPersons", Session), MedicalPersons)
@@ -158,6 +158,9 @@ Partial Public Class FacilityAssignment
             Throw New Exception("Person info not set for facilitiy assignmen!")
         End If
         If Not is_new Then
+            ' A party is removed from a facility only while known to another, so the ticked ones
+            ' are added first; they are added again after, so the ticked set is what remains.
+            mp.AddPersonKnownToFacilities(party_id, CheckedValues(), Guid.Empty, CType(Session("sessionContext"), SessionContext).User.Name)
             mp.RemoveFromFacilities(party_id, ListValues(False))
         End If
         mp.AddPersonKnownToFacilities(party_id, CheckedValues(), Guid.Empty, CType(Session("sessionContext"), SessionContext).User.Name)
