@@ -200,6 +200,16 @@ Public Class WebPLTests
         Assert.Equal(other, CType(known.Rows(0)("facility_id"), Guid))
     End Sub
 
+    ' Medical People, Add Organization: the new organization is saved, and shown (visibility 1).
+    <Fact>
+    Public Sub PartyInformation_SavesANewOrganizationShown()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim id As Guid = Guid.Empty
+        Assert.True(New ShownPartyInformation(host, "Org " & Guid.NewGuid.ToString("N")).Save(id))
+        Dim party As DataTable = New BusinessLayer.PartyInfo(TestDb.ConnectionString, "admin", 60).GetPartyInfo(BusinessLayer.Common.Hash("id", id)).Tables("procPartySelect")
+        Assert.Equal(1, CInt(party.Rows(0)("visibility")))
+    End Sub
+
     ' A page of a request signed in as admin at the Main Facility, with its session.
     Private Shared Function SignedInPage() As System.Web.UI.Page
         Common.ConnectionString = TestDb.ConnectionString
@@ -226,6 +236,16 @@ Public Class WebPLTests
             Page = host
             lstFacilities = New CheckBoxList
             OnLoad(EventArgs.Empty)
+        End Sub
+    End Class
+
+    ' An organization's fields with its name typed, the others empty.
+    Private Class ShownPartyInformation
+        Inherits Controls.PartyInformation
+        Public Sub New(ByVal host As System.Web.UI.Page, ByVal name As String)
+            Page = host
+            lblError = New Label : txtOrganization = New TextBox With {.Text = name} : txtAltId = New TextBox : txtAddress = New TextBox
+            txtCity = New TextBox : txtState = New TextBox : txtZip = New TextBox : txtPhone = New TextBox
         End Sub
     End Class
 

@@ -128,6 +128,8 @@ Public Class PartyInformation
         Try
             Dim flds As Hashtable = Common.CreateHashTableFromNameValueObjArray(GetPartyFields())
             If id.Equals(Guid.Empty) Then
+                ' The party row takes no null visibility; a new organization is shown, as a new person is.
+                flds("visibility") = 1S
                 id = bl.AddParty(flds, sc.Facility.Id)
             Else
                 bl.GetPartyInfo(BusinessLayer.Common.Hash("id", id))
