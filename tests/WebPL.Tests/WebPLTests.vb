@@ -138,19 +138,9 @@ Public Class WebPLTests
     ' launcher with an id that is not a saved report's (Guid).
     <Fact>
     Public Sub ReportList_EveryEntryOpensItsLauncher()
-        Common.ConnectionString = TestDb.ConnectionString
-        ' The test folder as the site's root, so the web settings the list reads can be read.
-        AppDomain.CurrentDomain.SetData(".appVPath", "/")
-        AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory)
-        Dim context As New System.Web.HttpContext(New System.Web.HttpRequest("", "http://localhost/", ""), New System.Web.HttpResponse(New IO.StringWriter))
-        System.Web.SessionState.SessionStateUtility.AddHttpSessionStateToContext(context, New System.Web.SessionState.HttpSessionStateContainer("s",
-            New System.Web.SessionState.SessionStateItemCollection, New System.Web.HttpStaticObjectsCollection, 20, True,
-            System.Web.HttpCookieMode.UseCookies, System.Web.SessionState.SessionStateMode.InProc, False))
-        System.Web.HttpContext.Current = context
-        Dim host As New System.Web.UI.Page
-        host.ProcessRequest(context)
+        Dim host As System.Web.UI.Page = SignedInPage()
         Dim list As New ShownReportList(host)
-        For Each table As DataTable In CType(context.Session("dsReportCompleteList"), DataSet).Tables
+        For Each table As DataTable In CType(host.Session("dsReportCompleteList"), DataSet).Tables
             For Each entry As DataRow In table.Rows
                 Dim target As String = list.Open(entry("ReportID").ToString)
                 Dim id As Guid
@@ -163,17 +153,7 @@ Public Class WebPLTests
     ' selected in it, by the grid's key of each entry.
     <Fact>
     Public Sub PickList_ShownBeforeItsLoad_KeysEachEntry()
-        Common.ConnectionString = TestDb.ConnectionString
-        AppDomain.CurrentDomain.SetData(".appVPath", "/")
-        AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory)
-        Dim context As New System.Web.HttpContext(New System.Web.HttpRequest("", "http://localhost/", ""), New System.Web.HttpResponse(New IO.StringWriter))
-        System.Web.SessionState.SessionStateUtility.AddHttpSessionStateToContext(context, New System.Web.SessionState.HttpSessionStateContainer("s",
-            New System.Web.SessionState.SessionStateItemCollection, New System.Web.HttpStaticObjectsCollection, 20, True,
-            System.Web.HttpCookieMode.UseCookies, System.Web.SessionState.SessionStateMode.InProc, False))
-        System.Web.HttpContext.Current = context
-        Dim host As New System.Web.UI.Page
-        host.ProcessRequest(context)
-        Dim list As New ShownPickList(host)
+        Dim list As New ShownPickList(SignedInPage())
         list.InitializeDataSource("Race", "Race")
         Assert.NotEqual(0, list.Grid.Items.Count)
         Assert.Equal(list.Grid.Items.Count, list.Grid.DataKeys.Count)
@@ -210,7 +190,8 @@ Public Class WebPLTests
         Assert.Equal(1, CInt(party.Rows(0)("visibility")))
     End Sub
 
-    ' A page of a request signed in as admin at the Main Facility, with its session.
+    ' A page of a request signed in as admin at the Main Facility, with its session; the test
+    ' folder as the site's root, so the web settings the pages read can be read.
     Private Shared Function SignedInPage() As System.Web.UI.Page
         Common.ConnectionString = TestDb.ConnectionString
         AppDomain.CurrentDomain.SetData(".appVPath", "/")
