@@ -10,6 +10,7 @@ using HiTrack_4_Win_PL.Controls;
 using HiTrack_4_Win_PL.Controls.Diagnostics;
 using HiTrack_4_Win_PL.Forms;
 using Xunit;
+using static WinPL.Tests.SettingsScreenTests;
 
 namespace WinPL.Tests
 {
@@ -19,16 +20,6 @@ namespace WinPL.Tests
     /// </summary>
     public class BabyScreenTests
     {
-        private static object Field(object owner, string name)
-        {
-            return owner.GetType().GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(owner);
-        }
-
-        private static void Call(object owner, string name, EventArgs e)
-        {
-            owner.GetType().GetMethod(name, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(owner, new object[] { null, e });
-        }
-
         // Signed in at Main Facility on a baby of its own; the screens' header has no window here.
         private static Guid OpenBaby()
         {

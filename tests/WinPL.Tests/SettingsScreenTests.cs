@@ -20,14 +20,15 @@ namespace WinPL.Tests
     /// </summary>
     public class SettingsScreenTests
     {
-        private static object Field(object owner, string name)
+        // A screen's own control, and its event handler called as a click calls it (the baby screens' tests too).
+        internal static object Field(object owner, string name)
         {
             return owner.GetType().GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(owner);
         }
 
-        private static object Call(object owner, string name)
+        internal static object Call(object owner, string name, EventArgs e = null)
         {
-            return owner.GetType().GetMethod(name, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(owner, new object[] { null, EventArgs.Empty });
+            return owner.GetType().GetMethod(name, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(owner, new object[] { null, e ?? EventArgs.Empty });
         }
 
         // Main Facility's page, Add, a name and a path, Save: the new source is in the grid, which
