@@ -2,7 +2,7 @@
 <%@ Register TagPrefix="uc" TagName="codeTable" Src="~/Controls/codeTable.ascx" %>
 <!DOCTYPE html>
 <html>
-<head runat="server"><title>Code Table Detail</title></head>
+<head runat="server"><title>Code Table Detail</title><script type="text/javascript" src="/HiTrack_4/HiTrack_4_Web_PL/common.js"></script></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Code Table Detail</h3>

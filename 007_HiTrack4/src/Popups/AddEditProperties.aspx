@@ -2,7 +2,7 @@
 <%@ Register TagPrefix="uc" TagName="ObjProperty" Src="~/Controls/ObjProperty.ascx" %>
 <!DOCTYPE html>
 <html>
-<head runat="server"><title>Add Edit Properties</title></head>
+<head runat="server"><title>Add Edit Properties</title><script type="text/javascript" src="/HiTrack_4/HiTrack_4_Web_PL/common.js"></script></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Add Edit Properties</h3>
