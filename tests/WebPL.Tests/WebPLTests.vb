@@ -190,6 +190,19 @@ Public Class WebPLTests
         Assert.Equal(1, CInt(party.Rows(0)("visibility")))
     End Sub
 
+    ' Medical People, Physician: Save of a second organization with no ID at the facility of a first
+    ' one with no ID finds no duplicate ID.
+    <Fact>
+    Public Sub PartyInformation_SecondOrganizationWithNoIdIsNoDuplicate()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim physician As New Guid("CCCCCCCC-FA1C-4398-9230-045D3CE59641"), first As Guid = Guid.Empty, info As String = String.Empty
+        Assert.True((New ShownPartyInformation(host, "Org " & Guid.NewGuid.ToString("N")) With {.SystemUseType = physician}).Save(first))
+        Dim assignment As New ShownFacilityAssignment(host)
+        assignment.SetFacilityAssignment(New Guid("115A570F-AA48-547A-B5AE-B920032BB189"), True)
+        Dim second As Object() = New ShownPartyInformation(host, "Org " & Guid.NewGuid.ToString("N")).GetPartyFields
+        Assert.False(assignment.DuplicateAltIDExistsAtSelectedFacilities(Guid.Empty, physician, Common.CreateHashTableFromNameValueObjArray(second), info), info)
+    End Sub
+
     ' A page of a request signed in as admin at the Main Facility, with its session; the test
     ' folder as the site's root, so the web settings the pages read can be read.
     Private Shared Function SignedInPage() As System.Web.UI.Page

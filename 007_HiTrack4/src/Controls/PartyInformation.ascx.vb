@@ -109,7 +109,7 @@ Public Class PartyInformation
     Public Function GetPartyFields() As Object()
         Dim sc As SessionContext = CType(Session("sessionContext"), SessionContext)
         Dim fields As New ArrayList
-        fields.AddRange(New Object() {"party_name", Organization, "alt_id", AltId, "change_user_id", sc.User.Name})
+        fields.AddRange(New Object() {"party_name", Organization, "alt_id", IIf(AltId = String.Empty, DBNull.Value, AltId), "change_user_id", sc.User.Name})
         If Not SystemUseType.Equals(Guid.Empty) Then fields.AddRange(New Object() {"system_use_type", SystemUseType})
         Return fields.ToArray
     End Function

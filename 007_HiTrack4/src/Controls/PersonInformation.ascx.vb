@@ -241,7 +241,7 @@ Public Class PersonInformation
         Dim sc As SessionContext = CType(Session("sessionContext"), SessionContext)
         Dim fields As New ArrayList
         fields.AddRange(New Object() {"last_name", LastName, "first_name", FirstName, "middle_names", txtMiddleName.Text.Trim, _
-            "alt_id", AltId, "gender", ddlGender.SelectedValue, "deceased", IIf(cbDeceased.Checked, "Y", "N"), _
+            "alt_id", IIf(AltId = String.Empty, DBNull.Value, AltId), "gender", ddlGender.SelectedValue, "deceased", IIf(cbDeceased.Checked, "Y", "N"), _
             "is_person", "Y", "change_user_id", sc.User.Name})
         If Not SystemUseType.Equals(Guid.Empty) Then fields.AddRange(New Object() {"system_use_type", SystemUseType})
         If DOB <> Date.MinValue Then
