@@ -19,10 +19,12 @@
     </asp:DataGrid></div>
   <div><asp:Button ID="btnSave" runat="server" Text="Save" /></div>
   <div><input type="button" id="btnCancel" runat="server" value="Cancel" /></div>
+  <div id="divFGContactInfo">
   <div><span>Add facility contact</span> <uc:AddUsePerson ID="add_facility_contact" runat="server" /></div>
   <div><asp:Button ID="btnRemoveContact" runat="server" Text="Remove Contact" /></div>
   <div><asp:Button ID="btnOk" runat="server" Text="Ok" /></div>
   <div><asp:Button ID="btnCancelContact" runat="server" Text="Cancel Contact" /></div>
+  </div>
   <div><asp:Table ID="Table1" runat="server" /></div>
   <div><asp:Label ID="lblGroupName" runat="server" Text="Group Name" /></div>
   <div><asp:Label ID="Label3" runat="server" /></div>

@@ -1,4 +1,5 @@
 <%@ Control Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.Controls.Context" %>
+<script type="text/javascript" src="/HiTrack_4/HiTrack_4_Web_PL/common.js"></script>
 <div class="Context" style="border-bottom:1px solid #888; padding:4px;">
   <b>HI*TRACK</b>
   &nbsp;<asp:Label ID="lblFacility" runat="server" Text="Facility" /> <asp:DropDownList ID="ddlFacility" runat="server" AutoPostBack="True" />

@@ -4,7 +4,7 @@
     <div><asp:Label ID="lblInGroup" runat="server" Font-Bold="True" /></div>
     <asp:DataGrid ID="dgInGroup" runat="server" AutoGenerateColumns="False" ShowHeader="False">
       <Columns>
-        <asp:TemplateColumn><ItemTemplate><asp:CheckBox ID="cbInGroupItem" runat="server" Text='<%# Eval("description") %>' /></ItemTemplate></asp:TemplateColumn>
+        <asp:TemplateColumn><ItemTemplate><asp:CheckBox ID="cbInGroupItem" runat="server" Text='<%# Eval("description") %>' /><span class="explanation" style="display:none"><%# Eval("explanation") %></span></ItemTemplate></asp:TemplateColumn>
       </Columns>
     </asp:DataGrid>
   </td>
@@ -18,7 +18,7 @@
     <div><asp:Label ID="lblNotInGroup" runat="server" Font-Bold="True" /></div>
     <asp:DataGrid ID="dgNotInGroup" runat="server" AutoGenerateColumns="False" ShowHeader="False">
       <Columns>
-        <asp:TemplateColumn><ItemTemplate><asp:CheckBox ID="cbNotInGroupItem" runat="server" Text='<%# Eval("description") %>' /></ItemTemplate></asp:TemplateColumn>
+        <asp:TemplateColumn><ItemTemplate><asp:CheckBox ID="cbNotInGroupItem" runat="server" Text='<%# Eval("description") %>' /><span class="explanation" style="display:none"><%# Eval("explanation") %></span></ItemTemplate></asp:TemplateColumn>
       </Columns>
     </asp:DataGrid>
   </td>

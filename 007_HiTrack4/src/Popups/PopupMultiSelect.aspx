@@ -2,7 +2,7 @@
 <%@ Register TagPrefix="uc" TagName="GroupBuilder" Src="~/Controls/GroupBuilder.ascx" %>
 <!DOCTYPE html>
 <html>
-<head runat="server"><title>Popup Multi Select</title></head>
+<head runat="server"><title>Popup Multi Select</title><script type="text/javascript" src="/HiTrack_4/HiTrack_4_Web_PL/common.js"></script></head>
 <body>
   <form id="Form1" runat="server">
     <h3>Popup Multi Select</h3>
