@@ -118,5 +118,37 @@ namespace WinPL.Tests
                 Delete("Hearing_Disposition", baby);
             }
         }
+
+        // Baby list, quick add screening of a baby in Need Inpatient Screening, AABR Refer in both
+        // ears, Add: the list is asked to reload, so it shows the baby's results and folder as saved.
+        [Fact]
+        public void AQuickAddedScreeningReloadsTheBabyList()
+        {
+            Guid baby = OpenBaby();
+            MainForm.Session.Baby.ResponsibleFacility.Id = MainForm.Session.Facility.Id;
+            MainForm.Session.Baby.ProtocolUsed.Id = new Guid("ABABABAB-FA1C-4398-9230-045D31321600");
+            MainForm.Session.Baby.ProtocolState.StateId = new Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643");
+            MainForm.Session.BabyList.bReloadBabyList = false;
+            try
+            {
+                using (Form form = new Form())
+                {
+                    QuickAddCtl entry = new QuickAddCtl();
+                    form.Controls.Add(entry);
+                    form.Show();
+                    entry.Bind();
+                    ((ComboBox)Field(entry, "ddlStage")).SelectedIndex = 1;
+                    ((ComboBox)Field(entry, "ddlType")).Text = "AABR";
+                    ((ComboBox)Field(entry, "ddlRightResult")).Text = ((ComboBox)Field(entry, "ddlLeftResult")).Text = "Refer";
+                    ((LockableDDL)Field(entry, "lckScreener")).SelectedIndex = 1;
+                    Call(entry, "btnAdd_Click");
+                }
+                Assert.True(MainForm.Session.BabyList.bReloadBabyList);
+            }
+            finally
+            {
+                new babyList(TestDb.ConnectionString, "admin", 60).babyDelete(baby);
+            }
+        }
     }
 }

@@ -141,6 +141,7 @@ namespace HiTrack_4_Win_PL.Controls
             MainForm.Session.Baby.CalculateMCRs(ref mcr_message, MainForm.Session.User.Name, MainForm.Session.DatabaseTimeout);
             bool transitions = false;
             CommonFunctions.UpdateProtocol(ref transitions);
+            MainForm.Session.BabyList.bReloadBabyList = true;
             etf = null;
             if (ItemAdded != null) ItemAdded();
             return true;
