@@ -111,6 +111,23 @@ namespace WinPL.Tests
             Assert.Equal(new[] { other }, people.KnownToFacilities(person).Rows.Cast<DataRow>().Select(r => (Guid)r["facility_id"]));
         }
 
+        // Medical People, Add Person: no part of City or State lies under the Facility Assignment
+        // box (placed by the page's first layout), so a click anywhere on them lands in them.
+        [Fact]
+        public void CityAndStateLieClearOfTheFacilityBox()
+        {
+            Display.Ensure();
+            MedicalPerson page = new MedicalPerson();
+            page.SetupUI();
+            PersonDetails details = (PersonDetails)Field(page, "contact_person");
+            Control facilities = (Control)Field(page, "fa_medperson");
+            foreach (string name in new[] { "txtCity", "txtState" })
+            {
+                Control box = (Control)Field(details, name);
+                Assert.False(facilities.Bounds.IntersectsWith(new System.Drawing.Rectangle(details.Left + box.Left, details.Top + box.Top, box.Width, box.Height)), name);
+            }
+        }
+
         // Medical People selects the saved person by scrolling to it; both people fit the list.
         [Fact]
         public void TheOtherPeopleStayInSightWhenTheSavedOneIsSelected()

@@ -60,16 +60,19 @@ namespace HiTrack_4_Win_PL.Controls
 
 		private T Add<T>(T control, string caption, int x, int width) where T : Control
 		{
+			// Rows 5 to 7, under a baby's Birth Mother box, stand 23 apart, so the last (city, state,
+			// e-mail) ends above y 215, where Medical People puts its Facility Assignment box.
+			int top = 8 + row * 28 - Math.Max(0, row - 5) * 5;
 			if (caption != null)
 			{
 				Label label = new Label();
 				label.Text = caption;
-				label.Location = new Point(x, 8 + row * 28 + 3);
+				label.Location = new Point(x, top + 3);
 				label.Size = new Size(90, 17);
 				this.Controls.Add(label);
 				control.Tag = label;
 			}
-			control.Location = new Point(x + 92, 8 + row * 28);
+			control.Location = new Point(x + 92, top);
 			control.Size = new Size(width, 20);
 			this.Controls.Add(control);
 			return control;
