@@ -1552,8 +1552,9 @@ END$$
 -- report's sections; 4 is the babies not screened), LtFUList (id, FullName, clue: lost to follow-up
 -- after not passing), HLP1 (id, FullName: the babies with a confirmed loss), categorized (id and the
 -- section of each baby per browse column: a baby not passing has its diagnosis in 30 normal hearing,
--- 40 loss, 51 in process or 52 lost; a baby that passed and has a loss is in 500; a baby not
--- screened is in alltnp 4, the column the Not Screened count lists).
+-- 40 loss, 51 in process or 52 lost; a baby that passed and has a loss is in 500; a baby enrolled
+-- in Part C is in 206 with a loss, in einohl 650 without; a baby not screened is in alltnp 4, the
+-- column the Not Screened count lists).
 DROP PROCEDURE IF EXISTS procCDCDataForExport$$
 CREATE PROCEDURE procCDCDataForExport(IN start_date DATETIME, IN end_date DATETIME, IN g_or_f_id CHAR(36),
     IN IncludeFluctuating CHAR(1), IN ht_user_id CHAR(36), IN stateabbr VARCHAR(20), IN statename VARCHAR(20),
@@ -1575,11 +1576,11 @@ BEGIN
            IF(t.loss_on IS NOT NULL AND (EXISTS (SELECT 1 FROM Recommended_Action ra WHERE ra.baby_id = t.id
                 AND ra.type = '00C0BBBB-FA1C-4398-9230-045D3CE59602') OR EXISTS (SELECT 1 FROM Enrollment en
                 WHERE en.baby_id = t.id AND en.service = 'C3F9A070-C8F9-5F92-914F-8FF7DD619865')), 100, NULL) AS eiref_report_section,
-           IF(t.partc_on IS NOT NULL, 206, NULL) AS ei_report_section,
+           IF(t.partc_on IS NOT NULL AND t.loss_on IS NOT NULL, 206, NULL) AS ei_report_section,
            CAST(NULL AS SIGNED) AS eirec_report_section,
            IF(t.passed_on IS NOT NULL AND t.loss_on IS NOT NULL, 500, NULL) AS hlpass_report_section,
            CAST(NULL AS SIGNED) AS eipass_report_section,
-           CAST(NULL AS SIGNED) AS einohl_report_section
+           IF(t.partc_on IS NOT NULL AND t.loss_on IS NULL, 650, NULL) AS einohl_report_section
       FROM tmpCDCBaby t;
     SELECT COUNT(*) AS N, 'Total Occurrent Births' AS report_item, 1 AS report_section FROM tmpCDCBaby
     UNION ALL SELECT IFNULL(SUM(c.scr_section = 2), 0), 'Deceased', 2 FROM tmpCDCCat c
@@ -1593,7 +1594,8 @@ BEGIN
     UNION ALL SELECT IFNULL(SUM(c.dx_report_section = 52), 0), 'Lost to Follow-up / Unable to Contact', 52 FROM tmpCDCCat c
     UNION ALL SELECT IFNULL(SUM(c.hlpass_report_section = 500), 0), 'Hearing Loss after Passing', 500 FROM tmpCDCCat c
     UNION ALL SELECT IFNULL(SUM(c.eiref_report_section = 100), 0), 'Referred to Part C Early Intervention', 100 FROM tmpCDCCat c
-    UNION ALL SELECT (SELECT COUNT(*) FROM tmpCDCBaby t WHERE t.partc_on IS NOT NULL), 'Enrolled in Part C Early Intervention', 206;
+    UNION ALL SELECT IFNULL(SUM(c.ei_report_section = 206), 0), 'Enrolled in Part C Early Intervention', 206 FROM tmpCDCCat c
+    UNION ALL SELECT IFNULL(SUM(c.einohl_report_section = 650), 0), 'Enrolled in Part C Early Intervention without Hearing Loss', 650 FROM tmpCDCCat c;
     SELECT t.id, t.FullName,
            IF(t.tracking_status = 'AD105D1A-B10F-ACE0-0000-000000000005', 'Lost to follow-up', 'No diagnosis after not passing') AS clue
       FROM tmpCDCBaby t

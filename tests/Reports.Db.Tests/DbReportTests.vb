@@ -462,7 +462,8 @@ Public Class DbReportTests
     End Sub
 
     ' Babies with a loss and an Early Intervention row Referred, Enrolled or Declined, and one with
-    ' an Early Intervention Referral action alone: all four are referred to Part C, one enrolled.
+    ' an Early Intervention Referral action alone: all four are referred to Part C, one enrolled; a
+    ' baby enrolled without a loss is counted apart (650, einohl).
     <Fact>
     Public Sub CdcReportDataCountsPartCByTheEnrollmentStatus()
         Dim fac As Guid = NewFacility()
@@ -476,11 +477,14 @@ Public Class DbReportTests
                      Guid.NewGuid(), b, New DateTime(2026, 5, 1), status)
             End If
         Next
+        Exec("insert into Enrollment (id, baby_id, date_enrolled, service, status) values (@p0, @p1, @p2, 'C3F9A070-C8F9-5F92-914F-8FF7DD619865', '45FA4B66-5857-5FE9-B85A-19527D7C850E')",
+             Guid.NewGuid(), AddBaby(fac, "Bravo"), New DateTime(2026, 5, 1))
 
         Dim counts As DataTable = New CDCReportDataGenerator(ConnectionString, 60).GetData(fac, New DateTime(2026, 1, 1), New DateTime(2026, 6, 30), "N"c, Guid.NewGuid(), "", "", True, Guid.Empty).Tables("procCDCDataForExport")
 
         Assert.Equal(4, CInt(Row(counts, "report_item", "Referred to Part C Early Intervention")("N")))
         Assert.Equal(1, CInt(Row(counts, "report_item", "Enrolled in Part C Early Intervention")("N")))
+        Assert.Equal(1, CInt(Row(counts, "report_section", "650")("N")))
     End Sub
 
     ' ---- user-defined, individual, lists ------------------------------------------------------
