@@ -498,9 +498,11 @@ BEGIN
         ELSE 'N' END;
 END$$
 
--- procGetEnabledTransitionsForBaby: the transitions from the baby's state in its protocol
--- (Possible_Transitions), then those automatic ones whose condition holds now (the engine reads
--- the second result set as Possible_Transitions1). A deceased baby takes no automatic transition.
+-- procGetEnabledTransitionsForBaby: the transitions from the baby's state in its protocol open to
+-- it now, those with no condition or whose condition holds (Possible_Transitions, the Suggested
+-- Actions; Suggested marks those its results call for), then those automatic ones whose condition
+-- holds now (the engine reads the second result set as Possible_Transitions1). A deceased baby
+-- takes no automatic transition.
 DROP PROCEDURE IF EXISTS procGetEnabledTransitionsForBaby$$
 CREATE PROCEDURE procGetEnabledTransitionsForBaby(IN baby_id CHAR(36))
 BEGIN
@@ -515,6 +517,7 @@ BEGIN
     LEFT JOIN Protocol_State ps ON ps.code = st.to_state_code
     WHERE st.from_state_code = v_state AND st.date_obsoleted IS NULL
       AND (st.protocol_id IS NULL OR st.protocol_id = v_protocol)
+      AND funcPE_TransitionQualifies(baby_id, st.code) = 'Y'
     ORDER BY st.precendence;
     SELECT st.code, st.from_state_code, st.to_state_code, st.precendence, st.explanation, st.transition_action,
            st.suggestion_level, st.date_obsoleted, ps.label AS ToStateDesc, st.change_tstatus_to,

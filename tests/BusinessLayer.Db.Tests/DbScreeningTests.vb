@@ -27,6 +27,7 @@ Public Class DbScreeningTests
     Private Shared ReadOnly InpatientPass As New Guid("A1D54BAB-E500-0000-0000-00000000001A")
     Private Shared ReadOnly OutpatientRefer As New Guid("A1D54BAB-E500-0000-0000-000000000062")
     Private Shared ReadOnly ReferOnInpatientScreening As New Guid("BBBBBBBB-FA1C-EEEE-EEEE-045D3CE59204")
+    Private Shared ReadOnly PassedInpatientScreening As New Guid("BBBBBBBB-FA1C-EEEE-EEEE-045D3CE59201")
 
     ' A baby added the way the baby screen adds one, waiting for inpatient screening.
     Private Shared Function AddBaby(Optional protocol As Guid = Nothing, Optional weight As Short = 3200) As Guid
@@ -141,9 +142,13 @@ Public Class DbScreeningTests
 
         Assert.Equal(NeedInpatientScreening, State(baby))
         Assert.Equal(0, CInt(pe.QualifiedAutoTransitionsCount))
-        Dim suggested As DataRow = pe.CurrentDataSet.Tables("Possible_Transitions").Rows.Cast(Of DataRow) _
-            .Single(Function(r) CType(r("code"), Guid) = ReferOnInpatientScreening)
+        Dim actions = pe.CurrentDataSet.Tables("Possible_Transitions").Rows.Cast(Of DataRow)
+        Dim suggested As DataRow = actions.Single(Function(r) CType(r("code"), Guid) = ReferOnInpatientScreening)
         Assert.Equal("Yes", suggested("Suggested").ToString())
+        ' Tracking Options' Suggested Actions leave out a pass the results deny; the whole list keeps it.
+        Assert.DoesNotContain(actions, Function(r) CType(r("code"), Guid) = PassedInpatientScreening)
+        Assert.Contains(pe.AllTransitionsFromState(NeedInpatientScreening, Default2Stage).Rows.Cast(Of DataRow),
+                        Function(r) CType(r("code"), Guid) = PassedInpatientScreening)
         ' The head result is the worse ear.
         Assert.Equal(tests(1), McrTest(baby, "B"))
     End Sub
