@@ -1611,8 +1611,8 @@ END$$
 -- procCDCDemographicsData: for each of the 13 columns of the Demographics table (births, pass
 -- before 1 month, not pass before 1 month, not pass at 1-3 months, normal hearing before 3 months
 -- and at 3-6, loss identified before 3 months and at 3-6, Part C and other early intervention
--- before 6 months, not screened, lost to follow-up, deceased), after three sets framing the report
--- (births, dates, facility), seven result sets (label, count,
+-- before 6 months of the babies with a loss, not screened, lost to follow-up, deceased), after
+-- three sets framing the report (births, dates, facility), seven result sets (label, count,
 -- code): all, sex, maternal age, mother's education, maternal ethnicity, maternal race, maternal
 -- language; every category is listed, in the same order for each column.
 DROP PROCEDURE IF EXISTS procCDCDemographicsData$$
@@ -1655,8 +1655,8 @@ BEGIN
                WHEN 6 THEN d.normal_on >= d.birth_datetime + INTERVAL 3 MONTH AND d.normal_on < d.birth_datetime + INTERVAL 6 MONTH
                WHEN 7 THEN d.loss_on < d.birth_datetime + INTERVAL 3 MONTH
                WHEN 8 THEN d.loss_on >= d.birth_datetime + INTERVAL 3 MONTH AND d.loss_on < d.birth_datetime + INTERVAL 6 MONTH
-               WHEN 9 THEN d.partc_on < d.birth_datetime + INTERVAL 6 MONTH
-               WHEN 10 THEN d.nonpartc_on < d.birth_datetime + INTERVAL 6 MONTH
+               WHEN 9 THEN d.partc_on < d.birth_datetime + INTERVAL 6 MONTH AND d.loss_on IS NOT NULL
+               WHEN 10 THEN d.nonpartc_on < d.birth_datetime + INTERVAL 6 MONTH AND d.loss_on IS NOT NULL
                WHEN 11 THEN d.screened_on IS NULL
                WHEN 12 THEN d.tracking_status = 'AD105D1A-B10F-ACE0-0000-000000000005'
                ELSE d.tracking_status = 'AD105D1A-B10F-ACE0-0000-000000000004' END;

@@ -463,7 +463,7 @@ Public Class DbReportTests
 
     ' Babies with a loss and an Early Intervention row Referred, Enrolled or Declined, and one with
     ' an Early Intervention Referral action alone: all four are referred to Part C, one enrolled; a
-    ' baby enrolled without a loss is counted apart (650, einohl).
+    ' baby enrolled without a loss is counted apart (650, einohl), and not in the Demographics' Part C.
     <Fact>
     Public Sub CdcReportDataCountsPartCByTheEnrollmentStatus()
         Dim fac As Guid = NewFacility()
@@ -480,11 +480,13 @@ Public Class DbReportTests
         Exec("insert into Enrollment (id, baby_id, date_enrolled, service, status) values (@p0, @p1, @p2, 'C3F9A070-C8F9-5F92-914F-8FF7DD619865', '45FA4B66-5857-5FE9-B85A-19527D7C850E')",
              Guid.NewGuid(), AddBaby(fac, "Bravo"), New DateTime(2026, 5, 1))
 
-        Dim counts As DataTable = New CDCReportDataGenerator(ConnectionString, 60).GetData(fac, New DateTime(2026, 1, 1), New DateTime(2026, 6, 30), "N"c, Guid.NewGuid(), "", "", True, Guid.Empty).Tables("procCDCDataForExport")
+        Dim ds As dsCDC = New CDCReportDataGenerator(ConnectionString, 60).GetData(fac, New DateTime(2026, 1, 1), New DateTime(2026, 6, 30), "N"c, Guid.NewGuid(), "", "", False, Guid.Empty)
+        Dim counts As DataTable = ds.Tables("procCDCDataForExport")
 
         Assert.Equal(4, CInt(Row(counts, "report_item", "Referred to Part C Early Intervention")("N")))
         Assert.Equal(1, CInt(Row(counts, "report_item", "Enrolled in Part C Early Intervention")("N")))
         Assert.Equal(1, CInt(Row(counts, "report_section", "650")("N")))
+        Assert.Equal(1L, ds.Demographics(0).PartC_EI_Before_6Mo)
     End Sub
 
     ' ---- user-defined, individual, lists ------------------------------------------------------
