@@ -651,10 +651,14 @@ BEGIN
      WHERE h.id = id;
 END$$
 
--- procResetTrackingHistory: forgets the baby's state and tracking status history.
+-- procResetTrackingHistory: puts the baby back in its protocol's starting state and forgets its
+-- state and tracking status history.
 DROP PROCEDURE IF EXISTS procResetTrackingHistory$$
 CREATE PROCEDURE procResetTrackingHistory(IN babyid CHAR(36))
 BEGIN
+    UPDATE Baby b JOIN HTProtocol p ON p.id = b.protocol_used
+       SET b.baby_state = p.starting_state, b.record_change_datetime = NOW()
+     WHERE b.id = babyid;
     DELETE h FROM Tracking_Status_History_Record h WHERE h.baby_id = babyid;
     DELETE h FROM State_History_Record h WHERE h.baby_id = babyid;
 END$$

@@ -211,6 +211,21 @@ Public Class DbScreeningTests
         Assert.Equal(NeedInpatientScreening, CType(back.Rows.Cast(Of DataRow).Single()("to_state_code"), Guid))
     End Sub
 
+    ' Tracking Options' Reset & Clear: the history goes to a note and the baby back to its protocol's first folder.
+    <Fact>
+    Public Sub ResetTrackingPutsTheBabyBackInTheStartingState()
+        Dim baby As Guid = AddBaby()
+        Dim pe As New BabyTransitions(ConnectionString & ";Persist Security Info=True", "admin", 60)
+        Assert.True(pe.SetCurrentBaby(baby, NeedInpatientScreening, InProgress), pe.Messages)
+        pe.TakeManualTransition(New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE596A5"), "missed", False, "", "", "", New DateTime(1900, 1, 1))
+        Assert.Equal(NeedOutpatientAppointment, State(baby))
+        pe.ConvertTrackingStatusToNote(baby)
+        pe.DeleteTrackingHistory(baby)
+        Assert.Equal(NeedInpatientScreening, State(baby))
+        Assert.Equal(0, CInt(Scalar("select count(*) from State_History_Record where baby_id = @p0", baby)))
+        Assert.Contains("Need Outpatient Appointment", CStr(Scalar("select value from Property where obj_id = @p0 and property_name = 'Tracking History'", baby)))
+    End Sub
+
     <Fact>
     Public Sub DiagnosticTestKeepsItsFrequencies()
         Dim baby As Guid = AddBaby()
