@@ -1,7 +1,5 @@
 using System;
 using System.Diagnostics;
-using System.IO;
-using System.Threading;
 
 // Windows Forms under Mono takes one UI thread: the tests' controls and forms are made one test at a time.
 [assembly: Xunit.CollectionBehavior(DisableTestParallelization = true)]
@@ -23,16 +21,12 @@ namespace WinPL.Tests
             {
                 if (!string.IsNullOrEmpty(Environment.GetEnvironmentVariable("DISPLAY")) || Environment.OSVersion.Platform != PlatformID.Unix)
                     return;
-                int number = 90;
-                while (File.Exists("/tmp/.X11-unix/X" + number) || File.Exists("/tmp/.X" + number + "-lock"))
-                    number++;
-                ProcessStartInfo psi = new ProcessStartInfo("Xvfb", ":" + number + " -nolisten tcp");
+                // Xvfb picks a free display and writes its number once it takes connections
+                ProcessStartInfo psi = new ProcessStartInfo("Xvfb", "-displayfd 1 -nolisten tcp");
                 psi.UseShellExecute = false;
                 psi.RedirectStandardOutput = psi.RedirectStandardError = true;
                 xvfb = Process.Start(psi);
-                for (int i = 0; i < 50 && !File.Exists("/tmp/.X11-unix/X" + number); i++)
-                    Thread.Sleep(100);
-                Environment.SetEnvironmentVariable("DISPLAY", ":" + number);
+                Environment.SetEnvironmentVariable("DISPLAY", ":" + xvfb.StandardOutput.ReadLine());
                 EventHandler stop = delegate { try { if (!xvfb.HasExited) xvfb.Kill(); } catch { } };
                 AppDomain.CurrentDomain.DomainUnload += stop;
                 AppDomain.CurrentDomain.ProcessExit += stop;
