@@ -376,7 +376,7 @@ Partial Public Class FacilityGroup
             End If
 
             BindDSForFacilityGroupDD(True)
-            DropDownList1.SelectedValue = gdGroupId.ToString()
+            DropDownList1.SelectedIndex = DropDownList1.Items.IndexOf(DropDownList1.Items.FindByValue(gdGroupId.ToString()))
             ShowGroup()
             Common.PopupMessage(Response, "Settings for group '" & groupName & "' have been saved successfully!")
         Catch ex As Exception

@@ -203,6 +203,17 @@ Public Class WebPLTests
         Assert.False(assignment.DuplicateAltIDExistsAtSelectedFacilities(Guid.Empty, physician, Common.CreateHashTableFromNameValueObjArray(second), info), info)
     End Sub
 
+    ' Facility Groups: a new group saved after another new one is saved and shown selected.
+    <Fact>
+    Public Sub FacilityGroup_SecondNewGroupIsSavedAndShown()
+        Dim groups As New ShownFacilityGroup(SignedInPage())
+        For Each name As String In New String() {"Group " & Guid.NewGuid.ToString("N"), "Group " & Guid.NewGuid.ToString("N")}
+            groups.SaveNew(name)
+            Assert.False(groups.blnSaveErr, name)
+            Assert.Equal(name, groups.GetSelectedGroupName)
+        Next
+    End Sub
+
     ' A page of a request signed in as admin at the Main Facility, with its session; the test
     ' folder as the site's root, so the web settings the pages read can be read.
     Private Shared Function SignedInPage() As System.Web.UI.Page
@@ -256,6 +267,69 @@ Public Class WebPLTests
             btnSelect_Click(Nothing, EventArgs.Empty)
             Return Response.RedirectLocation
         End Function
+    End Class
+
+    ' Facility Groups as its first request shows it, with no contact; Cancel and Save as clicked.
+    Private Class ShownFacilityGroup
+        Inherits FacilityGroup
+        Implements System.Web.UI.ITemplate
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            txtBoxGroupName = New System.Web.UI.HtmlControls.HtmlInputText : DropDownList1 = New DropDownList : chkObsoleted = New CheckBox
+            cbAssignFacilityRights = New CheckBox : btnSave = New ClickedButton : btnCancel = New ClickedInputButton
+            btnDelete = New Button : btnCancelEditName = New Button : btnSaveDescChange = New Button : btnRemoveContact = New Button
+            dgUserGrid = New DataGrid : dgUserGrid.Columns.Add(New TemplateColumn With {.ItemTemplate = Me})
+            gbFacilityGroup = New ShownGroupBuilder(host) : add_facility_contact = New ShownContact(host)
+            OnLoad(EventArgs.Empty)
+        End Sub
+        Public Sub SaveNew(ByVal name As String)
+            CType(btnCancel, ClickedInputButton).Click()
+            txtBoxGroupName.Value = name
+            CType(btnSave, ClickedButton).Click()
+        End Sub
+        Public Sub InstantiateIn(ByVal container As System.Web.UI.Control) Implements System.Web.UI.ITemplate.InstantiateIn
+            container.Controls.Add(New CheckBox With {.ID = "chkBoxUsers"})
+        End Sub
+    End Class
+
+    ' Buttons a test clicks.
+    Private Class ClickedButton
+        Inherits Button
+        Public Overloads Sub Click()
+            OnClick(EventArgs.Empty)
+        End Sub
+    End Class
+
+    Private Class ClickedInputButton
+        Inherits System.Web.UI.HtmlControls.HtmlInputButton
+        Public Sub Click()
+            OnServerClick(EventArgs.Empty)
+        End Sub
+    End Class
+
+    Private Class ShownGroupBuilder
+        Inherits Controls.GroupBuilder
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            lblInGroup = New Label : lblNotInGroup = New Label : lblExplanation = New Label : dgInGroup = New DataGrid : dgNotInGroup = New DataGrid
+        End Sub
+    End Class
+
+    ' The contact entry, left empty.
+    Private Class ShownContact
+        Inherits Controls.AddUsePerson
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            dgMatches = New DataGrid : person_info = New ShownPerson(host) : party_info = New Controls.PartyInformation With {.Page = host}
+        End Sub
+    End Class
+
+    Private Class ShownPerson
+        Inherits Controls.PersonInformation
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            txtLastName = New TextBox : txtFirstName = New TextBox : cbDeceased = New CheckBox : multiRace = New CheckBoxList
+        End Sub
     End Class
 
     ' A pick list with its grid's columns as its markup has them: the Shown box and the visibility fifth.
