@@ -1463,8 +1463,8 @@ END$$
 -- procCDCSelectBabies: the babies of the CDC report into tmpCDCBaby: born between the dates, known
 -- to the facility or group (or to homebirth_gorf_id for home births), whoever the user ht_user_id
 -- (the report's babies go to that user's basket from the report); with per-baby facts (FullName, pass date, first screening, normal hearing,
--- hearing loss identified, enrollments, Part C's by an Early Intervention row neither Referred nor
--- Declined) and the hearing loss ears (tmpCDCEar: the latest confirmed
+-- hearing loss identified, enrollments, Part C's by an Early Intervention row and the others' by another
+-- row, neither Referred nor Declined) and the hearing loss ears (tmpCDCEar: the latest confirmed
 -- loss per ear, a fluctuating conductive loss counted as conductive when IncludeFluctuating = 'Y').
 DROP PROCEDURE IF EXISTS procCDCSelectBabies$$
 CREATE PROCEDURE procCDCSelectBabies(IN start_date DATETIME, IN end_date DATETIME, IN g_or_f_id CHAR(36),
@@ -1488,7 +1488,8 @@ BEGIN
              AND en.service = 'C3F9A070-C8F9-5F92-914F-8FF7DD619865'
              AND IFNULL(en.status, '') NOT IN ('1EAF4ACF-A618-5EB6-86BB-A8521D8038F6', '29573DC3-3A56-52E7-80E1-7589731BBE16')) AS partc_on,
            (SELECT MIN(en.date_enrolled) FROM Enrollment en WHERE en.baby_id = b.id
-             AND IFNULL(en.service, '') <> 'C3F9A070-C8F9-5F92-914F-8FF7DD619865') AS nonpartc_on,
+             AND IFNULL(en.service, '') <> 'C3F9A070-C8F9-5F92-914F-8FF7DD619865'
+             AND IFNULL(en.status, '') NOT IN ('1EAF4ACF-A618-5EB6-86BB-A8521D8038F6', '29573DC3-3A56-52E7-80E1-7589731BBE16')) AS nonpartc_on,
            (SELECT cr.contact_id FROM Contact_Role cr WHERE cr.for_party_id = b.id
              AND cr.contact_role_type = 'CAAABBBB-FA1C-4398-9230-045D3CE59642' LIMIT 1) AS mother_id
       FROM Baby b

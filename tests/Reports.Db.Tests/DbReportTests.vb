@@ -461,9 +461,10 @@ Public Class DbReportTests
         Assert.Equal(0, CInt(Row(ds.Tables("procCDCDataForExport"), "report_item", "Referred to Part C Early Intervention")("N")))
     End Sub
 
-    ' Babies with a loss and an Early Intervention row Referred, Enrolled or Declined, and one with
-    ' an Early Intervention Referral action alone: all four are referred to Part C, one enrolled; a
-    ' baby enrolled without a loss is counted apart (650, einohl), and not in the Demographics' Part C.
+    ' Babies with a loss and an Early Intervention row Referred, Enrolled or Declined (and a Family
+    ' Support row alike), and one with an Early Intervention Referral action alone: all four are referred
+    ' to Part C, one enrolled, and one counted in the Demographics' Part C and non-Part C; a baby
+    ' enrolled without a loss is counted apart (650, einohl), and not in the Demographics' Part C.
     <Fact>
     Public Sub CdcReportDataCountsPartCByTheEnrollmentStatus()
         Dim fac As Guid = NewFacility()
@@ -474,6 +475,8 @@ Public Class DbReportTests
                 Exec("insert into Recommended_Action (id, baby_id, type, date_recommended) values (@p0, @p1, '00C0BBBB-FA1C-4398-9230-045D3CE59602', NOW())", Guid.NewGuid(), b)
             Else
                 Exec("insert into Enrollment (id, baby_id, date_enrolled, service, status) values (@p0, @p1, @p2, 'C3F9A070-C8F9-5F92-914F-8FF7DD619865', @p3)",
+                     Guid.NewGuid(), b, New DateTime(2026, 5, 1), status)
+                Exec("insert into Enrollment (id, baby_id, date_enrolled, service, status) values (@p0, @p1, @p2, '0FEA2B0F-D42A-5D71-9A20-2C11CCA0905A', @p3)",
                      Guid.NewGuid(), b, New DateTime(2026, 5, 1), status)
             End If
         Next
@@ -487,6 +490,7 @@ Public Class DbReportTests
         Assert.Equal(1, CInt(Row(counts, "report_item", "Enrolled in Part C Early Intervention")("N")))
         Assert.Equal(1, CInt(Row(counts, "report_section", "650")("N")))
         Assert.Equal(1L, ds.Demographics(0).PartC_EI_Before_6Mo)
+        Assert.Equal(1L, ds.Demographics(0).NonPartC_EI_Before_6Mo)
     End Sub
 
     ' ---- user-defined, individual, lists ------------------------------------------------------
