@@ -61,7 +61,7 @@ Public Class ReportExtraConditionGrid
             Else
                 If strCondition <> "" Then strCondition += " OR "
             End If
-            strCondition &= m_Conditions(ix).SQL
+            strCondition &= m_Conditions(ix).SQL(BusinessLayer.Common.Hash("userid", CType(Session("sessionContext"), SessionContext).User.Id))
             If ix = m_Conditions.Count And m_Conditions.Count > 1 Then
                 strCondition += ")"
             End If

@@ -1,6 +1,7 @@
 Imports System.Web.UI.WebControls
 Imports HiTrack_4
 Imports HiTrack_4.Controls
+Imports HiTrack_4_Reports
 Imports HiTrack_4_Reports.Reports
 
 ' The rules the web controls' jobs rest on: finding a baby in the list, telling why a sign-in failed,
@@ -93,6 +94,23 @@ Public Class WebPLTests
         Assert.Equal("classf_code in ('" & b.ToString & "')", ReportLauncherBase.CheckedInClause(statuses, "classf_code"))
         statuses.Items(0).Selected = True
         Assert.Equal(String.Empty, ReportLauncherBase.CheckedInClause(statuses, "classf_code"))
+    End Sub
+
+    ' Generate Report with two advanced conditions listed: the report keeps the babies meeting
+    ' either, the basket condition read for the signed-in user.
+    <Fact>
+    Public Sub ExtraConditions_OrTheListedConditions()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim user As Guid = Guid.NewGuid
+        CType(host.Session("sessionContext"), SessionContext).User.Id = user
+        Dim grid As New ShownConditionGrid(host)
+        Dim female As New FilterCondition, basket As New FilterCondition
+        female.arrFilterElements.Add(ReportElement.ReadElement(ReportFilterElement.Gender_element(), "Equals", "=", "Female", "F", "", ""))
+        basket.arrFilterElements.Add(ReportElement.ReadElement(ReportFilterElement.baby_basket_element(), "Yes", "Is Not Null", "", "", "", ""))
+        CType(host.Session("AdvRptConditions"), Collection).Add(female)
+        CType(host.Session("AdvRptConditions"), Collection).Add(basket)
+        Assert.Equal("((dbo.vwBabyFullForFacility.gender = 'F') OR (vwBabyFullForFacility.id in (select baby_id from baby_basket where baby_basket.ht_user_id = '" &
+            user.ToString & "')))", grid.ExtraConditionWhereClause)
     End Sub
 
     ' A user defined report takes at most eight columns; a column with several values per baby is
@@ -229,6 +247,16 @@ Public Class WebPLTests
         Public Sub New(ByVal host As System.Web.UI.Page)
             Page = host
             lstFacilities = New CheckBoxList
+            OnLoad(EventArgs.Empty)
+        End Sub
+    End Class
+
+    ' The advanced conditions grid as its first request shows it, its list kept in the session.
+    Private Class ShownConditionGrid
+        Inherits ReportExtraConditionGrid
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            dgConditions = New DataGrid : btnAdd = New Button : btnEdit = New Button : btnDelete = New Button
             OnLoad(EventArgs.Empty)
         End Sub
     End Class
