@@ -58,6 +58,20 @@ Public Class WebPLTests
         Assert.Equal("vwBabyFullForFacility.birth_datetime is null", blank.SQL(Nothing))
     End Sub
 
+    ' Advanced conditions pop-up: choosing a field with no choice list (In Baby Basket) gives its line,
+    ' Yes by default.
+    <Fact>
+    Public Sub ReportElement_FieldWithNoChoicesGivesItsLine()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim report As New InpatientScreeningReport(TestDb.ConnectionString)
+        report.SetUpCriteria(New Guid("115A570F-AA48-547A-B5AE-B920032BB189"), Guid.Empty)
+        host.Session("Report") = report
+        Dim line As New ShownReportElement(host), chosen As FilterElement = Nothing
+        AddHandler line.ElementChanged, Sub(fe As FilterElement) chosen = fe
+        line.Choose("In Baby Basket")
+        Assert.Equal("Is Not Null", chosen.OperatorValue)
+    End Sub
+
     ' A new user's password and a merge source's folder are stored as typed.
     <Fact>
     Public Sub Strip_KeepsPasswordsAndPaths()
@@ -258,6 +272,21 @@ Public Class WebPLTests
             Page = host
             dgConditions = New DataGrid : btnAdd = New Button : btnEdit = New Button : btnDelete = New Button
             OnLoad(EventArgs.Empty)
+        End Sub
+    End Class
+
+    ' A condition line of the pop-up as its first request shows it; Choose picks a field as the browser posts it.
+    Private Class ShownReportElement
+        Inherits ReportElement
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            ddlElements = New DropDownList : ddlOperators = New DropDownList : pnlChoice = New Panel : ddlChoices = New DropDownList
+            pnlValues = New Panel : lblStart = New Label : txtValue1 = New TextBox : lblEnd = New Label : txtValue2 = New TextBox
+            OnLoad(EventArgs.Empty)
+        End Sub
+        Public Sub Choose(ByVal field As String)
+            ddlElements.Items.FindByText(field).Selected = True
+            CType(ddlElements, System.Web.UI.IPostBackDataHandler).RaisePostDataChangedEvent()
         End Sub
     End Class
 

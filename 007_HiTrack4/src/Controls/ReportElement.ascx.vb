@@ -98,7 +98,7 @@ Public Class ReportElement
             Dim field As FilterElement = ChosenField()
             If field Is Nothing OrElse ddlOperators.SelectedItem Is Nothing Then Return Nothing
             Return ReadElement(field, ddlOperators.SelectedItem.Text, ddlOperators.SelectedValue, _
-                IIf(ddlChoices.SelectedItem Is Nothing, String.Empty, ddlChoices.SelectedItem.Text), ddlChoices.SelectedValue, txtValue1.Text, txtValue2.Text)
+                If(ddlChoices.SelectedItem Is Nothing, String.Empty, ddlChoices.SelectedItem.Text), ddlChoices.SelectedValue, txtValue1.Text, txtValue2.Text)
         End Get
         Set(ByVal Value As FilterElement)
             m_CurElement = Value
