@@ -1,6 +1,7 @@
 Imports System.Web.UI.WebControls
 Imports HiTrack_4
 Imports HiTrack_4.Controls
+Imports HiTrack_4_Reports
 Imports HiTrack_4_Reports.Reports
 
 ' The rules the web controls' jobs rest on: finding a baby in the list, telling why a sign-in failed,
@@ -57,6 +58,20 @@ Public Class WebPLTests
         Assert.Equal("vwBabyFullForFacility.birth_datetime is null", blank.SQL(Nothing))
     End Sub
 
+    ' Advanced conditions pop-up: choosing a field with no choice list (In Baby Basket) gives its line,
+    ' Yes by default.
+    <Fact>
+    Public Sub ReportElement_FieldWithNoChoicesGivesItsLine()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim report As New InpatientScreeningReport(TestDb.ConnectionString)
+        report.SetUpCriteria(New Guid("115A570F-AA48-547A-B5AE-B920032BB189"), Guid.Empty)
+        host.Session("Report") = report
+        Dim line As New ShownReportElement(host), chosen As FilterElement = Nothing
+        AddHandler line.ElementChanged, Sub(fe As FilterElement) chosen = fe
+        line.Choose("In Baby Basket")
+        Assert.Equal("Is Not Null", chosen.OperatorValue)
+    End Sub
+
     ' A new user's password and a merge source's folder are stored as typed.
     <Fact>
     Public Sub Strip_KeepsPasswordsAndPaths()
@@ -93,6 +108,23 @@ Public Class WebPLTests
         Assert.Equal("classf_code in ('" & b.ToString & "')", ReportLauncherBase.CheckedInClause(statuses, "classf_code"))
         statuses.Items(0).Selected = True
         Assert.Equal(String.Empty, ReportLauncherBase.CheckedInClause(statuses, "classf_code"))
+    End Sub
+
+    ' Generate Report with two advanced conditions listed: the report keeps the babies meeting
+    ' either, the basket condition read for the signed-in user.
+    <Fact>
+    Public Sub ExtraConditions_OrTheListedConditions()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim user As Guid = Guid.NewGuid
+        CType(host.Session("sessionContext"), SessionContext).User.Id = user
+        Dim grid As New ShownConditionGrid(host)
+        Dim female As New FilterCondition, basket As New FilterCondition
+        female.arrFilterElements.Add(ReportElement.ReadElement(ReportFilterElement.Gender_element(), "Equals", "=", "Female", "F", "", ""))
+        basket.arrFilterElements.Add(ReportElement.ReadElement(ReportFilterElement.baby_basket_element(), "Yes", "Is Not Null", "", "", "", ""))
+        CType(host.Session("AdvRptConditions"), Collection).Add(female)
+        CType(host.Session("AdvRptConditions"), Collection).Add(basket)
+        Assert.Equal("((dbo.vwBabyFullForFacility.gender = 'F') OR (vwBabyFullForFacility.id in (select baby_id from baby_basket where baby_basket.ht_user_id = '" &
+            user.ToString & "')))", grid.ExtraConditionWhereClause)
     End Sub
 
     ' A user defined report takes at most eight columns; a column with several values per baby is
@@ -241,6 +273,31 @@ Public Class WebPLTests
             Page = host
             lstFacilities = New CheckBoxList
             OnLoad(EventArgs.Empty)
+        End Sub
+    End Class
+
+    ' The advanced conditions grid as its first request shows it, its list kept in the session.
+    Private Class ShownConditionGrid
+        Inherits ReportExtraConditionGrid
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            dgConditions = New DataGrid : btnAdd = New Button : btnEdit = New Button : btnDelete = New Button
+            OnLoad(EventArgs.Empty)
+        End Sub
+    End Class
+
+    ' A condition line of the pop-up as its first request shows it; Choose picks a field as the browser posts it.
+    Private Class ShownReportElement
+        Inherits ReportElement
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            ddlElements = New DropDownList : ddlOperators = New DropDownList : pnlChoice = New Panel : ddlChoices = New DropDownList
+            pnlValues = New Panel : lblStart = New Label : txtValue1 = New TextBox : lblEnd = New Label : txtValue2 = New TextBox
+            OnLoad(EventArgs.Empty)
+        End Sub
+        Public Sub Choose(ByVal field As String)
+            ddlElements.Items.FindByText(field).Selected = True
+            CType(ddlElements, System.Web.UI.IPostBackDataHandler).RaisePostDataChangedEvent()
         End Sub
     End Class
 
