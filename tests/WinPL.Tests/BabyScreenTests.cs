@@ -150,5 +150,47 @@ namespace WinPL.Tests
                 new babyList(TestDb.ConnectionString, "admin", 60).babyDelete(baby);
             }
         }
+
+        // Tracking History and Options of a baby that missed its inpatient screening, Reset & Clear
+        // Tracking Options, Escape on the question: the baby keeps its folder and history, as on No.
+        [Fact]
+        public void EscapeOnTheResetQuestionKeepsTheTrackingHistory()
+        {
+            OpenBaby();
+            Guid needInpatient = new Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), inProgress = new Guid("AD105D1A-B10F-ACE0-0000-000000000001");
+            Guid facility = MainForm.Session.Facility.Id, protocol = MainForm.Session.Baby.ProtocolUsed.Id = new Guid("ABABABAB-FA1C-4398-9230-045D31321600");
+            babyDetail bd = new babyDetail(TestDb.ConnectionString, "admin", 60);
+            Guid baby = MainForm.Session.Baby.Id = bd.GetNextGuid();
+            bd.BabyDetailInsert(baby, "Esc", "Ann", "", "E" + baby.ToString("N").Substring(0, 10), needInpatient, facility, Guid.Empty, -1, "", 'N', 'N', 38, "", 3200, 'N', -1, facility,
+                new DateTime(2026, 3, 4), 'N', "", "", "", 'F', "admin", protocol, needInpatient, inProgress, DateTime.Now);
+            // the note of the cleared history is saved on a connection made from the engine's string
+            MainForm.Session.Facility.InitializeProtocolEngine(TestDb.ConnectionString + ";Persist Security Info=True", "admin", 60);
+            BabyTransitions pe = MainForm.Session.Facility.ProtocolEngine;
+            pe.SetCurrentBaby(baby, needInpatient, inProgress);
+            pe.TakeManualTransition(new Guid("BBBBBBBB-FA1C-4398-9230-045D3CE596A5"), "missed", false, "", "", "", new DateTime(1900, 1, 1));
+            MainForm.Session.Baby.ProtocolState.StateId = pe.GetCurrentBabyState();
+            MainForm.Session.Baby.TrackingStatus.TrackingStatusCode = inProgress;
+            Timer escape = new Timer();
+            escape.Interval = 300;
+            escape.Tick += delegate { foreach (Form open in Application.OpenForms) if (open.Modal) { Message key = Message.Create(open.Handle, 0x100 /* WM_KEYDOWN */, (IntPtr)Keys.Escape, IntPtr.Zero); open.PreProcessMessage(ref key); return; } };
+            try
+            {
+                escape.Start();
+                using (TrackingOptionsForm form = new TrackingOptionsForm())
+                    Call(form, "resetTrckngOptions_Click", EventArgs.Empty);
+                using (SqlConnection cn = new SqlConnection(TestDb.ConnectionString))
+                using (SqlCommand cmd = new SqlCommand("SELECT COUNT(*) FROM State_History_Record WHERE baby_id = @baby", cn))
+                {
+                    cmd.Parameters.AddWithValue("@baby", baby);
+                    cn.Open();
+                    Assert.Equal(1, Convert.ToInt32(cmd.ExecuteScalar()));
+                }
+            }
+            finally
+            {
+                escape.Stop();
+                new babyList(TestDb.ConnectionString, "admin", 60).babyDelete(baby);
+            }
+        }
     }
 }

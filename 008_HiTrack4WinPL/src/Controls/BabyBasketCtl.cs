@@ -1662,7 +1662,7 @@ namespace HiTrack_4_Win_PL.Controls
 					HiTrack_4_Win_PL.Forms.MainForm.ShowUserWaitUI(false);
 					// After an error, the user chooses per baby whether to go on. No returns false
 					// for the whole request.
-					if (System.Windows.Forms.MessageBox.Show("The following error occurred while requesting letters:\n\n" + ex.Message + "\nContinue?", "HI*TRACK", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Error) == System.Windows.Forms.DialogResult.No)
+					if (System.Windows.Forms.MessageBox.Show("The following error occurred while requesting letters:\n\n" + ex.Message + "\nContinue?", "HI*TRACK", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Error) != System.Windows.Forms.DialogResult.Yes)
 					{
 						return false;
 					}

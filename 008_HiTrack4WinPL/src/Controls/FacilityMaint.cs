@@ -1610,7 +1610,7 @@ namespace HiTrack_4_Win_PL.Controls
 					dr= MessageBox.Show(this,"The source path is not accessable at this time.\n " +errorm+ "\n" + 
 						"Use this path anyway?","Confirmation",
 						MessageBoxButtons.YesNo);
-					if(dr==DialogResult.No)
+					if(dr!=DialogResult.Yes)
 					{
 						return false;
 					}

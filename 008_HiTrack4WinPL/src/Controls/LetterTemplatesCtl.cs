@@ -1135,7 +1135,7 @@ namespace HiTrack_4_Win_PL.Controls
                 if (!newTemplate)
                 {
                     toLetterTypeID = currTemplateId;
-                    if (MessageBox.Show("Your current customizations made to the " + this.LetterName + " template will be lost.\n\nContinue?", "HI*TRACK", MessageBoxButtons.YesNo, MessageBoxIcon.Question) == DialogResult.No)
+                    if (MessageBox.Show("Your current customizations made to the " + this.LetterName + " template will be lost.\n\nContinue?", "HI*TRACK", MessageBoxButtons.YesNo, MessageBoxIcon.Question) != DialogResult.Yes)
                         return;
                 }
 

@@ -310,7 +310,7 @@ namespace HiTrack_4_Win_PL.Forms
 			{
 				if (PageCount > 1000)
 				{
-					if( MessageBox.Show("This print job will be " + PageCount + " pages long.\n\nA print job this large may take a long time to generate.\n\nDo you want to continue?","HI*TRACK",MessageBoxButtons.YesNo, MessageBoxIcon.Question) == DialogResult.No)
+					if( MessageBox.Show("This print job will be " + PageCount + " pages long.\n\nA print job this large may take a long time to generate.\n\nDo you want to continue?","HI*TRACK",MessageBoxButtons.YesNo, MessageBoxIcon.Question) != DialogResult.Yes)
 					{
 						return false;
 					}

@@ -1341,7 +1341,7 @@ namespace HiTrack_4_Win_PL.Forms
 			DialogResult dr = MessageBox.Show("This option will clear the baby's Tracking History and reset the record back to the beginning folder of your protocol. " +
 				"A copy of the cleared data will be logged in Notes. This action is not reversible. Do you want to proceed?", "HI*TRACK", MessageBoxButtons.YesNo);
 		
-			if (dr != DialogResult.No)
+			if (dr == DialogResult.Yes)
 			{
 				try
 				{

@@ -834,7 +834,7 @@ namespace HiTrack_4_Win_PL.Forms
 
             if (incomplete_cols)
             {
-                if (MessageBox.Show("Warning: Some Required fields are not mapped." + "\nContinue Saving?", "HI*TRACK", MessageBoxButtons.YesNo) == DialogResult.No)
+                if (MessageBox.Show("Warning: Some Required fields are not mapped." + "\nContinue Saving?", "HI*TRACK", MessageBoxButtons.YesNo) != DialogResult.Yes)
                 {
                     return false;
                 }
@@ -1146,7 +1146,7 @@ namespace HiTrack_4_Win_PL.Forms
             if (selected_udi_id > -1)
             {
                 if (MessageBox.Show("Do you really want to delete?", "HI*TRACK",
-                    MessageBoxButtons.YesNo, MessageBoxIcon.Question) == DialogResult.No)
+                    MessageBoxButtons.YesNo, MessageBoxIcon.Question) != DialogResult.Yes)
                     return;
 
                 DsUserDefinedImport.Equipment_Type_CustomRow r = null;
