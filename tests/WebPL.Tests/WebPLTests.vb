@@ -72,6 +72,19 @@ Public Class WebPLTests
         Assert.Equal("Is Not Null", chosen.OperatorValue)
     End Sub
 
+    ' Edit on a listed condition: the pop-up's line shows the condition's field, operator and choice.
+    <Fact>
+    Public Sub ReportElement_ShowsTheEditedLine()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim report As New InpatientScreeningReport(TestDb.ConnectionString)
+        report.SetUpCriteria(New Guid("115A570F-AA48-547A-B5AE-B920032BB189"), Guid.Empty)
+        host.Session("Report") = report
+        Dim shown As FilterElement = New ShownReportElement(host, ReportElement.ReadElement(ReportFilterElement.Gender_element(), "Equals", "=", "Female", "F", "", "")).Element
+        Assert.Equal("Gender", shown.Name)
+        Assert.Equal("=", shown.OperatorValue)
+        Assert.Equal("Female", shown.Value1)
+    End Sub
+
     ' A new user's password and a merge source's folder are stored as typed.
     <Fact>
     Public Sub Strip_KeepsPasswordsAndPaths()
@@ -289,10 +302,11 @@ Public Class WebPLTests
     ' A condition line of the pop-up as its first request shows it; Choose picks a field as the browser posts it.
     Private Class ShownReportElement
         Inherits ReportElement
-        Public Sub New(ByVal host As System.Web.UI.Page)
+        Public Sub New(ByVal host As System.Web.UI.Page, Optional ByVal edited As FilterElement = Nothing)
             Page = host
             ddlElements = New DropDownList : ddlOperators = New DropDownList : pnlChoice = New Panel : ddlChoices = New DropDownList
             pnlValues = New Panel : lblStart = New Label : txtValue1 = New TextBox : lblEnd = New Label : txtValue2 = New TextBox
+            Element = edited
             OnLoad(EventArgs.Empty)
         End Sub
         Public Sub Choose(ByVal field As String)

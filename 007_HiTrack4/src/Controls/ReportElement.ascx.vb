@@ -33,6 +33,8 @@ Public Class ReportElement
         For Each fe As FilterElement In Elements()
             ddlElements.Items.Add(fe.Name)
         Next
+        ' an edited condition's line, given to Element before this first load
+        Update()
     End Sub
 
     ''' <summary>The operators (text, value) a field of the given type offers.</summary>
