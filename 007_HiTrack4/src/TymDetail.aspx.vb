@@ -144,7 +144,7 @@ Public Class TymDetail
             calTestDate.CalendarDate = CDate(rowEdit.Item("test_date"))
             lblTitle.Text = "Edit Tympanometry Test" & IIf(sc.Baby.Name = "", " Entry", " for " & sc.Baby.Name)
             lckFacility.LockedText = CType(rowEdit.Item("facility_name"), String)
-            lckFacility.SelectedValue = CType(rowEdit.Item("facility_id"), String)
+            lckFacility.SelectedValue = rowEdit.Item("facility_id")
         End If
     End Sub
 

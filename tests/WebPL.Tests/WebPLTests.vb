@@ -259,6 +259,17 @@ Public Class WebPLTests
         Next
     End Sub
 
+    ' Diagnostics, Tympanometry: Edit on a listed test opens its pop-up with the test's facility chosen.
+    <Fact>
+    Public Sub TympanometryEdit_OpensWithTheTestsFacility()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim main As New Guid("115A570F-AA48-547A-B5AE-B920032BB189")
+        Dim tests As DataTable = New BusinessLayer.DataAccess.DsEventTestFreq().procTestListForBaby.Clone
+        Dim test As DataRow = tests.NewRow
+        test("facility_id") = main : test("facility_name") = "Main Facility" : test("test_date") = Today : test("ear") = "R"
+        Assert.Equal(main.ToString, New ShownTymDetail(host, test).Facility.ToString, True)
+    End Sub
+
     ' A page of a request signed in as admin at the Main Facility, with its session; the test
     ' folder as the site's root, so the web settings the pages read can be read.
     Private Shared Function SignedInPage() As System.Web.UI.Page
@@ -400,6 +411,46 @@ Public Class WebPLTests
         Public Sub New(ByVal host As System.Web.UI.Page)
             Page = host
             txtLastName = New TextBox : txtFirstName = New TextBox : cbDeceased = New CheckBox : multiRace = New CheckBoxList
+        End Sub
+    End Class
+
+    ' The Tympanometry pop-up as its first request shows a test chosen in the list and Edit clicked.
+    Private Class ShownTymDetail
+        Inherits TymDetail
+        Public Sub New(ByVal host As System.Web.UI.Page, ByVal tested As DataRow)
+            sc = CType(host.Session("sessionContext"), SessionContext)
+            sc.FacilityList = New BusinessLayer.Facility(TestDb.ConnectionString, "admin", 60).FacilityList("Y").Tables("Facility")
+            host.Session("Tym_EditMode") = True : host.Session("Tym_SelectedItem") = tested
+            lblTitle = New Label : lblFacility = New Label : calTestDate = New ShownDateBox With {.Page = host}
+            tym1 = New ShownTympEntry With {.Page = host} : tym2 = New ShownTympEntry With {.Page = host} : lckFacility = New ShownLockableDDL With {.Page = host}
+            OnPreRender(EventArgs.Empty)
+        End Sub
+        Public ReadOnly Property Facility As Object
+            Get
+                Return lckFacility.SelectedValue
+            End Get
+        End Property
+    End Class
+
+    Private Class ShownTympEntry
+        Inherits Controls.TympEntryCtl
+        Public Sub New()
+            ddlEar = New DropDownList : pnlData = New Panel : ddlStage = New DropDownList : lckAudiologist = New DropDownList
+            ddlType = New DropDownList : ddlResult = New DropDownList
+        End Sub
+    End Class
+
+    Private Class ShownLockableDDL
+        Inherits Controls.LockableDDL
+        Public Sub New()
+            ddlList = New DropDownList : imgLocked = New System.Web.UI.WebControls.ImageButton
+        End Sub
+    End Class
+
+    Private Class ShownDateBox
+        Inherits Controls.HTDateBox
+        Public Sub New()
+            field = New TextBox
         End Sub
     End Class
 
