@@ -7,9 +7,9 @@
   <div><asp:Label ID="lblReason" runat="server" Text="Reason" /></div>
   <div><span>Reason For Manual</span> <asp:TextBox ID="txtReasonForManual" runat="server" /></div>
   <div><asp:CheckBox ID="chkMoveThruProtocol" runat="server" Text="Move Thru Protocol" /></div>
-  <div><asp:Button ID="btnYesManual" runat="server" Text="Yes Manual" /></div>
+  <div><asp:Button ID="btnYesManual" runat="server" Text="Yes Manual" Visible="False" /></div>
   <div><asp:Image ID="imgProtocolLeters" runat="server" /></div>
-  <div><asp:Button ID="btnNoManual" runat="server" Text="No Manual" /></div>
+  <div><asp:Button ID="btnNoManual" runat="server" Text="No Manual" Visible="False" /></div>
   <div><asp:CheckBox ID="chkFilterActions" runat="server" Text="Filter Actions" AutoPostBack="True" /></div>
   <div><b>Xns</b><br /><asp:DataGrid ID="dgdXns" runat="server" DataKeyField="code">
       <SelectedItemStyle BackColor="#C8D8F0" />
