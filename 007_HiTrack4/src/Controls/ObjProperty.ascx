@@ -14,7 +14,7 @@
         <asp:BoundColumn DataField="change_user_id" HeaderText="User" />
       </Columns></asp:DataGrid></div>
   <div><asp:Button ID="btnAddNew" runat="server" Text="Add New" /></div>
-  <div><asp:Panel ID="PnlEdit" runat="server"></asp:Panel></div>
+  <asp:Panel ID="PnlEdit" runat="server">
   <div><asp:Label ID="lblAction" runat="server" /></div>
   <div><span>Object Property Name</span> <asp:DropDownList ID="ddlObjectPropertyName" runat="server" AutoPostBack="True" /></div>
   <div><asp:Label ID="lblPropertyName" runat="server" /></div>
@@ -23,4 +23,5 @@
   <div><asp:Button ID="btnDelete" runat="server" Text="Delete" /></div>
   <div><asp:Button ID="btnCancel" runat="server" Text="Cancel" /></div>
   <div><span>Custom Field Entry</span> <uc:LockableDDL ID="lckCustomFieldEntry" runat="server" /></div>
+  </asp:Panel>
 </div>
