@@ -166,12 +166,13 @@ SELECT b.id AS baby_id,
          ORDER BY cr.role_start DESC LIMIT 1) AS Physician_id
   FROM Baby b;
 
+-- A baby with no primary care provider has Physician_id Guid.Empty, the launchers' "[Unspecified]".
 CREATE OR REPLACE VIEW vwRptContact AS
 SELECT i.baby_id AS contact_baby_id, i.PC_id, p.last_name AS PC_last_name, p.first_name AS PC_first_name,
        (SELECT ph.ph_number FROM Phone_Number ph WHERE ph.party_id = i.PC_id ORDER BY ph.change_datetime DESC LIMIT 1) AS PC_ph_number,
        a.line_1 AS PC_line_1, a.line_2 AS PC_line_2, a.line_3 AS PC_line_3, a.city AS PC_city, a.state AS PC_state,
        a.zip AS PC_zip, wl.description AS PC_language,
-       i.Physician_id, d.last_name AS Physician_last_name, d.first_name AS Physician_first_name
+       IFNULL(i.Physician_id, '00000000-0000-0000-0000-000000000000') AS Physician_id, d.last_name AS Physician_last_name, d.first_name AS Physician_first_name
   FROM vwRptContactIds i
   LEFT JOIN Person p ON p.id = i.PC_id
   LEFT JOIN World_Language wl ON wl.code = p.preferred_language_code

@@ -165,6 +165,21 @@ Public Class DbReportTests
         Assert.Equal("Abel", ds.Tables("BabyInfo").Rows(0)("Physician_last_name"))
     End Sub
 
+    ' "[Unspecified]" (Guid.Empty) ticked in the launchers' physician list takes the babies with no
+    ' primary care provider.
+    <Fact>
+    Public Sub PhysicianReportUnspecifiedTakesTheBabiesWithNoPhysician()
+        Dim fac As Guid = NewFacility()
+        Dim a As Guid = AddBaby(fac, "Alpha"), b As Guid = AddBaby(fac, "Bravo")
+        Dim doc As Guid = Guid.NewGuid()
+        Exec("insert into Person (id, last_name, first_name, is_person, deleted) values (@p0, 'Abel', 'Doc', 'Y', 'N')", doc)
+        Exec("insert into Contact_Role (contact_id, for_party_id, contact_role_type, role_start) values (@p0, @p1, 'CAAABBBB-FA1C-4398-9230-045D3CE59645', NOW())", doc, b)
+
+        Dim ds As DataSet = New PhysicianReport(ConnectionString).winRun(AtFacility(fac) & " AND Physician_id in ('" & Guid.Empty.ToString() & "')", "N", False, "", "F", "", Criteria(), Criteria())
+
+        Assert.Equal({a}, Ids(ds.Tables("BabyInfo")).ToArray())
+    End Sub
+
     <Fact>
     Public Sub HearingLossReportTakesTheConfirmedLossesAskedFor()
         Dim fac As Guid = NewFacility()
