@@ -4,7 +4,7 @@
 <div class="ReportLauncherNeedDx">
   <uc:ReportGeneralCondition ID="ReportGeneralCondition1" runat="server" />
   <div><span>Recommended actions</span> <asp:CheckBoxList ID="cblActionType" runat="server" RepeatColumns="2" /></div>
-  <div><asp:CheckBox ID="cbIncludeNotes" runat="server" Text="Include notes" /> <asp:CheckBox ID="cbDefaultCriteria" runat="server" Text="Reminder (default) criteria" /></div>
+  <div><asp:CheckBox ID="cbIncludeNotes" runat="server" Text="Include notes" /> <asp:CheckBox ID="cbDefaultCriteria" runat="server" Text="Reminder (default) criteria" Checked="true" /></div>
   <div><span>Sort By</span> <asp:DropDownList ID="ddlSortBy" runat="server" /></div>
   <uc:ReportExtraConditionGrid ID="ReportExtraConditionGrid1" runat="server" />
   <input type="hidden" id="hidReport" runat="server" />
