@@ -63,7 +63,7 @@ Public Class BabyTransfer
         Common.PopupMessage(Response, sc.Baby.Name & " has been transferred to " & ddlToFacility.SelectedItem.Text & ".")
         sc.Baby.isSet = False
         sc.BabyList.ReloadBabyList = True
-        Response.Redirect("MainPage.aspx", False)
+        Common.RefreshPage(Response, "MainPage.aspx")
     End Sub
 
     Private Sub dgTransfers_ItemCommand(ByVal source As Object, ByVal e As DataGridCommandEventArgs) Handles dgTransfers.ItemCommand

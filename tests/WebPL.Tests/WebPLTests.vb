@@ -259,6 +259,24 @@ Public Class WebPLTests
         Next
     End Sub
 
+    ' Baby Transfer: Transfer answers with the page that tells the baby was transferred (it then
+    ' goes on to the baby list), not with a redirect that drops the message.
+    <Fact>
+    Public Sub BabyTransfer_TellsTheBabyWasTransferred()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim sc As SessionContext = CType(host.Session("sessionContext"), SessionContext)
+        Dim other As Guid = New BusinessLayer.Facility(TestDb.ConnectionString, "admin", 60).AddFacility(BusinessLayer.Common.Hash("party_name", "T " & Guid.NewGuid.ToString("N"),
+            "facility_type", New Guid("FFF0BBBB-FA1C-4398-9230-045D3CE59601"), "visibility", 1S, "alt_id", DBNull.Value, "aggregate_site_id", DBNull.Value, "change_user_id", "admin"))
+        sc.User.Id = New Guid("B7CC33E8-1D38-53AB-8357-F456BE15A8C6")
+        sc.FacilityList.Columns.Add("id", GetType(Guid)) : sc.FacilityList.Columns.Add("party_name")
+        sc.FacilityList.Rows.Add(other, "Other Facility")
+        sc.Baby = New BabyContext With {.Name = "Doe, Jane", .Id = Guid.NewGuid, .ResponsibleFacility = sc.Facility}
+        Dim transfer As New ShownBabyTransfer(host)
+        transfer.Transfer()
+        Assert.Equal(200, host.Response.StatusCode)
+        Assert.Contains("Doe, Jane has been transferred to Other Facility.", host.Response.Output.ToString)
+    End Sub
+
     ' A page of a request signed in as admin at the Main Facility, with its session; the test
     ' folder as the site's root, so the web settings the pages read can be read.
     Private Shared Function SignedInPage() As System.Web.UI.Page
@@ -360,6 +378,20 @@ Public Class WebPLTests
         End Sub
         Public Sub InstantiateIn(ByVal container As System.Web.UI.Control) Implements System.Web.UI.ITemplate.InstantiateIn
             container.Controls.Add(New CheckBox With {.ID = "chkBoxUsers"})
+        End Sub
+    End Class
+
+    ' Baby Transfer as its first request shows it; Transfer as clicked with the first facility listed.
+    Private Class ShownBabyTransfer
+        Inherits BabyTransfer
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            lblFromFacility = New Label : ddlToFacility = New DropDownList : txtTransferDate = New TextBox : txtReason = New TextBox
+            btnTransfer = New ClickedButton : lblMessage = New Label : dgTransfers = New DataGrid
+            OnLoad(EventArgs.Empty)
+        End Sub
+        Public Sub Transfer()
+            CType(btnTransfer, ClickedButton).Click()
         End Sub
     End Class
 
