@@ -148,7 +148,7 @@ BEGIN
            t.ear, CASE t.ear WHEN 'L' THEN 'Left' WHEN 'R' THEN 'Right' WHEN 'B' THEN 'Both' WHEN 'S' THEN 'Sound Field' ELSE t.ear END AS ear_desc,
            t.result, tr.description AS Test_Result_desc, t.test_invalid, t.reason_for_invalid,
            t.click_vs_tone, CASE t.click_vs_tone WHEN 'C' THEN 'Click' WHEN 'T' THEN 'Tone' ELSE t.click_vs_tone END AS click_vs_tone_desc,
-           t.conduction, CASE t.conduction WHEN 'A' THEN 'Air' WHEN 'B' THEN 'Bone' ELSE t.conduction END AS conduction_desc,
+           t.conduction, CASE t.conduction WHEN 'A' THEN 'Air' WHEN 'B' THEN 'Bone' WHEN 'S' THEN 'Soundfield' ELSE t.conduction END AS conduction_desc,
            t.tymp_probe_frequency, t.equip_test_id, t.merge_source_id, q.EquipmentName, t.test_date, t.scale,
            t.change_user_id AS test_change_user_id, t.change_datetime AS test_change_datetime,
            t.change_user_id, t.change_datetime

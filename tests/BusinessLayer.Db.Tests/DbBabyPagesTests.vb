@@ -59,6 +59,18 @@ Public Class DbBabyPagesTests
         Assert.Equal("L", New EventTestFreq(ConnectionString, "admin", 60).getFreshEventTestFreqDataSet(baby, "D").Tables("procTestListForBaby").Rows(0)("ear").ToString())
     End Sub
 
+    ' A behavioural test with Soundfield conduction is listed with the conduction's name.
+    <Fact>
+    Public Sub SoundfieldConductionIsListedByName()
+        Dim baby As Guid = Guid.NewGuid()
+        Dim etf As New EventTestFreq(ConnectionString, "admin", 60)
+        etf.getFreshEventTestFreqDataSet(baby, "D")
+        Assert.True(etf.insertEventTest(etf.GetNextGuid(), MainFacility, "Main Facility", PreDiagnosisStage, "Pre-Diagnosis", Guid.Empty, "D", "Behavioral", Guid.Empty, BehavioralVRA, "",
+                                        StaffAudiologist, "", "S", "Sound Field", Guid.Empty, "", "", "", "", "", "S", "Soundfield", -1, "", -1, "", DateTime.Today, "admin"), etf.GetErrorMessages())
+        Assert.True(etf.SaveData(), etf.GetErrorMessages())
+        Assert.Equal("Soundfield", New EventTestFreq(ConnectionString, "admin", 60).getFreshEventTestFreqDataSet(baby, "D").Tables("procTestListForBaby").Rows(0)("conduction_desc").ToString())
+    End Sub
+
     ' An audiogram is saved as the audiogram page saves it (its event, then the audiogram under the
     ' event's id) and is then listed for its baby, with its audiologist's name.
     <Fact>
