@@ -80,6 +80,18 @@ Public Class ReportsTests
         Assert.Equal("(dbo.vwBabyFullForFacility.weight >= 1500 AND dbo.vwBabyFullForFacility.weight <= 2500)", loaded.SQL(Nothing))
     End Sub
 
+    ' A date condition (as a report launcher keeps it in its grid) comes back with its dates.
+    <Fact>
+    Public Sub DateCondition_SurvivesSaveAndLoad()
+        Dim birth As FilterElement = ReportFilterElement.baby_birthdate_element()
+        birth.OperatorValue = "Between" : birth.Value1 = New Date(2026, 12, 7) : birth.Value2 = New Date(2026, 12, 15)
+        Dim condition As New FilterCondition
+        condition.arrFilterElements.Add(birth)
+
+        Dim loaded As FilterCondition = FilterCondition.Deserialize(condition.Serialize())
+        Assert.Equal(condition.SQL(Nothing), loaded.SQL(Nothing))
+    End Sub
+
     ' The lab testing report lists the tests of the chosen types with the chosen results; a list
     ' that starts with Guid.Empty means any.
     <Fact>

@@ -1,6 +1,7 @@
 Imports System.Data.SqlClient
 Imports System.IO
 Imports System.Text
+Imports System.Runtime.Serialization
 Imports System.Runtime.Serialization.Formatters.Soap
 Imports HiTrack_4.BusinessLayer
 
@@ -442,6 +443,11 @@ Namespace Reports
 
                 stm = New MemoryStream(buf)
                 formatter = New SoapFormatter
+                ' Mono's SoapFormatter completes a date value it has read through DateTime's serialization
+                ' constructor, with no SerializationInfo (it throws): the surrogate keeps the date as read.
+                Dim dates As New SurrogateSelector
+                dates.AddSurrogate(GetType(Date), formatter.Context, New DateAsRead)
+                formatter.SurrogateSelector = dates
                 fc = formatter.Deserialize(stm)
                 Deserialize = fc
             Catch
@@ -449,6 +455,17 @@ Namespace Reports
             End Try
 
         End Function
+
+        Private Class DateAsRead
+            Implements ISerializationSurrogate
+
+            Public Sub GetObjectData(ByVal obj As Object, ByVal info As SerializationInfo, ByVal context As StreamingContext) Implements ISerializationSurrogate.GetObjectData
+            End Sub
+
+            Public Function SetObjectData(ByVal obj As Object, ByVal info As SerializationInfo, ByVal context As StreamingContext, ByVal selector As ISurrogateSelector) As Object Implements ISerializationSurrogate.SetObjectData
+                Return obj
+            End Function
+        End Class
 
     End Class
 
