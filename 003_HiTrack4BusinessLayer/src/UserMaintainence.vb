@@ -122,7 +122,7 @@ Public Class UserMaintainence
 	''' <summary>
 	''' editingthisID lets a record keep its own name. The default (Guid.Empty) exempts no one.
 	''' </summary>
-	Private Sub CheckForExistingUserName(ByVal Username As String, Optional ByVal editingthisID As Guid = Nothing)
+	Public Sub CheckForExistingUserName(ByVal Username As String, Optional ByVal editingthisID As Guid = Nothing)
 		Dim ds As New DataSet
 		' Settings are reloaded so the check sees the current user list rather than an earlier
 		' copy.

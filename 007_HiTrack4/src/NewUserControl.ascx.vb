@@ -186,9 +186,10 @@ Public Class NewUserControl
         End If
     End Sub
     ''' <summary>
-    ''' Saves the person first, then the account: a new user (Session("choice") True) needs a strong
-    ''' password typed twice; an existing one gets its name, expiry, activity and facilities
-    ''' updated. Either way the user ends up in the chosen group only.
+    ''' Saves the person first, then the account: a new user (Session("choice") True) needs a free
+    ''' user name, checked before the person is saved, and a strong password typed twice; an existing
+    ''' one gets its name, expiry, activity and facilities updated. Either way the user ends up in the
+    ''' chosen group only; after a new user the page stays ready for the next new user.
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Dim sc As SessionContext = CType(Session("sessionContext"), SessionContext)
@@ -236,6 +237,7 @@ Public Class NewUserControl
         Try
             Dim personId As Guid = Guid.Empty
             If Not Session("UserId") Is Nothing Then personId = CType(Session("UserId"), Guid)
+            If adding Then m_UserMaintainence.CheckForExistingUserName(Common.Strip(txtBoxUsername.Text, Nothing))
             If Not AddUsePerson1.Save(personId) Then Exit Sub
 
             If adding Then
@@ -249,9 +251,12 @@ Public Class NewUserControl
             End If
             If Not m_UserMaintainence.HTUserInUserGroup(personId, groupId) Then m_UserMaintainence.AddHTUserToUserGroup(personId, groupId)
 
-            Session("UserId") = personId
-            Session("GroupId") = groupId
-            Session("choice") = False
+            If adding Then
+                Session("UserId") = Nothing
+                AddUsePerson1.Setup()
+            Else
+                Session("GroupId") = groupId
+            End If
             If personId.Equals(sc.User.Id) Then
                 Common.PopupMessage(Response, "You've saved changes to the currently logged-in account.  You must log out and back in for these changes to take effect.")
             Else

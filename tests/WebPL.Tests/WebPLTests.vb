@@ -259,9 +259,41 @@ Public Class WebPLTests
         Next
     End Sub
 
+    ' Setup → Users → New User: a second user saved after a first is a user of its own, with its
+    ' own person.
+    <Fact>
+    Public Sub NewUser_SecondUserSavedIsAUserOfItsOwn()
+        Dim form As New ShownNewUser(SignedInPage(True)), n As String = Guid.NewGuid.ToString("N").Substring(0, 10)
+        form.Save("a" & n, "A" & n)
+        form.Save("b" & n, "B" & n)
+        Assert.Equal(2, CInt(Scalar("select count(*) from HT_User u join Person p on p.id = u.id where (u.username = @p0 and p.last_name = @p1) or (u.username = @p2 and p.last_name = @p3)",
+            "a" & n, "A" & n, "b" & n, "B" & n)))
+    End Sub
+
+    ' New User with a user name already used leaves no person; the same entry with a free name
+    ' then saves its person once.
+    <Fact>
+    Public Sub NewUser_RefusedNameLeavesNoPerson()
+        Dim form As New ShownNewUser(SignedInPage(True)), n As String = Guid.NewGuid.ToString("N").Substring(0, 10)
+        form.Save("admin", "R" & n)
+        Assert.Equal(0, CInt(Scalar("select count(*) from Person where last_name = @p0", "R" & n)))
+        form.Save("r" & n, "R" & n)
+        Assert.Equal(1, CInt(Scalar("select count(*) from Person where last_name = @p0", "R" & n)))
+    End Sub
+
+    Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
+        Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            cn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
     ' A page of a request signed in as admin at the Main Facility, with its session; the test
     ' folder as the site's root, so the web settings the pages read can be read.
-    Private Shared Function SignedInPage() As System.Web.UI.Page
+    Private Shared Function SignedInPage(Optional ByVal withSettings As Boolean = False) As System.Web.UI.Page
         Common.ConnectionString = TestDb.ConnectionString
         AppDomain.CurrentDomain.SetData(".appVPath", "/")
         AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory)
@@ -273,6 +305,11 @@ Public Class WebPLTests
         Dim sc As New SessionContext
         sc.User.Name = "admin"
         sc.Facility = New BusinessLayer.Context.FacilityContext(New Guid("115A570F-AA48-547A-B5AE-B920032BB189"), "Main Facility")
+        If withSettings Then
+            sc.User.Id = New Guid("B7CC33E8-1D38-53AB-8357-F456BE15A8C6")
+            sc.Facility.Settings = New BusinessLayer.Settings(TestDb.ConnectionString, "admin", 60)
+            sc.Facility.Settings.LoadData()
+        End If
         context.Session("sessionContext") = sc
         Dim host As New System.Web.UI.Page
         host.ProcessRequest(context)
@@ -400,6 +437,48 @@ Public Class WebPLTests
         Public Sub New(ByVal host As System.Web.UI.Page)
             Page = host
             txtLastName = New TextBox : txtFirstName = New TextBox : cbDeceased = New CheckBox : multiRace = New CheckBoxList
+            lblError = New Label : txtMiddleName = New TextBox : txtDOB = New TextBox : ddlGender = New DropDownList : txtAltId = New TextBox
+            txtAddress = New TextBox : txtCity = New TextBox : txtState = New TextBox : txtZip = New TextBox : txtPhone = New TextBox
+        End Sub
+        Public WriteOnly Property TypedLastName As String
+            Set(ByVal value As String)
+                txtLastName.Text = value
+            End Set
+        End Property
+    End Class
+
+    ' New User as its first request shows it (Setup → Users → New User); Save as clicked with a user
+    ' name, a strong password typed twice, the person's last name and the Screeners group.
+    Private Class ShownNewUser
+        Inherits NewUserControl
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            Session("choice") = True
+            Session("UserId") = Nothing
+            lblError = New Label : txtBoxUsername = New TextBox : txtNewPwd = New TextBox : txtConfirmPwd = New TextBox
+            cbxActive = New CheckBox With {.Checked = True} : lstFacilities = New CheckBoxList : btnSave = New ClickedButton
+            lckGroup = New ShownGroupList(host) : pwdExpireDate = New ShownDateBox : AddUsePerson1 = New ShownContact(host)
+        End Sub
+        Public Sub Save(ByVal name As String, ByVal last_name As String)
+            txtBoxUsername.Text = name : txtNewPwd.Text = "Apple63pie" : txtConfirmPwd.Text = "Apple63pie"
+            CType(AddUsePerson1.PersonInfo, ShownPerson).TypedLastName = last_name
+            CType(btnSave, ClickedButton).Click()
+        End Sub
+    End Class
+
+    Private Class ShownGroupList
+        Inherits Controls.LockableDDL
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            ddlList = New DropDownList
+            ddlList.Items.Add(New ListItem("Screeners", "EFB33BF6-E034-4534-9413-92620118EE34"))
+        End Sub
+    End Class
+
+    Private Class ShownDateBox
+        Inherits Controls.HTDateBox
+        Public Sub New()
+            field = New TextBox
         End Sub
     End Class
 
