@@ -25,7 +25,7 @@
         </asp:Panel>
         <div>
           <asp:Button ID="btnStartImport" runat="server" Text="Start Import" />
-          <asp:Button ID="btnStartMerge" runat="server" Text="Start Merge" />
+          <asp:Button ID="btnStartMerge" runat="server" Text="Start Merge" Enabled="False" />
           <asp:Button ID="btnStartOver" runat="server" Text="Start Over" />
         </div>
         <div><asp:Label ID="Label2" runat="server" /></div>
@@ -33,7 +33,7 @@
         <div><asp:Label ID="Label3" runat="server" /></div>
         <b>Status Counts</b><br /><asp:DataGrid ID="dgdStatusCounts" runat="server"><Columns><asp:ButtonColumn Text="Review" CommandName="Review" /></Columns></asp:DataGrid>
         <div>
-          <asp:Button ID="btnClearAndGo" runat="server" Text="Review Batch" />
+          <asp:Button ID="btnClearAndGo" runat="server" Text="Review Batch" Visible="False" />
           <asp:Button ID="btnWordOnPending" runat="server" Text="Pending Letters" />
         </div>
       </iewc:PageView>
