@@ -1065,13 +1065,13 @@ BEGIN
      ORDER BY L.FullName;
 END$$
 
--- procBabyAddSelectFacility: the facilities a baby can be born at or belong to.
+-- procBabyAddSelectFacility: the facilities shown in lists that a baby can be born at or belong to.
 DROP PROCEDURE IF EXISTS procBabyAddSelectFacility$$
 CREATE PROCEDURE procBabyAddSelectFacility()
 BEGIN
     SELECT f.id, f.party_name
       FROM Facility f
-     WHERE IFNULL(f.deleted, 'N') <> 'Y'
+     WHERE IFNULL(f.deleted, 'N') <> 'Y' AND IFNULL(f.visibility, 1) <> 0
      ORDER BY f.party_name;
 END$$
 

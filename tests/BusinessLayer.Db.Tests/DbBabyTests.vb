@@ -239,6 +239,24 @@ Public Class DbBabyTests
         End Try
     End Sub
 
+    ' The baby screen's Birth Facility list offers a facility shown in lists, not one hidden from them.
+    <Fact>
+    Public Sub BirthFacilityListLeavesOutHiddenFacilities()
+        Dim shown As Guid = Guid.NewGuid(), hidden As Guid = Guid.NewGuid()
+        For Each f As Guid In New Guid() {shown, hidden}
+            Call New Facility(ConnectionString, "admin", 60).AddFacility(Common.Hash("id", f, "party_name", "F " & f.ToString("N"), "alt_id", DBNull.Value,
+                "aggregate_site_id", DBNull.Value, "facility_type", New Guid("FFF0BBBB-FA1C-4398-9230-045D3CE59601"), "visibility", If(f = shown, 1S, 0S), "change_user_id", "admin"))
+        Next
+        Try
+            Dim listed As List(Of Guid) = Ids(New babyDetail(ConnectionString, "admin", 60).fillDropDownList(Default2Stage).Tables("procBabyAddSelectFacility"))
+            Assert.Contains(shown, listed)
+            Assert.DoesNotContain(hidden, listed)
+        Finally
+            DropFacility(shown)
+            DropFacility(hidden)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DeletedBabyLeavesTheList()
         Dim last As String = Nothing, medId As String = Nothing
