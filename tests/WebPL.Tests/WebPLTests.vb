@@ -558,13 +558,6 @@ Public Class WebPLTests
         End Sub
     End Class
 
-    Private Class ShownDateBox
-        Inherits Controls.HTDateBox
-        Public Sub New()
-            field = New TextBox
-        End Sub
-    End Class
-
     ' A pick list with its grid's columns as its markup has them: the Shown box and the visibility fifth.
     Private Class ShownPickList
         Inherits Controls.codeTable
