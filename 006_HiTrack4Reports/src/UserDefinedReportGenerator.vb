@@ -375,7 +375,7 @@ Public Class UserDefinedReportGenerator
                     Dim xml_str As String = ByteArrayToStr(xml_bytes)
                     Dim temp_string_reader As New StringReader(xml_str)
 
-                    udrResults.ReadXml(temp_string_reader)
+                    udrResults.ReadXml(temp_string_reader, XmlReadMode.InferSchema)
                 Else
                     'if examine columns is successful we have HT5 content
                     'next two lines, exists to effectively reinitialize "udrResults"

@@ -510,6 +510,25 @@ Public Class DbReportTests
         Assert.Equal(8, gen.GetUserDefinedReportElements(1).Select("", "", DataViewRowState.CurrentRows).Length)
     End Sub
 
+    ' A saved user-defined report opens with its advanced conditions, the "advCriteria" table the
+    ' launchers add to the report's XML.
+    <Fact>
+    Public Sub UserDefinedReportOpensWithItsConditions()
+        Dim girls As New FilterCondition
+        girls.Name = "Girls"
+        Dim udr As New DSUserDefinedReport
+        udr.ReportOptions.AddReportOptionsRow("Title", "Girls")
+        Dim adv As DataTable = udr.Tables.Add("advCriteria")
+        adv.Columns.Add("Name") : adv.Columns.Add("Condition")
+        adv.Rows.Add("Girls", girls.Serialize())
+        Dim gen As New UserDefinedReportGenerator(ConnectionString)
+        Dim user As Guid = Guid.NewGuid(), fac As Guid = NewFacility()
+
+        Dim loaded As DataSet = gen.LoadUDR(user, fac, gen.SaveUDR(user, fac, Guid.Empty, udr.GetXml(), "Girls"))
+
+        Assert.Equal("Girls", FilterCondition.Deserialize(loaded.Tables("advCriteria").Rows(0)("Condition").ToString()).Name)
+    End Sub
+
     <Fact>
     Public Sub IndividualDxReportGathersTheBabysRecord()
         Dim fac As Guid = NewFacility()
