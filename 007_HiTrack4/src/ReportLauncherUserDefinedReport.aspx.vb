@@ -277,7 +277,7 @@ Public Class ReportLauncherUserDefinedReport
                     .Item("Name") = fc.Name
                     .Item("PrettySQL") = fc.PrettySQL
                     .Item("SQL") = fc.SQL(BusinessLayer.Common.Hash("userid", CType(Session("sessionContext"), SessionContext).User.Id))
-                    .Item("Condition") = fc.Serialize(CInt(WebConfigurationManager.AppSettings.Item("MergeLogLocation")))
+                    .Item("Condition") = fc.Serialize
                 End With
                 dt.Rows.Add(dr)
             End If

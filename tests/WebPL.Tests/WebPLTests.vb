@@ -165,6 +165,21 @@ Public Class WebPLTests
         Assert.Equal(8, selected.Rows.Count)
     End Sub
 
+    ' Save on a user defined report keeps each listed advanced condition as text that gives the
+    ' condition back.
+    <Fact>
+    Public Sub UserDefinedReport_SavesItsConditions()
+        SignedInPage()
+        Dim female As New FilterCondition
+        female.arrFilterElements.Add(ReportElement.ReadElement(ReportFilterElement.Gender_element(), "Equals", "=", "Female", "F", "", ""))
+        Dim conditions As New Collection
+        conditions.Add(female)
+
+        Dim saved As DataTable = CType(GetType(ReportLauncherUserDefinedReport).GetMethod("ConvertWebConditionsToWin", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(New ReportLauncherUserDefinedReport, {conditions}), DataTable)
+
+        Assert.Equal("(dbo.vwBabyFullForFacility.gender = 'F')", FilterCondition.Deserialize(saved.Rows(0)("Condition").ToString).SQL(Nothing))
+    End Sub
+
     ' The contact pop-up's postback gets the Contacts object its first load filled: the same
     ' arguments give the session's object again, other arguments another one.
     <Fact>
