@@ -463,17 +463,18 @@ END$$
 -- ---------------------------------------------------------------------------------------------
 
 -- procContactRolesSelect: the role types for babies ('B', groups 1 to 3) or facilities ('F',
--- group 4 on).
+-- group 4 on, and Primary Contact, which Letters needs of a facility, shown in the staff group).
 DROP PROCEDURE IF EXISTS procContactRolesSelect$$
 CREATE PROCEDURE procContactRolesSelect(IN relation_for VARCHAR(1))
 BEGIN
     SELECT t.code, t.alt_code, t.description, t.date_obsoleted, t.visibility, t.list_order,
-           CAST(t.relation_used_for AS UNSIGNED) AS relation_used_for
+           CAST(IF(relation_for = 'F', '4', t.relation_used_for) AS UNSIGNED) AS relation_used_for
       FROM Contact_Role_Type t
      WHERE t.date_obsoleted IS NULL
        AND (IFNULL(relation_for, '') NOT IN ('B', 'F')
             OR (relation_for = 'B' AND CAST(t.relation_used_for AS UNSIGNED) BETWEEN 1 AND 3)
-            OR (relation_for = 'F' AND CAST(t.relation_used_for AS UNSIGNED) >= 4))
+            OR (relation_for = 'F' AND (CAST(t.relation_used_for AS UNSIGNED) >= 4
+                                        OR t.code = 'CAAABBBB-FA1C-4398-9230-045D3CE59657')))
      ORDER BY t.list_order;
 END$$
 

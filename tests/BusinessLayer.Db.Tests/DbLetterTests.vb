@@ -256,4 +256,13 @@ Public Class DbLetterTests
             Assert.True(gen.DeleteCustomLetterTemplate(template))
         End Try
     End Sub
+
+    ' Letters open only for a facility with a Primary Contact: Contact Info's role list offers it
+    ' beside the staff roles.
+    <Fact>
+    Public Sub FacilityContactRolesOfferPrimaryContact()
+        Dim contacts As New Contacts(ConnectionString, MainFacility, "F", "F")
+        contacts.LoadData(MainFacility)
+        Assert.Single(contacts.GetDataSet().Tables("RoleGroup1").Select("contact_role_type = '" & PrimaryContact.ToString() & "'"))
+    End Sub
 End Class
