@@ -103,12 +103,14 @@ namespace HiTrack_4_Win_PL.Controls
             string name = txtName.Text.Trim();
             if (name.Length == 0) return;
             LoadGroups(bl.CreateUserGroup(name));
+            MainForm.Session.Facility.Settings.LoadData();
         }
 
         private void btnRename_Click(object sender, EventArgs e)
         {
             if (groupId == Guid.Empty || txtName.Text.Trim().Length == 0) return;
             bl.ChangeUserGroupDescription(groupId, txtName.Text.Trim());
+            MainForm.Session.Facility.Settings.LoadData();
             LoadGroups(groupId);
         }
 
@@ -124,6 +126,7 @@ namespace HiTrack_4_Win_PL.Controls
             {
                 MessageBox.Show(ex.Message, "HI*TRACK", MessageBoxButtons.OK, MessageBoxIcon.Warning);
             }
+            MainForm.Session.Facility.Settings.LoadData();
             LoadGroups(Guid.Empty);
         }
 
