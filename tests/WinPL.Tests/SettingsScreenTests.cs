@@ -16,7 +16,8 @@ namespace WinPL.Tests
 {
     /// <summary>
     /// Settings pages on screen: a facility's Merge Sources grid after a Save, the Medical
-    /// People list after a person is saved, and a person's Facility Assignment.
+    /// People list after a person is saved, a person's Facility Assignment, a new user group in
+    /// Users, and the Users grid after a save.
     /// </summary>
     public class SettingsScreenTests
     {
@@ -150,6 +151,77 @@ namespace WinPL.Tests
                 grid.ScrollToRow(1);
 
                 Assert.Equal(2, grid.VisibleRowCount);
+            }
+        }
+
+        private static void SignIn()
+        {
+            Display.Ensure();
+            MainForm.Session.DataConnection.ConnectString = TestDb.ConnectionString;
+            MainForm.Session.User.Name = "admin";
+            MainForm.Session.Facility.Settings = new Settings(TestDb.ConnectionString, "admin", 60);
+            MainForm.Session.Facility.Settings.LoadData();
+        }
+
+        // User Groups, a name, Add: Users opened next offers the new group.
+        [Fact]
+        public void AnAddedUserGroupIsOfferedInUsers()
+        {
+            SignIn();
+            string name = "G " + Guid.NewGuid().ToString("N").Substring(0, 8);
+            GroupsCtl groups = new GroupsCtl();
+            groups.LoadGroupsCtl();
+            ((TextBox)Field(groups, "txtName")).Text = name;
+            Call(groups, "btnAdd_Click");
+            try
+            {
+                UsersCtl users = new UsersCtl();
+                users.LoadData();
+                Assert.Single(((LockableDDL)Field(users, "lckGroup")).DataSource.Select("description = '" + name + "'"));
+            }
+            finally
+            {
+                new UserMaintainence(TestDb.ConnectionString, "admin", 60).DeleteUserGroup((Guid)((ComboBox)Field(groups, "cboGroups")).SelectedValue);
+            }
+        }
+
+        // Users after a user's save (which reloads the settings the list shows, as after any
+        // save but the first, and lists the users again): a click on the new row makes it the
+        // one Edit opens.
+        [Fact]
+        public void TheClickedUserIsTheOneEditedAfterASave()
+        {
+            SignIn();
+            UserMaintainence bl = new UserMaintainence(TestDb.ConnectionString, "admin", 60);
+            Guid user = Guid.NewGuid();
+            using (Form form = new Form())
+            {
+                UsersCtl page = new UsersCtl();
+                page.Dock = DockStyle.Fill;
+                form.Size = new System.Drawing.Size(1000, 800);
+                form.Controls.Add(page);
+                page.LoadData();
+                form.Show();
+                Application.DoEvents();
+                bl.CreateUser(user, "u" + user.ToString("N").Substring(0, 8), "Passw0rd!", DateTime.Today.AddYears(1), true, Guid.Empty, new Guid[0]);
+                try
+                {
+                    MainForm.Session.Facility.Settings.LoadData();
+                    page.PopulateUserGrid();
+                    Application.DoEvents();
+
+                    DataGrid grid = (DataGrid)Field(page, "dataGridUsers");
+                    CurrencyManager shown = (CurrencyManager)Field(page, "HTCurrencyManager");
+                    int row = 0;
+                    while (!user.Equals(((DataRowView)shown.List[row])["id"]))
+                        row++;
+                    grid.CurrentCell = new DataGridCell(row, 0);
+                    Assert.Equal(user, ((DataRowView)shown.Current)["id"]);
+                }
+                finally
+                {
+                    bl.DeleteUser(user);
+                }
             }
         }
     }

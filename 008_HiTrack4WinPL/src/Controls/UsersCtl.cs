@@ -288,12 +288,12 @@ namespace HiTrack_4_Win_PL.Controls
         public void PopulateUserGrid()
         {
             // A Facility Administrator without System Administrator rights only sees users who
-            // share their facility access. Everyone else sees the full HTUser table from the
-            // cached settings.
+            // share their facility access. Everyone else sees a copy of the full HTUser table from
+            // the cached settings, which a save refills in place.
             if (MainForm.Session.User.AccessRights.Contains("Facility Administrator") && !MainForm.Session.User.AccessRights.Contains("System Administrator"))
                 this.dataGridUsers.DataSource = HTBLUsers.get_HTUsersWithSameFacilityAccessAsCurrentUser(MainForm.Session.User.Id, false).Tables[0];
             else
-                this.dataGridUsers.DataSource = MainForm.Session.Facility.Settings.GetAllSettingsDataSet().Tables["HTUser"];
+                this.dataGridUsers.DataSource = MainForm.Session.Facility.Settings.GetAllSettingsDataSet().Tables["HTUser"].Copy();
             // The currency manager must be fetched again after every DataSource swap. Otherwise
             // Current and Position would refer to the previous table.
             HTCurrencyManager = ((System.Windows.Forms.CurrencyManager)(this.dataGridUsers.BindingContext[this.dataGridUsers.DataSource]));
