@@ -21,7 +21,7 @@ namespace WinPL.Tests
     public class BabyScreenTests
     {
         // Signed in at Main Facility on a baby of its own; the screens' header has no window here.
-        private static Guid OpenBaby()
+        internal static Guid OpenBaby()
         {
             Display.Ensure();
             MainForm.Session.DataConnection.ConnectString = TestDb.ConnectionString;

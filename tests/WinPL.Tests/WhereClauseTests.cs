@@ -5,6 +5,7 @@ using HiTrack_4_Reports;
 using HiTrack_4_Reports.Reports;
 using HiTrack_4_Win_PL.Controls;
 using HiTrack_4_Win_PL.Controls.ReportCondition;
+using HiTrack_4_Win_PL.Forms;
 using Xunit;
 
 namespace WinPL.Tests
@@ -47,6 +48,21 @@ namespace WinPL.Tests
         public void NothingTickedMatchesNoRow()
         {
             Assert.Equal("facility_id in (NULL)", List(false, false).GenerateWhereClause("facility_id"));
+        }
+
+        // Risk Indicator, "Include Only Children with" and a box ticked: the criteria name it.
+        [Fact]
+        public void TheTickedRiskIndicatorIsNamedInTheCriteria()
+        {
+            BabyScreenTests.OpenBaby();
+            using (ReportLauncherRiskIndicator launcher = new ReportLauncherRiskIndicator())
+            {
+                ((RadioButton)SettingsScreenTests.Field(launcher, "radioBtnIncludeSpecific")).Checked = true;
+                DataBoundCheckedListBox list = (DataBoundCheckedListBox)SettingsScreenTests.Field(launcher, "ddlRiskIndicator");
+                list.SetItemChecked(0, true);
+                DataSet criteria = launcher.criteria();
+                Assert.Equal(list.TextContents[0], criteria.Tables["criteria"].Select("criteriaName = 'Include Only Children with:'")[0]["criteriaValue"]);
+            }
         }
 
         // The Advanced Selection Criteria grid: clicked while empty and left for the dates, then

@@ -25,6 +25,7 @@ namespace HiTrack_4_Win_PL.Controls
 		public event ItemHoverDescriptionDelegate ItemHoverDescription;
 
 		private DataTable table;
+		private ArrayList rows = new ArrayList();
 		private string booleanMember = string.Empty;
 		private string valueForItemHoverDescription = string.Empty;
 		private int lastHoverIndex = -1;
@@ -70,11 +71,13 @@ namespace HiTrack_4_Win_PL.Controls
 		{
 			this.BeginUpdate();
 			this.Items.Clear();
+			rows.Clear();
 			if (table != null)
 			{
 				foreach (DataRowView row in new DataView(table))
 				{
-					int index = this.Items.Add(row);
+					rows.Add(row);
+					int index = this.Items.Add(this.GetItemText(row));
 					if (logic == CheckingLogic.Internal && booleanMember != string.Empty)
 						this.SetItemChecked(index, IsTrue(row[booleanMember]));
 				}
@@ -92,7 +95,7 @@ namespace HiTrack_4_Win_PL.Controls
 
 		private DataRowView RowAt(int index)
 		{
-			return (DataRowView)this.Items[index];
+			return (DataRowView)rows[index];
 		}
 
 		private static Guid ToGuid(object value)
