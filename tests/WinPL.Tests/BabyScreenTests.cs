@@ -64,6 +64,26 @@ namespace WinPL.Tests
             Assert.Equal("Tone Burst", entry.ddlStimulus.Text);
         }
 
+        // Diagnostics, Tympanometry, Edit: the test opens on its probe frequency, which a Save writes back.
+        [Fact]
+        public void AnEditedTympanometryTestShowsItsFrequency()
+        {
+            OpenBaby();
+            TympEntryCtl entry = new TympEntryCtl();
+            DataTable tests = new DataTable();
+            tests.Columns.Add("ear");
+            tests.Columns.Add("Tester_FullName");
+            tests.Columns.Add("tymp_probe_frequency", typeof(int));
+            tests.Columns.Add("test_date", typeof(DateTime));
+            foreach (string column in new string[] { "screener_id", "result", "stage_code" })
+                tests.Columns.Add(column, typeof(Guid));
+            tests.Rows.Add("R", "", 1000, DateTime.Today, null, Guid.Empty, Guid.Empty);
+
+            entry.Bind(tests.DefaultView[0]);
+
+            Assert.Equal(1000, entry.ddlType.SelectedValue);
+        }
+
         // Amplification: a right ear's entry, opened again and saved, stays on the right ear.
         [Fact]
         public void AnEditedAmplificationEntryIsSavedAgain()

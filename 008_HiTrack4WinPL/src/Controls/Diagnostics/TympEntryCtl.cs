@@ -87,7 +87,7 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics {
             // real selection, not the blank row.
             vals = new int[] { 220, 226, 660, 678, 1000, -1 };
             dt = new DataTable();
-            dt.Columns.Add("value");
+            dt.Columns.Add("value", typeof(int));
             dt.Columns.Add("description");
             dr = dt.NewRow();
             dt.Rows.InsertAt(dr, 0);
