@@ -612,7 +612,7 @@ BEGIN
                  / NULLIF(SUM(x.confirmed_on IS NOT NULL), 0), 2) AS percent_within_1_month
       FROM (SELECT t2.id,
                    (SELECT MIN(a.date_fitted) FROM Amplification a WHERE a.baby_id = t2.id) AS first_fitted,
-                   (SELECT MIN(hd.date_confirmed) FROM vwRptHearingDisposition hd
+                   (SELECT MIN(IFNULL(hd.date_confirmed, hd.date_evaluated)) FROM vwRptHearingDisposition hd
                      WHERE hd.baby_id = t2.id AND hd.confirmed = 'Y' AND hd.is_loss = 'Y') AS confirmed_on
               FROM tmpRptBaby2 t2) x;
 END$$

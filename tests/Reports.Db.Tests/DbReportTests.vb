@@ -229,11 +229,16 @@ Public Class DbReportTests
         Dim a As Guid = AddBaby(fac, "Alpha"), b As Guid = AddBaby(fac, "Bravo")
         AddDisposition(a, "L", Sensorineural, Moderate, New DateTime(2026, 5, 4))
         Exec("insert into Amplification (id, baby_id, ear, type, date_fitted) values (@p0, @p1, 'L', '714C7EE4-9745-51CA-870E-1BD7841B6564', @p2)", Guid.NewGuid(), a, New DateTime(2026, 5, 20))
+        ' b's loss is confirmed without a confirm date: it counts from its evaluation.
+        Exec("insert into Hearing_Disposition (id, baby_id, confirmed, ear, disposition_type, degree_of_loss, date_evaluated) values (@p0, @p1, 'Y', 'L', @p2, @p3, @p4)",
+             Guid.NewGuid(), b, Sensorineural, Moderate, New DateTime(2026, 5, 4))
+        Exec("insert into Amplification (id, baby_id, ear, type, date_fitted) values (@p0, @p1, 'L', '714C7EE4-9745-51CA-870E-1BD7841B6564', @p2)", Guid.NewGuid(), b, New DateTime(2026, 7, 20))
 
         Dim ds As DataSet = New AmplificationReport(ConnectionString).winRun("baby.id in (Select baby_id From Amplification)", "N", fac, False, "", "F", "", Criteria(), Criteria())
 
-        Assert.Equal({a}, Ids(ds.Tables("BabyInfo")).ToArray())
+        Assert.Equal({a, b}, Ids(ds.Tables("BabyInfo")).ToArray())
         Assert.Equal("Hearing Aid", ds.Tables("Amplification").Rows(0)("type"))
+        Assert.Equal(2, CInt(ds.Tables("AmplificationSummary").Rows(0)("confirmed_loss_count")))
         Assert.Equal(1, CInt(ds.Tables("AmplificationSummary").Rows(0)("fitted_within_1_month")))
     End Sub
 
