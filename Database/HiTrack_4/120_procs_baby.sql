@@ -1010,7 +1010,7 @@ BEGIN
 END$$
 
 -- procMilestoneListSelect: the babies known to the facility with the milestone each stands at:
--- 1 screening (first event) by milestone1_age months, 2 hearing identified (first confirmed
+-- 1 screening (first screening event) by milestone1_age months, 2 hearing identified (first confirmed
 -- disposition) by milestone2_age, 3 enrolled in early intervention by milestone3_age. The
 -- caller's fragment reads vwBabyFullForFacility (id, facility_id, birth_datetime,
 -- record_change_datetime, medical_id) and the baby as BF; only_milestone keeps one milestone.
@@ -1025,7 +1025,7 @@ BEGIN
         'WHEN X.actual IS NOT NULL THEN ''Late'' WHEN X.target < NOW() THEN ''Overdue'' ELSE ''Due'' END AS Milestone_Status ',
         'FROM (SELECT M.*, CASE M.milestone WHEN 1 THEN DATE_ADD(M.birth_datetime, INTERVAL ? MONTH) ',
         'WHEN 2 THEN DATE_ADD(M.birth_datetime, INTERVAL ? MONTH) ELSE DATE_ADD(M.birth_datetime, INTERVAL ? MONTH) END AS target, ',
-        'CASE M.milestone WHEN 1 THEN (SELECT MIN(e.event_date) FROM Event e WHERE e.baby_id = M.id) ',
+        'CASE M.milestone WHEN 1 THEN (SELECT MIN(e.event_date) FROM Event e WHERE e.baby_id = M.id AND e.event_type = ''S'') ',
         'WHEN 2 THEN (SELECT MIN(h.date_confirmed) FROM Hearing_Disposition h WHERE h.baby_id = M.id) ',
         'ELSE (SELECT MIN(n.date_enrolled) FROM Enrollment n WHERE n.baby_id = M.id) END AS actual ',
         'FROM (SELECT BF.id, L.FullName, vwBabyFullForFacility.medical_id AS IDNumber, BF.birth_datetime, L.HeadResultIn, L.InDate, ',
@@ -1034,7 +1034,7 @@ BEGIN
         'BF.nursery_level_code, BF.baby_ehdi_stage AS baby_stageCode, BF.birthing_facility_id, BF.baby_state AS stateCode, ',
         'BF.tracking_status AS tsc, BF.protocol_used, BF.responsible_facility, L.baby_stageName, ',
         'vwBabyFullForFacility.facility_id AS g_or_f_ID, ',
-        'CASE WHEN NOT EXISTS (SELECT 1 FROM Event e WHERE e.baby_id = BF.id) THEN 1 ',
+        'CASE WHEN NOT EXISTS (SELECT 1 FROM Event e WHERE e.baby_id = BF.id AND e.event_type = ''S'') THEN 1 ',
         'WHEN NOT EXISTS (SELECT 1 FROM Hearing_Disposition h WHERE h.baby_id = BF.id AND h.date_confirmed IS NOT NULL) THEN 2 ELSE 3 END AS milestone ',
         'FROM (SELECT k.party_id AS id, k.facility_id, b.birth_datetime, b.record_change_datetime, ',
         '(SELECT m.IDNumber FROM Person_Assigned_Medical_ID_for_Birth_at_Facility m WHERE m.person_id = b.id ',

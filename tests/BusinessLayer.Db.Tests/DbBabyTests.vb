@@ -198,6 +198,8 @@ Public Class DbBabyTests
         Dim last As String = Nothing, medId As String = Nothing
         Dim babyId As Guid = AddBaby(last, medId)
         Try
+            ' Diagnostics alone are no screening.
+            Exec("insert into Event (id, baby_id, event_date, event_type) values (@p0, @p1, @p2, 'D')", Guid.NewGuid(), babyId, New DateTime(2026, 3, 20))
             ' The fragment as the baby list builds it in milestone mode.
             Dim where As String = "dbo.vwBabyFullForFacility.birth_datetime >= '2026-03-01 00:00:00' and dbo.vwBabyFullForFacility.birth_datetime <= '2026-03-31 23:59:59' and dbo.vwBabyFullForFacility.facility_id = '" &
                                   MainFacility.ToString() & "'  AND medical_id like '%" & medId & "%' AND BF.last_name like '%" & last & "%'"
