@@ -515,21 +515,12 @@ Public Class WebPLTests
             Session("UserId") = Nothing
             lblError = New Label : txtBoxUsername = New TextBox : txtNewPwd = New TextBox : txtConfirmPwd = New TextBox
             cbxActive = New CheckBox With {.Checked = True} : lstFacilities = New CheckBoxList : btnSave = New ClickedButton
-            lckGroup = New ShownGroupList(host) : pwdExpireDate = New ShownDateBox : AddUsePerson1 = New ShownContact(host)
+            lckGroup = New ShownLockableDDL(New ListItem("Screeners", "EFB33BF6-E034-4534-9413-92620118EE34")) With {.Page = host} : pwdExpireDate = New ShownDateBox : AddUsePerson1 = New ShownContact(host)
         End Sub
         Public Sub Save(ByVal name As String, ByVal last_name As String)
             txtBoxUsername.Text = name : txtNewPwd.Text = "Apple63pie" : txtConfirmPwd.Text = "Apple63pie"
             CType(AddUsePerson1.PersonInfo, ShownPerson).TypedLastName = last_name
             CType(btnSave, ClickedButton).Click()
-        End Sub
-    End Class
-
-    Private Class ShownGroupList
-        Inherits Controls.LockableDDL
-        Public Sub New(ByVal host As System.Web.UI.Page)
-            Page = host
-            ddlList = New DropDownList
-            ddlList.Items.Add(New ListItem("Screeners", "EFB33BF6-E034-4534-9413-92620118EE34"))
         End Sub
     End Class
 
@@ -568,8 +559,9 @@ Public Class WebPLTests
 
     Private Class ShownLockableDDL
         Inherits Controls.LockableDDL
-        Public Sub New()
+        Public Sub New(ByVal ParamArray items() As ListItem)
             ddlList = New DropDownList : imgLocked = New System.Web.UI.WebControls.ImageButton
+            ddlList.Items.AddRange(items)
         End Sub
     End Class
 

@@ -33,7 +33,7 @@ Public Class ReportElement
         For Each fe As FilterElement In Elements()
             ddlElements.Items.Add(fe.Name)
         Next
-        ' an edited condition's line, given to Element before this first load
+        ' An edited condition's line is given to Element before this first load.
         Update()
     End Sub
 
