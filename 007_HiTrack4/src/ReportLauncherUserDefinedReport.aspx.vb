@@ -48,7 +48,7 @@ Public Class ReportLauncherUserDefinedReport
         If Not IsPostBack Then
             Dim gen As UserDefinedReportGenerator = New UserDefinedReportGenerator(ConnectionString)
 
-            DirectCast(gen, IReport).SetUpCriteria(uc.Facility.Id, uc.User.Id)
+            DirectCast(gen, IReport).SetUpCriteria(uc.Facility.Id, uc.User.Id, uc.Facility.FacilityDoctors)
             Session.Item("UserDefinedReportGenerator") = gen
             Session.Item("Report") = gen
 

@@ -180,6 +180,21 @@ Public Class WebPLTests
         Assert.Equal("(dbo.vwBabyFullForFacility.gender = 'F')", FilterCondition.Deserialize(saved.Rows(0)("Condition").ToString).SQL(Nothing))
     End Sub
 
+    ' User Defined Report and Hearing Loss as first shown: the advanced conditions' Physician field
+    ' offers the facility's physicians.
+    <Fact>
+    Public Sub UserDefinedAndHearingLoss_PhysicianOffersTheFacilitysPhysicians()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim sc As SessionContext = CType(host.Session("sessionContext"), SessionContext)
+        sc.User.Id = New Guid("B7CC33E8-1D38-53AB-8357-F456BE15A8C6")
+        sc.User.AccessRights.Add(New AccessRight(Guid.Empty, "Reports"))
+        sc.Facility.FacilityDoctors = New DataSet
+        Dim udr As New ShownUserDefinedReport
+        Assert.Same(sc.Facility.FacilityDoctors, CType(host.Session("Report"), IReport)(6).Choices)
+        Dim hearing As New ShownHearingLoss(host)
+        Assert.Same(sc.Facility.FacilityDoctors, CType(host.Session("Report"), IReport)(6).Choices)
+    End Sub
+
     ' The contact pop-up's postback gets the Contacts object its first load filled: the same
     ' arguments give the session's object again, other arguments another one.
     <Fact>
@@ -377,6 +392,23 @@ Public Class WebPLTests
             Page = host
             dgConditions = New DataGrid : btnAdd = New Button : btnEdit = New Button : btnDelete = New Button
             OnLoad(EventArgs.Empty)
+        End Sub
+    End Class
+
+    ' The user defined report's page and the Hearing Loss launcher as their first request sets them up.
+    Private Class ShownUserDefinedReport
+        Inherits ReportLauncherUserDefinedReport
+        Public Sub New()
+            txtReportName = New TextBox
+            OnLoad(EventArgs.Empty)
+        End Sub
+    End Class
+    Private Class ShownHearingLoss
+        Inherits ReportLauncherHearing1
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            sc = CType(Session("sessionContext"), SessionContext)
+            GetType(ReportLauncherHearing1).GetMethod("SetupReport", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me, Nothing)
         End Sub
     End Class
 

@@ -98,7 +98,7 @@ Public Class ReportLauncherHearing1
         ' Session("Report"), which btnReport_Click reads back.
         If Common.IsInSession(Session, "Report") Then Session.Remove("Report")
         report = New HearingLossReport(Common.ConnectionString)
-        report.SetUpCriteria(sc.Facility.Id, sc.User.Id)
+        report.SetUpCriteria(sc.Facility.Id, sc.User.Id, sc.Facility.FacilityDoctors)
 
         'TD 37632
         Dim i, j, k As Integer
