@@ -655,13 +655,13 @@ INSERT IGNORE INTO Merge_View_Field (ID, view_id, merge_field, dest_field, conv_
   (83, 8, 'test_date', 'test_date', NULL, 'N', 'U', 3, NULL);
 
 -- Candidate searches, tried in filter_sequence order until a high confidence match: the same
--- row again, then (babies) the same name and birth date, or the same birth date and record number.
+-- row again, then (babies) the same name and birth date, or the same birth date and medical id.
 INSERT IGNORE INTO Merge_View_Filter (ID, view_id, sql_text, filter_sequence, merge_level) VALUES
   (51, 5, 'and facility.id = @id ', 1, NULL),
   (52, 5, 'and facility.party_name = @party_name ', 2, NULL),
   (31, 3, 'and baby.id = @id ', 1, NULL),
   (32, 3, 'and baby.last_name = @last_name and baby.birth_datetime = @birth_datetime ', 2, NULL),
-  (33, 3, 'and baby.brn = @brn and baby.birth_datetime = @birth_datetime ', 3, NULL),
+  (33, 3, 'and IDNumber = @IDNumber and baby.birth_datetime = @birth_datetime ', 3, NULL),
   (71, 7, 'and event.id = @id ', 1, NULL),
   (81, 8, 'and test.ID = @ID ', 1, NULL);
 
@@ -672,7 +672,7 @@ INSERT IGNORE INTO Match_Clue (ID, view_id, weight, merge_field, candidate_field
   (32, 3, 40, 'last_name', 'last_name', 'STREQUAL', 0, 2, NULL),
   (33, 3, 40, 'birth_datetime', 'birth_datetime', 'DATEEQUAL', 0, 3, NULL),
   (34, 3, 20, 'first_name', 'first_name', 'STREQUAL', 0, 4, NULL),
-  (35, 3, 20, 'brn', 'brn', 'STREQUAL', 0, 5, NULL),
+  (35, 3, 20, 'IDNumber', 'IDNumber', 'STREQUAL', 0, 5, NULL),
   (71, 7, 100, 'id', 'id', 'STREQUAL', 0, 1, NULL),
   (81, 8, 100, 'ID', 'ID', 'STREQUAL', 0, 1, NULL);
 
@@ -683,7 +683,8 @@ INSERT IGNORE INTO Code_Value_Mapping (ID, Merge_Table, Merge_Field, Convert_Tab
 
 -- The screening equipment XML data model: one <Screening> element per test, with the baby's and
 -- the test's fields. For each row: the baby (a new one only when the baby differs from the
--- previous row's), then its screening event and the test.
+-- previous row's), then its screening event and the test, and the new baby's medical id (its MRN)
+-- at the file's facility.
 INSERT IGNORE INTO Import_Data_Model (ID, Model_Name, Model_Version, SchemaFilePath) VALUES
   (30, 'Screening Equipment XML', '1', NULL);
 
@@ -695,7 +696,8 @@ INSERT IGNORE INTO Translation_Action (ID, Action_Name, Parent_Action_ID, Iterat
   (3002, 'Baby', 3001, NULL, NULL, NULL, 'prevsourcerowdifffield,MRN', NULL, NULL, 1, 'C', 30),
   (3003, 'Event and test', 3001, NULL, NULL, NULL, NULL, NULL, NULL, 2, 'S', 30),
   (3004, 'Screening event', 3003, NULL, NULL, NULL, NULL, NULL, NULL, 1, 'C', 30),
-  (3005, 'Test', 3003, NULL, NULL, NULL, NULL, NULL, NULL, 2, 'C', 30);
+  (3005, 'Test', 3003, NULL, NULL, NULL, NULL, NULL, NULL, 2, 'C', 30),
+  (3006, 'Medical ID', 3001, NULL, NULL, NULL, 'prevsourcerowdifffield,MRN', NULL, NULL, 3, 'C', 30);
 
 INSERT IGNORE INTO Translation_Action_Parameter (ID, Action_ID, Source_Field, Dest_table, Dest_Field, Copy_Value, Copy_Value_Data_Type, Transform_Function, Precedence) VALUES
   (30021, 3002, 'NEWID', 'Baby', 'id', NULL, NULL, NULL, 1),
@@ -703,7 +705,7 @@ INSERT IGNORE INTO Translation_Action_Parameter (ID, Action_ID, Source_Field, De
   (30023, 3002, 'FirstName', 'Baby', 'first_name', NULL, NULL, NULL, 3),
   (30024, 3002, 'Gender', 'Baby', 'gender', NULL, NULL, NULL, 4),
   (30025, 3002, 'BirthDate', 'Baby', 'birth_datetime', NULL, NULL, NULL, 5),
-  (30026, 3002, 'MRN', 'Baby', 'brn', NULL, NULL, NULL, 6),
+  (30026, 3002, 'MRN', 'Baby', 'IDNumber', NULL, NULL, NULL, 6),
   (30027, 3002, 'FACILITYID', 'Baby', 'birthing_facility_id', NULL, NULL, NULL, 7),
   (30028, 3002, NULL, 'Baby', 'parent_screening_consent', 'N', 'String', NULL, 8),
   (30029, 3002, NULL, 'Baby', 'parent_data_sharing_consent', 'N', 'String', NULL, 9),
@@ -727,7 +729,11 @@ INSERT IGNORE INTO Translation_Action_Parameter (ID, Action_ID, Source_Field, De
   (30054, 3005, 'Ear', 'Test', 'ear', NULL, NULL, NULL, 4),
   (30055, 3005, 'Result', 'Test', 'result', NULL, NULL, NULL, 5),
   (30056, 3005, 'TestDate', 'Test', 'test_date', NULL, NULL, NULL, 6),
-  (30057, 3005, 'TestID', 'Test', 'equip_test_id', NULL, NULL, NULL, 7);
+  (30057, 3005, 'TestID', 'Test', 'equip_test_id', NULL, NULL, NULL, 7),
+  (30061, 3006, 'PARENTID', 'Person_Assigned_Medical_ID', 'person_id', NULL, NULL, NULL, 1),
+  (30062, 3006, 'PARENTID', 'Person_Assigned_Medical_ID', 'birth_id', NULL, NULL, NULL, 2),
+  (30063, 3006, 'FACILITYID', 'Person_Assigned_Medical_ID', 'facility_id', NULL, NULL, NULL, 3),
+  (30064, 3006, 'MRN', 'Person_Assigned_Medical_ID', 'IDNumber', NULL, NULL, NULL, 4);
 
 -- ---------------------------------------------------------------------------------------------
 -- Staging tables (DacHT4Merge): Select by merge status, key and batch (an empty id selects all),

@@ -128,6 +128,20 @@ Public Class DbMergeTests
         Assert.Equal(baby, Scalar("select primary_key from Match_History_Record where batch_id = @p0 and merge_view_id = 3", rescreen.ToString).ToString)
     End Sub
 
+    ' A merged baby's MRN is its medical id at the file's facility (not its NHS number); a file with
+    ' the MRN again matches the baby and adds no second medical id.
+    <Fact>
+    Public Sub AMergedBabysMRNIsItsMedicalIdAtTheFilesFacilityOnce()
+        Dim last As String = UniqueName()
+        Dim msg As String = ""
+        For Each ear As String In {"L", "R"}
+            Dim batch As Guid = Import(ScreeningFile({last & "1", last, "Kim", "2026-06-01T08:30:00", ear, "Pass", "2026-06-02T09:00:00"}))
+            Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(batch, False, False, Level, msg))
+        Next
+        Dim baby As String = Scalar("select id from Baby where last_name = @p0 and (brn is null or brn = '')", last).ToString
+        Assert.Equal(last & "1", Scalar("select group_concat(IDNumber) from Person_Assigned_Medical_ID_for_Birth_at_Facility where person_id = @p0 and facility_id = @p1", baby, MainFacility.ToString))
+    End Sub
+
     ' A batch imported without its source file's name fails in the merge; the failed merge still ends
     ' its merge history row and lets go of its log, which the next import writes to.
     <Fact>
