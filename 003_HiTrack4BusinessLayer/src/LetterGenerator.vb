@@ -1431,7 +1431,7 @@ Public Class LetterGenerator
         ' The template bytes are copied unchanged, so the merge field positions copied next
         ' stay valid for the new id. The statements name the HiTrack_4 database explicitly,
         ' whatever catalog the connection string selects.
-        dcConnection.ExecuteNonQuery("INSERT INTO [HiTrack_4].[dbo].[Letter_Template_Custom]([id], [letter_id], [language_code], [letter_template_file], [for_facility_id] ) select '" & new_id.ToString & "',LTC.letter_id,LTC.language_code,LTC.letter_template_file,'" & for_facility_id.ToString & "' from [HiTrack_4].[dbo].[Letter_Template_Custom] LTC where LTC.ID ='" & existing_letter_id_to_copy.ToString & "'")
+        dcConnection.ExecuteNonQuery("INSERT INTO [HiTrack_4].[dbo].[Letter_Template_Custom]([id], [letter_id], [language_code], [letter_template_file], [for_facility_id], [data_format] ) select '" & new_id.ToString & "',LTC.letter_id,LTC.language_code,LTC.letter_template_file,'" & for_facility_id.ToString & "',LTC.data_format from [HiTrack_4].[dbo].[Letter_Template_Custom] LTC where LTC.ID ='" & existing_letter_id_to_copy.ToString & "'")
         ' newid() gives each copied position row its own id.
         dcConnection.ExecuteNonQuery("INSERT INTO [HiTrack_4].[dbo].[Merge_Fields_for_Letter_Templates_Custom]([id], [template_id], [merge_field_id], [merge_field_position]) select newid(),'" & new_id.ToString & "',MTC.merge_field_id,MTC.merge_field_position from [HiTrack_4].[dbo].[Merge_Fields_for_Letter_Templates_Custom] MTC where MTC.template_id ='" & existing_letter_id_to_copy.ToString & "'")
 

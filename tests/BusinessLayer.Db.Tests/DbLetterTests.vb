@@ -257,6 +257,26 @@ Public Class DbLetterTests
         End Try
     End Sub
 
+    ' Letter Templates' Copy From: another facility's template becomes this facility's own, shown
+    ' again with its text and merge fields.
+    <Fact>
+    Public Sub TemplateCopiedFromAnotherFacilityIsThisFacilitysOwn()
+        Dim other As Guid = Guid.NewGuid()
+        Dim gen As LetterGenerator = NewGenerator()
+        gen.LoadLetterTemplateMetaData()
+        Dim marked As String = "{\rtf1\ansi Copied for \'abParent_Name\'bb.\par }"
+        Dim template As Guid = gen.SaveRTFLetterTemplate(CustomLetter1PC, English, MainFacility, System.Text.Encoding.Default.GetBytes(marked), "admin", Guid.Empty)
+        Try
+            Assert.True(gen.CopyLetterTemplateForFacility(Guid.Empty, template, other))
+            Dim copied As DataRow = gen.GetLetterTemplate(CustomLetter1PC, English, other).Tables(0).Rows.Cast(Of DataRow).Single()
+            Dim text As String = System.Text.Encoding.Default.GetString(CType(copied("letter_template_file"), Byte()))
+            Assert.Equal(marked, gen.InsertMergeFields(text, CType(copied("id"), Guid)))
+            Assert.True(gen.DeleteCustomLetterTemplate(CType(copied("id"), Guid)))
+        Finally
+            Assert.True(gen.DeleteCustomLetterTemplate(template))
+        End Try
+    End Sub
+
     ' Letters open only for a facility with a Primary Contact: Contact Info's role list offers it
     ' beside the staff roles.
     <Fact>
