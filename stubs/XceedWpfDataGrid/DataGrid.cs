@@ -259,6 +259,13 @@ namespace Xceed.Wpf.DataGrid
 			// a newly bound DataGridView makes its first row current; the grid's own selection is shown after that
 			gridView.DataBindingComplete += delegate { ShowColumns(); ShowSelectionLater(); };
 			gridView.HandleCreated += delegate { ShowSelectionLater(); };
+			// a header's sort refills the rows, with no DataBindingComplete, and keeps the current row at the list's
+			// old position, from which the grid's own arrow keys move: both go to the selected item's new row
+			gridView.Sorted += delegate
+			{
+				ShowSelection();
+				if (selectedIndex >= 0 && gridView.CurrentCellAddress.X >= 0) gridView.CurrentCell = gridView.Rows[selectedIndex].Cells[gridView.CurrentCellAddress.X];
+			};
 			gridView.CellMouseDown += GridView_CellMouseDown;
 			gridView.CellMouseDoubleClick += GridView_CellMouseDoubleClick;
 			gridView.KeyDown += GridView_KeyDown;
@@ -324,6 +331,8 @@ namespace Xceed.Wpf.DataGrid
 			showingSelection = true;
 			try
 			{
+				// the selected item's row, which a sort moves
+				if (SelectedItem != null) selectedIndex = Items.IndexOf(SelectedItem);
 				gridView.ClearSelection();
 				if (selectedIndex >= 0 && selectedIndex < gridView.Rows.Count)
 				{

@@ -212,5 +212,44 @@ namespace WinPL.Tests
                 new babyList(TestDb.ConnectionString, "admin", 60).babyDelete(baby);
             }
         }
+
+        // Baby list, a baby picked, a click on the Birth Date header: the rows sort and the picked
+        // baby, the one the program acts on, stays highlighted.
+        [Fact]
+        public void ASortedBabyListKeepsThePickedBabyHighlighted()
+        {
+            OpenBaby();
+            // the main window's header and side panel, which the list fills
+            typeof(Form).GetConstructor(Type.EmptyTypes).Invoke(MainForm.htNav.MainForm, null);
+            MainForm.htNav.MainForm.IsMdiContainer = true;
+            MainForm.htNav.MainForm.InitAllForms();
+            MainForm.Session.Facility.Name = "Main Facility";
+            MainForm.Session.LoadFacilityList();
+            Guid needInpatient = new Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), inProgress = new Guid("AD105D1A-B10F-ACE0-0000-000000000001");
+            Guid facility = MainForm.Session.Facility.Id, protocol = new Guid("ABABABAB-FA1C-4398-9230-045D31321600");
+            babyDetail bd = new babyDetail(TestDb.ConnectionString, "admin", 60);
+            Guid picked = bd.GetNextGuid(), older = bd.GetNextGuid();
+            foreach (Guid baby in new Guid[] { picked, older })
+                bd.BabyDetailInsert(baby, baby == picked ? "Aasort" : "Zzsort", "Ann", "", "S" + baby.ToString("N").Substring(0, 10), needInpatient, facility, Guid.Empty, -1, "", 'N', 'N', 38, "", 3200, 'N', -1, facility,
+                    DateTime.Today.AddDays(baby == picked ? -1 : -9), 'N', "", "", "", 'F', "admin", protocol, needInpatient, inProgress, DateTime.Now);
+            try
+            {
+                using (BabyListForm form = new BabyListForm())
+                {
+                    form.Show();
+                    Application.DoEvents();
+                    form.SetSelectedBabyById(picked);
+                    DataGridView rows = (DataGridView)((Control)Field(form, "WPFContainer")).Controls[0];
+                    rows.Sort(rows.Columns["birth_datetime"], System.ComponentModel.ListSortDirection.Ascending);
+                    Application.DoEvents();
+                    Assert.Equal(MainForm.Session.Baby.Id, ((DataRowView)rows.SelectedRows[0].DataBoundItem)["id"]);
+                }
+            }
+            finally
+            {
+                foreach (Guid baby in new Guid[] { picked, older })
+                    new babyList(TestDb.ConnectionString, "admin", 60).babyDelete(baby);
+            }
+        }
     }
 }
