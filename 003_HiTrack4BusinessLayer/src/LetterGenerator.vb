@@ -1740,13 +1740,13 @@ Public Class LetterGenerator
         End If
 
         ' Loop until no more merge fields exists in the rtf file
-        startIdx = template.ToString().IndexOf(Me.startCh, startIdx)
+        startIdx = template.ToString().IndexOf(Me.startCh, startIdx, StringComparison.OrdinalIgnoreCase)
         ' The loop stops at offset 0 as well as at -1. RTF text begins with "{\rtf", so a
         ' marker never sits at offset 0.
         While startIdx > 0
             ' Every start marker needs an end marker after it. Without one, endIdx is -1 and
             ' Substring throws.
-            endIdx = template.ToString().IndexOf(Me.endCh, startIdx + Me.endCh.Length)
+            endIdx = template.ToString().IndexOf(Me.endCh, startIdx + Me.endCh.Length, StringComparison.OrdinalIgnoreCase)
             tempLabel = template.ToString().Substring(startIdx + Me.startCh.Length, endIdx - startIdx - Me.startCh.Length)
 
             ' Get id from letter_merge_field table
@@ -1775,7 +1775,7 @@ Public Class LetterGenerator
                 End If
             End If
             template.Remove(startIdx, endIdx - startIdx + Me.endCh.Length)
-            startIdx = template.ToString().IndexOf(Me.startCh, startIdx)
+            startIdx = template.ToString().IndexOf(Me.startCh, startIdx, StringComparison.OrdinalIgnoreCase)
         End While
 
         ' Delete old merge fields for this template

@@ -277,6 +277,22 @@ Public Class DbLetterTests
         End Try
     End Sub
 
+    ' Letter Templates' editor on Mono writes the merge field marks as \'AB and \'BB; the saved
+    ' template keeps its merge field.
+    <Fact>
+    Public Sub TemplateWithUppercaseMarkersKeepsItsMergeFields()
+        Dim gen As LetterGenerator = NewGenerator()
+        gen.LoadLetterTemplateMetaData()
+        Dim template As Guid = gen.SaveRTFLetterTemplate(CustomLetter1PC, English, MainFacility, System.Text.Encoding.Default.GetBytes("{\rtf1\ansi Dear \'ABParent_Name\'BB,\par }"), "admin", Guid.Empty)
+        Try
+            Dim stored As DataRow = gen.GetLetterTemplate(CustomLetter1PC, English, MainFacility).Tables(0).Rows.Cast(Of DataRow).Single()
+            Dim text As String = System.Text.Encoding.Default.GetString(CType(stored("letter_template_file"), Byte()))
+            Assert.Equal("{\rtf1\ansi Dear \'abParent_Name\'bb,\par }", gen.InsertMergeFields(text, template))
+        Finally
+            Assert.True(gen.DeleteCustomLetterTemplate(template))
+        End Try
+    End Sub
+
     ' Letters open only for a facility with a Primary Contact: Contact Info's role list offers it
     ' beside the staff roles.
     <Fact>
