@@ -139,7 +139,8 @@ Public Class DbMergeTests
             Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(batch, False, False, Level, msg))
         Next
         Dim baby As String = Scalar("select id from Baby where last_name = @p0 and (brn is null or brn = '')", last).ToString
-        Assert.Equal(last & "1", Scalar("select group_concat(IDNumber) from Person_Assigned_Medical_ID_for_Birth_at_Facility where person_id = @p0 and facility_id = @p1", baby, MainFacility.ToString))
+        Assert.Equal(1, CInt(Scalar("select count(*) from Person_Assigned_Medical_ID_for_Birth_at_Facility where person_id = @p0 and facility_id = @p1", baby, MainFacility.ToString)))
+        Assert.Equal(last & "1", Scalar("select IDNumber from Person_Assigned_Medical_ID_for_Birth_at_Facility where person_id = @p0 and facility_id = @p1", baby, MainFacility.ToString))
     End Sub
 
     ' A batch imported without its source file's name fails in the merge; the failed merge still ends
