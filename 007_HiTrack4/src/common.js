@@ -55,3 +55,31 @@ function validatenum() {
 var pageBrowser = {
   object: function (id) { return document.getElementById(id); }
 };
+
+// The colour picker of a colour setting (ColorSetting.ascx, its button calls cp.show(button id)):
+// a palette opens under the button; the picked colour becomes the button's colour and goes, as
+// #RRGGBB, into the setting's hidden field (Hidden1 beside btnPopup), which the next post hands on.
+var cp = {
+  colors: ['#FFFFFF', '#FFFFC0', '#FFFF80', '#FFFF00', '#FFE0C0', '#FFC080', '#FFC0C0', '#FF8080', '#FF0000',
+           '#C0FFC0', '#80FF80', '#00FF00', '#C0FFFF', '#80FFFF', '#00FFFF', '#C0C0FF', '#8080FF', '#0000FF',
+           '#FFC0FF', '#FF80FF', '#FF00FF', '#F2E6D3', '#C0C0C0', '#808080'],
+  show: function (id) {
+    var b = document.getElementById(id), p = document.getElementById('cpPalette'), i, s;
+    if (p) p.parentNode.removeChild(p);
+    p = document.createElement('div');
+    p.id = 'cpPalette';
+    p.style.cssText = 'position:absolute; width:216px; padding:2px; background:#fff; border:1px solid #000';
+    for (i = 0; i < cp.colors.length; i++) {
+      s = document.createElement('span');
+      s.title = cp.colors[i];
+      s.style.cssText = 'display:inline-block; width:20px; height:20px; margin:2px; cursor:pointer; border:1px solid #888; background:' + s.title;
+      s.onclick = function () {
+        b.style.backgroundColor = this.title;
+        document.getElementById(id.replace(/btnPopup$/, 'Hidden1')).value = this.title;
+        p.parentNode.removeChild(p);
+      };
+      p.appendChild(s);
+    }
+    b.parentNode.appendChild(p);
+  }
+};
