@@ -26,7 +26,7 @@
   <div><span>Facilities</span> <asp:CheckBoxList ID="lstFacilities" runat="server" /></div>
   <div><asp:Button ID="btnSave" runat="server" Text="Save" /></div>
   <div><asp:Button ID="btnClose" runat="server" Text="Close" /></div>
-  <div><asp:Button ID="btnLoadPerson" runat="server" Text="Load Person" /></div>
+  <div><asp:Button ID="btnLoadPerson" runat="server" Text="Load Person" style="display:none" /></div>
   <div><input type="hidden" id="hidLoadPersonTrigger" runat="server" /></div>
   <div><asp:HiddenField ID="hidPersonID" runat="server" /></div>
   <div><asp:Label ID="Label3" runat="server" /></div>
