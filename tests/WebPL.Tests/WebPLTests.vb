@@ -340,6 +340,17 @@ Public Class WebPLTests
         Assert.Equal(1, CInt(Scalar("select count(*) from Person where last_name = @p0", "R" & n)))
     End Sub
 
+    ' Letters → Pending Letters: All Never Print ticks Never Print on every row and Reset puts
+    ' them back to Hold, the choices Process Pending Letters reads.
+    <Fact>
+    Public Sub PendingLetters_AllNeverPrintAndResetTickTheirChoice()
+        Dim queue As New ShownPrintQueue
+        queue.Click("All Never Print")
+        Assert.Equal({"N", "N"}, queue.Choices)
+        queue.Click("Reset")
+        Assert.Equal({"H", "H"}, queue.Choices)
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
@@ -488,6 +499,37 @@ Public Class WebPLTests
         Public Sub Transfer()
             CType(btnTransfer, ClickedButton).Click()
         End Sub
+    End Class
+
+    ' The pending letters grid with two rows, its choice in the seventh column as its markup has it.
+    Private Class ShownPrintQueue
+        Inherits Controls.PrintQueue
+        Implements System.Web.UI.ITemplate
+        Public Sub New()
+            btnAllNeverPrint = New ClickedButton With {.Text = "All Never Print"} : btnResetPrint = New ClickedButton With {.Text = "Reset"}
+            grdPending = New DataGrid With {.AutoGenerateColumns = False}
+            For i As Integer = 1 To 6
+                grdPending.Columns.Add(New BoundColumn)
+            Next
+            grdPending.Columns.Add(New TemplateColumn With {.ItemTemplate = Me})
+            grdPending.DataSource = New Integer() {1, 2}
+            grdPending.DataBind()
+        End Sub
+        Public Sub InstantiateIn(ByVal container As System.Web.UI.Control) Implements System.Web.UI.ITemplate.InstantiateIn
+            container.Controls.Add(New System.Web.UI.LiteralControl)
+            container.Controls.Add(New RadioButtonList With {.DataSource = New String() {"P", "H", "N"}})
+            container.Controls(1).DataBind()
+        End Sub
+        Public Sub Click(ByVal text As String)
+            CType(If(btnAllNeverPrint.Text = text, btnAllNeverPrint, btnResetPrint), ClickedButton).Click()
+        End Sub
+        Public Function Choices() As String()
+            Dim picked(grdPending.Items.Count - 1) As String
+            For i As Integer = 0 To picked.Length - 1
+                picked(i) = CType(grdPending.Items(i).Cells(6).Controls(1), RadioButtonList).SelectedValue
+            Next
+            Return picked
+        End Function
     End Class
 
     ' Buttons a test clicks.

@@ -538,7 +538,7 @@ Public Class PrintQueue
     End Sub
 
     Private Sub btnAllNeverPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAllNeverPrint.Click
-        SetChecks(1)
+        SetChecks(2)
 
     End Sub
 
@@ -561,7 +561,7 @@ Public Class PrintQueue
     End Sub
 
     Private Sub btnResetPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResetPrint.Click
-        SetChecks(2)
+        SetChecks(1)
     End Sub
 
 #End Region
