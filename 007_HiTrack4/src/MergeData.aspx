@@ -18,6 +18,7 @@
     </iewc:TabStrip>
     <iewc:MultiPage ID="TabPages" runat="server">
       <iewc:PageView runat="server">
+        <asp:Panel ID="pnlImport" runat="server" style='<%# GetVisibiltyForTable() %>'>
         <div><asp:Label ID="Label1" runat="server" Text="Merge source" /> <asp:DropDownList ID="ddlMergeEquipment" runat="server" AutoPostBack="True" /></div>
         <div><asp:Label ID="lblExistingFileInfo" runat="server" /></div>
         <asp:Panel ID="upload_file_panel" runat="server">
@@ -28,6 +29,7 @@
           <asp:Button ID="btnStartMerge" runat="server" Text="Start Merge" Enabled="False" />
           <asp:Button ID="btnStartOver" runat="server" Text="Start Over" />
         </div>
+        </asp:Panel>
         <div><asp:Label ID="Label2" runat="server" /></div>
         <b>Merge Report</b><br /><asp:DataGrid ID="dgdMergeReport" runat="server"></asp:DataGrid>
         <div><asp:Label ID="Label3" runat="server" /></div>

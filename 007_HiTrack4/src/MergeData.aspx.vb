@@ -37,6 +37,7 @@ Public Class MergeData
     Protected WithEvents ddlMergeEquipment As System.Web.UI.WebControls.DropDownList
     Protected WithEvents lblExistingFileInfo As System.Web.UI.WebControls.Label
     Protected WithEvents upload_file_panel As System.Web.UI.WebControls.Panel
+    Protected WithEvents pnlImport As System.Web.UI.WebControls.Panel
     Protected WithEvents fupUpload As System.Web.UI.HtmlControls.HtmlInputFile
     Protected WithEvents btnStartOver As System.Web.UI.WebControls.Button
     Protected WithEvents btnUploadFile As System.Web.UI.WebControls.Button
@@ -95,6 +96,9 @@ Public Class MergeData
         End If
         mstrLogDir = System.Web.Configuration.WebConfigurationManager.AppSettings("MergeLogLocation")
         Equipment = Common.GetBLObject("Equipment", Session, sc.Facility.Id)
+        ' The markup binds the import controls' style (GetVisibiltyForTable); bound before the
+        ' merge sources are, so they aren't bound twice.
+        pnlImport.DataBind()
 
         If IsPostBack Then
             ' On postbacks the merger is taken from session. On first load it is created again

@@ -29,7 +29,7 @@
         <uc:ChangeLog ID="ChangeLog" runat="server" />
       </iewc:PageView>
       <iewc:PageView runat="server">
-        <asp:Panel ID="pnlFixUCs" runat="server">
+        <asp:Panel ID="pnlFixUCs" runat="server" style='<%# GetVisibiltyForFixUC() %>'>
           <p>HI*TRACK will create unknown code placeholders when importing data with unknown values. Use this tool to resolve these placeholders.</p>
           <uc:FixUnknownCodes ID="FixUnknownCodes" runat="server" />
         </asp:Panel>

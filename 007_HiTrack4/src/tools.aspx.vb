@@ -48,6 +48,8 @@ Public Class Tools
 
         ' Without "Advanced Tools" the fix-codes panel is hidden again on every request.
         If Not (Authorized(sc.User, "Advanced Tools")) Then pnlFixUCs.Visible = False
+        ' The markup binds the panel's style (GetVisibiltyForFixUC).
+        pnlFixUCs.DataBind()
 
         'First Time Visit
         If Not Page.IsPostBack Then

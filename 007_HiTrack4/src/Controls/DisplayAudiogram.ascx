@@ -4,7 +4,7 @@
   function setEdit() { window.open('CreateOrEditAudiogram.aspx?mode=edit', 'Audiogram', 'width=900,height=700,resizable=yes,scrollbars=yes'); }
 </script>
 <div class="DisplayAudiogram">
-  <div><input type="button" id="BtnEdit" runat="server" value="Edit" onclick="setEdit();" /> <input type="button" value="New Audiogram" onclick="setNew();" /></div>
+  <div><input type="button" id="BtnEdit" runat="server" value="Edit" onclick="setEdit();" /> <input type="button" value="New Audiogram" style='<%# GetVisibiltyForAddButton() %>' onclick="setNew();" /></div>
   <div><asp:Button ID="btnDelete" runat="server" Text="Delete" /></div>
   <div><asp:Button ID="btnGenerateReport" runat="server" Text="Generate Report" /></div>
   <div><asp:Label ID="lblRightPta" runat="server" /></div>

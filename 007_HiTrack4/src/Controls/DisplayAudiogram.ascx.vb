@@ -152,6 +152,8 @@ Namespace Controls
 
             Me.BtnEdit.Visible = m_SessionContext.User.AllowUserToEditRecords()
             Me.btnDelete.Visible = m_SessionContext.User.AllowUserToEditRecords()
+            ' The markup binds the New Audiogram button's style (GetVisibiltyForAddButton).
+            DataBind()
 
         End Sub
 

@@ -35,8 +35,8 @@
   </asp:GridView>
   <asp:HiddenField ID="hidSelectedRow" runat="server" />
   <div>
-    <input type="button" value="Add" onclick="return raOpen('new');" />
-    <input type="button" value="Edit" onclick="return raOpen('edit');" />
+    <input type="button" value="Add" style='<%# GetVisibiltyForAddButton() %>' onclick="return raOpen('new');" />
+    <input type="button" value="Edit" style='<%# GetVisibiltyForEditAndDeleteButtons() %>' onclick="return raOpen('edit');" />
     <asp:Button ID="BtnDelete" runat="server" Text="Delete" />
   </div>
 </div>

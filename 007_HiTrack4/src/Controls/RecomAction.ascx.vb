@@ -58,6 +58,8 @@ Public Class RecomAction
             Me.dgRecomActionList.DataSource = RecomActionDataSet1.Tables(0).DefaultView
             Me.dgRecomActionList.DataBind()
         End If
+        ' The markup binds the Add and Edit buttons' style (GetVisibilty...).
+        DataBind()
     End Sub
 
     Protected Function GetVisibiltyForAddButton() As String
