@@ -327,6 +327,8 @@ Partial Public Class Merger
     Dim mdsRowsByStatus As HT4MergeDataSet
 
     PrepareBatch(gidBatchId)
+    ' A view's rows are in the set's table for it (views 20 and 40 share one).
+    If strOptionalMergeViewName <> "" Then strOptionalMergeViewName = GetBaseDataBaseTableName(CType(mdsViews.Merge_View.Select("view_name = '" & strOptionalMergeViewName & "'")(0), DataAccess.DsMergeViews.Merge_ViewRow), True)
 
     If Not blnSyncMergerDataSet Then
       mdsRowsByStatus = New HT4MergeDataSet(Me.MergeConnectString(False), HT4MergeDataSet.State.Merge, Me.intMergeConnectionTimeout)

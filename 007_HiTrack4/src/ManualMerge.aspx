@@ -3,7 +3,7 @@
 <%@ Register TagPrefix="uc" TagName="FileCabinet" Src="~/Controls/FileCabinet.ascx" %>
 <!DOCTYPE html>
 <html>
-<head runat="server"><title>Pending data for '</title><script type="text/javascript">
+<head runat="server"><title><%= getPageTitle() %></title><script type="text/javascript">
   function DisableBtn(b) { b.disabled = true; }
 </script>
 </head>
@@ -13,9 +13,10 @@
     <table width="100%"><tr><td valign="top" width="220">
       <uc:FileCabinet ID="FileCabinet1" runat="server" />
     </td><td valign="top">
-    <h3>Pending data for '</h3>
+    <h3><%= getPageTitle() %></h3>
     <div><asp:Label ID="lblMessage" runat="server" /></div>
     <div><b>Status Counts</b><br /><asp:DataGrid ID="dgdStatusCounts" runat="server">
+      <Columns><asp:ButtonColumn Text="Select" CommandName="Select" /></Columns>
       <SelectedItemStyle BackColor="#C8D8F0" /></asp:DataGrid></div>
     <div><asp:Label ID="lblRowLimit" runat="server" /></div>
     <div><b>Merge Data</b><br /><asp:DataGrid ID="dgdMergeData" runat="server">

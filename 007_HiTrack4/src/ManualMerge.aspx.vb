@@ -375,8 +375,8 @@ Public Class ManualMerge
         Dim strError As String = String.Empty
 
         ' Clear out merge data table, if exists
-        If mdsMerge.Tables(mdrwMergeView("view_name")) Is Nothing = False Then _
-            mdsMerge.Tables(mdrwMergeView("view_name")).Clear()
+        If mdsMerge.Tables(MergeTableName()) Is Nothing = False Then _
+            mdsMerge.Tables(MergeTableName()).Clear()
 
         'Get Merge Data
         mdsMerge = mMergerWS.GetMergeDataSetByStatus(mgidBatchID, mintMaxRows, MergeStatus, True, strError, mdrwMergeView("view_name"))
@@ -406,7 +406,7 @@ Public Class ManualMerge
 
             ' A count equal to the cap means the fetch may have been cut off. Exactly 200 pending
             ' items also shows the banner.
-            If mdsMerge.Tables(mdrwMergeView("view_name")).Rows.Count = mintMaxRows Then
+            If mdsMerge.Tables(MergeTableName()).Rows.Count = mintMaxRows Then
                 lblRowLimit.Text = "Only working with the first " & mintMaxRows.ToString & " items."
                 lblRowLimit.Visible = True
             Else
@@ -499,12 +499,17 @@ Public Class ManualMerge
             mdrwCurrentMergeRow = Nothing
         Else
             ' Valid only while mdsMerge is the same set the grid was bound from.
-            mdrwCurrentMergeRow = mdsMerge.Tables(mdrwMergeView("view_name")).Rows(intObjSelectedRow)
+            mdrwCurrentMergeRow = mdsMerge.Tables(MergeTableName()).Rows(intObjSelectedRow)
 
             Session("mm_mdrwCurrentMergeRow") = mdrwCurrentMergeRow
         End If
 
     End Sub
+
+    ' The merge data set's table of the current view (views 20 and 40 share one).
+    Private Function MergeTableName() As String
+        Return mDependancyLoader.GetBaseDataBaseTableName(mDependancyLoader.Merge_ViewDataRow(CInt(mdrwMergeView("ID"))), True)
+    End Function
 
     Private Sub SetCurrentMergeView()
         Session("mm_drwMergeView") = mdrwMergeView
@@ -728,7 +733,7 @@ Public Class ManualMerge
                     mdrwMergeView("ID").ToString & " and ui_usage in ('P','U')")
 
         ' The table must exist, so GetMergeData has to have loaded this view first.
-        dtView = mdsMerge.Tables(strViewName)
+        dtView = mdsMerge.Tables(MergeTableName())
         If dtView.Rows.Count = 0 Then
             Return False
         End If

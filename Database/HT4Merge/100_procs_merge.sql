@@ -110,29 +110,33 @@ BEGIN
 END$$
 
 -- Rows of each merge view's staging table by merge status (ms: the status's name), of every
--- batch or of one; only the rows still to merge when only_pending_counts is 'Y'.
+-- batch or of one; only the rows still to merge when only_pending_counts is 'Y'. A view's rows are
+-- those its mergedb_select_filter picks (views sharing a table tell theirs apart), @batch_id being
+-- the row's own batch.
 DROP PROCEDURE IF EXISTS procViewStatusCounts$$
 CREATE PROCEDURE procViewStatusCounts(IN batch_id CHAR(36), IN only_pending_counts CHAR(1))
 BEGIN
     DECLARE done INT DEFAULT 0;
     DECLARE vname VARCHAR(100);
     DECLARE tname VARCHAR(100);
+    DECLARE vfilter LONGTEXT;
     DECLARE sql_all LONGTEXT DEFAULT '';
     DECLARE cur CURSOR FOR
-        SELECT v.view_name, COALESCE(v.alias_for, v.base_table, v.view_name) FROM Merge_View v
+        SELECT v.view_name, COALESCE(v.alias_for, v.base_table, v.view_name), v.mergedb_select_filter FROM Merge_View v
         WHERE EXISTS (SELECT 1 FROM information_schema.columns c WHERE c.table_schema = DATABASE()
                       AND c.table_name = COALESCE(v.alias_for, v.base_table, v.view_name) AND c.column_name = 'batch_id')
         ORDER BY v.view_sequence;
     DECLARE CONTINUE HANDLER FOR NOT FOUND SET done = 1;
     OPEN cur;
     l: LOOP
-        FETCH cur INTO vname, tname;
+        FETCH cur INTO vname, tname, vfilter;
         IF done THEN LEAVE l; END IF;
         SET sql_all = CONCAT(sql_all, IF(sql_all = '', '', ' UNION ALL '),
             'SELECT ', QUOTE(vname), ' AS view_name, CASE t.merge_status WHEN 0 THEN ''Imported'' WHEN 1 THEN ''Matched''',
             ' WHEN 2 THEN ''Waiting For Manual Resolution'' WHEN 3 THEN ''No Match Found Added'' WHEN 4 THEN ''Merger Error Occurred''',
             ' WHEN 5 THEN ''Row Skipped'' WHEN 6 THEN ''Waiting For Dependants'' WHEN 11 THEN ''Unknown Codes'' END AS ms,',
-            ' t.merge_status, t.batch_id, COUNT(*) AS c FROM `', tname, '` t',
+            ' t.merge_status, t.batch_id, COUNT(*) AS c FROM (SELECT merge_status, batch_id FROM `', tname, '`',
+            REPLACE(IFNULL(vfilter, ''), '@batch_id', CONCAT('`', tname, '`.batch_id')), ') t',
             ' WHERE (', IF(batch_id IS NULL, 'NULL', QUOTE(batch_id)), ' IS NULL OR t.batch_id = ', IF(batch_id IS NULL, 'NULL', QUOTE(batch_id)), ')',
             IF(only_pending_counts = 'Y', ' AND t.merge_status NOT IN (1,3,5)', ''),
             ' GROUP BY t.merge_status, t.batch_id');

@@ -143,6 +143,24 @@ Public Class DbMergeTests
         Assert.Equal(last & "1", Scalar("select IDNumber from Person_Assigned_Medical_ID_for_Birth_at_Facility where person_id = @p0 and facility_id = @p1", baby, MainFacility.ToString))
     End Sub
 
+    ' Review (007's ManualMerge) lists a view's rows by the view's name: a baby's medical id is in
+    ' the merge set's table that views 20 and 40 share.
+    <Fact>
+    Public Sub ABatchsRowsOfTheBabyMedicalIdViewAreListed()
+        Dim msg As String = ""
+        Dim batch As Guid = Import(ScreeningFile({"R" & UniqueName(), UniqueName(), "Ann", "2026-06-03T08:30:00", "L", "Pass", "2026-06-04T09:00:00"}))
+        Dim rows As HT4MergeDataSet = NewMerger().GetMergeDataSetByStatus(batch, Merger.MergeRowStatus.Imported, 200, msg, True, "Baby_Medical_ID")
+        Assert.Equal(1, rows.Tables("Person_Assigned_Medical_ID").Rows.Count)
+    End Sub
+
+    ' A babies-only batch's status counts list its medical id once, under Baby_Medical_ID.
+    <Fact>
+    Public Sub ABabiesOnlyBatchsCountsListItsMedicalIdUnderBabyMedicalIdAlone()
+        Dim batch As Guid = Import(ScreeningFile({"R" & UniqueName(), UniqueName(), "Ann", "2026-06-03T08:30:00", "L", "Pass", "2026-06-04T09:00:00"}))
+        Dim counts As DataTable = NewMerger().GetMergeStatusCountsDataSet(batch, Level).Tables(0)
+        Assert.Equal({"Baby_Medical_ID"}, counts.Select("view_name like '%Medical_ID'").Select(Function(r) r("view_name").ToString))
+    End Sub
+
     ' A batch imported without its source file's name fails in the merge; the failed merge still ends
     ' its merge history row and lets go of its log, which the next import writes to.
     <Fact>

@@ -6,10 +6,15 @@
   <form id="Form1" runat="server">
     <h3>Manual Merge Detail</h3>
     <div><asp:Button ID="btnUseThisCandidate" runat="server" Text="Use This Candidate" /></div>
-    <div><b>Field Values</b><br /><asp:DataGrid ID="dgdFieldValues" runat="server">
+    <div><b>Field Values</b><br /><asp:DataGrid ID="dgdFieldValues" runat="server" AutoGenerateColumns="False">
       <SelectedItemStyle BackColor="#C8D8F0" />
       <Columns>
         <asp:TemplateColumn><ItemTemplate><asp:ImageButton ID="ImgBtnSelect" runat="server" CommandName="SEL" AlternateText="Select" /></ItemTemplate></asp:TemplateColumn>
+        <asp:BoundColumn DataField="field_name" HeaderText="Field" />
+        <asp:BoundColumn DataField="field_value" HeaderText="Value" />
+        <asp:BoundColumn DataField="flag" />
+        <asp:BoundColumn DataField="overwrite_option" HeaderText="Overwrite" />
+        <asp:TemplateColumn HeaderText="Overwrite" Visible="False"><ItemTemplate> <asp:CheckBox ID="chkUserOverwrite" runat="server" /></ItemTemplate></asp:TemplateColumn>
         <asp:ButtonColumn CommandName="Select" Text="Select" />
       </Columns>
     </asp:DataGrid></div>
