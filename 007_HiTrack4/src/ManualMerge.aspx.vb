@@ -413,7 +413,7 @@ Public Class ManualMerge
                 lblRowLimit.Visible = False
             End If
 
-            ' Must follow GetMergeData, because it reads mdsMerge.Tables(view_name).
+            ' Must follow GetMergeData, because it reads the view's table in mdsMerge.
             FillObjectPreviewDataSet()
 
             ' Bind current object data to grid
