@@ -564,7 +564,21 @@ namespace HiTrack_4_Win_PL
 					break;
 
 				case NavigationAction.BabyPicture:
-					MainForm.frmCurrent = new BabyPictureForm();
+					try
+					{
+						MainForm.frmCurrent = new BabyPictureForm();
+					}
+					catch (global::HiTrack_4.BusinessLayer.Exceptions.DBNonExistantRowException)
+					{
+						// The baby list's double click comes here with no handler of its own.
+						CommonUtilityMethods.DisplayMessageOnError("HI*TRACK was unable to load this baby's information.\n\nThis usually occurs because another user deleted the baby after you selected it.\n\nYou will be returned to the baby list when you click OK.");
+						MainForm.Session.Baby.Clear();
+						MainForm.Session.BabyList.bReloadBabyList = true;
+						MainForm.htNav.MainForm.frmHeader.RefereshFileCabinet();
+						ResetPrevNavAction();
+						ChangeCurrentForm(NavigationAction.BabyList);
+						return NavigationResult.Ok;
+					}
 					MainForm.frmRightDocked.BabyBasketAllowAddingSingle = true;
 					FormToActOn = "Record Overview";
 					break;

@@ -251,5 +251,14 @@ namespace WinPL.Tests
                     new babyList(TestDb.ConnectionString, "admin", 60).babyDelete(baby);
             }
         }
+
+        // Record Overview of a baby another user deleted: the screen leaves it to the link, which
+        // says so and returns to the list.
+        [Fact]
+        public void ADeletedBabysOverviewIsLeftToTheLink()
+        {
+            OpenBaby();
+            Assert.Throws<HiTrack_4.BusinessLayer.Exceptions.DBNonExistantRowException>(() => new BabyPictureForm());
+        }
     }
 }

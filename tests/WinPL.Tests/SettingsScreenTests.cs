@@ -224,5 +224,39 @@ namespace WinPL.Tests
                 }
             }
         }
+
+        // Nurseries: a hidden level whose description is corrected stays hidden.
+        [Fact]
+        public void AnEditedHiddenNurseryStaysHidden()
+        {
+            Display.Ensure();
+            MainForm.Session.DataConnection.ConnectString = TestDb.ConnectionString;
+            MainForm.Session.User.Name = "admin";
+            CodeTable codes = new CodeTable(TestDb.ConnectionString, "admin", 60);
+            Guid code = codes.GetNextGuid();
+            string name = "Ward " + code.ToString("N").Substring(0, 8);
+            codes.codeTableInsert(code, "", name, new DateTime(1900, 1, 1), 0, CodeTableMaint.NURSERY_TABLE);
+            try
+            {
+                using (Form form = new Form())
+                {
+                    CodeTableMaint page = new CodeTableMaint();
+                    form.Controls.Add(page);
+                    form.Show();
+                    page.InitControl(true);
+                    DataGridView grid = (DataGridView)Field(page, "dgvEntries");
+                    grid.CurrentCell = grid.Rows.Cast<DataGridViewRow>().First(r => name.Equals(r.Cells["description"].Value)).Cells["description"];
+                    ((TextBox)Field(page, "txtDescription")).Text = name + " II";
+                    Call(page, "btnSave_Click");
+                }
+                DataRow saved = codes.getFullCodeTableList(CodeTableMaint.NURSERY_TABLE).Tables[CodeTable.DAC_TABLE_NAME].Rows.Cast<DataRow>().First(r => (Guid)r["code"] == code);
+                Assert.Equal(name + " II", saved["description"]);
+                Assert.Equal(0, Convert.ToInt32(saved["visibility"]));
+            }
+            finally
+            {
+                codes.codeTableDelete(code, CodeTableMaint.NURSERY_TABLE);
+            }
+        }
     }
 }

@@ -22,6 +22,7 @@ namespace HiTrack_4_Win_PL.Controls
         private CodeTable bl;
         private string tableName;
         private Guid editingCode = Guid.Empty;
+        private short editingVisibility = 1;
 
         public CodeTableMaint()
         {
@@ -73,6 +74,7 @@ namespace HiTrack_4_Win_PL.Controls
             if (dgvEntries.CurrentRow == null || !(dgvEntries.CurrentRow.DataBoundItem is DataRowView)) return;
             DataRowView row = (DataRowView)dgvEntries.CurrentRow.DataBoundItem;
             editingCode = (Guid)row["code"];
+            editingVisibility = Convert.ToInt16(row["visibility"]);
             txtDescription.Text = row["description"].ToString();
             txtAltCode.Text = row["alt_code"].ToString();
             chkObsolete.Checked = row["date_obsoleted"] != DBNull.Value;
@@ -99,7 +101,7 @@ namespace HiTrack_4_Win_PL.Controls
                 if (editingCode == Guid.Empty)
                     bl.codeTableInsert(bl.GetNextGuid(), txtAltCode.Text.Trim(), txtDescription.Text.Trim(), obsolete, 1, tableName);
                 else
-                    bl.codeTableUpdate(editingCode, txtAltCode.Text.Trim(), txtDescription.Text.Trim(), obsolete, 1, tableName);
+                    bl.codeTableUpdate(editingCode, txtAltCode.Text.Trim(), txtDescription.Text.Trim(), obsolete, editingVisibility, tableName);
             }
             catch (Exception ex)
             {

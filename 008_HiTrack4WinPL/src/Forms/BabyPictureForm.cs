@@ -43,6 +43,10 @@ namespace HiTrack_4_Win_PL.Forms
                 ShowBabyDetail(ds);
                 ShowSections(ds);
             }
+            catch (HiTrack_4.BusinessLayer.Exceptions.DBNonExistantRowException)
+            {
+                throw; // a baby deleted by another user: the Navigator says so and returns to the list
+            }
             catch (Exception ex)
             {
                 lblDetail.Text = "Cannot load Baby Overview: " + ex.Message;
