@@ -224,5 +224,38 @@ namespace WinPL.Tests
                 }
             }
         }
+
+        // Settings, Letters: Main Facility uses every letter, so the first box is drawn ticked
+        // as the second is.
+        [Fact]
+        public void TheLetterUsageGridShowsTheFirstLetterTicked()
+        {
+            BabyScreenTests.OpenBaby();
+            HiTrack_4_Win_PL.Controls.Settings.LetterUsage page = new HiTrack_4_Win_PL.Controls.Settings.LetterUsage();
+            page.LoadData();
+            using (Form form = new Form())
+            {
+                page.Dock = DockStyle.Fill;
+                form.Size = new System.Drawing.Size(700, 500);
+                form.Controls.Add(page);
+                form.Show();
+                Application.DoEvents();
+                DataGrid grid = (DataGrid)Field(page, "dgdletterusage");
+                using (System.Drawing.Bitmap shot = new System.Drawing.Bitmap(grid.Width, grid.Height))
+                {
+                    grid.DrawToBitmap(shot, new System.Drawing.Rectangle(0, 0, grid.Width, grid.Height));
+                    Func<int, int> dark = row =>
+                    {
+                        System.Drawing.Rectangle cell = grid.GetCellBounds(row, 1);
+                        int n = 0;
+                        for (int x = cell.Left; x < cell.Right; x++)
+                            for (int y = cell.Top; y < cell.Bottom; y++)
+                                if (shot.GetPixel(x, y).GetBrightness() < 0.3) n++;
+                        return n;
+                    };
+                    Assert.Equal(dark(1), dark(0));
+                }
+            }
+        }
     }
 }

@@ -15,6 +15,10 @@ namespace HiTrack_4_Win_PL.Forms
         private System.Windows.Forms.Button btnShowHistory;
         private System.Windows.Forms.DataGridView grdHistory;
         private System.Windows.Forms.Button btnResend;
+        private System.Windows.Forms.Label lblFirstSig;
+        private System.Windows.Forms.ComboBox ddlFirstSig;
+        private System.Windows.Forms.Label lblSecondSig;
+        private System.Windows.Forms.ComboBox ddlSecondSig;
 
         protected override void Dispose(bool disposing)
         {
@@ -41,6 +45,10 @@ namespace HiTrack_4_Win_PL.Forms
             this.btnShowHistory = new System.Windows.Forms.Button();
             this.grdHistory = new System.Windows.Forms.DataGridView();
             this.btnResend = new System.Windows.Forms.Button();
+            this.lblFirstSig = new System.Windows.Forms.Label();
+            this.ddlFirstSig = new System.Windows.Forms.ComboBox();
+            this.lblSecondSig = new System.Windows.Forms.Label();
+            this.ddlSecondSig = new System.Windows.Forms.ComboBox();
             this.MainPanel.SuspendLayout();
             this.tabLetters.SuspendLayout();
             this.tabPending.SuspendLayout();
@@ -66,6 +74,10 @@ namespace HiTrack_4_Win_PL.Forms
             // tabPending
             // 
             this.tabPending.Controls.Add(this.btnPrintPending);
+            this.tabPending.Controls.Add(this.lblFirstSig);
+            this.tabPending.Controls.Add(this.ddlFirstSig);
+            this.tabPending.Controls.Add(this.lblSecondSig);
+            this.tabPending.Controls.Add(this.ddlSecondSig);
             this.tabPending.Controls.Add(this.grdPending);
             this.tabPending.Text = "Pending Letters";
             this.tabPending.UseVisualStyleBackColor = true;
@@ -107,6 +119,38 @@ namespace HiTrack_4_Win_PL.Forms
             this.btnPrintPending.Click += new System.EventHandler(this.btnPrintPending_Click);
             this.btnPrintPending.Name = "btnPrintPending";
             this.btnPrintPending.TabIndex = 4;
+            // 
+            // lblFirstSig
+            // 
+            this.lblFirstSig.Location = new System.Drawing.Point(120, 460);
+            this.lblFirstSig.Size = new System.Drawing.Size(72, 20);
+            this.lblFirstSig.Text = "Signature 1:";
+            this.lblFirstSig.Name = "lblFirstSig";
+            // 
+            // ddlFirstSig
+            // 
+            this.ddlFirstSig.Location = new System.Drawing.Point(192, 456);
+            this.ddlFirstSig.Size = new System.Drawing.Size(220, 22);
+            this.ddlFirstSig.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList;
+            this.ddlFirstSig.DisplayMember = "FullName";
+            this.ddlFirstSig.ValueMember = "PersonID";
+            this.ddlFirstSig.Name = "ddlFirstSig";
+            // 
+            // lblSecondSig
+            // 
+            this.lblSecondSig.Location = new System.Drawing.Point(424, 460);
+            this.lblSecondSig.Size = new System.Drawing.Size(72, 20);
+            this.lblSecondSig.Text = "Signature 2:";
+            this.lblSecondSig.Name = "lblSecondSig";
+            // 
+            // ddlSecondSig
+            // 
+            this.ddlSecondSig.Location = new System.Drawing.Point(496, 456);
+            this.ddlSecondSig.Size = new System.Drawing.Size(220, 22);
+            this.ddlSecondSig.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList;
+            this.ddlSecondSig.DisplayMember = "FullName";
+            this.ddlSecondSig.ValueMember = "PersonID";
+            this.ddlSecondSig.Name = "ddlSecondSig";
             // 
             // lblHistoryFrom
             // 

@@ -273,6 +273,18 @@ namespace HiTrack_4_Win_PL.Controls.Settings
             // Writes row 0's value again after the loop; with no letters this index is out of
             // range.
             dgdletterusage[0, LetterUsageConstants.USE_INDEX] = bUsageValidation[0];
+            ShowUsageValues();
+        }
+
+        /// <summary>
+        /// Mono's grid paints the check box it edits from the state the edit began with (row 0,
+        /// unticked, before any edit), and repaints nothing after values are written through it:
+        /// the edit is dropped unwritten and the grid repainted, so the boxes show the values held.
+        /// </summary>
+        private void ShowUsageValues()
+        {
+            dgdletterusage.EndEdit(dgdletterusage.TableStyles[0].GridColumnStyles[LetterUsageConstants.USE_INDEX], dgdletterusage.CurrentRowIndex, true);
+            dgdletterusage.Invalidate();
         }
 
         private void ApplyDataGridTemplateToLetterUsage()
@@ -307,12 +319,14 @@ namespace HiTrack_4_Win_PL.Controls.Settings
         {
             for (int iRowCount = 0; iRowCount < letters_usage.Rows.Count; iRowCount++)
                 dgdletterusage[ iRowCount, LetterUsageConstants.USE_INDEX] = true;
+            ShowUsageValues();
         }
 
         private void btnSelectNone_Click(object sender, EventArgs e)
         {
             for (int iRowCount = 0; iRowCount < letters_usage.Rows.Count; iRowCount++)
                 dgdletterusage[iRowCount, LetterUsageConstants.USE_INDEX] = false;
+            ShowUsageValues();
         }
 
         private void btnCriteria_Click(object sender, System.EventArgs e)
