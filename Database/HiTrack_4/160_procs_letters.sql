@@ -83,6 +83,23 @@ SELECT l.id, r.state_code, l.recipient_role, NULL, '2026-01-01 00:00:00', 'admin
         UNION ALL SELECT 'CCCCCCCC-FA1C-4398-9230-045D3CE59820', 'BBBBBBBB-FA1C-4398-9230-045D3CE59684') r
     ON r.letter_id = l.id;
 
+-- Settings -> Letters -> Criteria (LetterGenerator.LetterIsForClassificationsDataTable): each pair
+-- of classifications, inpatient (condition2) + outpatient (condition1), with which the screening
+-- transitions bring a baby into a state above, for each letter that state requests.
+INSERT IGNORE INTO `Letter_Qualification` (`id`, `letter_id`, `condition1_code`, `condition2_code`, `change_datetime`, `change_user_id`)
+SELECT UPPER(CONCAT_WS('-', SUBSTR(h, 1, 8), SUBSTR(h, 9, 4), SUBSTR(h, 13, 4), SUBSTR(h, 17, 4), SUBSTR(h, 21, 12))),
+       x.letter_id, x.outpatient, x.inpatient, '2026-01-01 00:00:00', 'admin'
+  FROM (SELECT MD5(CONCAT(r.letter_id, q.inpatient, q.outpatient)) AS h, r.letter_id, q.inpatient, q.outpatient
+          FROM (SELECT DISTINCT letter_id, state_code FROM Letter_Is_For_State_And_Baby_Role) r
+          JOIN (SELECT 'BBBBBBBB-FA1C-4398-9230-045D3CE59659' AS state_code, 'A1D54BAB-E500-0000-0000-00000000001A' AS inpatient, 'A1D54BAB-E500-0000-0000-000000000069' AS outpatient -- Passed Screening: Inpatient Pass + No Outpatient Information
+                UNION ALL SELECT 'BBBBBBBB-FA1C-4398-9230-045D3CE59659', 'A1D54BAB-E500-0000-0000-00000000001B', 'A1D54BAB-E500-0000-0000-000000000061' -- Inpatient Referred + Outpatient Pass
+                UNION ALL SELECT 'BBBBBBBB-FA1C-4398-9230-045D3CE59659', 'A1D54BAB-E500-0000-0000-00000000003A', 'A1D54BAB-E500-0000-0000-000000000061' -- Missed Inpatient Screening + Outpatient Pass
+                UNION ALL SELECT 'BBBBBBBB-FA1C-4398-9230-045D3CE59650', 'A1D54BAB-E500-0000-0000-00000000001B', 'A1D54BAB-E500-0000-0000-000000000069' -- Need Outpatient Appointment
+                UNION ALL SELECT 'BBBBBBBB-FA1C-4398-9230-045D3CE59650', 'A1D54BAB-E500-0000-0000-00000000003A', 'A1D54BAB-E500-0000-0000-000000000069'
+                UNION ALL SELECT 'BBBBBBBB-FA1C-4398-9230-045D3CE59654', 'A1D54BAB-E500-0000-0000-00000000001B', 'A1D54BAB-E500-0000-0000-000000000062' -- Need Evaluation Appointment
+                UNION ALL SELECT 'BBBBBBBB-FA1C-4398-9230-045D3CE59654', 'A1D54BAB-E500-0000-0000-00000000003A', 'A1D54BAB-E500-0000-0000-000000000062') q
+            ON q.state_code = r.state_code) x;
+
 DELIMITER $$
 
 -- ---------------------------------------------------------------------------------------------
@@ -312,7 +329,7 @@ BEGIN
            lc.generated_on AS Letter_Copy_Generated_On, lc.printed_on AS Letter_Copy_Printed_on,
            lc.archive_file AS Letter_Copy_archive_file, fa.party_name AS generated_at_facility,
            CASE f.data_format WHEN 1 THEN 'RTF' WHEN 2 THEN 'DOCX' ELSE 'NO TEXT' END AS data_format,
-           IFNULL(b.deceased, 'N') AS deceased
+           IFNULL(b.deceased, 'N') AS deceased, IF(f.id IS NULL, 'N', 'Y') AS archive_exists
       FROM Letter_Copy lc
       JOIN Baby b ON b.id = lc.baby_id
       JOIN Letter l ON l.id = lc.letter_id

@@ -229,6 +229,7 @@ Public Class DbLetterTests
         Dim row As DataRow = History(gen, baby).Single()
         Assert.True(row.IsNull("Letter_Copy_Printed_on"))
         Assert.Equal("NO TEXT", row("data_format"))
+        Assert.Equal("N", row("archive_exists"))
     End Sub
 
     <Fact>
@@ -291,6 +292,16 @@ Public Class DbLetterTests
         Finally
             Assert.True(gen.DeleteCustomLetterTemplate(template))
         End Try
+    End Sub
+
+    ' Settings -> Letters -> Criteria: a letter a state requests lists the classifications that
+    ' bring a baby there; one no state requests has none ("not generated automatically").
+    <Fact>
+    Public Sub CriteriaOfALetterAreTheClassificationsThatQueueIt()
+        Dim gen As LetterGenerator = NewGenerator()
+        Dim criteria As List(Of String) = gen.LetterIsForClassificationsDataTable(InpatientPassPC, Default2Stage).Rows.Cast(Of DataRow).Select(Function(r) r("Classification").ToString()).ToList()
+        Assert.Contains("Inpatient Pass + No Outpatient Information", criteria)
+        Assert.Empty(gen.LetterIsForClassificationsDataTable(CustomLetter1PC, Default2Stage).Rows)
     End Sub
 
     ' Letters open only for a facility with a Primary Contact: Contact Info's role list offers it
