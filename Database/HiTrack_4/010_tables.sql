@@ -1215,7 +1215,7 @@ CREATE TABLE `Letter_Template_Custom` (
     `letter_template_file` LONGBLOB NULL,
     `for_facility_id` CHAR(36) NULL,
     `data_format` VARCHAR(10) NULL,
-    `change_datetime` DATETIME NULL,
+    `change_datetime` DATETIME NULL DEFAULT CURRENT_TIMESTAMP,
     `change_user_id` VARCHAR(50) NULL,
     PRIMARY KEY (`id`)
 );

@@ -277,6 +277,28 @@ Public Class DbLetterTests
         End Try
     End Sub
 
+    ' Copy From at the facility a template came from lists the copy by its facility, language and
+    ' time: the copy gets a change time of its own.
+    <Fact>
+    Public Sub CopiedTemplateIsListedByFacilityLanguageAndTime()
+        Dim other As Guid = Guid.NewGuid()
+        Dim gen As LetterGenerator = NewGenerator()
+        gen.LoadLetterTemplateMetaData()
+        Dim template As Guid = gen.SaveRTFLetterTemplate(CustomLetter1PC, English, other, System.Text.Encoding.Default.GetBytes("{\rtf1\ansi Copied.\par }"), "admin", Guid.Empty)
+        Try
+            Assert.True(gen.CopyLetterTemplateForFacility(Guid.Empty, template, MainFacility))
+            Dim copy As Guid = CType(gen.GetLetterTemplate(CustomLetter1PC, English, MainFacility).Tables(0).Rows.Cast(Of DataRow).Single()("id"), Guid)
+            Try
+                Dim listed As DataRow = gen.GetOtherFacilityTemplates(other, CustomLetter1PC).Tables("Other_Templates").Select("id = '" & copy.ToString() & "'").Single()
+                Assert.StartsWith("Main Facility English  (", listed("Other_Letter_Template").ToString())
+            Finally
+                Assert.True(gen.DeleteCustomLetterTemplate(copy))
+            End Try
+        Finally
+            Assert.True(gen.DeleteCustomLetterTemplate(template))
+        End Try
+    End Sub
+
     ' Letter Templates' editor on Mono writes the merge field marks as \'AB and \'BB; the saved
     ' template keeps its merge field.
     <Fact>

@@ -79,6 +79,8 @@ namespace HiTrack_4_Win_PL.Controls
         StringCollection UndoHistory = new StringCollection();
         bool bShouldUpdateUndoHistory = false;
         bool bUndoOperationInProgress = false;
+        // Set while the tool boxes are brought to the caret's format, so their handlers apply nothing.
+        bool bShowingSelectionFormat = false;
 
 
         #region Construction
@@ -601,7 +603,7 @@ namespace HiTrack_4_Win_PL.Controls
         private void m_fontName_SelectedIndexChanged(object sender, System.EventArgs e)
         {
             // if nothing is selected yet, return
-            if (m_fontSize.SelectedIndex == -1 || this.m_fontName.SelectedIndex == -1)
+            if (bShowingSelectionFormat || m_fontSize.SelectedIndex == -1 || this.m_fontName.SelectedIndex == -1)
                 return;
 
             // Applies the chosen family at 10 pt regular; the current size and style are not
@@ -633,7 +635,7 @@ namespace HiTrack_4_Win_PL.Controls
         private void m_fontSize_SelectedIndexChanged(object sender, System.EventArgs e)
         {
             // if nothing is selected yet, return
-            if (m_fontSize.SelectedIndex == -1 || this.m_fontName.SelectedIndex == -1)
+            if (bShowingSelectionFormat || m_fontSize.SelectedIndex == -1 || this.m_fontName.SelectedIndex == -1)
                 return;
 
             // SelectionFont is non-null here only because the guard above relies on the font name
@@ -657,7 +659,7 @@ namespace HiTrack_4_Win_PL.Controls
         private void m_bold_CheckedChanged(object sender, System.EventArgs e)
         {
             // if nothing is selected yet, return
-			if (m_fontSize.SelectedIndex == -1 || this.m_fontName.SelectedIndex == -1)
+			if (bShowingSelectionFormat || m_fontSize.SelectedIndex == -1 || this.m_fontName.SelectedIndex == -1)
 				return;
 			
 			// The style is rebuilt from all three checkboxes, so each handler applies the full
@@ -690,7 +692,7 @@ namespace HiTrack_4_Win_PL.Controls
         private void m_italic_CheckedChanged(object sender, System.EventArgs e)
         {
             // if nothing is selected yet, return
-			if (m_fontSize.SelectedIndex == -1 || this.m_fontName.SelectedIndex == -1)
+			if (bShowingSelectionFormat || m_fontSize.SelectedIndex == -1 || this.m_fontName.SelectedIndex == -1)
 				return;
 			
 			FontStyle fontStyle = FontStyle.Regular;
@@ -720,7 +722,7 @@ namespace HiTrack_4_Win_PL.Controls
         private void m_under_CheckedChanged(object sender, System.EventArgs e)
         {
             // if nothing is selected yet, return
-			if (m_fontSize.SelectedIndex == -1 || this.m_fontName.SelectedIndex == -1)
+			if (bShowingSelectionFormat || m_fontSize.SelectedIndex == -1 || this.m_fontName.SelectedIndex == -1)
 				return;
 			
 			FontStyle fontStyle = FontStyle.Regular;
@@ -808,6 +810,7 @@ namespace HiTrack_4_Win_PL.Controls
             // to -1, which makes the size and style handlers return early.
             if (m_textBox.SelectionFont != null)
             {
+                bShowingSelectionFormat = true;
                 if (this.m_textBox.SelectionAlignment == HorizontalAlignment.Center)
                     this.m_center.Checked = true;
                 if (this.m_textBox.SelectionAlignment == HorizontalAlignment.Left)
@@ -828,8 +831,6 @@ namespace HiTrack_4_Win_PL.Controls
                 index = this.m_fontName.Items.IndexOf(this.m_textBox.SelectionFont.FontFamily.Name);
                 m_fontName.SelectedIndex = index;
 
-                // Setting these checkboxes raises their CheckedChanged handlers, so moving the
-                // caret can reapply the style and record undo.
                 if (this.m_textBox.SelectionFont.Bold)
                     m_bold.Checked = true;
                 else
@@ -844,6 +845,7 @@ namespace HiTrack_4_Win_PL.Controls
                     m_under.Checked = true;
                 else
                     m_under.Checked = false;
+                bShowingSelectionFormat = false;
 
                 this.btnForeColor.ForeColor = this.m_textBox.SelectionColor;
 

@@ -1,0 +1,33 @@
+using System.Reflection;
+using System.Windows.Forms;
+using HiTrack_4_Win_PL.Controls;
+using Xunit;
+
+namespace WinPL.Tests
+{
+    /// <summary>
+    /// Letter Templates' editor: a caret move only shows the caret's format in the tool boxes.
+    /// </summary>
+    public class RtfEditorTests
+    {
+        // A 12 pt template while the size box shows 10: the boxes brought to the caret's font wrote
+        // that font back at the caret, which Mono's RichTextBox answered with a NullReferenceException.
+        [Fact]
+        public void MovingTheCaretLeavesTheTemplateAsLoaded()
+        {
+            Display.Ensure();
+            using (Form form = new Form())
+            {
+                RtfEditor editor = new RtfEditor();
+                form.Controls.Add(editor);
+                form.Show();
+                editor.LoadRTF(@"{\rtf1\ansi\deff0{\fonttbl{\f0 Times New Roman;}}\f0\fs24 Dear \'abPhysician_Name\'bb,\par\par Sincerely,\par }");
+                string loaded = editor.RTFText();
+                RichTextBox text = (RichTextBox)typeof(RtfEditor).GetField("m_textBox", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(editor);
+                foreach (int position in new[] { 5, 0, text.TextLength, 3 })
+                    text.Select(position, 0);
+                Assert.Equal(loaded, editor.RTFText());
+            }
+        }
+    }
+}
