@@ -652,7 +652,8 @@ INSERT IGNORE INTO Merge_View_Field (ID, view_id, merge_field, dest_field, conv_
   (72, 7, 'event_type', 'event_type', NULL, 'N', 'P', 2, NULL),
   (81, 8, 'ear', 'ear', NULL, 'N', 'P', 1, NULL),
   (82, 8, 'result', 'result', NULL, 'N', 'P', 2, NULL),
-  (83, 8, 'test_date', 'test_date', NULL, 'N', 'U', 3, NULL);
+  (83, 8, 'test_date', 'test_date', NULL, 'N', 'U', 3, NULL),
+  (84, 8, 'test_type', 'test_type', NULL, 'N', 'P', 4, NULL);
 
 -- Candidate searches, tried in filter_sequence order until a high confidence match: the same
 -- row again, then (babies) the same name and birth date, or the same birth date and medical id.

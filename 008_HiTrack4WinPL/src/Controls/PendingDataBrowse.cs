@@ -2486,6 +2486,8 @@ namespace HiTrack_4_Win_PL.Controls
 		private Hashtable GetSelectedOverwriteFields()
 		{
 			Hashtable t = new Hashtable();
+			// a tick on the grid's current row stays in that row's edit until the edit ends
+			this.bsAdvCombineBindingSource.EndEdit();
 			// Only checked rows are kept; null or false user_ow means the existing value stays.
 			DataRow [] ch = ((DataTable)this.bsAdvCombineBindingSource.DataSource).Select("user_ow<>0 and user_ow is not null");
 	
@@ -2801,6 +2803,8 @@ namespace HiTrack_4_Win_PL.Controls
 			MainForm.ShowUserWaitUI(true);
 
 			string [] uc  = new string[1];
+			// Mono's grid keeps its current cell on row 0 of a table refilled while it is shown
+			dgdImportedRow.DataSource = null;
 			FillCurrentMergeFieldValues(MergeStatus, uc);
 
 			if(MergeStatus == Merger.MergeRowStatus.WaitingForManualResolution)

@@ -254,6 +254,8 @@ namespace HiTrack_4_Win_PL.Forms
             if (!SelectedBatch(out batchID, out level)) return;
             currentBatchID = batchID;
             currentMergeLevel = level;
+            // the pending tree reads the merger's own merge data set, which a new screen's merger makes on first use
+            if (merger.GetMergeDataSet == null) merger.ClearAllCachedMergeRows();
             pendingDataBrowse1.SetupControlObjects(ref merger, batchID, (int)level, MainForm.Session.Facility.Id, MainForm.Session.Protocol.Id);
             pnlMerge.Visible = false;
             pendingDataBrowse1.Visible = true;
@@ -332,18 +334,24 @@ namespace HiTrack_4_Win_PL.Forms
             string message = "";
             Merger.MergeRowStatus status = merger.ManualMergeSingleRowIntoView(currentBatchID, SubjectRow, MergeViewID, true, (short)currentMergeLevel, ref message);
             AfterManualMerge(status, message);
+            // the browse hid itself for the merge: show the batch's pending rows again
+            pendingDataBrowse1.Visible = true;
+            pendingDataBrowse1.ShowPendingDataBrowse(true, "");
         }
 
         private void pendingDataBrowse1_UseThisCandidate_Clicked(DataRow SubjectRow, DataRow CandidateRow, Guid SubjectPK, Guid CandidatePK, int MergeViewID, Hashtable UserSpecifiedOverwriteFields)
         {
             string message = "";
-            Merger.MergeRowStatus status = merger.ManualMergeFromMatchCandidate(currentBatchID, SubjectRow, CandidatePK, MergeViewID,
+            Merger.MergeRowStatus status = merger.ManualMergeFromMatchCandidate(currentBatchID, SubjectRow, (Guid)CandidateRow["match_id"], MergeViewID,
                 (short)currentMergeLevel, ref message, UserSpecifiedOverwriteFields);
             AfterManualMerge(status, message);
         }
 
         private void pendingDataBrowse1_SaveManual_Clicked(DataRow mergerow, DataTable t, int MergeViewID)
         {
+            // the fields the user changed (their original_value is kept) go into the row saved
+            foreach (DataRow field in t.Rows)
+                if (!field.IsNull("original_value")) mergerow[field["field_name"].ToString().Replace(" ", "_")] = field["field_value"];
             Merger.BatchStatus status = merger.ManualUpdateMergeRow(mergerow, MergeViewID, currentBatchID);
             if (status != Merger.BatchStatus.MergeSuccessfulNoProblems)
                 MessageBox.Show("The row could not be saved: " + status.ToString(), "HI*TRACK");
@@ -354,7 +362,7 @@ namespace HiTrack_4_Win_PL.Forms
         {
             mergeActivityOccurred = true;
             MainForm.Session.BabyList.bReloadBabyList = true;
-            if (status == Merger.MergeRowStatus.MergerErrorOccurred || status == Merger.MergeRowStatus.UnknownCodes || status == Merger.MergeRowStatus.WaitingForManualResolution)
+            if (status == Merger.MergeRowStatus.MergerErrorOccurred || status == Merger.MergeRowStatus.UnknownCodes)
                 MessageBox.Show("The row was not merged: " + status.ToString() + (message != "" ? "\n\n" + message : ""), "HI*TRACK");
             pendingDataBrowse1.RefreshObjectPreview(true);
         }
