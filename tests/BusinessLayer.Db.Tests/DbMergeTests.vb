@@ -210,6 +210,14 @@ Public Class DbMergeTests
         Assert.Equal(1, TestsOfBaby(last, "Ella"))
     End Sub
 
+    ' A test whose type the code tables lack waits with Unknown Codes; the fields the merge staff may
+    ' correct (008's pending browser, 007's Details) name its type.
+    <Fact>
+    Public Sub ATestsTypeIsAmongTheFieldsToCorrect()
+        Dim fields As DataRow() = NewMerger().GetMergeViewsDataSet().Tables("Merge_View_Field").Select("view_id = 8 and ui_usage in ('P', 'L', 'U')")
+        Assert.Contains(fields, Function(f) f("merge_field").ToString = "test_type")
+    End Sub
+
     ' The merge staff take a possible match's candidate (Use This Candidate): the baby is the first
     ' batch's, and the next merge of the batch gives it the screening.
     <Fact>
