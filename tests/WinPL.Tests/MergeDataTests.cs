@@ -111,25 +111,9 @@ namespace WinPL.Tests
                 Assert.NotEmpty(((TreeView)Field(Field(form, "pendingDataBrowse1"), "tvwPending")).Nodes);
         }
 
-        // Resolve..., the waiting baby, its candidate, Use This Candidate: merged into the candidate.
-        [Fact]
-        public void UseThisCandidateMergesTheBabyIntoItsCandidate()
-        {
-            string last = "U" + Guid.NewGuid().ToString("N").Substring(0, 9), msg = "";
-            using (MergeData form = Resolve(WaitingBaby(last)))
-            {
-                Merger m = (Merger)Field(form, "merger");
-                DataRow baby = m.GetMergeDataSet.Tables["Baby"].Select("last_name = '" + last + "x'").Single();
-                long missing = 0;
-                Assert.True(m.LoadMatchCandidatesForObject(baby, 0, ref missing, "id", ref msg), msg);
-                DataRow candidate = m.Match_CandidateDataSet.Tables[Merger.TemporaryCandidateTableName].Rows[0];
-                Assert.Equal(0, MessageBoxes(() => Handle(form, "pendingDataBrowse1_UseThisCandidate_Clicked", baby, candidate, (Guid)baby["id"], (Guid)candidate["id"], 3, new Hashtable())));
-            }
-            Assert.Equal(1, Convert.ToInt32(Scalar("select merge_status from Baby where last_name = @p0", last + "x")));
-        }
-
         // Resolve..., the waiting baby, Use Incoming ticked on its first field (last name) alone, Use
-        // This Candidate: the candidate takes the file's last name.
+        // This Candidate: merged into the candidate with no failure message, the candidate taking the
+        // file's last name.
         [Fact]
         public void ATickedFirstFieldOverwritesTheCandidate()
         {
@@ -140,7 +124,7 @@ namespace WinPL.Tests
                 TreeView tree = (TreeView)Field(browse, "tvwPending");
                 tree.SelectedNode = tree.Nodes[0].Nodes[0].Nodes.Cast<TreeNode>().Single(n => n.Text.StartsWith(last + "x"));
                 typeof(PendingDataBrowse).GetMethod("UpdateFinalOverwriteResult", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(browse, new object[] { 0 });
-                MessageBoxes(() => Call(browse, "btnUseThisCand2_Click"));
+                Assert.Equal(0, MessageBoxes(() => Call(browse, "btnUseThisCand2_Click")));
             }
             using (SqlConnection cn = new SqlConnection(Main))
             using (SqlCommand cmd = new SqlCommand("select count(*) from Baby where last_name = @p0", cn))
