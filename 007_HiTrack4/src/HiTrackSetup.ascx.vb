@@ -39,6 +39,11 @@ Public Class HiTrackSetup
     End Property
 
     Private Sub Page_Init(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Init
+        ' Users, User Groups and Pick Lists need Administration, as their own pages do; a user without it gets My Password.
+        If Array.IndexOf({"Users", "User Groups", "Pick Lists"}, Sections(SelectedSection)) >= 0 AndAlso Not Common.authorized(CType(Session("sessionContext"), SessionContext)?.User, "Administration") Then
+            Common.PopupMessage(Response, "You do not have access to " & Sections(SelectedSection) & ".")
+            Session("Setup_SelectedTab") = Array.IndexOf(Sections, "My Password")
+        End If
         ' The chosen section's control is made on every request, so its own events keep working.
         m_Section = LoadControl(SectionControls(SelectedSection))
         m_Section.ID = "section"

@@ -351,6 +351,16 @@ Public Class WebPLTests
         Assert.Equal({"H", "H"}, queue.Choices)
     End Sub
 
+    ' Setup as a user without Administration: Users, shown first, is refused, and My Password is
+    ' shown instead.
+    <Fact>
+    Public Sub Setup_RefusesUsersWithoutAdministration()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim setup As New ShownSetup(host)
+        Assert.Equal("Setup - My Password", setup.PageTitle)
+        Assert.Contains("You do not have access to Users.", host.Response.Output.ToString)
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
@@ -530,6 +540,16 @@ Public Class WebPLTests
             Next
             Return picked
         End Function
+    End Class
+
+    ' Setup as its Init makes it; the chosen section's control, which a test can't load, is left out.
+    Private Class ShownSetup
+        Inherits HiTrackSetup
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            phSection = New PlaceHolder
+            Record.Exception(Sub() OnInit(EventArgs.Empty))
+        End Sub
     End Class
 
     ' Buttons a test clicks.
