@@ -361,6 +361,17 @@ Public Class WebPLTests
         Assert.Contains("You do not have access to Users.", host.Response.Output.ToString)
     End Sub
 
+    ' Details → Contacts as a user with neither Add New Records nor Edit Existing Records: no Add
+    ' Contact, and the contacts' names open nothing.
+    <Fact>
+    Public Sub ContactList_OffersNoChangeWithoutTheRights()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        CType(host.Session("sessionContext"), SessionContext).Baby = New BabyContext With {.Id = Guid.NewGuid, .isSet = True}
+        Dim list As New ShownContactList(host)
+        Assert.False(list.AddContact.Visible)
+        Assert.False(list.Contacts.Enabled)
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
@@ -550,6 +561,26 @@ Public Class WebPLTests
             phSection = New PlaceHolder
             Record.Exception(Sub() OnInit(EventArgs.Empty))
         End Sub
+    End Class
+
+    ' The contact list as its page is shown.
+    Private Class ShownContactList
+        Inherits Controls.ContactList
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            dgContacts = New DataGrid : btnAddContact = New LinkButton
+            OnPreRender(EventArgs.Empty)
+        End Sub
+        Public ReadOnly Property AddContact As LinkButton
+            Get
+                Return btnAddContact
+            End Get
+        End Property
+        Public ReadOnly Property Contacts As DataGrid
+            Get
+                Return dgContacts
+            End Get
+        End Property
     End Class
 
     ' Buttons a test clicks.

@@ -25,7 +25,9 @@ Public Class ContactList
         dgContacts.DataSource = contacts.SelectDistinctContactsForParty()
         dgContacts.DataBind()
         dgContacts.Visible = True
-        btnAddContact.Visible = True
+        ' As the baby's Save: a contact is added with Add New Records and changed with Edit Existing Records.
+        dgContacts.Enabled = sc.User.AllowUserToEditRecords
+        btnAddContact.Visible = sc.User.AllowUserToAddRecords
     End Sub
 
     Private Sub OpenContact(ByVal person_id As Guid)
