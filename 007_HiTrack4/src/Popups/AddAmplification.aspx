@@ -1,4 +1,4 @@
-<%@ Page Language="C#" AutoEventWireup="false" Inherits="System.Web.UI.Page" %>
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="HiTrack_4.EditAmplification" %>
 <%@ Register TagPrefix="uc" TagName="AddAmplification" Src="~/Controls/AddAmplification.ascx" %>
 <!DOCTYPE html>
 <html>
