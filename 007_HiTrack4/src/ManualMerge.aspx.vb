@@ -764,7 +764,7 @@ Public Class ManualMerge
                             'Non-code field
                             strPreviewData = strPreviewData & dtView.Rows(intRowIndex).Item(drFields(intField)("merge_field")).ToString.Replace("12:00:00 AM", "")
 
-                        Case Common.CodeTables.Translated
+                        Case BusinessLayer.Merger.MergeRowStatus.Matched
                             'Code value successfully translated
                             strPreviewData = strPreviewData & strTemp
 

@@ -683,8 +683,8 @@ INSERT IGNORE INTO Match_Clue (ID, view_id, weight, merge_field, candidate_field
 
 -- Code text of the staged tests becomes the code of HiTrack_4's code tables.
 INSERT IGNORE INTO Code_Value_Mapping (ID, Merge_Table, Merge_Field, Convert_Table, Convert_Field, Convert_Value_Field, data_usage, Base_Table_Name, Base_Table_PK, Base_Table_FK, Update_Import_FilterSQL, merge_view_id, Description_Field, non_code_length_minimum) VALUES
-  (1, 'Test', 'test_type', 'Test_Type', 'description', 'code', 'U', 'Test', 'ID', NULL, NULL, 8, 'alt_code', 0),
-  (2, 'Test', 'result', 'Test_Result', 'description', 'code', 'U', 'Test', 'ID', NULL, NULL, 8, 'alt_code', 0);
+  (1, 'Test', 'test_type', 'Test_Type', 'description', 'code', 'U', 'Test', 'ID', NULL, NULL, 8, 'description', 0),
+  (2, 'Test', 'result', 'Test_Result', 'description', 'code', 'U', 'Test', 'ID', NULL, NULL, 8, 'description', 0);
 
 -- The screening equipment XML data model: one <Screening> element per test, with the baby's and
 -- the test's fields. For each row: the baby (a new one only when the baby differs from the

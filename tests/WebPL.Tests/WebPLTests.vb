@@ -351,6 +351,27 @@ Public Class WebPLTests
         Assert.Equal({"H", "H"}, queue.Choices)
     End Sub
 
+    ' Merge → Review of a waiting batch, its Test view: the Merge Data grid names a test's result and
+    ' type as the code tables hold them.
+    <Fact>
+    Public Sub ManualMerge_ReviewNamesATestsResultAndType()
+        Dim loader As New BusinessLayer.Merger(TestDb.ConnectionString & ";Persist Security Info=True", TestDb.ConnectionString.Replace("HiTrack_4", "HT4Merge") & ";Persist Security Info=True",
+                                               New Guid("115A570F-AA48-547A-B5AE-B920032BB189"), Guid.Empty, IO.Path.GetTempPath() & "review.log", 50, "deploader")
+        Dim msg As String = ""
+        Assert.True(loader.InitDBObjects(msg), msg)
+        Assert.True(loader.LoadCodeTableValues(True, True))
+        Dim tests As New DataSet, preview As New DataSet
+        tests.Tables.Add("Test").Columns.AddRange({New DataColumn("ID"), New DataColumn("ear"), New DataColumn("result"), New DataColumn("test_type"), New DataColumn("test_date")})
+        tests.Tables(0).Rows.Add(Guid.NewGuid().ToString, "L", "FAD0BBBB-FA1C-4398-9230-045D3CE59601", "DAF0BBBB-FA1C-4398-9230-045D3CE59601", "10/02/2026")
+        preview.Tables.Add("OP").Columns.AddRange({New DataColumn("pk"), New DataColumn("preview_data")})
+        Dim review As New ManualMerge, views As DataSet = loader.GetMergeViewsDataSet()
+        Dim setField = Sub(name As String, value As Object) GetType(ManualMerge).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(review, value)
+        setField("mDependancyLoader", loader) : setField("mdsViews", views) : setField("mdsMerge", tests) : setField("mdsObjectPreview", preview)
+        setField("mdrwMergeView", views.Tables("Merge_View").Select("ID = 8")(0))
+        GetType(ManualMerge).GetMethod("FillObjectPreviewDataSet", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(review, Nothing)
+        Assert.Equal("L, Pass, TEOAE, 10/02/2026", preview.Tables("OP").Rows(0)("preview_data"))
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
