@@ -13,11 +13,12 @@ Imports HiTrack_4.BusinessLayer.Context
 ''' </summary>
 Public Module Common
 
-    ''' <summary>Which kind of code table a custom field draws its values from.</summary>
+    ''' <summary>What the merger's TranslateCodeValuesForField answers for a field: no code table
+    ''' (MergeRowStatus.Imported), its code translated (Matched) or a code left untranslated (UnknownCodes).</summary>
     Public Enum CodeTables
         NoCodeTable = 0
-        CodeTable = 1
-        Translated = 2
+        CodeTable = 11
+        Translated = 1
     End Enum
 
     ''' <summary>The appSettings keys the pages read; VerifyAllConfigurationKeysArePresent checks them.</summary>
