@@ -132,6 +132,9 @@ Public Class AddEditEIServices
 
             calDateEnrolled.CalendarDate = status_date
 
+            ' The lists offer only entries shown for new data entry; a held service or status they
+            ' leave out is listed for this entry, so it is shown and Save keeps it.
+            If ddlService.Items.FindByValue(R("service").ToString()) Is Nothing Then ddlService.Items.Add(New System.Web.UI.WebControls.ListItem(R("ServiceDesc").ToString(), R("service").ToString()))
             Me.ddlService.SelectedValue = R("service").ToString()
             Me.txtActivities.Text = R("activities").ToString()
 
@@ -139,6 +142,7 @@ Public Class AddEditEIServices
             ' unchecked.
             Me.cbxPrivateEnrollment.Checked = IIf(R("private_fund").ToString().ToUpper() = "Y", True, False)
 
+            If ddlStatus.Items.FindByValue(R("status").ToString()) Is Nothing Then ddlStatus.Items.Add(New System.Web.UI.WebControls.ListItem(R("StatusDesc").ToString(), R("status").ToString()))
             Me.ddlStatus.SelectedValue = R("status").ToString()
 
         Catch ex As Exception

@@ -809,12 +809,12 @@ BEGIN
     RETURN CONCAT('`', t, '`');
 END$$
 
--- procCodeListSelect: the codes in use (not obsoleted), in list order.
+-- procCodeListSelect: the codes offered for new data entry (shown, not obsoleted), in list order.
 DROP PROCEDURE IF EXISTS procCodeListSelect$$
 CREATE PROCEDURE procCodeListSelect(IN TableName VARCHAR(100))
 BEGIN
     SET @ct_sql = CONCAT('SELECT t.code, t.description, t.alt_code, t.list_order FROM ', funcCodeTableName(TableName),
-                         ' t WHERE t.date_obsoleted IS NULL ORDER BY t.list_order, t.description');
+                         ' t WHERE t.date_obsoleted IS NULL AND t.visibility <> 0 ORDER BY t.list_order, t.description');
     PREPARE ct_stmt FROM @ct_sql;
     EXECUTE ct_stmt;
     DEALLOCATE PREPARE ct_stmt;

@@ -183,6 +183,17 @@ Public Class DbLoginTests
         Assert.Empty(ct.getFullCodeTableList("Race").Tables(CodeTable.DAC_TABLE_NAME).Select("code = '" & code.ToString & "'"))
     End Sub
 
+    ' Pick Lists, "Showed" unticked: the entry leaves the drop-downs for new data entry.
+    <Fact>
+    Public Sub CodeTableUnshownEntryLeavesTheList()
+        Dim ct As New CodeTable(ConnectionString, "admin", 60)
+        Dim code As Guid = Guid.NewGuid()
+        ct.codeTableInsert(code, "", "Unshown " & code.ToString("N").Substring(0, 8), New Date(1900, 1, 1), 0, "Service_Type")
+        Dim listed = ct.getCodeTableList("Service_Type").Tables(CodeTable.DAC_TABLE_NAME).Select("code = '" & code.ToString & "'")
+        ct.codeTableDelete(code, "Service_Type")
+        Assert.Empty(listed)
+    End Sub
+
     <Fact>
     Public Sub FormSettingSavedAndRead()
         Dim formId As Integer = New Random().Next(100000, 900000)

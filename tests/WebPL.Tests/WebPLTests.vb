@@ -351,6 +351,21 @@ Public Class WebPLTests
         Assert.Equal({"H", "H"}, queue.Choices)
     End Sub
 
+    ' EI Services, Edit on an entry whose service is no longer shown (Pick Lists, "Showed" unticked):
+    ' the service list shows that service chosen, so Save keeps it.
+    <Fact>
+    Public Sub EIServicesEdit_ShowsAnUnshownService()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim codes As New BusinessLayer.CodeTable(TestDb.ConnectionString, "admin", 60)
+        Dim code As Guid = Guid.NewGuid
+        codes.codeTableInsert(code, "", "Unshown " & code.ToString("N").Substring(0, 8), New Date(1900, 1, 1), 0, "Service_Type")
+        Try
+            Assert.Equal(code.ToString, New ShownEIServicesEdit(host, code).Service, True)
+        Finally
+            codes.codeTableDelete(code, "Service_Type")
+        End Try
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
@@ -596,6 +611,30 @@ Public Class WebPLTests
             CType(AddUsePerson1.PersonInfo, ShownPerson).TypedLastName = last_name
             CType(btnSave, ClickedButton).Click()
         End Sub
+    End Class
+
+    ' The EI Services pop-up as its first request in edit mode shows an entry holding the service.
+    Private Class ShownEIServicesEdit
+        Inherits AddEditEIServices
+        Public Sub New(ByVal host As System.Web.UI.Page, ByVal service As Guid)
+            Dim entry As New DataTable
+            For Each column As String In New String() {"with_party_id", "EnrolledWithName", "date_enrolled", "service", "ServiceDesc", "activities", "private_fund", "status", "StatusDesc"}
+                entry.Columns.Add(column)
+            Next
+            entry.Rows.Add(Guid.NewGuid, "", Today, service, "Unshown", "", "N", Guid.NewGuid, "")
+            host.Session("EIServicesEditRow") = entry.Rows(0)
+            GetType(AddEditEIServices).GetField("sc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Me, host.Session("sessionContext"))
+            lckEnrolledWith = New ShownLockableDDL With {.Page = host} : calDateEnrolled = New ShownDateBox With {.Page = host}
+            ddlService = New DropDownList : ddlStatus = New DropDownList : txtActivities = New TextBox : cbxPrivateEnrollment = New CheckBox
+            For Each bind As String In New String() {"LoadEntryForm", "BindControl"}
+                GetType(AddEditEIServices).GetMethod(bind, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me, Nothing)
+            Next
+        End Sub
+        Public ReadOnly Property Service As String
+            Get
+                Return ddlService.SelectedValue
+            End Get
+        End Property
     End Class
 
     Private Class ShownDateBox

@@ -116,6 +116,43 @@ namespace WinPL.Tests
             }
         }
 
+        // EI Services, an entry whose service is no longer shown (Pick Lists, "Showed" unticked):
+        // opened, it shows that service, so Save keeps it; New offers it no more.
+        [Fact]
+        public void AnEIEntryShowsItsUnshownService()
+        {
+            Guid baby = OpenBaby();
+            MainForm.Session.Baby.DOB = DateTime.Today.AddMonths(-1);
+            CodeTable codes = new CodeTable(TestDb.ConnectionString, "admin", 60);
+            Guid code = Guid.NewGuid();
+            codes.codeTableInsert(code, "", "Unshown " + code.ToString("N").Substring(0, 8), new DateTime(1900, 1, 1), 0, "Service_Type");
+            try
+            {
+                using (EIServicesForm form = new EIServicesForm())
+                {
+                    form.Show();
+                    DataTable entries = ((DataSet)Field(form, "dsEnrollment")).Tables["Enrollment"];
+                    DataRow held = entries.NewRow();
+                    held["id"] = held["with_party_id"] = held["status"] = Guid.NewGuid();
+                    held["baby_id"] = baby;
+                    held["service"] = code;
+                    held["ServiceDesc"] = "Unshown";
+                    held["StatusDesc"] = held["private_fund"] = "";
+                    held["date_enrolled"] = DateTime.Today;
+                    entries.Rows.Add(held);
+                    ComboBox service = (ComboBox)Field(form, "ddlService");
+                    Call(form, "grdEnrollment_CellDoubleClick", new DataGridViewCellEventArgs(0, 0));
+                    Assert.Equal<object>(code, service.SelectedValue);
+                    Call(form, "btnNew_Click");
+                    Assert.Empty(((DataTable)service.DataSource).Select("code = '" + code + "'"));
+                }
+            }
+            finally
+            {
+                codes.codeTableDelete(code, "Service_Type");
+            }
+        }
+
         // Hearing Disposition, Save with Degree of Loss left [blank]: the program says it cannot be
         // blank (the disposition's data set takes no row without one) and stores nothing.
         [Fact]

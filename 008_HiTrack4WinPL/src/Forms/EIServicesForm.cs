@@ -90,6 +90,18 @@ namespace HiTrack_4_Win_PL.Forms
             btnDelete.Enabled = false;
             // A new entry needs the right to add records, a change or deletion the right to edit them.
             btnSave.Enabled = MainForm.Session.User.AccessRights.Contains("Add New Records");
+            ((DataTable)ddlService.DataSource).RejectChanges();
+            ((DataTable)ddlStatus.DataSource).RejectChanges();
+        }
+
+        // The lists offer only entries shown for new data entry; a held code they leave out is listed
+        // while its entry is open (RejectChanges takes it out again), so it is shown and Save keeps it.
+        private static void SelectHeld(ComboBox ddl, object code, object description)
+        {
+            DataTable codes = (DataTable)ddl.DataSource;
+            codes.RejectChanges();
+            if (codes.Select("code = '" + code + "'").Length == 0) codes.Rows.Add(code, description);
+            ddl.SelectedValue = code;
         }
 
         private void grdEnrollment_CellDoubleClick(object sender, DataGridViewCellEventArgs e)
@@ -99,8 +111,8 @@ namespace HiTrack_4_Win_PL.Forms
 
             gbxEntry.Text = "Edit EI Services Entry";
             ddlEnrolledWith.SelectedValue = editRow["with_party_id"];
-            ddlService.SelectedValue = editRow["service"];
-            ddlStatus.SelectedValue = editRow["status"];
+            SelectHeld(ddlService, editRow["service"], editRow["ServiceDesc"]);
+            SelectHeld(ddlStatus, editRow["status"], editRow["StatusDesc"]);
             // A stored date outside the picker's range widens the range instead of failing.
             DateTime enrolled = (DateTime)editRow["date_enrolled"];
             if (enrolled < dtpDateEnrolled.MinDate) dtpDateEnrolled.MinDate = enrolled;
