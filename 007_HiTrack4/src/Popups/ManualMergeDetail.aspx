@@ -21,14 +21,16 @@
     <div><b>Candidates</b><br /><asp:DataGrid ID="dgdCandidates" runat="server">
       <SelectedItemStyle BackColor="#C8D8F0" /></asp:DataGrid></div>
     <div><asp:Label ID="lblEditMessage" runat="server" /></div>
-    <div><asp:Panel ID="fraFix" runat="server"></asp:Panel></div>
+    <asp:Panel ID="fraFix" runat="server" Visible="False">
     <div><span>Fix</span> <asp:TextBox ID="txtFix" runat="server" /></div>
     <div><asp:Button ID="btnFix" runat="server" Text="Fix" /></div>
-    <div><asp:Panel ID="fraCandidateControls" runat="server"></asp:Panel></div>
+    </asp:Panel>
+    <asp:Panel ID="fraCandidateControls" runat="server">
     <div><asp:Button ID="btnPrevCandidate" runat="server" Text="Prev Candidate" /></div>
     <div><asp:Button ID="btnNextCandidate" runat="server" Text="Next Candidate" /></div>
     <div><asp:Label ID="lblCandidates" runat="server" /></div>
     <div><asp:Button ID="btnDiscardCandidates" runat="server" Text="Discard Candidates" /></div>
+    </asp:Panel>
     <div><asp:CheckBox ID="chkEnableUserOverwrite" runat="server" Text="Enable User Overwrite" AutoPostBack="True" /></div>
     <div><asp:Button ID="btnDiscardMergeRow" runat="server" Text="Discard Merge Row" /></div>
     <div><asp:Button ID="btnJustAddNew" runat="server" Text="Just Add New" /></div>
