@@ -351,6 +351,18 @@ Public Class WebPLTests
         Assert.Equal({"H", "H"}, queue.Choices)
     End Sub
 
+    ' A baby's Details and New User: the contact's required boxes take Setup → Facility Settings →
+    ' Required Field Color, as the baby's own boxes do.
+    <Fact>
+    Public Sub ContactRequiredBoxes_TakeTheRequiredFieldColor()
+        Dim host As System.Web.UI.Page = SignedInPage(True)
+        Dim sc As SessionContext = CType(host.Session("sessionContext"), SessionContext)
+        Dim person As New ShownPerson(host)
+        person.MarkRequired(True)
+        Assert.Equal(BusinessLayer.Common.DecodeColorFromParameterValue(sc.Facility.Settings.RequestSettingValue("Required_Field_Color",
+            sc.Site.Id, sc.Facility.Id, Guid.Empty, sc.User.Id, False)).ToArgb, person.LastNameColor)
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
@@ -576,6 +588,11 @@ Public Class WebPLTests
             Set(ByVal value As String)
                 txtLastName.Text = value
             End Set
+        End Property
+        Public ReadOnly Property LastNameColor As Integer
+            Get
+                Return txtLastName.BackColor.ToArgb
+            End Get
         End Property
     End Class
 

@@ -149,8 +149,10 @@ Public Class PersonInformation
     ''' <summary>Marks the boxes a contact must fill (all of them, or only the last name).</summary>
     Public Sub MarkRequired(ByVal last_name_only As Boolean)
         Dim boxes() As TextBox = New TextBox() {txtLastName, txtFirstName, txtAddress, txtCity, txtZip, txtPhone}
+        Dim sc As SessionContext = CType(Session("sessionContext"), SessionContext)
+        Dim reqcolor As Drawing.Color = BusinessLayer.Common.DecodeColorFromParameterValue(sc.Facility.Settings.RequestSettingValue("Required_Field_Color", sc.Site.Id, sc.Facility.Id, Guid.Empty, sc.User.Id, False))
         For i As Integer = 0 To boxes.Length - 1
-            If i = 0 OrElse Not last_name_only Then boxes(i).BackColor = Drawing.Color.LightYellow
+            If i = 0 OrElse Not last_name_only Then boxes(i).BackColor = reqcolor
         Next
     End Sub
 
