@@ -23,11 +23,12 @@
     <div><asp:DropDownList ID="ddlCodeTable" runat="server" Visible="False" /></div>
     <div><uc:BabyScreenForm ID="BabyScreenForm1" runat="server" /></div>
     <div><asp:Label ID="lblMostConcResults" runat="server" /></div>
+    <asp:Panel ID="pnlMCResults" runat="server">
     <div><uc:MCResults ID="MCResults1" runat="server" /></div>
+    </asp:Panel>
     <div><asp:Button ID="btnOverrideMCRs" runat="server" Text="Override MCRs" /></div>
-    <div><asp:Button ID="btnResetMCRs" runat="server" Text="Reset MCRs" /></div>
-    <div><asp:Panel ID="pnlMCResults" runat="server"></asp:Panel></div>
-    <div><asp:Panel ID="pnlMCROverride" runat="server"></asp:Panel></div>
+    <div><asp:Button ID="btnResetMCRs" runat="server" Text="Reset MCRs" Visible="False" /></div>
+    <asp:Panel ID="pnlMCROverride" runat="server" Visible="False">
     <div><span>IPMCRHead</span> <asp:DropDownList ID="ddlIPMCRHead" runat="server" /></div>
     <div><span>OPMCRHead</span> <asp:DropDownList ID="ddlOPMCRHead" runat="server" /></div>
     <div><span>IPMCRRight</span> <asp:DropDownList ID="ddlIPMCRRight" runat="server" /></div>
@@ -36,6 +37,7 @@
     <div><span>OPMCRLeft</span> <asp:DropDownList ID="ddlOPMCRLeft" runat="server" /></div>
     <div><asp:CheckBox ID="chkOverrideIP" runat="server" Text="Override IP" AutoPostBack="True" /></div>
     <div><asp:CheckBox ID="chkOverrideOP" runat="server" Text="Override OP" AutoPostBack="True" /></div>
+    </asp:Panel>
     </td></tr></table>
   </form>
 </body>

@@ -75,6 +75,7 @@ Public Class ScreeningEntryPage
             btnOverrideMCRs.Visible = True
         Else
             btnOverrideMCRs.Visible = False
+            btnResetMCRs.Visible = False
         End If
 
     End Sub
