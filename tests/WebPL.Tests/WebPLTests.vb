@@ -351,6 +351,30 @@ Public Class WebPLTests
         Assert.Equal({"H", "H"}, queue.Choices)
     End Sub
 
+    ' EI Services → Edit, for a user without Edit Existing Records: refused as Delete is, with no
+    ' entry handed to the pop-up.
+    <Fact>
+    Public Sub EIServicesEdit_RefusedWithoutEditRight()
+        Dim host As System.Web.UI.Page = SignedInPage(postBack:=True)
+        Call New ShownEIServices(host).Edit()
+        Assert.Null(host.Session("EIServicesEditRow"))
+    End Sub
+
+    ' The baby's Letters tab, for a user without Add New Records: as in the print queue, no Print,
+    ' Never Print or Request.
+    <Fact>
+    Public Sub BabyLetters_NoActionsWithoutAddRight()
+        Dim letters As New ShownBabyLetters(SignedInPage(postBack:=True))
+        Assert.False(letters.Acts)
+    End Sub
+
+    ' Tracking Status, for a user without Edit Existing Records: Change Status is disabled, as the
+    ' State History's actions are.
+    <Fact>
+    Public Sub TrackingStatus_NoChangeWithoutEditRight()
+        Assert.False(New ShownTrackingStatus(SignedInPage(postBack:=True)).CanChange)
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
@@ -362,12 +386,13 @@ Public Class WebPLTests
     End Function
 
     ' A page of a request signed in as admin at the Main Facility, with its session; the test
-    ' folder as the site's root, so the web settings the pages read can be read.
-    Private Shared Function SignedInPage(Optional ByVal withSettings As Boolean = False) As System.Web.UI.Page
+    ' folder as the site's root, so the web settings the pages read can be read. With postBack, a
+    ' postback by a signed-in user who holds no rights.
+    Private Shared Function SignedInPage(Optional ByVal withSettings As Boolean = False, Optional ByVal postBack As Boolean = False) As System.Web.UI.Page
         Common.ConnectionString = TestDb.ConnectionString
         AppDomain.CurrentDomain.SetData(".appVPath", "/")
         AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory)
-        Dim context As New System.Web.HttpContext(New System.Web.HttpRequest("", "http://localhost/", ""), New System.Web.HttpResponse(New IO.StringWriter))
+        Dim context As New System.Web.HttpContext(New System.Web.HttpRequest("", "http://localhost/", If(postBack, "__EVENTTARGET=", "")), New System.Web.HttpResponse(New IO.StringWriter))
         System.Web.SessionState.SessionStateUtility.AddHttpSessionStateToContext(context, New System.Web.SessionState.HttpSessionStateContainer("s",
             New System.Web.SessionState.SessionStateItemCollection, New System.Web.HttpStaticObjectsCollection, 20, True,
             System.Web.HttpCookieMode.UseCookies, System.Web.SessionState.SessionStateMode.InProc, False))
@@ -375,6 +400,7 @@ Public Class WebPLTests
         Dim sc As New SessionContext
         sc.User.Name = "admin"
         sc.Facility = New BusinessLayer.Context.FacilityContext(New Guid("115A570F-AA48-547A-B5AE-B920032BB189"), "Main Facility")
+        If postBack Then sc.User.Id = Guid.NewGuid
         If withSettings Then
             sc.User.Id = New Guid("B7CC33E8-1D38-53AB-8357-F456BE15A8C6")
             sc.Facility.Settings = New BusinessLayer.Settings(TestDb.ConnectionString, "admin", 60)
@@ -530,6 +556,62 @@ Public Class WebPLTests
             Next
             Return picked
         End Function
+    End Class
+
+    ' EI Services on a postback with one entry listed, its Edit clicked.
+    Private Class ShownEIServices
+        Inherits Controls.EIServices
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            btnAdd = New Button : dgEnrollment = New CommandGrid With {.DataKeyField = "id"}
+            Dim ds As New BusinessLayer.EnrollmentDataSet(TestDb.ConnectionString)
+            ds.EnforceConstraints = False : Dim entry As DataRow = ds.Tables("Enrollment").NewRow
+            entry("id") = Guid.NewGuid : ds.Tables("Enrollment").Rows.Add(entry)
+            Session("HTBLEnrollment") = ds
+            dgEnrollment.DataSource = ds.Tables("Enrollment").DefaultView : dgEnrollment.DataBind()
+            OnLoad(EventArgs.Empty)
+        End Sub
+        Public Sub Edit()
+            CType(dgEnrollment, CommandGrid).Command("EditEntry")
+        End Sub
+    End Class
+
+    ' A grid whose first row's command a test clicks.
+    Private Class CommandGrid
+        Inherits DataGrid
+        Public Sub Command(ByVal name As String)
+            OnItemCommand(New DataGridCommandEventArgs(Items(0), Me, New CommandEventArgs(name, Nothing)))
+        End Sub
+    End Class
+
+    ' The baby's Letters tab on a postback.
+    Private Class ShownBabyLetters
+        Inherits Controls.BabyLetters
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            btnPrint = New Button : btnNeverPrint = New Button : btnRequest = New Button
+            OnLoad(EventArgs.Empty)
+        End Sub
+        Public ReadOnly Property Acts As Boolean
+            Get
+                Return btnPrint.Visible OrElse btnNeverPrint.Visible OrElse btnRequest.Visible
+            End Get
+        End Property
+    End Class
+
+    ' The Tracking Status control on a postback.
+    Private Class ShownTrackingStatus
+        Inherits Controls.TrackingStatusControl
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            btnSave = New Button
+            OnLoad(EventArgs.Empty)
+        End Sub
+        Public ReadOnly Property CanChange As Boolean
+            Get
+                Return btnSave.Enabled
+            End Get
+        End Property
     End Class
 
     ' Buttons a test clicks.

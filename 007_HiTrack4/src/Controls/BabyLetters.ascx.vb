@@ -15,6 +15,10 @@ Public Class BabyLetters
         sc = CType(Session("sessionContext"), SessionContext)
         If sc Is Nothing OrElse Not sc.IsLoggedIn Then Exit Sub
         If Not IsPostBack Then BindLetters()
+        ' As in the print queue: only users who may add records print, mark or request letters.
+        btnPrint.Visible = sc.User.AllowUserToAddRecords()
+        btnNeverPrint.Visible = btnPrint.Visible
+        btnRequest.Visible = btnPrint.Visible
     End Sub
 
     Private Sub BindLetters()

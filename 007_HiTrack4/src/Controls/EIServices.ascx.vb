@@ -38,6 +38,10 @@ Public Class EIServices
         Dim ds As EnrollmentDataSet = CType(Session("HTBLEnrollment"), EnrollmentDataSet)
         Select Case e.CommandName
             Case "EditEntry"
+                If Not sc.User.AllowUserToEditRecords() Then
+                    Common.PopupMessage(Response, "You do not have the right to edit records.")
+                    Exit Sub
+                End If
                 Dim rows() As DataRow = ds.Tables("Enrollment").Select("id = '" & id.ToString & "'")
                 If rows.Length = 0 Then Exit Sub
                 Session("EIServicesEditRow") = rows(0)

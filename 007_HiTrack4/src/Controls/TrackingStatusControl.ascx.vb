@@ -32,6 +32,7 @@ Public Class TrackingStatusControl
             ddlTrackingStatus.DataBind()
             txtStatusDate.Text = Date.Today.ToShortDateString
         End If
+        btnSave.Enabled = sc.User.AllowUserToEditRecords()
     End Sub
 
     Private Sub Page_PreRender(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PreRender
@@ -47,6 +48,7 @@ Public Class TrackingStatusControl
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        If Not sc.User.AllowUserToEditRecords() Then Exit Sub
         lblMessage.Text = String.Empty
         Dim occurred As Date
         If Not Date.TryParse(txtStatusDate.Text, occurred) OrElse occurred > Date.Today Then
