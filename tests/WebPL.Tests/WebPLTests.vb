@@ -351,6 +351,23 @@ Public Class WebPLTests
         Assert.Equal({"H", "H"}, queue.Choices)
     End Sub
 
+    ' Audiograms, as a user without add or edit rights: the chart of a baby without one is drawn
+    ' disabled, so a click on it opens no editor.
+    <Fact>
+    Public Sub Audiograms_ChartWithoutRightsIsDrawnDisabled()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim sc As SessionContext = CType(host.Session("sessionContext"), SessionContext)
+        sc.User.Id = Guid.NewGuid : sc.Baby = New BabyContext With {.Id = Guid.NewGuid}
+        Assert.Contains("disabled=""disabled""", New ShownAudiogram(host).Chart)
+    End Sub
+
+    ' Add a baby: the greyed notes link opens no notes (those of the baby shown before).
+    <Fact>
+    Public Sub AddABaby_NotesLinkOpensNothing()
+        Dim detail As New ShownBabyDetail(SignedInPage(query:="babyMode=new"))
+        Assert.DoesNotContain("onclick", detail.NotesLink.ToLower)
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
@@ -363,11 +380,11 @@ Public Class WebPLTests
 
     ' A page of a request signed in as admin at the Main Facility, with its session; the test
     ' folder as the site's root, so the web settings the pages read can be read.
-    Private Shared Function SignedInPage(Optional ByVal withSettings As Boolean = False) As System.Web.UI.Page
+    Private Shared Function SignedInPage(Optional ByVal withSettings As Boolean = False, Optional ByVal query As String = "") As System.Web.UI.Page
         Common.ConnectionString = TestDb.ConnectionString
         AppDomain.CurrentDomain.SetData(".appVPath", "/")
         AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory)
-        Dim context As New System.Web.HttpContext(New System.Web.HttpRequest("", "http://localhost/", ""), New System.Web.HttpResponse(New IO.StringWriter))
+        Dim context As New System.Web.HttpContext(New System.Web.HttpRequest("", "http://localhost/", query), New System.Web.HttpResponse(New IO.StringWriter))
         System.Web.SessionState.SessionStateUtility.AddHttpSessionStateToContext(context, New System.Web.SessionState.HttpSessionStateContainer("s",
             New System.Web.SessionState.SessionStateItemCollection, New System.Web.HttpStaticObjectsCollection, 20, True,
             System.Web.HttpCookieMode.UseCookies, System.Web.SessionState.SessionStateMode.InProc, False))
@@ -384,6 +401,42 @@ Public Class WebPLTests
         Dim host As New System.Web.UI.Page
         host.ProcessRequest(context)
         Return host
+    End Function
+
+    ' The Audiograms page's chart as its first request shows it.
+    Private Class ShownAudiogram
+        Inherits Controls.DisplayAudiogram
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            BtnEdit = New System.Web.UI.HtmlControls.HtmlInputButton : btnDelete = New Button : btnGenerateReport = New Button : btnShowNext = New Button
+            btnShowPrevious = New Button : AudiogramImgBtn = New ImageButton : lblRightPta = New Label : lblLeftPta = New Label : lblSoundF = New Label
+            lblAudiogramNo = New Label : lblSlash = New Label : lblTotalAudiogram = New Label : lblATitle = New Label : lblAudiologist = New Label
+            lblDCreated = New Label : lblStage = New Label : lblDateCreated = New Label
+            OnLoad(EventArgs.Empty)
+        End Sub
+        Public Function Chart() As String
+            Return Drawn(AudiogramImgBtn)
+        End Function
+    End Class
+
+    ' Add a baby's details as its first request loads them.
+    Private Class ShownBabyDetail
+        Inherits Controls.BabyDetail
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            lnkNotePreview = New HyperLink : txtPounds = New TextBox : txtOunces = New TextBox : txtWeight = New TextBox : txtICUDays = New TextBox
+            txtGestAge = New TextBox : calDeceased = New ShownDateBox : btnSave = New Button
+            OnLoad(EventArgs.Empty)
+        End Sub
+        Public Function NotesLink() As String
+            Return Drawn(lnkNotePreview)
+        End Function
+    End Class
+
+    Private Shared Function Drawn(ByVal control As System.Web.UI.Control) As String
+        Dim text As New IO.StringWriter
+        control.RenderControl(New System.Web.UI.HtmlTextWriter(text))
+        Return text.ToString
     End Function
 
     ' Facility Assignment as its first request binds it: the facilities and groups listed.

@@ -58,7 +58,8 @@ Namespace Controls
 
         Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-            lnkNotePreview.Attributes.Add("onClick", "window.open('Popups/AddEditProperties.aspx?mode=baby', null, 'width=1000,height=720,directories=no,location=no,menubar=no,scrollbars=yes,status=yes,toolbar=no,resizable=yes');")
+            ' Add a baby greys the notes link; Mono still runs a disabled link's onclick, so it gets none there.
+            If Request.QueryString("babyMode") <> "new" Then lnkNotePreview.Attributes.Add("onClick", "window.open('Popups/AddEditProperties.aspx?mode=baby', null, 'width=1000,height=720,directories=no,location=no,menubar=no,scrollbars=yes,status=yes,toolbar=no,resizable=yes');")
             txtPounds.Attributes.Add("onKeyPress", "return validatenum();")
             txtOunces.Attributes.Add("onKeyPress", "return validatenum();")
             txtWeight.Attributes.Add("onKeyPress", "return validatenum();")

@@ -149,6 +149,8 @@ Namespace Controls
                 Me.AudiogramImgBtn.Enabled = True
 
             End If
+            ' Mono draws a disabled ImageButton without "disabled", so the browser would still run its onclick.
+            If Not Me.AudiogramImgBtn.Enabled Then Me.AudiogramImgBtn.Attributes("disabled") = "disabled"
 
             Me.BtnEdit.Visible = m_SessionContext.User.AllowUserToEditRecords()
             Me.btnDelete.Visible = m_SessionContext.User.AllowUserToEditRecords()
