@@ -271,10 +271,15 @@ Public Class MergeData
 
         ' Users lacking either add or edit rights cannot clear history.
         If Not sc.User.AllowUserToAddRecords Or Not sc.User.AllowUserToEditRecords Then
-            dgdStatusCounts.GridLines = GridLines.None
             btnClearHistory.Visible = False
         End If
 
+    End Sub
+
+    ' Their batches are drawn without grid lines, set once the page's state is saved: Mono's DataGrid
+    ' can't load its state on the next postback when its style was changed before that.
+    Private Sub Page_SaveStateComplete(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.SaveStateComplete
+        If Not sc.User.AllowUserToAddRecords Or Not sc.User.AllowUserToEditRecords Then dgdStatusCounts.GridLines = GridLines.None
     End Sub
 
     Private Sub btnStartMerge_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStartMerge.Click
