@@ -6,7 +6,8 @@ using Xunit;
 namespace WinPL.Tests
 {
     /// <summary>
-    /// Letter Templates' editor: a caret move only shows the caret's format in the tool boxes.
+    /// Letter Templates' editor: a caret move only shows the caret's format in the tool boxes; a
+    /// template loaded before the editor is shown keeps its fonts.
     /// </summary>
     public class RtfEditorTests
     {
@@ -27,6 +28,23 @@ namespace WinPL.Tests
                 foreach (int position in new[] { 5, 0, text.TextLength, 3 })
                     text.Select(position, 0);
                 Assert.Equal(loaded, editor.RTFText());
+            }
+        }
+
+        // Letter Templates loads its first template before its dialog is shown: shown, the 12 pt
+        // template is still 12 pt and unchanged, so leaving it asks nothing.
+        [Fact]
+        public void ATemplateLoadedBeforeItsFormIsShownKeepsItsFont()
+        {
+            Display.Ensure();
+            using (Form form = new Form())
+            {
+                RtfEditor editor = new RtfEditor();
+                form.Controls.Add(editor);
+                editor.LoadRTF(@"{\rtf1\ansi\deff0{\fonttbl{\f0 Times New Roman;}}\f0\fs24 Dear Physician,\par }");
+                form.Show();
+                Assert.Contains(@"\fs24", editor.RTFText());
+                Assert.False(editor.UnsavedChanges);
             }
         }
     }

@@ -221,7 +221,9 @@ namespace HiTrack_4_Win_PL.Controls
             try
             {
                 // Loading resets undo so the loaded text is the baseline entry and undo starts
-                // disabled.
+                // disabled. Mono's RichTextBox lays its own Font over all its text when its handle
+                // is made (the form shown): made first, the loaded RTF keeps its fonts.
+                IntPtr handle = m_textBox.Handle;
                 m_textBox.Rtf = rtf;
                 isTextEditable = true;
                 // Stored after loading, as after Clear and SaveRTF.
