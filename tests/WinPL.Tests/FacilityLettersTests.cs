@@ -12,7 +12,8 @@ namespace WinPL.Tests
 {
     /// <summary>
     /// Letters (the facility's letters screen): a printed letter is signed by the chosen contact;
-    /// a letter resent from the history leaves the pending letters ungenerated.
+    /// a letter resent from the history leaves the pending letters ungenerated; a user without Add
+    /// New Records does neither.
     /// </summary>
     public class FacilityLettersTests
     {
@@ -107,6 +108,21 @@ namespace WinPL.Tests
                     SettingsScreenTests.Call(screen, "btnResend_Click");
                 }
                 Assert.Null(Text(pending));
+            }
+        }
+
+        // A user without Add New Records (the tests' user has no rights): Letters shows no Print,
+        // and its Letter History no Resend.
+        [Fact]
+        public void AUserWithoutAddNewRecordsNeitherPrintsNorResends()
+        {
+            using (SignIn())
+            using (FacilityLettersForm screen = new FacilityLettersForm())
+            {
+                screen.Show();
+                Assert.False(((Button)SettingsScreenTests.Field(screen, "btnPrintPending")).Visible);
+                ((TabControl)SettingsScreenTests.Field(screen, "tabLetters")).SelectedIndex = 1;
+                Assert.False(((Button)SettingsScreenTests.Field(screen, "btnResend")).Visible);
             }
         }
     }

@@ -111,6 +111,22 @@ namespace WinPL.Tests
                 Assert.NotEmpty(((TreeView)Field(Field(form, "pendingDataBrowse1"), "tvwPending")).Nodes);
         }
 
+        // A user without Add New Records and Edit Existing Records (the tests' user has no rights):
+        // Merge Data offers neither the import nor Clear History.
+        [Fact]
+        public void AUserWithoutAddAndEditRightsNeitherImportsNorClearsHistory()
+        {
+            BabyScreenTests.OpenBaby();
+            MainForm.Session.DataConnection.ConnectString = Main;
+            MainForm.Session.MergeDataConnection.ConnectString = Merge;
+            MainForm.Session.Protocol.Id = Protocol;
+            using (MergeData form = new MergeData())
+            {
+                form.Show();
+                Assert.False(((GroupBox)Field(form, "gbxImport")).Visible || ((Button)Field(form, "btnClearHistory")).Visible);
+            }
+        }
+
         // Resolve..., the waiting baby, Use Incoming ticked on its first field (last name) alone, Use
         // This Candidate: merged into the candidate with no failure message, the candidate taking the
         // file's last name.

@@ -34,6 +34,9 @@ namespace HiTrack_4_Win_PL.Forms
             dtpHistoryFrom.Value = DateTime.Today.AddMonths(-1);
             dtpHistoryTo.Value = DateTime.Today;
 
+            // As on the baby's Letters screen, letters are printed and resent only with the Add New
+            // Records and Letters rights.
+            btnPrintPending.Visible = btnResend.Visible = MainForm.Session.User.AccessRights.Contains("Add New Records") && MainForm.Session.User.AccessRights.Contains("Letters");
             FetchPendingLetters();
             FetchLetterHistory();
             LetterUtilities.SetupSignatureDropDowns(letter_generator.FacilityContactList(MainForm.Session.Facility.Id), ref ddlFirstSig, ref ddlSecondSig, letter_generator.RTFMode);

@@ -62,6 +62,9 @@ namespace HiTrack_4_Win_PL.Forms
             pendingDataBrowse1.UseThisCandidate_Clicked += new PendingDataBrowse.UseThisCandidate_Clicked_Delegate(pendingDataBrowse1_UseThisCandidate_Clicked);
             pendingDataBrowse1.SaveManual_Clicked += new PendingDataBrowse.SaveManual_Clicked_Delegate(pendingDataBrowse1_SaveManual_Clicked);
 
+            // As on the web's merge page, importing and clearing the history need both the Add New
+            // Records and Edit Existing Records rights.
+            gbxImport.Visible = btnClearHistory.Visible = MainForm.Session.User.AccessRights.Contains("Add New Records") && MainForm.Session.User.AccessRights.Contains("Edit Existing Records");
             ShowPendingBatches();
             ShowMergeHistory();
         }
