@@ -2,6 +2,7 @@ using System;
 using System.Collections;
 using System.Data;
 using System.Data.SqlClient;
+using System.Drawing;
 using System.IO;
 using System.Linq;
 using System.Reflection;
@@ -28,12 +29,12 @@ namespace WinPL.Tests
         private static readonly string Folder = Path.Combine(Path.GetTempPath(), "ht4-mergedata-tests") + "/";
 
         // A file of one baby (its MRN, last name, birth day) with a test of the type given, imported and merged.
-        private static Guid ImportAndMerge(string mrn, string last, string born, string type, out Merger.BatchStatus status)
+        private static Guid ImportAndMerge(string mrn, string last, string born, string type, out Merger.BatchStatus status, string ears = "L")
         {
             Directory.CreateDirectory(Folder);
             string name = "s" + Guid.NewGuid().ToString("N").Substring(0, 8) + ".xml", msg = "";
-            File.WriteAllText(Folder + name, "<Screenings><Screening><MRN>" + mrn + "</MRN><LastName>" + last + "</LastName><FirstName>Ann</FirstName><Gender>F</Gender><BirthDate>" + born
-                + "T08:30:00</BirthDate><TestType>" + type + "</TestType><Ear>L</Ear><Result>Pass</Result><TestDate>" + born + "T09:00:00</TestDate><TestID>" + name + "</TestID></Screening></Screenings>");
+            File.WriteAllText(Folder + name, "<Screenings>" + string.Concat(ears.Select(ear => "<Screening><MRN>" + mrn + "</MRN><LastName>" + last + "</LastName><FirstName>Ann</FirstName><Gender>F</Gender><BirthDate>" + born
+                + "T08:30:00</BirthDate><TestType>" + type + "</TestType><Ear>" + ear + "</Ear><Result>Pass</Result><TestDate>" + born + "T09:00:00</TestDate><TestID>" + name + (ear == 'L' ? "" : "R") + "</TestID></Screening>")) + "</Screenings>");
             DataTranslator importer = new DataTranslator(Main, Merge, Facility, Folder + "import.log", Facility);
             importer.SetSessionVariables(new Guid("B7CC33E8-1D38-53AB-8357-F456BE15A8C6"), "admin", 60);
             Assert.True(importer.LoadTranslationRules(30, (short)importer.GetCurrentStrategyForDataModel(30), ref msg), msg);
@@ -47,12 +48,12 @@ namespace WinPL.Tests
         }
 
         // A baby already merged, and a file with its MRN and birth day under another last name: a medium match, waiting.
-        private static Guid WaitingBaby(string last)
+        private static Guid WaitingBaby(string last, string ears = "L")
         {
             Merger.BatchStatus status;
             string born = new DateTime(1990, 1, 1).AddDays(new Random().Next(0, 9000)).ToString("yyyy-MM-dd");
             ImportAndMerge(last, last, born, "TEOAE", out status);
-            Guid batch = ImportAndMerge(last, last + "x", born, "TEOAE", out status);
+            Guid batch = ImportAndMerge(last, last + "x", born, "TEOAE", out status, ears);
             Assert.Equal(Merger.BatchStatus.WaitingForManualResolution, status);
             return batch;
         }
@@ -192,5 +193,27 @@ namespace WinPL.Tests
             }
             Assert.Equal(1, Convert.ToInt32(Scalar("select count(*) from Test where test_type = 'TEOAE' and batch_id = @p0", batch.ToString())));
         }
-    }
+
+        // Resolve..., the category view, the second of the baby's two tests picked, then the baby's
+        // category of one row: a click on that row picks it.
+        [Fact]
+        public void TheOnlyRowOfACategoryTakesAClickAfterTheSecondRowOfAnother()
+        {
+            using (MergeData form = Resolve(WaitingBaby("V" + Guid.NewGuid().ToString("N").Substring(0, 9), "LR")))
+            {
+                PendingDataBrowse browse = (PendingDataBrowse)Field(form, "pendingDataBrowse1");
+                ((CheckBox)Field(browse, "chkDependantDataView")).Checked = false;
+                TreeView tree = (TreeView)Field(browse, "tvwPending");
+                DataGrid grid = (DataGrid)Field(browse, "dgPreviewPending");
+                MethodInfo down = typeof(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic | BindingFlags.Instance);
+                Action<int> click = row => { Rectangle cell = grid.GetCellBounds(row, 0); down.Invoke(grid, new object[] { new MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + 2, 0) }); };
+                TreeNode[] all = tree.Nodes.Cast<TreeNode>().SelectMany(n => n.Nodes.Cast<TreeNode>()).ToArray();
+                tree.SelectedNode = all.Single(n => n.Text == "Test: Imported (2)");
+                MessageBoxes(() => click(1));
+                tree.SelectedNode = all.Single(n => n.Text.StartsWith("Baby: Waiting"));
+                MessageBoxes(() => click(0));
+                Assert.Equal(0, grid.CurrentRowIndex);
+            }
+        }
+}
 }

@@ -1615,7 +1615,7 @@ namespace HiTrack_4_Win_PL.Controls
 				String strErrMsg = "";
 
 				// while loading candidates, be really UGLY
-				dgPreviewPending.DataSource = null;
+				UnbindPreviewGrid();
 
 				// In flat mode the whole status set for the view, up to 1000 rows, is fetched
 				// again; in dependency mode the data loaded while the tree was built is reused.
@@ -1674,7 +1674,7 @@ namespace HiTrack_4_Win_PL.Controls
 				else
 				{
 					dgPreviewPending.Visible = false;
-					dgPreviewPending.DataSource = null;
+					UnbindPreviewGrid();
 				}
 			}
 			if(!chkDependantDataView.Checked)
@@ -3364,7 +3364,15 @@ namespace HiTrack_4_Win_PL.Controls
 			this.BatchDataIsFresh = false;
 			this.dgPreviewPending.Visible = false;
 			this.pnlResolveData.Visible = false;
-			this.dgPreviewPending.DataSource = null;
+			this.UnbindPreviewGrid();
+		}
+
+		// Mono's DataGrid keeps the rows picked in the list it showed and fails on a click into a
+		// shorter one: they are let go with the list.
+		private void UnbindPreviewGrid()
+		{
+			for(int i = 0; dgPreviewPending.DataSource != null && i < dgPreviewPending.BindingContext[dgPreviewPending.DataSource].Count; i++) dgPreviewPending.UnSelect(i);
+			dgPreviewPending.DataSource = null;
 		}
 
 		private void btnForceNew_Click(object sender, EventArgs e)
@@ -3409,7 +3417,7 @@ namespace HiTrack_4_Win_PL.Controls
 		private void btnCancelPendingBrowse_Click(object sender, EventArgs e)
 		{
 			this.dgPreviewPending.Visible = false;
-			this.dgPreviewPending.DataSource = null;
+			this.UnbindPreviewGrid();
 			if(this.CancelBrowse_Clicked != null) this.CancelBrowse_Clicked();
 		}
 
