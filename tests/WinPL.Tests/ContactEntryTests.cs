@@ -5,6 +5,7 @@ using System.Reflection;
 using System.Windows.Forms;
 using HiTrack_4.BusinessLayer;
 using HiTrack_4_Win_PL.Controls;
+using HiTrack_4_Win_PL.Controls.Contact;
 using HiTrack_4_Win_PL.Forms;
 using Xunit;
 
@@ -85,6 +86,45 @@ namespace WinPL.Tests
             contacts.Tables["RoleGroup1"].Clear();
 
             Assert.Equal(new[] { "Head Nurse" }, box.CheckedTextContents);
+        }
+
+        // A baby's Contacts, the second of two contacts picked, the Delete key: the Delete button's
+        // question, Yes, and the contact left takes a click.
+        [Fact]
+        public void TheDeleteKeyAsksBeforeAContactLeaves()
+        {
+            Guid baby = BabyScreenTests.OpenBaby();
+            DataTable rights = new DataTable();
+            rights.Columns.Add("id", typeof(Guid));
+            rights.Columns.Add("description");
+            rights.Rows.Add(Guid.NewGuid(), "Edit Existing Records");
+            MainForm.Session.User.setAccessRights(rights);
+            Contacts contacts = new Contacts(TestDb.ConnectionString, baby, "B", "A");
+            contacts.SetSessionVariables("admin", 60);
+            contacts.LoadData(baby);
+            string msg = "";
+            foreach (string role in new[] { "CAAABBBB-FA1C-4398-9230-045D3CE59641", "CAAABBBB-FA1C-4398-9230-045D3CE59644" })
+                Assert.True(contacts.AddContactRole(Guid.NewGuid(), new Guid(role), ref msg), msg);
+            using (Form form = new Form { Size = new Size(800, 700) })
+            {
+                ContactControl control = new ContactControl { Dock = DockStyle.Fill };
+                form.Controls.Add(control);
+                form.Show();
+                control.LoadData(RELATION_MODE.BABY, baby);
+                DataGrid grid = (DataGrid)SettingsScreenTests.Field(control, "contacts_grid");
+                MethodInfo down = typeof(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic | BindingFlags.Instance);
+                Action<int> click = row => { Rectangle cell = grid.GetCellBounds(row, 0); down.Invoke(grid, new object[] { new MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + 2, 0) }); };
+                click(1);
+                object[] key = { Message.Create(grid.Handle, 0x100, (IntPtr)Keys.Delete, IntPtr.Zero) };
+                Message m = (Message)key[0];
+                Assert.Equal(1, MergeDataTests.MessageBoxes(() =>
+                {
+                    if (grid.PreProcessControlMessage(ref m) == PreProcessControlState.MessageNeeded)
+                        typeof(Control).GetMethod("WndProc", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(grid, key);
+                }, DialogResult.Yes));
+                click(0);
+                Assert.Equal(1, ((DataView)grid.DataSource).Count);
+            }
         }
     }
 }

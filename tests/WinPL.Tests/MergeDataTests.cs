@@ -86,14 +86,14 @@ namespace WinPL.Tests
             return form;
         }
 
-        // The message boxes the job shows, each closed as it opens.
-        private static int MessageBoxes(Action job)
+        // The message boxes the job shows, each closed as it opens (or answered as given).
+        internal static int MessageBoxes(Action job, DialogResult answer = DialogResult.None)
         {
             int shown = 0;
             Timer timer = new Timer { Interval = 200 };
             timer.Tick += delegate
             {
-                foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => !(f is MergeData) && f.Modal).ToArray()) { shown++; f.Close(); }
+                foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => !(f is MergeData) && f.Modal).ToArray()) { shown++; if (answer == DialogResult.None) f.Close(); else f.DialogResult = answer; }
             };
             timer.Start();
             try { job(); } finally { timer.Dispose(); }

@@ -98,6 +98,7 @@ namespace HiTrack_4_Win_PL.Controls
             // Moving between rows with the keyboard opens the row in the same way a click does.
             property_grid.CurrentCellChanged += new EventHandler(property_grid_Click);
 			property_grid.KeyDown += new KeyEventHandler(property_grid_KeyDown);
+			property_grid.PreviewKeyDown += new PreviewKeyDownEventHandler(property_grid_PreviewKeyDown);
 			SaveBtn.Click += new EventHandler(SaveBtn_Click);
 			DeleteBtn.Click += new EventHandler(DeleteBtn_Click);
 			this.Resize += new EventHandler(NotesControl_Resize);
@@ -474,6 +475,9 @@ namespace HiTrack_4_Win_PL.Controls
             }
 
             //Bind DataGrid to the copied, and sorted DataTable
+            // Mono's DataGrid keeps the rows picked in the list it showed and fails on a click into a
+            // shorter one: they are let go first.
+            for (int i = 0; HTCurrencyManager != null && i < HTCurrencyManager.Count; i++) property_grid.UnSelect(i);
             property_grid.DataSource = dtCopy;
             property_grid.Refresh();
 
@@ -1246,6 +1250,14 @@ namespace HiTrack_4_Win_PL.Controls
 				SaveBtn.Text = "Save";            
 			}
 
+		}
+
+		private void property_grid_PreviewKeyDown(object sender, PreviewKeyDownEventArgs e)
+		{
+			// Mono's DataGrid takes Delete as its own key, drops the picked rows from the list it
+			// shows and raises no KeyDown: the key is kept for KeyDown.
+			if (e.KeyCode == Keys.Delete)
+				e.IsInputKey = true;
 		}
 
 		private void property_grid_KeyDown(object sender, KeyEventArgs e)

@@ -133,6 +133,7 @@ namespace HiTrack_4_Win_PL.Controls.Contact
             this.contacts_grid.Click += new System.EventHandler(this.contacts_grid_Click);
             this.contacts_grid.Enter += new System.EventHandler(this.contacts_grid_Enter);
             this.contacts_grid.KeyDown += new System.Windows.Forms.KeyEventHandler(this.contacts_grid_KeyDown);
+            this.contacts_grid.PreviewKeyDown += new System.Windows.Forms.PreviewKeyDownEventHandler(this.contacts_grid_PreviewKeyDown);
             // 
             // ContactEntryPnl
             // 

@@ -313,6 +313,9 @@ namespace HiTrack_4_Win_PL.Controls.Contact
             // Clearing the data source first makes the grid rebind even when the same table object
             // comes back. It goes before the reload: Mono's grid left bound to the table being
             // refilled locks its current cell, and a click on a row no longer moves the selection.
+            // Mono's DataGrid keeps the rows picked in the list it showed and fails on a click into a
+            // shorter one: they are let go first.
+            for (int i = 0; HTCurrencyManager != null && i < HTCurrencyManager.Count; i++) contacts_grid.UnSelect(i);
             contacts_grid.DataSource = null;  // force a data refresh
             // Reloads from the database, so the grid also shows changes made through the BL since
             // the last load.
@@ -1066,6 +1069,14 @@ namespace HiTrack_4_Win_PL.Controls.Contact
         {
             // Enter on the grid then opens the current row for editing.
             this.ParentForm.AcceptButton = EditBtn;
+        }
+
+        private void contacts_grid_PreviewKeyDown(object sender, PreviewKeyDownEventArgs e)
+        {
+            // Mono's DataGrid takes Delete as its own key, drops the picked rows from the list it
+            // shows and raises no KeyDown: the key is kept for KeyDown.
+            if (e.KeyCode == Keys.Delete)
+                e.IsInputKey = true;
         }
 
         private void contacts_grid_KeyDown(object sender, KeyEventArgs e)
