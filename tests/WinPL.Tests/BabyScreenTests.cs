@@ -260,5 +260,51 @@ namespace WinPL.Tests
             OpenBaby();
             Assert.Throws<HiTrack_4.BusinessLayer.Exceptions.DBNonExistantRowException>(() => new BabyPictureForm());
         }
+
+        // A baby's Notes, the second of two notes picked and the list focused, the Delete key: the
+        // Delete button's question, Yes, and the note left takes a click.
+        [Fact]
+        public void TheDeleteKeyAsksBeforeANoteLeaves()
+        {
+            Guid baby = OpenBaby(), type = new Guid("12121212-FA1C-4398-9230-045D3CE59602");
+            DataTable rights = new DataTable();
+            rights.Columns.Add("id", typeof(Guid));
+            rights.Columns.Add("description");
+            rights.Rows.Add(Guid.NewGuid(), "Edit Existing Records");
+            MainForm.Session.User.setAccessRights(rights);
+            using (SqlConnection cn = new SqlConnection(TestDb.ConnectionString))
+            {
+                cn.Open();
+                for (int i = 0; i < 2; i++)
+                    using (SqlCommand cmd = new SqlCommand("INSERT INTO Property (id, obj_id, for_party_id, obj_type, property_name, value, date_created) VALUES (@id, @baby, @baby, @type, 'Baby', 'note', @at)", cn))
+                    {
+                        cmd.Parameters.AddWithValue("@id", Guid.NewGuid());
+                        cmd.Parameters.AddWithValue("@baby", baby);
+                        cmd.Parameters.AddWithValue("@type", type);
+                        cmd.Parameters.AddWithValue("@at", new DateTime(2020, 1, 1).AddDays(i));
+                        cmd.ExecuteNonQuery();
+                    }
+            }
+            using (Form form = new Form { Size = new System.Drawing.Size(900, 800) })
+            {
+                NotesControl notes = new NotesControl { Dock = DockStyle.Fill };
+                form.Controls.Add(notes);
+                form.Show();
+                notes.LoadDataFromDatabase(baby, type, Guid.Empty);
+                DataGrid grid = (DataGrid)Field(notes, "property_grid");
+                MethodInfo down = typeof(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic | BindingFlags.Instance);
+                Action<int> click = row => { System.Drawing.Rectangle cell = grid.GetCellBounds(row, 0); down.Invoke(grid, new object[] { new MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + 2, 0) }); };
+                click(1);
+                object[] key = { Message.Create(grid.Handle, 0x100, (IntPtr)Keys.Delete, IntPtr.Zero) };
+                Message m = (Message)key[0];
+                Assert.Equal(1, MergeDataTests.MessageBoxes(() =>
+                {
+                    if (grid.PreProcessControlMessage(ref m) == PreProcessControlState.MessageNeeded)
+                        typeof(Control).GetMethod("WndProc", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(grid, key);
+                }, DialogResult.Yes));
+                click(0);
+                Assert.Equal(1, ((DataTable)grid.DataSource).Rows.Count);
+            }
+        }
     }
 }
