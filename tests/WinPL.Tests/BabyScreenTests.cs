@@ -329,17 +329,7 @@ namespace WinPL.Tests
                 form.Show();
                 notes.LoadDataFromDatabase(baby, type, Guid.Empty);
                 DataGrid grid = (DataGrid)Field(notes, "property_grid");
-                MethodInfo down = typeof(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic | BindingFlags.Instance);
-                Action<int> click = row => { System.Drawing.Rectangle cell = grid.GetCellBounds(row, 0); down.Invoke(grid, new object[] { new MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + 2, 0) }); };
-                click(1);
-                object[] key = { Message.Create(grid.Handle, 0x100, (IntPtr)Keys.Delete, IntPtr.Zero) };
-                Message m = (Message)key[0];
-                Assert.Equal(1, MergeDataTests.MessageBoxes(() =>
-                {
-                    if (grid.PreProcessControlMessage(ref m) == PreProcessControlState.MessageNeeded)
-                        typeof(Control).GetMethod("WndProc", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(grid, key);
-                }, DialogResult.Yes));
-                click(0);
+                Assert.Equal(1, ContactEntryTests.DeleteKeyOnTheSecondRowThenClickTheFirst(grid));
                 Assert.Equal(1, ((DataTable)grid.DataSource).Rows.Count);
             }
         }

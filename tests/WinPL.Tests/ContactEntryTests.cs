@@ -112,19 +112,27 @@ namespace WinPL.Tests
                 form.Show();
                 control.LoadData(RELATION_MODE.BABY, baby);
                 DataGrid grid = (DataGrid)SettingsScreenTests.Field(control, "contacts_grid");
-                MethodInfo down = typeof(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic | BindingFlags.Instance);
-                Action<int> click = row => { Rectangle cell = grid.GetCellBounds(row, 0); down.Invoke(grid, new object[] { new MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + 2, 0) }); };
-                click(1);
-                object[] key = { Message.Create(grid.Handle, 0x100, (IntPtr)Keys.Delete, IntPtr.Zero) };
-                Message m = (Message)key[0];
-                Assert.Equal(1, MergeDataTests.MessageBoxes(() =>
-                {
-                    if (grid.PreProcessControlMessage(ref m) == PreProcessControlState.MessageNeeded)
-                        typeof(Control).GetMethod("WndProc", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(grid, key);
-                }, DialogResult.Yes));
-                click(0);
+                Assert.Equal(1, DeleteKeyOnTheSecondRowThenClickTheFirst(grid));
                 Assert.Equal(1, ((DataView)grid.DataSource).Count);
             }
+        }
+
+        // Picks a grid's second row, presses the Delete key, answers Yes to each question and clicks
+        // the first row; gives how many questions were asked.
+        internal static int DeleteKeyOnTheSecondRowThenClickTheFirst(DataGrid grid)
+        {
+            MethodInfo down = typeof(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic | BindingFlags.Instance);
+            Action<int> click = row => { Rectangle cell = grid.GetCellBounds(row, 0); down.Invoke(grid, new object[] { new MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + 2, 0) }); };
+            click(1);
+            object[] key = { Message.Create(grid.Handle, 0x100, (IntPtr)Keys.Delete, IntPtr.Zero) };
+            Message m = (Message)key[0];
+            int asked = MergeDataTests.MessageBoxes(() =>
+            {
+                if (grid.PreProcessControlMessage(ref m) == PreProcessControlState.MessageNeeded)
+                    typeof(Control).GetMethod("WndProc", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(grid, key);
+            }, DialogResult.Yes);
+            click(0);
+            return asked;
         }
     }
 }
