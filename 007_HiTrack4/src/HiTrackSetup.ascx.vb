@@ -39,9 +39,12 @@ Public Class HiTrackSetup
     End Property
 
     Private Sub Page_Init(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Init
-        ' Users, User Groups and Pick Lists need Administration, as their own pages do; a user without it gets My Password.
-        If Array.IndexOf({"Users", "User Groups", "Pick Lists"}, Sections(SelectedSection)) >= 0 AndAlso Not Common.authorized(CType(Session("sessionContext"), SessionContext)?.User, "Administration") Then
-            Common.PopupMessage(Response, "You do not have access to " & Sections(SelectedSection) & ".")
+        ' Users, User Groups and Pick Lists need Administration, as their own pages do; a user
+        ' without it gets My Password.
+        Dim sc As SessionContext = CType(Session("sessionContext"), SessionContext)
+        Dim section As String = Sections(SelectedSection)
+        If (section = "Users" OrElse section = "User Groups" OrElse section = "Pick Lists") AndAlso (sc Is Nothing OrElse Not Common.authorized(sc.User, "Administration")) Then
+            Common.PopupMessage(Response, "You do not have access to " & section & ".")
             Session("Setup_SelectedTab") = Array.IndexOf(Sections, "My Password")
         End If
         ' The chosen section's control is made on every request, so its own events keep working.
