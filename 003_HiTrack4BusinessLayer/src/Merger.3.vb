@@ -485,6 +485,7 @@ Partial Public Class Merger
         Try
             If mintLogFileNumber <> -1 Then
                 FileSystem.FileClose(mintLogFileNumber)
+                mintLogFileNumber = -1
             End If
             FileSystem.Reset()
         Catch ex As Exception

@@ -17,7 +17,9 @@ Partial Public Class Merger
 #End Region
 
        Friend Sub LogMessage(ByVal strMessage As String, Optional ByVal strMoreInformation As String = "None")
-           If mintLogFileNumber = -1 Then
+           ' A log not held open by a merge run is opened for this message alone and closed after it.
+           Dim blnOpenedHere As Boolean = (mintLogFileNumber = -1)
+           If blnOpenedHere Then
                OpenLogFile()
            End If
            If mstrLogFilePath <> "" AndAlso mintLogFileNumber > 0 Then
@@ -43,6 +45,7 @@ Partial Public Class Merger
                    Throw ex
                End Try
            End If
+           If blnOpenedHere Then CloseLogFile()
        End Sub
 
        Private Sub LoggableString(ByRef string_to_log As String)

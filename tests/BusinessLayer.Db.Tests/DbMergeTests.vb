@@ -173,6 +173,20 @@ Public Class DbMergeTests
         Assert.IsType(Of Date)(Scalar("select finished_datetime from merge_history_for_facility where batch_id = @p0", batch.ToString))
     End Sub
 
+    ' Review's loader (007's ManualMerge) logs an unknown test type and lets go of the log, which the
+    ' next import or merge opens.
+    <Fact>
+    Public Sub ReviewLogsAnUnknownCodeAndLetsGoOfTheLog()
+        Dim loader As New Merger(Main, Merge, MainFacility, Default2Stage, Folder & "merge.log", Level, "deploader"), msg As String = "", nice As String = ""
+        Directory.CreateDirectory(Folder)
+        loader.SetFacility(MainFacility, MainFacility, Default2Stage, True, "deploader")
+        Assert.True(loader.InitDBObjects(msg), msg)
+        loader.LoadCodeTableValues(True, True)
+        Assert.Equal(Merger.MergeRowStatus.UnknownCodes, loader.TranslateCodeValuesForField("test_type", "OAE-X", nice, 8, True, True))
+        File.Open(Folder & "merge.log", FileMode.Append, FileAccess.Write, FileShare.None).Close()
+        Assert.Contains("view #8" & vbTab & "OAE-X", File.ReadAllText(Folder & "merge.log"))
+    End Sub
+
     ' A baby merged with a pass in both ears takes the protocol's automatic transitions on.
     <Fact>
     Public Sub AMergedBabyThatPassedBothEarsLeavesNeedInpatientScreening()
