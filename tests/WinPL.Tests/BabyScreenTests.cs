@@ -153,6 +153,78 @@ namespace WinPL.Tests
             }
         }
 
+        // Hearing Disposition, a disposition whose type of loss is no longer shown (Pick Lists, "Showed"
+        // unticked): opened, it shows that type, so Save keeps it; New offers it no more.
+        [Fact]
+        public void ADispositionShowsItsUnshownTypeOfLoss()
+        {
+            Guid baby = OpenBaby();
+            CodeTable codes = new CodeTable(TestDb.ConnectionString, "admin", 60);
+            Guid code = Guid.NewGuid();
+            codes.codeTableInsert(code, "", "Unshown " + code.ToString("N").Substring(0, 8), new DateTime(1900, 1, 1), 0, "Disposition_Type");
+            try
+            {
+                using (HearingDispositionForm form = new HearingDispositionForm())
+                {
+                    form.Show();
+                    DataTable history = (DataTable)((DataGridView)Field(form, "grdHistory")).DataSource;
+                    DataRow held = history.NewRow();
+                    held["id"] = Guid.NewGuid();
+                    held["baby_id"] = baby;
+                    held["ear"] = "L";
+                    held["confirmed"] = "N";
+                    held["disposition_type"] = code;
+                    held["degree_of_loss"] = Guid.Empty;
+                    held["Disposition_Type_description"] = "Unshown";
+                    history.Rows.Add(held);
+                    ComboBox type = (ComboBox)Field(form, "ddlTypeOfLoss");
+                    Call(form, "grdHistory_CellDoubleClick", new DataGridViewCellEventArgs(0, 0));
+                    Assert.Equal<object>(code, type.SelectedValue);
+                    Call(form, "btnNew_Click");
+                    Assert.Empty(((DataTable)type.DataSource).Select("code = '" + code + "'"));
+                }
+            }
+            finally
+            {
+                codes.codeTableDelete(code, "Disposition_Type");
+            }
+        }
+
+        // Amplification, an entry whose type is obsoleted (Settings, pick lists): opened, it shows that
+        // type, so Save keeps it; New offers it no more.
+        [Fact]
+        public void AnAmplificationEntryShowsItsObsoletedType()
+        {
+            Guid baby = OpenBaby();
+            CodeTable codes = new CodeTable(TestDb.ConnectionString, "admin", 60);
+            Guid code = Guid.NewGuid();
+            codes.codeTableInsert(code, "", "Obsoleted " + code.ToString("N").Substring(0, 8), DateTime.Today, 1, "Amplification_Type");
+            try
+            {
+                using (AmplificationForm form = new AmplificationForm())
+                {
+                    form.Show();
+                    DataTable entries = ((DataSet)Field(form, "dsAmplification")).Tables["Amplification"];
+                    DataRow held = entries.NewRow();
+                    held["id"] = Guid.NewGuid();
+                    held["baby_id"] = baby;
+                    held["ear"] = "L";
+                    held["type"] = code;
+                    held["type_desc"] = "Obsoleted";
+                    entries.Rows.Add(held);
+                    AddAmplificationControl entry = (AddAmplificationControl)Field(form, "ampEntry");
+                    Call(form, "grdAmplification_CellDoubleClick", new DataGridViewCellEventArgs(0, 0));
+                    Assert.Equal<object>(code, entry.AmplificationTypeDDL.SelectedValue);
+                    Call(form, "btnNew_Click");
+                    Assert.Empty(((DataTable)entry.AmplificationTypeDDL.DataSource).Select("code = '" + code + "'"));
+                }
+            }
+            finally
+            {
+                codes.codeTableDelete(code, "Amplification_Type");
+            }
+        }
+
         // Hearing Disposition, Save with Degree of Loss left [blank]: the program says it cannot be
         // blank (the disposition's data set takes no row without one) and stores nothing.
         [Fact]

@@ -742,6 +742,16 @@ namespace HiTrack_4_Win_PL.Common
 			else wcControl.Checked = ((string) row[itemName] == "Y" ? true : false);
 		}
 
+		// The lists offer only entries shown for new data entry; a held code they leave out is listed
+		// while its entry is open (RejectChanges takes it out again), so it is shown and Save keeps it.
+		public static void SelectHeld(ComboBox ddl, object code, object description)
+		{
+			DataTable codes = (DataTable)ddl.DataSource;
+			codes.RejectChanges();
+			if (codes.Select("code = '" + code + "'").Length == 0) codes.Rows.Add(code, description);
+			ddl.SelectedValue = code;
+		}
+
 		public static void RemoveDDLItemForValue(ref System.Windows.Forms.ComboBox wcControl, object oTargetValue)
 		{
 				wcControl.Items.Remove((string) oTargetValue);

@@ -74,6 +74,7 @@ namespace HiTrack_4_Win_PL.Forms
             blank["description"] = "";
             blank["code"] = Guid.Empty;
             dt.Rows.InsertAt(blank, 0);
+            blank.AcceptChanges();
             ddl.DataSource = dt;
             ddl.DisplayMember = "description";
             ddl.ValueMember = "code";
@@ -107,6 +108,9 @@ namespace HiTrack_4_Win_PL.Forms
             editRow = null;
             lblEntry.Text = "Add Amplification Entry";
             ddlEar.SelectedIndex = 0;
+            ((DataTable)ampEntry.AmplificationTypeDDL.DataSource).RejectChanges();
+            ((DataTable)ampEntry.AmpStyleDDL.DataSource).RejectChanges();
+            ((DataTable)ampEntry.ProcessTypeDDL.DataSource).RejectChanges();
             ampEntry.AmplificationTypeDDL.SelectedIndex = 0;
             ampEntry.AmpStyleDDL.SelectedIndex = 0;
             ampEntry.ProcessTypeDDL.SelectedIndex = 0;
@@ -125,9 +129,9 @@ namespace HiTrack_4_Win_PL.Forms
 
             lblEntry.Text = "Edit Amplification Entry";
             ddlEar.SelectedValue = editRow["ear"].ToString();
-            ampEntry.AmplificationTypeDDL.SelectedValue = editRow.IsNull("type") ? Guid.Empty : editRow["type"];
-            ampEntry.AmpStyleDDL.SelectedValue = editRow.IsNull("style") ? Guid.Empty : editRow["style"];
-            ampEntry.ProcessTypeDDL.SelectedValue = editRow.IsNull("processing_type") ? Guid.Empty : editRow["processing_type"];
+            CommonFunctions.SelectHeld(ampEntry.AmplificationTypeDDL, editRow.IsNull("type") ? Guid.Empty : editRow["type"], editRow["type_desc"]);
+            CommonFunctions.SelectHeld(ampEntry.AmpStyleDDL, editRow.IsNull("style") ? Guid.Empty : editRow["style"], editRow["style_desc"]);
+            CommonFunctions.SelectHeld(ampEntry.ProcessTypeDDL, editRow.IsNull("processing_type") ? Guid.Empty : editRow["processing_type"], editRow["processing_type_desc"]);
             if (!editRow.IsNull("fitter_id")) ampEntry.lckAudiologist.SelectedValue = editRow["fitter_id"];
             ampEntry.Manufacturer.Text = editRow["manufacturer"].ToString();
             ampEntry.ModelNumber.Text = editRow["model_number"].ToString();

@@ -94,16 +94,6 @@ namespace HiTrack_4_Win_PL.Forms
             ((DataTable)ddlStatus.DataSource).RejectChanges();
         }
 
-        // The lists offer only entries shown for new data entry; a held code they leave out is listed
-        // while its entry is open (RejectChanges takes it out again), so it is shown and Save keeps it.
-        private static void SelectHeld(ComboBox ddl, object code, object description)
-        {
-            DataTable codes = (DataTable)ddl.DataSource;
-            codes.RejectChanges();
-            if (codes.Select("code = '" + code + "'").Length == 0) codes.Rows.Add(code, description);
-            ddl.SelectedValue = code;
-        }
-
         private void grdEnrollment_CellDoubleClick(object sender, DataGridViewCellEventArgs e)
         {
             if (e.RowIndex < 0) return;
@@ -111,8 +101,8 @@ namespace HiTrack_4_Win_PL.Forms
 
             gbxEntry.Text = "Edit EI Services Entry";
             ddlEnrolledWith.SelectedValue = editRow["with_party_id"];
-            SelectHeld(ddlService, editRow["service"], editRow["ServiceDesc"]);
-            SelectHeld(ddlStatus, editRow["status"], editRow["StatusDesc"]);
+            CommonFunctions.SelectHeld(ddlService, editRow["service"], editRow["ServiceDesc"]);
+            CommonFunctions.SelectHeld(ddlStatus, editRow["status"], editRow["StatusDesc"]);
             // A stored date outside the picker's range widens the range instead of failing.
             DateTime enrolled = (DateTime)editRow["date_enrolled"];
             if (enrolled < dtpDateEnrolled.MinDate) dtpDateEnrolled.MinDate = enrolled;

@@ -96,6 +96,7 @@ namespace HiTrack_4_Win_PL.Forms
                 blank["description"] = "[blank]";
                 blank["code"] = Guid.Empty;
                 dt.Rows.InsertAt(blank, 0);
+                blank.AcceptChanges();
             }
             ddl.DataSource = dt;
             ddl.DisplayMember = "description";
@@ -170,6 +171,9 @@ namespace HiTrack_4_Win_PL.Forms
             editID = Guid.Empty;
             gbxEntry.Text = "Add Hearing Disposition";
             ddlEar.Enabled = true;
+            ((DataTable)ddlTypeOfLoss.DataSource).RejectChanges();
+            ((DataTable)ddlDegreeOfLoss.DataSource).RejectChanges();
+            ((DataTable)ddlConfigurationOfLoss.DataSource).RejectChanges();
             ddlDegreeOfLoss.SelectedValue = Guid.Empty;
             ddlConfigurationOfLoss.SelectedValue = Guid.Empty;
             dtpDateEvaluated.Value = DateTime.Today;
@@ -189,9 +193,9 @@ namespace HiTrack_4_Win_PL.Forms
             gbxEntry.Text = "Edit Hearing Disposition";
             ddlEar.SelectedValue = dr["ear"].ToString().Substring(0, 1);
             ddlEar.Enabled = false;
-            if (!dr.IsNull("disposition_type")) ddlTypeOfLoss.SelectedValue = dr["disposition_type"];
-            ddlDegreeOfLoss.SelectedValue = dr.IsNull("degree_of_loss") ? Guid.Empty : dr["degree_of_loss"];
-            ddlConfigurationOfLoss.SelectedValue = dr.IsNull("configuration_of_loss") ? Guid.Empty : dr["configuration_of_loss"];
+            if (!dr.IsNull("disposition_type")) CommonFunctions.SelectHeld(ddlTypeOfLoss, dr["disposition_type"], dr["Disposition_Type_description"]);
+            CommonFunctions.SelectHeld(ddlDegreeOfLoss, dr.IsNull("degree_of_loss") ? Guid.Empty : dr["degree_of_loss"], dr["Degree_of_Loss_description"]);
+            CommonFunctions.SelectHeld(ddlConfigurationOfLoss, dr.IsNull("configuration_of_loss") ? Guid.Empty : dr["configuration_of_loss"], dr["Configuration_of_Loss_description"]);
             if (!dr.IsNull("confirmed_by_person_id")) lckAudiologist.SelectedValue = dr["confirmed_by_person_id"];
             if (dr.Table.Columns.Contains("date_evaluated") && !dr.IsNull("date_evaluated"))
                 dtpDateEvaluated.Value = (DateTime)dr["date_evaluated"];
