@@ -217,17 +217,46 @@ namespace WinPL.Tests
         {
             using (MergeData form = Resolve(WaitingBaby("V" + Guid.NewGuid().ToString("N").Substring(0, 9), "LR")))
             {
-                PendingDataBrowse browse = (PendingDataBrowse)Field(form, "pendingDataBrowse1");
-                ((CheckBox)Field(browse, "chkDependantDataView")).Checked = false;
-                TreeView tree = (TreeView)Field(browse, "tvwPending");
-                DataGrid grid = (DataGrid)Field(browse, "dgPreviewPending");
-                MethodInfo down = typeof(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic | BindingFlags.Instance);
-                Action<int> click = row => { Rectangle cell = grid.GetCellBounds(row, 0); down.Invoke(grid, new object[] { new MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + 2, 0) }); };
-                TreeNode[] all = tree.Nodes.Cast<TreeNode>().SelectMany(n => n.Nodes.Cast<TreeNode>()).ToArray();
-                tree.SelectedNode = all.Single(n => n.Text == "Test: Imported (2)");
-                MessageBoxes(() => click(1));
-                tree.SelectedNode = all.Single(n => n.Text.StartsWith("Baby: Waiting"));
-                MessageBoxes(() => click(0));
+                DataGrid grid;
+                Action<string, int> click = CategoryView(form, out grid);
+                click("Test: Imported (2)", 1);
+                click("Baby: Waiting", 0);
+                Assert.Equal(0, grid.CurrentRowIndex);
+            }
+        }
+
+        // "Organize Pending Records by Baby" unticked: a click on the category whose name starts
+        // as given, then on the row given in its list.
+        private static Action<string, int> CategoryView(MergeData form, out DataGrid list)
+        {
+            PendingDataBrowse browse = (PendingDataBrowse)Field(form, "pendingDataBrowse1");
+            ((CheckBox)Field(browse, "chkDependantDataView")).Checked = false;
+            TreeView tree = (TreeView)Field(browse, "tvwPending");
+            DataGrid grid = list = (DataGrid)Field(browse, "dgPreviewPending");
+            MethodInfo down = typeof(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic | BindingFlags.Instance);
+            TreeNode[] all = tree.Nodes.Cast<TreeNode>().SelectMany(n => n.Nodes.Cast<TreeNode>()).ToArray();
+            return (category, row) =>
+            {
+                tree.SelectedNode = all.Single(n => n.Text.StartsWith(category));
+                Rectangle cell = grid.GetCellBounds(row, 0);
+                MessageBoxes(() => down.Invoke(grid, new object[] { new MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + 2, 0) }));
+            };
+        }
+
+        // Resolve..., the category view, the baby's only row discarded: a click into the emptied
+        // list, then a click on the test's row picks it.
+        [Fact]
+        public void TheEmptiedListTakesAClickAndAnotherCategorysRowIsPicked()
+        {
+            string last = "E" + Guid.NewGuid().ToString("N").Substring(0, 9);
+            using (MergeData form = Resolve(WaitingBaby(last)))
+            {
+                DataGrid grid;
+                Action<string, int> click = CategoryView(form, out grid);
+                click("Baby: Waiting", 0);
+                MessageBoxes(() => Handle(form, "pendingDataBrowse1_DeleteRow_Clicked", ((Merger)Field(form, "merger")).GetMergeDataSet.Tables["Baby"].Select("last_name = '" + last + "x'").Single(), 3));
+                typeof(Control).GetMethod("OnEnter", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(grid, new object[] { EventArgs.Empty });
+                click("Test: ", 0);
                 Assert.Equal(0, grid.CurrentRowIndex);
             }
         }

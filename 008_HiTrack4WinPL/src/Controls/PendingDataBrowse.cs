@@ -1630,6 +1630,8 @@ namespace HiTrack_4_Win_PL.Controls
 				all_status_for_folder_override = FillObjectPreviewDataSet(pkeys);
 
 				// reload grid, btw, since we now have some data...
+				// The grid is read-only: with no new row Mono's grid edits no row of a list left empty.
+				ObjectPreview.Tables[0].DefaultView.AllowNew = false;
 				dgPreviewPending.DataSource = ObjectPreview.Tables[0];
 
 				MainForm.ShowUserWaitUI(false);
