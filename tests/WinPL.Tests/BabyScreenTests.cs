@@ -116,113 +116,86 @@ namespace WinPL.Tests
             }
         }
 
-        // EI Services, an entry whose service is no longer shown (Pick Lists, "Showed" unticked):
-        // opened, it shows that service, so Save keeps it; New offers it no more.
+        // A held code its list leaves out (Pick Lists, "Showed" unticked, or obsoleted in Settings): the
+        // entry opened shows it, so Save keeps it; New offers it no more.
+        private static void AHeldCodeIsShownUntilNew(string codeTable, bool obsoleted, Func<Form> open, Func<Form, DataTable> entries,
+            Action<DataRow, Guid> fill, string doubleClick, Func<Form, ComboBox> box)
+        {
+            CodeTable codes = new CodeTable(TestDb.ConnectionString, "admin", 60);
+            Guid code = Guid.NewGuid();
+            codes.codeTableInsert(code, "", "Held " + code.ToString("N").Substring(0, 8), obsoleted ? DateTime.Today : new DateTime(1900, 1, 1), (short)(obsoleted ? 1 : 0), codeTable);
+            try
+            {
+                using (Form form = open())
+                {
+                    form.Show();
+                    DataRow held = entries(form).NewRow();
+                    held["id"] = Guid.NewGuid();
+                    fill(held, code);
+                    entries(form).Rows.Add(held);
+                    Call(form, doubleClick, new DataGridViewCellEventArgs(0, 0));
+                    Assert.Equal<object>(code, box(form).SelectedValue);
+                    Call(form, "btnNew_Click");
+                    Assert.Empty(((DataTable)box(form).DataSource).Select("code = '" + code + "'"));
+                }
+            }
+            finally
+            {
+                codes.codeTableDelete(code, codeTable);
+            }
+        }
+
+        // EI Services, an entry whose service is no longer shown.
         [Fact]
         public void AnEIEntryShowsItsUnshownService()
         {
             Guid baby = OpenBaby();
             MainForm.Session.Baby.DOB = DateTime.Today.AddMonths(-1);
-            CodeTable codes = new CodeTable(TestDb.ConnectionString, "admin", 60);
-            Guid code = Guid.NewGuid();
-            codes.codeTableInsert(code, "", "Unshown " + code.ToString("N").Substring(0, 8), new DateTime(1900, 1, 1), 0, "Service_Type");
-            try
-            {
-                using (EIServicesForm form = new EIServicesForm())
+            AHeldCodeIsShownUntilNew("Service_Type", false, () => new EIServicesForm(),
+                form => ((DataSet)Field(form, "dsEnrollment")).Tables["Enrollment"],
+                (held, code) =>
                 {
-                    form.Show();
-                    DataTable entries = ((DataSet)Field(form, "dsEnrollment")).Tables["Enrollment"];
-                    DataRow held = entries.NewRow();
-                    held["id"] = held["with_party_id"] = held["status"] = Guid.NewGuid();
+                    held["with_party_id"] = held["status"] = Guid.NewGuid();
                     held["baby_id"] = baby;
                     held["service"] = code;
                     held["ServiceDesc"] = "Unshown";
                     held["StatusDesc"] = held["private_fund"] = "";
                     held["date_enrolled"] = DateTime.Today;
-                    entries.Rows.Add(held);
-                    ComboBox service = (ComboBox)Field(form, "ddlService");
-                    Call(form, "grdEnrollment_CellDoubleClick", new DataGridViewCellEventArgs(0, 0));
-                    Assert.Equal<object>(code, service.SelectedValue);
-                    Call(form, "btnNew_Click");
-                    Assert.Empty(((DataTable)service.DataSource).Select("code = '" + code + "'"));
-                }
-            }
-            finally
-            {
-                codes.codeTableDelete(code, "Service_Type");
-            }
+                }, "grdEnrollment_CellDoubleClick", form => (ComboBox)Field(form, "ddlService"));
         }
 
-        // Hearing Disposition, a disposition whose type of loss is no longer shown (Pick Lists, "Showed"
-        // unticked): opened, it shows that type, so Save keeps it; New offers it no more.
+        // Hearing Disposition, a disposition whose type of loss is no longer shown.
         [Fact]
         public void ADispositionShowsItsUnshownTypeOfLoss()
         {
             Guid baby = OpenBaby();
-            CodeTable codes = new CodeTable(TestDb.ConnectionString, "admin", 60);
-            Guid code = Guid.NewGuid();
-            codes.codeTableInsert(code, "", "Unshown " + code.ToString("N").Substring(0, 8), new DateTime(1900, 1, 1), 0, "Disposition_Type");
-            try
-            {
-                using (HearingDispositionForm form = new HearingDispositionForm())
+            AHeldCodeIsShownUntilNew("Disposition_Type", false, () => new HearingDispositionForm(),
+                form => (DataTable)((DataGridView)Field(form, "grdHistory")).DataSource,
+                (held, code) =>
                 {
-                    form.Show();
-                    DataTable history = (DataTable)((DataGridView)Field(form, "grdHistory")).DataSource;
-                    DataRow held = history.NewRow();
-                    held["id"] = Guid.NewGuid();
                     held["baby_id"] = baby;
                     held["ear"] = "L";
                     held["confirmed"] = "N";
                     held["disposition_type"] = code;
                     held["degree_of_loss"] = Guid.Empty;
                     held["Disposition_Type_description"] = "Unshown";
-                    history.Rows.Add(held);
-                    ComboBox type = (ComboBox)Field(form, "ddlTypeOfLoss");
-                    Call(form, "grdHistory_CellDoubleClick", new DataGridViewCellEventArgs(0, 0));
-                    Assert.Equal<object>(code, type.SelectedValue);
-                    Call(form, "btnNew_Click");
-                    Assert.Empty(((DataTable)type.DataSource).Select("code = '" + code + "'"));
-                }
-            }
-            finally
-            {
-                codes.codeTableDelete(code, "Disposition_Type");
-            }
+                }, "grdHistory_CellDoubleClick", form => (ComboBox)Field(form, "ddlTypeOfLoss"));
         }
 
-        // Amplification, an entry whose type is obsoleted (Settings, pick lists): opened, it shows that
-        // type, so Save keeps it; New offers it no more.
+        // Amplification, an entry whose type is obsoleted.
         [Fact]
         public void AnAmplificationEntryShowsItsObsoletedType()
         {
             Guid baby = OpenBaby();
-            CodeTable codes = new CodeTable(TestDb.ConnectionString, "admin", 60);
-            Guid code = Guid.NewGuid();
-            codes.codeTableInsert(code, "", "Obsoleted " + code.ToString("N").Substring(0, 8), DateTime.Today, 1, "Amplification_Type");
-            try
-            {
-                using (AmplificationForm form = new AmplificationForm())
+            AHeldCodeIsShownUntilNew("Amplification_Type", true, () => new AmplificationForm(),
+                form => ((DataSet)Field(form, "dsAmplification")).Tables["Amplification"],
+                (held, code) =>
                 {
-                    form.Show();
-                    DataTable entries = ((DataSet)Field(form, "dsAmplification")).Tables["Amplification"];
-                    DataRow held = entries.NewRow();
-                    held["id"] = Guid.NewGuid();
                     held["baby_id"] = baby;
                     held["ear"] = "L";
                     held["type"] = code;
                     held["type_desc"] = "Obsoleted";
-                    entries.Rows.Add(held);
-                    AddAmplificationControl entry = (AddAmplificationControl)Field(form, "ampEntry");
-                    Call(form, "grdAmplification_CellDoubleClick", new DataGridViewCellEventArgs(0, 0));
-                    Assert.Equal<object>(code, entry.AmplificationTypeDDL.SelectedValue);
-                    Call(form, "btnNew_Click");
-                    Assert.Empty(((DataTable)entry.AmplificationTypeDDL.DataSource).Select("code = '" + code + "'"));
-                }
-            }
-            finally
-            {
-                codes.codeTableDelete(code, "Amplification_Type");
-            }
+                }, "grdAmplification_CellDoubleClick", form => ((AddAmplificationControl)Field(form, "ampEntry")).AmplificationTypeDDL);
         }
 
         // Hearing Disposition, Save with Degree of Loss left [blank]: the program says it cannot be
