@@ -342,6 +342,7 @@ Public Module Common
             Case "WSImporter"
                 Dim importer As New WSImporter(WebServiceUrl("WSImporter.asmx"))
                 importer.CookieContainer = WebServiceCookies(session)
+                importer.Timeout = CType(WebConfigurationManager.AppSettings("CleanUpMergeTimeout"), Int16) * 1000
                 Return importer
             Case Else
                 Throw New ArgumentException("No business object is named " & name & ".", "name")

@@ -209,6 +209,14 @@ Public Class WebPLTests
         Assert.NotSame(first, Common.GetBLObject("Contacts", context.Session, 1, Guid.NewGuid, "B", "A"))
     End Sub
 
+    ' Import and Merge's import call waits as long as its merge call: the importer proxy takes the
+    ' merge timeout of the site's settings (the test folder's Web.config, as 007's), not the default 100 s.
+    <Fact>
+    Public Sub ImporterProxy_TakesTheMergeTimeout()
+        Dim importer As WSImporter = Common.GetBLObject("WSImporter", SignedInPage().Session)
+        Assert.Equal(600000, importer.Timeout)
+    End Sub
+
     ' Every entry of the report list opens its launcher: none goes to the user defined report
     ' launcher with an id that is not a saved report's (Guid).
     <Fact>
@@ -478,6 +486,7 @@ Public Class WebPLTests
         Common.ConnectionString = TestDb.ConnectionString
         AppDomain.CurrentDomain.SetData(".appVPath", "/")
         AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory)
+        AppDomain.CurrentDomain.SetData(".:!MonoAspNetHostedApp!:.", "yes") ' the test folder's Web.config is read as the site's
         Dim context As New System.Web.HttpContext(New System.Web.HttpRequest("", "http://localhost/", If(postBack, "__EVENTTARGET=", query)), New System.Web.HttpResponse(New IO.StringWriter))
         System.Web.SessionState.SessionStateUtility.AddHttpSessionStateToContext(context, New System.Web.SessionState.HttpSessionStateContainer("s",
             New System.Web.SessionState.SessionStateItemCollection, New System.Web.HttpStaticObjectsCollection, 20, True,
