@@ -214,7 +214,7 @@ Public Class WebPLTests
     <Fact>
     Public Sub ImporterProxy_TakesTheMergeTimeout()
         Dim importer As WSImporter = Common.GetBLObject("WSImporter", SignedInPage().Session)
-        Assert.Equal(600000, importer.Timeout)
+        Assert.Equal(1800000, importer.Timeout)
     End Sub
 
     ' Every entry of the report list opens its launcher: none goes to the user defined report
