@@ -215,7 +215,7 @@ Partial Public Class Merger
         ' caller.
         drwMergeView = DirectCast(mdsViews.Merge_View.Select("id = " & intMergeViewID.ToString)(0), Merge_ViewRow)
 
-        drowMergeToDelete = dsMergeDataSetwithSingleMergeTableAndRow.Tables(drwMergeView.view_name).Rows(0)
+        drowMergeToDelete = dsMergeDataSetwithSingleMergeTableAndRow.Tables(GetBaseDataBaseTableName(drwMergeView, True)).Rows(0)
         Return DeleteMergeRow(drowMergeToDelete, intMergeViewID, blnCommitNow, strMessage)
 
     End Function
@@ -238,7 +238,7 @@ Partial Public Class Merger
             hKeys.GetValuesFromRow(drwMergeToDelete)
             FillMergeDataSetDependencies(hKeys, drwMergeView, "")
 
-            arrDeleteRows = mdsMerge.Tables(drwMergeView.view_name).Select(hKeys.GetQueryString(True, ""))
+            arrDeleteRows = mdsMerge.Tables(GetBaseDataBaseTableName(drwMergeView, True)).Select(hKeys.GetQueryString(True, ""))
             ' Zero or several matches leave the data untouched and set strMessage, but the
             ' function still returns True. Callers can only tell this case apart by strMessage.
             If arrDeleteRows.Length = 1 Then
@@ -272,7 +272,7 @@ Partial Public Class Merger
                 arrDeleteRows(0).Delete()
                 ' The delete is written at once with the batch_id parameter, whatever blnCommitNow
                 ' says.
-                mdsMerge.UpdateWithParams(hTDeleteParams, drwMergeView.view_name)
+                mdsMerge.UpdateWithParams(hTDeleteParams, GetBaseDataBaseTableName(drwMergeView, True))
             Else
                 strMessage = "Cannot find row to delete"
             End If

@@ -272,6 +272,25 @@ Public Class DbMergeTests
         Assert.Equal(2, TestsOfBaby(last, "Dana"))
     End Sub
 
+    ' The merge staff discard a waiting baby's medical id (Discard Incoming Record; 007's Details sends
+    ' the row as a one-row set): the staged row leaves the batch.
+    <Fact>
+    Public Sub AWaitingBabysMedicalIdDiscardedLeavesTheBatch()
+        Dim last As String = UniqueName()
+        Dim msg As String = ""
+        Dim first As Guid = Import(ScreeningFile({last & "1", last, "Dana", "2026-09-01T08:30:00", "L", "Pass", "2026-09-02T09:00:00"}))
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(first, False, False, Level, msg))
+        Dim twin As Guid = Import(ScreeningFile({last & "2", last, "Ella", "2026-09-01T08:30:00", "R", "Pass", "2026-09-02T09:30:00"}))
+        Dim staff As Merger = NewMerger()
+        Assert.Equal(Merger.BatchStatus.WaitingForManualResolution, staff.ExecuteBatchMerge(twin, False, False, Level, msg))
+
+        Dim ids As DataTable = staff.GetMergeDataSetByStatus(twin, Merger.MergeRowStatus.Imported, 0, msg, True, "Baby_Medical_ID").Tables("Person_Assigned_Medical_ID")
+        Dim sent As New DataSet()
+        sent.Tables.Add(ids.Copy())
+        Assert.True(staff.DeleteMergeRow(sent, Merger.MergeViews.Baby_Medical_ID, True, msg), msg)
+        Assert.Equal(0, CInt(Scalar("select count(*) from HT4Merge..Person_Assigned_Medical_ID_for_Birth_at_Facility where batch_id = @p0", twin.ToString)))
+    End Sub
+
     ' The silent merge (the client's MERGE command line) copies the merge source's file into the
     ' program's Merge folder, imports and merges it, and renames both copies .old.
     <Fact>
