@@ -472,12 +472,13 @@ Partial Public Class Merger
     Private Sub OpenLogFile()
         CloseLogFile()
         If mstrLogFilePath <> "" Then
-            mintLogFileNumber = FreeFile()
+            Dim intFileNumber As Integer = FreeFile()
             If IO.File.Exists(mstrLogFilePath) Then
-                FileSystem.FileOpen(mintLogFileNumber, mstrLogFilePath, OpenMode.Append)
+                FileSystem.FileOpen(intFileNumber, mstrLogFilePath, OpenMode.Append)
             Else
-                FileSystem.FileOpen(mintLogFileNumber, mstrLogFilePath, OpenMode.Output)
+                FileSystem.FileOpen(intFileNumber, mstrLogFilePath, OpenMode.Output)
             End If
+            mintLogFileNumber = intFileNumber
         End If
     End Sub
 

@@ -187,6 +187,23 @@ Public Class DbMergeTests
         Assert.Contains("view #8" & vbTab & "OAE-X", File.ReadAllText(Folder & "merge.log"))
     End Sub
 
+    ' Review's loader meeting an unknown code while an import or merge run holds the log logs nothing
+    ' then; once the log is free it logs the next one and lets go of the log again.
+    <Fact>
+    Public Sub ReviewMeetingTheLogHeldElsewhereLetsGoOfItOnceItIsFree()
+        Dim loader As New Merger(Main, Merge, MainFacility, Default2Stage, Folder & "merge.log", Level, "deploader"), msg As String = "", nice As String = ""
+        Directory.CreateDirectory(Folder)
+        loader.SetFacility(MainFacility, MainFacility, Default2Stage, True, "deploader")
+        Assert.True(loader.InitDBObjects(msg), msg)
+        loader.LoadCodeTableValues(True, True)
+        Using File.Open(Folder & "merge.log", FileMode.Append, FileAccess.Write, FileShare.None)
+            loader.TranslateCodeValuesForField("test_type", "OAE-Y", nice, 8, True, True)
+        End Using
+        Assert.Equal(Merger.MergeRowStatus.UnknownCodes, loader.TranslateCodeValuesForField("test_type", "OAE-Z", nice, 8, True, True))
+        File.Open(Folder & "merge.log", FileMode.Append, FileAccess.Write, FileShare.None).Close()
+        Assert.Contains("view #8" & vbTab & "OAE-Z", File.ReadAllText(Folder & "merge.log"))
+    End Sub
+
     ' A baby merged with a pass in both ears takes the protocol's automatic transitions on.
     <Fact>
     Public Sub AMergedBabyThatPassedBothEarsLeavesNeedInpatientScreening()
