@@ -233,12 +233,8 @@ Public Class DbMergeTests
     Public Sub APossibleMatchWaitsForManualMergeAndIsAddedAsANewBaby()
         Dim last As String = UniqueName()
         Dim msg As String = ""
-        Dim first As Guid = Import(ScreeningFile({last & "1", last, "Dana", "2026-09-01T08:30:00", "L", "Pass", "2026-09-02T09:00:00"}))
-        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(first, False, False, Level, msg))
-
-        Dim twin As Guid = Import(ScreeningFile({last & "2", last, "Ella", "2026-09-01T08:30:00", "R", "Pass", "2026-09-02T09:30:00"}))
-        Dim staff As Merger = NewMerger()
-        Assert.Equal(Merger.BatchStatus.WaitingForManualResolution, staff.ExecuteBatchMerge(twin, False, False, Level, msg))
+        Dim first As Guid, staff As Merger = NewMerger()
+        Dim twin As Guid = WaitingTwinBatch(last, staff, first)
         Assert.Equal(0, CInt(Scalar("select count(*) from Baby where last_name = @p0 and first_name = 'Ella'", last)))
         ' listed with its rows to merge among the batches waiting to be resolved; the merged first batch is not
         Dim listed As DataTable = NewMerger().GetFacilityBatchPendingCounts(Date.Now.AddDays(-300)).Tables("Import_Batch")
@@ -267,17 +263,25 @@ Public Class DbMergeTests
         Assert.Contains(fields, Function(f) f("merge_field").ToString = "test_type")
     End Sub
 
+    ' Dana's batch merged, then her twin Ella's (the same last name and birth date, another first
+    ' name): Ella is only a possible match, so the staff's merge of her batch waits.
+    Private Function WaitingTwinBatch(last As String, staff As Merger, Optional ByRef first As Guid = Nothing) As Guid
+        Dim msg As String = ""
+        first = Import(ScreeningFile({last & "1", last, "Dana", "2026-09-01T08:30:00", "L", "Pass", "2026-09-02T09:00:00"}))
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(first, False, False, Level, msg))
+        Dim twin As Guid = Import(ScreeningFile({last & "2", last, "Ella", "2026-09-01T08:30:00", "R", "Pass", "2026-09-02T09:30:00"}))
+        Assert.Equal(Merger.BatchStatus.WaitingForManualResolution, staff.ExecuteBatchMerge(twin, False, False, Level, msg))
+        Return twin
+    End Function
+
     ' The merge staff take a possible match's candidate (Use This Candidate): the baby is the first
     ' batch's, and the next merge of the batch gives it the screening.
     <Fact>
     Public Sub APossibleMatchMergedIntoItsCandidateTakesItsScreening()
         Dim last As String = UniqueName()
         Dim msg As String = ""
-        Dim first As Guid = Import(ScreeningFile({last & "1", last, "Dana", "2026-09-01T08:30:00", "L", "Pass", "2026-09-02T09:00:00"}))
-        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(first, False, False, Level, msg))
-        Dim twin As Guid = Import(ScreeningFile({last & "2", last, "Ella", "2026-09-01T08:30:00", "R", "Pass", "2026-09-02T09:30:00"}))
         Dim staff As Merger = NewMerger()
-        Assert.Equal(Merger.BatchStatus.WaitingForManualResolution, staff.ExecuteBatchMerge(twin, False, False, Level, msg))
+        Dim twin As Guid = WaitingTwinBatch(last, staff)
 
         Dim waiting As HT4MergeDataSet = staff.GetMergeDataSetByStatus(twin, Merger.MergeRowStatus.WaitingForManualResolution, 0, msg, False, "Baby")
         Dim missing As Long
@@ -295,11 +299,8 @@ Public Class DbMergeTests
     Public Sub AWaitingBabysMedicalIdDiscardedLeavesTheBatch()
         Dim last As String = UniqueName()
         Dim msg As String = ""
-        Dim first As Guid = Import(ScreeningFile({last & "1", last, "Dana", "2026-09-01T08:30:00", "L", "Pass", "2026-09-02T09:00:00"}))
-        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(first, False, False, Level, msg))
-        Dim twin As Guid = Import(ScreeningFile({last & "2", last, "Ella", "2026-09-01T08:30:00", "R", "Pass", "2026-09-02T09:30:00"}))
         Dim staff As Merger = NewMerger()
-        Assert.Equal(Merger.BatchStatus.WaitingForManualResolution, staff.ExecuteBatchMerge(twin, False, False, Level, msg))
+        Dim twin As Guid = WaitingTwinBatch(last, staff)
 
         Dim ids As DataTable = staff.GetMergeDataSetByStatus(twin, Merger.MergeRowStatus.Imported, 0, msg, True, "Baby_Medical_ID").Tables("Person_Assigned_Medical_ID")
         Dim sent As New DataSet()
