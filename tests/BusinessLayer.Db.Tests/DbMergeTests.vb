@@ -173,15 +173,21 @@ Public Class DbMergeTests
         Assert.IsType(Of Date)(Scalar("select finished_datetime from merge_history_for_facility where batch_id = @p0", batch.ToString))
     End Sub
 
-    ' Review's loader (007's ManualMerge) logs an unknown test type and lets go of the log, which the
-    ' next import or merge opens.
-    <Fact>
-    Public Sub ReviewLogsAnUnknownCodeAndLetsGoOfTheLog()
-        Dim loader As New Merger(Main, Merge, MainFacility, Default2Stage, Folder & "merge.log", Level, "deploader"), msg As String = "", nice As String = ""
+    ' Review's loader (007's ManualMerge): the facility's merger with its log and code tables.
+    Private Function ReviewLoader() As Merger
+        Dim loader As New Merger(Main, Merge, MainFacility, Default2Stage, Folder & "merge.log", Level, "deploader"), msg As String = ""
         Directory.CreateDirectory(Folder)
         loader.SetFacility(MainFacility, MainFacility, Default2Stage, True, "deploader")
         Assert.True(loader.InitDBObjects(msg), msg)
         loader.LoadCodeTableValues(True, True)
+        Return loader
+    End Function
+
+    ' Review's loader (007's ManualMerge) logs an unknown test type and lets go of the log, which the
+    ' next import or merge opens.
+    <Fact>
+    Public Sub ReviewLogsAnUnknownCodeAndLetsGoOfTheLog()
+        Dim loader As Merger = ReviewLoader(), nice As String = ""
         Assert.Equal(Merger.MergeRowStatus.UnknownCodes, loader.TranslateCodeValuesForField("test_type", "OAE-X", nice, 8, True, True))
         File.Open(Folder & "merge.log", FileMode.Append, FileAccess.Write, FileShare.None).Close()
         Assert.Contains("view #8" & vbTab & "OAE-X", File.ReadAllText(Folder & "merge.log"))
@@ -191,11 +197,7 @@ Public Class DbMergeTests
     ' then; once the log is free it logs the next one and lets go of the log again.
     <Fact>
     Public Sub ReviewMeetingTheLogHeldElsewhereLetsGoOfItOnceItIsFree()
-        Dim loader As New Merger(Main, Merge, MainFacility, Default2Stage, Folder & "merge.log", Level, "deploader"), msg As String = "", nice As String = ""
-        Directory.CreateDirectory(Folder)
-        loader.SetFacility(MainFacility, MainFacility, Default2Stage, True, "deploader")
-        Assert.True(loader.InitDBObjects(msg), msg)
-        loader.LoadCodeTableValues(True, True)
+        Dim loader As Merger = ReviewLoader(), nice As String = ""
         Using File.Open(Folder & "merge.log", FileMode.Append, FileAccess.Write, FileShare.None)
             loader.TranslateCodeValuesForField("test_type", "OAE-Y", nice, 8, True, True)
         End Using
