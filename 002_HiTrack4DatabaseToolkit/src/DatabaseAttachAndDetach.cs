@@ -43,7 +43,7 @@ namespace HiTrack_4_Database_Toolkit
             // 'create database HT4TEST on primary (filename = 'C:\HT4TEST_data.mdf'), (filename = 'C:\HT4TEST_log.ldf') for attach'
             try
             {
-                sqlCommand = "create database " + DatabaseName + " on primary (filename = '" + FullPathToFile + "') for attach";
+                sqlCommand = "create database " + QuoteIdentifier(DatabaseName) + " on primary (filename = " + QuoteLiteral(FullPathToFile) + ") for attach";
                 dcMasterConnection.ExecuteNonQuery(sqlCommand);
             }
             catch ( Exception ex )
@@ -66,7 +66,7 @@ namespace HiTrack_4_Database_Toolkit
 		            string badFileName = errorMessage.Substring(endIndex, errorMessage.ToLower().LastIndexOf("ndf") + 3 - endIndex);
 		            endIndex = (FullPathToFile.LastIndexOf(@"\") + 1);
 		            string actualFileName = FullPathToFile.Remove(endIndex, FullPathToFile.Length - endIndex) + badFileName;
-		            sqlCommand = sqlCommand.Insert(sqlCommand.LastIndexOf(" for attach"), ", (filename = '" + actualFileName + "')");
+		            sqlCommand = sqlCommand.Insert(sqlCommand.LastIndexOf(" for attach"), ", (filename = " + QuoteLiteral(actualFileName) + ")");
 		            try
 		            {
 			            dcMasterConnection.ExecuteNonQuery(sqlCommand);
@@ -87,7 +87,7 @@ namespace HiTrack_4_Database_Toolkit
 		            string badFileName = errorMessage.Substring(endIndex, errorMessage.ToLower().LastIndexOf("ndf") + 3 - endIndex);
 		            endIndex = (FullPathToFile.LastIndexOf(@"\") + 1);
 		            string actualFileName = FullPathToFile.Remove(endIndex, FullPathToFile.Length - endIndex) + badFileName;
-		            sqlCommand = sqlCommand.Insert(sqlCommand.LastIndexOf(" for attach"), ", (filename = '" + actualFileName + "')");
+		            sqlCommand = sqlCommand.Insert(sqlCommand.LastIndexOf(" for attach"), ", (filename = " + QuoteLiteral(actualFileName) + ")");
 		            try
 		            {
 			            dcMasterConnection.ExecuteNonQuery(sqlCommand);
@@ -143,9 +143,9 @@ namespace HiTrack_4_Database_Toolkit
 
             try
             {
-                sqlCommand = "ALTER DATABASE " + DatabaseName + " SET SINGLE_USER WITH ROLLBACK IMMEDIATE";
+                sqlCommand = "ALTER DATABASE " + QuoteIdentifier(DatabaseName) + " SET SINGLE_USER WITH ROLLBACK IMMEDIATE";
                 dcMasterConnection.ExecuteNonQuery(sqlCommand);
-                sqlCommand = "ALTER DATABASE " + DatabaseName + " SET MULTI_USER";
+                sqlCommand = "ALTER DATABASE " + QuoteIdentifier(DatabaseName) + " SET MULTI_USER";
                 dcMasterConnection.ExecuteNonQuery(sqlCommand);
             }
             catch ( Exception ex )
@@ -157,7 +157,7 @@ namespace HiTrack_4_Database_Toolkit
 
             try
             {
-                sqlCommand = "sp_detach_db '" + DatabaseName + "', 'true'";
+                sqlCommand = "sp_detach_db " + QuoteLiteral(DatabaseName) + ", 'true'";
                 dcMasterConnection.ExecuteNonQuery(sqlCommand);
             }
             catch ( Exception ex )
@@ -173,6 +173,16 @@ namespace HiTrack_4_Database_Toolkit
         #endregion
 
         #region Helper Functions
+
+        private static string QuoteIdentifier(string name)
+        {
+            return "[" + name.Replace("]", "]]") + "]";
+        }
+
+        private static string QuoteLiteral(string value)
+        {
+            return "N'" + value.Replace("'", "''") + "'";
+        }
 
         private void GenerateError(string ErrorMessage, string Details)
         {
