@@ -86,6 +86,8 @@ namespace HiTrack_4_Database_Toolkit
             DataSet dsUpdatedData = new DataSet();
 
             daLookup.SelectCommand = new SqlCommand("SELECT * FROM " + TableToUpdate, DBConnection);
+            try
+            {
             SqlCommandBuilder sqlCommandBuilder = new SqlCommandBuilder(daLookup);
 
             daLookup.Fill(dsUpdatedData);
@@ -100,8 +102,11 @@ namespace HiTrack_4_Database_Toolkit
             }
 
             daLookup.Update(dsUpdatedData.Tables[0]);
-
+            }
+            finally
+            {
             daLookup.SelectCommand = cmdLookup;
+            }
         }
 
         /// <summary>
@@ -115,7 +120,7 @@ namespace HiTrack_4_Database_Toolkit
             try
             {
                 if ( DBConnection.State != ConnectionState.Open )
-                    Initialize(DBConnection.ConnectionString);
+                    Initialize(m_ConnectionString);
 
                 Fill("sp_MShasdbaccess", ref dsValidate);
 
