@@ -86,7 +86,7 @@ namespace HiTrack_4_Database_Toolkit
 
             try
             {
-                sqlCommand = "select log.name from sys.server_principals AS log where log.name = '" + EscapeQuotes(Username) + "'";
+                sqlCommand = "select log.name from master.dbo.syslogins AS log where log.name = '" + EscapeQuotes(Username) + "'";
                 dcMasterConnection.Fill(sqlCommand, ref dsCheckLogin);
 
                 if ( dsCheckLogin.Tables[0].Rows.Count == 0 ) // Login doesnt exist.. so update it
