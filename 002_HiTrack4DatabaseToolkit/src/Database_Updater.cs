@@ -380,6 +380,8 @@ namespace HiTrack_4_Database_Toolkit {
 		}
 		private string BuildPrecisionString(string DataType, int Precision) {
 			switch (DataType.ToUpper()) {
+				case "CHAR":
+				case "NCHAR":
 				case "VARCHAR":
 				case "NVARCHAR":
 					return "(" + Precision + ")";
@@ -601,8 +603,19 @@ namespace HiTrack_4_Database_Toolkit {
 			} // while
 
 			// This could happen if the last line in the file doesn't terminate with "GO"
-			if (strCommandLine.ToString().Trim() != string.Empty)
-				dc.ExecuteNonQuery(strCommandLine.ToString());
+			if (strCommandLine.ToString().Trim() != string.Empty) {
+				if (update_temp_index) {
+					foreach (string db_name in Common.DatabaseNames)
+						strCommandLine = Common.ReplaceEx(strCommandLine, db_name, db_name + "_TEMP", false);
+				}
+				try {
+					dc.ExecuteNonQuery(strCommandLine.ToString());
+				}
+				catch (Exception ex) {
+					GenerateError("An error occured when creating the target databases.", ex.Message);
+					return false;
+				}
+			}
 
 			ScriptFile.Close();
 
@@ -650,6 +663,8 @@ namespace HiTrack_4_Database_Toolkit {
 					bcpProcess.StartInfo.FileName = "bcp";
 					bcpProcess.StartInfo.Arguments = BCPCommand;
 					bcpProcess.Start();
+					bcpProcess.BeginOutputReadLine();
+					bcpProcess.BeginErrorReadLine();
 
 					if (bcpProcess != null)
 					{
@@ -1272,8 +1287,8 @@ namespace HiTrack_4_Database_Toolkit {
 							}
 							else {
 								strNewType = TargetData.Rows[i]["TYPE_NAME"].ToString().ToUpper().Trim();
-								strNewLength = SourceColumns[0]["PRECISION"].ToString().ToUpper().Trim();
-								strNewNullable = SourceColumns[0]["NULLABLE"].ToString().ToUpper().Trim();
+								strNewLength = TargetData.Rows[i]["PRECISION"].ToString().ToUpper().Trim();
+								strNewNullable = TargetData.Rows[i]["IS_NULLABLE"].ToString().ToUpper().Trim();
 							}
 
 							// Investigate Cases that are NOT allowed
@@ -1338,8 +1353,8 @@ namespace HiTrack_4_Database_Toolkit {
 							if (iNewValue > iOldValue) {
 								// Allow nullability to be set to null.
 								LogFile.WriteLine("-- Nullability will be changed from 'NOT NULL' to 'NULL'.  DATABASE: " + dcSourceConnection.ConnectedDatabase + "  TABLE: " + TableName + "  COLUMN: " + strColumnName);
-								// BuildPrecisionString adds a length only for varchar and
-								// nvarchar.
+								// BuildPrecisionString adds a length only for char, nchar,
+								// varchar and nvarchar.
 								strCurrentCommand = "ALTER TABLE " + TableName + " ALTER COLUMN " + strColumnName + " " + SourceColumns[0]["TYPE_NAME"] + BuildPrecisionString(SourceColumns[0]["TYPE_NAME"].ToString(), (int)SourceColumns[0]["PRECISION"]) +
 									" NULL";
 								ProcessDBUExecuteNonQuery(ref dcSourceConnection, strCurrentCommand);
@@ -1602,7 +1617,14 @@ namespace HiTrack_4_Database_Toolkit {
 											   + strConstraintTargetKeys;
 							if (strConstraintDelete != "(n/a)") sqlStatement += " ON DELETE " + strConstraintDelete;
 							if (strConstraintUpdate != "(n/a)") sqlStatement += " ON UPDATE " + strConstraintUpdate;
-							ProcessDBUExecuteNonQuery(ref dcSourceConnection, sqlStatement);
+							try {
+								ProcessDBUExecuteNonQuery(ref dcSourceConnection, sqlStatement);
+							}
+							catch (Exception fkEx) {
+								if (fkEx.Message.IndexOf(" conflict ") == -1)
+									throw;
+								LogFile.WriteLine("!! A conflict occured when adding a foreign key constraint.  The constraint will not be created; the conflict will have to be manually resolved.    DATABASE: " + dcSourceConnection.ConnectedDatabase + "  TABLE: " + TableName + "  Command: " + sqlStatement + "  Details: " + fkEx.Message);
+							}
 							break;
 						default :
 							GenerateError("The constraint type was not recoginized when adding foreign constraints to a table.  DATABASE: " + dcSourceConnection.ConnectedDatabase + "  TABLE: " + TableName + "  ConstType: " + strConstraintType, string.Empty);
@@ -1708,6 +1730,7 @@ namespace HiTrack_4_Database_Toolkit {
 
 						// Any description without "nonclustered" is created as clustered. Every
 						// index is placed on PRIMARY, whatever filegroup the target used.
+						if (strIndexDescription.IndexOf("unique") != -1) sqlStatement += "UNIQUE ";
 						if (strIndexDescription.IndexOf("nonclustered") == -1) sqlStatement += "CLUSTERED ";
 						sqlStatement += "INDEX [" + dr["INDEX_NAME"].ToString() + "] ON [dbo].[" + TableName + "] (";
 						string[] strIndexColumns = dr["INDEX_KEYS"].ToString().Split(',');
@@ -1849,8 +1872,8 @@ namespace HiTrack_4_Database_Toolkit {
 				foreach (DataRow dr in ds.Tables[0].Rows) {
 					string strTypeName = dr["TYPE_NAME"].ToString();
 					strCurrentCommand += dr["COLUMN_NAME"].ToString() + " " + strTypeName;
-					// Only varchar and nvarchar get a length, so other types keep their default
-					// length.
+					// Only char, nchar, varchar and nvarchar get a length, so other types keep
+					// their default length.
 					strCurrentCommand += BuildPrecisionString(strTypeName, (int)dr["PRECISION"]);
 					if (dr["IS_NULLABLE"].ToString().ToUpper() == "YES")
 						strCurrentCommand += " null, ";
