@@ -320,10 +320,10 @@ namespace HiTrack_4_Database_Manager
 			else 
 			{
                 // Handle divide by zero errors if we are tracking actual progress and it was not set yet
-				if(!(lMaximum == lMinimum || lValue == 0))
+				if(!(lMaximum == lMinimum || lValue == lMinimum))
 				{
                     // Calculate the barwidth based on the maximum value
-                    barHeight = (int)(iBackgroundWidth * lValue / (lMaximum - lMinimum));
+                    barHeight = (int)(iBackgroundWidth * (lValue - lMinimum) / (lMaximum - lMinimum));
 
 					// Values too small to reach one pixel round down to zero and draw no bar.
 					if(barHeight != 0)
