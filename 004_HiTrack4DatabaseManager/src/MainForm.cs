@@ -1973,6 +1973,7 @@ namespace HiTrack_4_Database_Manager
 
             myProcess.StartInfo.UseShellExecute = false;
             myProcess.EnableRaisingEvents = true;
+            myProcess.SynchronizingObject = this;
             myProcess.Exited +=new EventHandler(this.MyProcess_Exited);
             this.Visible = false;
             myProcess.Start();
