@@ -914,11 +914,10 @@ namespace HiTrack_4_MergeCompanion.Common
 		/// <returns>A valid filename system string.</returns>
 		public static string Strip(string s, params string[] regex_str)
 		{
-			// Only regex_str[0] is used. In the default class, @-_ is the range '@' to '_', which
-			// includes '[', '\', ']' and '^'. A literal hyphen is not in the set, so hyphens are
-			// removed along with everything else outside it.
+			// Only regex_str[0] is used. The default class keeps whitespace, word characters,
+			// '.', apostrophe, '@', '_' and '-', and removes everything else.
 			if(regex_str == null || regex_str.Length == 0)
-				regex_str = new string[] {@"[^\s\w\.\'@-_]"};
+				regex_str = new string[] {@"[^\s\w\.\'@_-]"};
 			return Regex.Replace(s, regex_str[0], String.Empty);
 		}
 
@@ -1242,9 +1241,9 @@ namespace HiTrack_4_MergeCompanion.Common
 			if (drwSource.Table.TableName != drwDestination.Table.TableName)
 				throw new Exception("Cannot copy data row because they have different table structures");
 
-			// The bound is Count - 1, so the last column is never copied. A stop index ends the
-			// copy before that column, and the default -1 never matches.
-			for (short i=0;i<drwDestination.Table.Columns.Count - 1;i++) 
+			// A stop index ends the copy before that column, and the default -1 never matches,
+			// so the whole row is copied.
+			for (short i=0;i<drwDestination.Table.Columns.Count;i++) 
 			{
 				if (i == intStopAtColumnNumber[0])
 					break;
@@ -1691,9 +1690,9 @@ namespace HiTrack_4_MergeCompanion.Common
 		{
 			string returnValue = String.Empty;
 
-			// StartsWith tests for one backslash, but two characters are removed.
+			// Leading backslashes are removed.
 			if(RegKeyPath.StartsWith("\\")){
-				RegKeyPath = RegKeyPath.Substring(2,RegKeyPath.Length-2);
+				RegKeyPath = RegKeyPath.TrimStart('\\');
 			}
 			Microsoft.Win32.RegistryKey aKey;
 
@@ -1816,10 +1815,13 @@ namespace HiTrack_4_MergeCompanion.Common
 			string NWServerStr = ConnectionString.Substring(connSearchIndex);
 
 			connSearchIndex = NWServerStr.IndexOf("=") + 1;
-			// The value runs to the first ';' after "data source". If none follows, the length is
-			// negative and Substring throws outside the try. For example, "Data
-			// Source=MyPc\SQLEXPRESS,1433;" ends up as "mypc" after the strips below.
-			NWServerStr = NWServerStr.Substring(connSearchIndex,NWServerStr.IndexOf(";") - connSearchIndex);
+			// The value runs to the first ';' after "data source", or to the end if none follows.
+			// For example, "Data Source=MyPc\SQLEXPRESS,1433;" ends up as "mypc" after the strips
+			// below.
+			int connEndIndex = NWServerStr.IndexOf(";");
+			if (connEndIndex == -1)
+				connEndIndex = NWServerStr.Length;
+			NWServerStr = NWServerStr.Substring(connSearchIndex,connEndIndex - connSearchIndex);
 
 			// strip an instance name
 			if( NWServerStr.IndexOf("\\") != -1)
@@ -1898,11 +1900,11 @@ namespace HiTrack_4_MergeCompanion.Common
 
 		public static void RenameAndTimeStamp(string strSourceFilePathName)
 		{
-			// Every '.' in the whole path is replaced, including dots in folder names, so the
-			// target may point into a folder that does not exist. For example, "C:\x\data.xml"
+			// Every '.' in the file name is replaced; the folder part is kept as it is. For
+			// example, "C:\x\data.xml"
 			// becomes "C:\x\data_xml_", then the stamp, then ".old". hh is the 12-hour hour. Copy
 			// throws if the name already exists, as with a second call in the same second.
-			string strTargetFilePathName = strSourceFilePathName.Replace(".","_") + "_" + Microsoft.VisualBasic.Strings.Format(System.DateTime.Now, "yyyy-MM-dd-hh-mm-ss") + ".old";
+			string strTargetFilePathName = Path.Combine(Path.GetDirectoryName(strSourceFilePathName), Path.GetFileName(strSourceFilePathName).Replace(".","_")) + "_" + Microsoft.VisualBasic.Strings.Format(System.DateTime.Now, "yyyy-MM-dd-hh-mm-ss") + ".old";
 			System.IO.File.Copy(strSourceFilePathName, strTargetFilePathName);
 
 			// The source is deleted only after the copy is found on disk.
