@@ -94,6 +94,12 @@ namespace HiTrack_4_MergeCompanion
         {
             TimerOneMinute.Stop();
 
+            if (e.Error != null)
+            {
+                AppendStatusInfo("An error occurred while merging: " + e.Error.Message);
+                return;
+            }
+
             AppendStatusInfo(CreateUserTextFromBatchStatusResult(e.Result, e.m));
 
             if (e.Result == 0) // imported and merged successfully
@@ -558,6 +564,8 @@ namespace HiTrack_4_MergeCompanion
       
         private void lblSourcePath_Click(object sender, EventArgs e)
         {
+            if (this.lblSourcePath.Text.Trim() == string.Empty)
+                return;
             this.btnStart.Enabled = true;
             CommonFunctions.SafeBrowsePath(Path.GetDirectoryName(this.lblSourcePath.Text));
         }
