@@ -1010,10 +1010,9 @@ namespace HiTrack_4_Win_PL.Common
 			{
 				regex_str = new string[1];
 				// The default pattern removes anything that is not whitespace, a word character,
-				// '.', an apostrophe, or a character in the range from '@' to '_'. That range also
-				// keeps uppercase letters and '[', '\', ']' and '^'. Only regex_str[0] is ever
+				// '.', an apostrophe, '@', '_' or '-'. Only regex_str[0] is ever
 				// used.
-				regex_str[0] = @"[^\s\w\.\'@-_]";
+				regex_str[0] = @"[^\s\w\.\'@_-]";
 			}
 
 			return System.Text.RegularExpressions.Regex.Replace(s, regex_str[0], "" );
@@ -1351,19 +1350,19 @@ namespace HiTrack_4_Win_PL.Common
 
 		public static void CopyDataRow(ref DataRow drwSource, ref DataRow drwDestination, params short[] intStopAtColumnNumber)
 		{
-			if (intStopAtColumnNumber == null) intStopAtColumnNumber[0] = -1;
+			if (intStopAtColumnNumber == null || intStopAtColumnNumber.Length == 0) intStopAtColumnNumber = new short[] { -1 };
 
 			if (drwSource.Table.TableName != drwDestination.Table.TableName)
 				throw new Exception("Cannot copy data row because they have different table structures");
 
 
-			// The loop stops at Count-1, so the last column is never copied. Passing a stop column
+			// The loop covers every column. Passing a stop column
 			// ends the copy before that index. The tables only need the same TableName, not the
 			// same schema.
-			for (short i=0; i < drwDestination.Table.Columns.Count-1; i++)
+			for (short i=0; i < drwDestination.Table.Columns.Count; i++)
 			{
 				// A stop value of -1 or anything at or beyond the column range never matches, so
-				// all columns except the last are copied.
+				// all columns are copied.
 				if (i == intStopAtColumnNumber[0]) return;
                 
 				drwDestination[i] = drwSource[i];
@@ -2956,9 +2955,9 @@ namespace HiTrack_4_Win_PL.Common
 			System.Windows.DataTemplate pageFooterTemplate;
 			Xceed.Wpf.DataGrid.Views.PrintTableView PrintView = new Xceed.Wpf.DataGrid.Views.PrintTableView();
 
-			// The title header is inserted inside a single-quoted XAML attribute, so an apostrophe
-			// or '<' in the title makes parsing fail.
-			pageHeaderTemplate = (System.Windows.DataTemplate) System.Windows.Markup.XamlReader.Parse("<DataTemplate xmlns='http://schemas.microsoft.com/winfx/2006/xaml/presentation'  xmlns:x='http://schemas.microsoft.com/winfx/2006/xaml'><StackPanel><TextBlock FontSize='12' FontFamily='Arial' Text='HI*TRACK Version 4.6.4'></TextBlock><TextBlock FontSize='12' FontFamily='Arial' Text='"+ MainForm.htNav.TitleHeader +"'></TextBlock><TextBlock FontSize='10' FontFamily='Arial' Text='Generated on: " + System.DateTime.Now.ToShortDateString() + "'></TextBlock></StackPanel></DataTemplate>");
+			// The title header is inserted inside a single-quoted XAML attribute, so it is
+			// XML-escaped first.
+			pageHeaderTemplate = (System.Windows.DataTemplate) System.Windows.Markup.XamlReader.Parse("<DataTemplate xmlns='http://schemas.microsoft.com/winfx/2006/xaml/presentation'  xmlns:x='http://schemas.microsoft.com/winfx/2006/xaml'><StackPanel><TextBlock FontSize='12' FontFamily='Arial' Text='HI*TRACK Version 4.6.4'></TextBlock><TextBlock FontSize='12' FontFamily='Arial' Text='"+ System.Security.SecurityElement.Escape(MainForm.htNav.TitleHeader) +"'></TextBlock><TextBlock FontSize='10' FontFamily='Arial' Text='Generated on: " + System.DateTime.Now.ToShortDateString() + "'></TextBlock></StackPanel></DataTemplate>");
 			pageFooterTemplate = (System.Windows.DataTemplate) System.Windows.Markup.XamlReader.Parse("<DataTemplate xmlns='http://schemas.microsoft.com/winfx/2006/xaml/presentation'  xmlns:x='http://schemas.microsoft.com/winfx/2006/xaml' xmlns:xcdg='http://schemas.xceed.com/wpf/xaml/datagrid'><TextBlock Text='{xcdg:ViewBinding CurrentPageNumber}' HorizontalAlignment='Center' FontWeight='Bold' FontSize='9' /></DataTemplate>");
 
 			PrintView.PageHeaders.Add(pageHeaderTemplate);
@@ -3127,10 +3126,12 @@ namespace HiTrack_4_Win_PL.Common
 			// that it could be a named instance or have an instance port number appended to it
 			string serverName = ConnectionString.Substring(DataSourceLocation);
 			// This finds the first '=' after "data source" and reads up to the first ';' after
-			// that point. A data source given as the last item with no trailing ';' makes the
-			// length negative and Substring throws.
+			// that point. A data source given as the last item with no trailing ';' is read to
+			// the end of the string.
 			DataSourceLocation = serverName.IndexOf("=") + 1;
-			serverName = serverName.Substring(DataSourceLocation, serverName.IndexOf(";") - DataSourceLocation);
+			int DataSourceEnd = serverName.IndexOf(";");
+			if (DataSourceEnd == -1) DataSourceEnd = serverName.Length;
+			serverName = serverName.Substring(DataSourceLocation, DataSourceEnd - DataSourceLocation);
 
 			// strip off the named instance, if it's specified
 			if (serverName.IndexOf("\\") != -1) serverName = serverName.Substring(0, serverName.IndexOf("\\"));
