@@ -137,9 +137,9 @@ namespace HiTrack_4_Win_PL.Common
             // Encrypt=True.
             encrypt = false;
 
-            // The last split piece is skipped, so a pair is only read when a ';' follows it; "Data
-            // Source=x" with no trailing ';' yields nothing.
-            for (int i = 0; i < strAttributes.Length - 1; ++i)
+            // Every split piece is read, so a final pair with no trailing ';' is kept; an empty
+            // piece after a trailing ';' is ignored below.
+            for (int i = 0; i < strAttributes.Length; ++i)
             {
                 string strThisAttribute = strAttributes[i];
                 // Splitting on every '=' keeps only the text before a second '=', so a value
