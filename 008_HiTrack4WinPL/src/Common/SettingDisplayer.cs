@@ -349,7 +349,7 @@ namespace HiTrack_4_Win_PL.Common
                 }
                 else
                 {
-                  if (list.Contains(itemFilter))
+                  if (list.Count > 0)
                   {
                     for (int i = 0; i < list.Count; i++)
                     {
