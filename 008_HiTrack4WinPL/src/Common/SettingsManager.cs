@@ -269,7 +269,7 @@ namespace HiTrack_4_Win_PL.Common
 			catch(Exception ex)
 			{
 				MessageBox.Show(ex.Message);
-				return Guid.NewGuid();
+				throw;
 			}
 			finally
 			{
