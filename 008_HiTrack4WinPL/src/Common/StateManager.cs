@@ -233,8 +233,8 @@ namespace HiTrack_4_Win_PL.Common
                         }
                         else
                         {
-                            // A LockableDDL with no selection gets no entry, so any later
-                            // selection goes unnoticed, because the comparison skips missing keys.
+                            // A LockableDDL with no selection gets no entry, which the comparison
+                            // reads as no selection.
                             Object temp = ((HiTrack_4_Win_PL.Controls.LockableDDL)sub_control).SelectedValue;
                             if (temp != null)
                             {
@@ -319,10 +319,9 @@ namespace HiTrack_4_Win_PL.Common
                         break;
                     case "System.Windows.Forms.Integration.ElementHost":
                         System.Windows.Forms.Integration.ElementHost sub_coptr = (System.Windows.Forms.Integration.ElementHost)sub_control;
-                        // This is return, not continue: an empty ElementHost ends the scan of this
-                        // whole container level, so any siblings after it are never recorded.
+                        // An empty ElementHost is skipped, and the scan moves on to its siblings.
                         if(sub_coptr.Child == null)
-                            return;
+                            continue;
                         switch(sub_coptr.Child.GetType().ToString())
                         {
                             case "Xceed.Wpf.DataGrid.DataGridControl":
@@ -369,7 +368,7 @@ namespace HiTrack_4_Win_PL.Common
         /// <summary>
         /// Walks the live tree against the stored one and stops at the first difference. Controls
         /// with no stored entry, such as ones added since the snapshot or ones ignored, are never
-        /// reported as changed.
+        /// reported as changed; a LockableDDL without one is compared as having had no selection.
         /// </summary>
         private bool HasControlChanged(System.Collections.Hashtable stored_state, System.Windows.Forms.Control current_control)
         {
@@ -384,8 +383,8 @@ namespace HiTrack_4_Win_PL.Common
                     break;
                 string control_identity = sub_control.Name + (sub_control.Parent != null ? sub_control.Parent.Name : "");
                 // This tests stored_state[...] for null, which also covers both missing keys and
-                // stored null values.
-                if (sub_control == null || stored_state[control_identity] == null)
+                // stored null values. A LockableDDL goes on, as no entry means no selection.
+                if (sub_control == null || (stored_state[control_identity] == null && !(sub_control is HiTrack_4_Win_PL.Controls.LockableDDL)))
                     continue;
                 if (ignore_these != null && ignore_these.Contains(control_identity))
                 {
@@ -476,7 +475,7 @@ namespace HiTrack_4_Win_PL.Common
                         break;
                     case "System.Windows.Forms.ComboBox":
                     case "HiTrack_4_Win_PL.Controls.LockableDDL":
-                        temp1 = stored_state[control_identity].ToString();
+                        temp1 = Convert.ToString(stored_state[control_identity]);
                         temp2 = string.Empty;
                         if (sub_control is System.Windows.Forms.ComboBox)
                         {
@@ -491,9 +490,8 @@ namespace HiTrack_4_Win_PL.Common
                         }
                         else
                         {
-                            // A null here never equals the stored string, but a null selection was
-                            // never stored, so line 315 has already skipped it.
-                            temp2 = ((HiTrack_4_Win_PL.Controls.LockableDDL)sub_control).SelectedValue == null ? null : ((HiTrack_4_Win_PL.Controls.LockableDDL)sub_control).SelectedValue.ToString();
+                            // No selection compares as an empty string, as a missing entry does.
+                            temp2 = ((HiTrack_4_Win_PL.Controls.LockableDDL)sub_control).SelectedValue == null ? string.Empty : ((HiTrack_4_Win_PL.Controls.LockableDDL)sub_control).SelectedValue.ToString();
                         }
                         has_changed = !(temp1 == temp2);
                         break;
@@ -502,15 +500,18 @@ namespace HiTrack_4_Win_PL.Common
                         temp2 = ((System.Windows.Forms.DateTimePicker)sub_control).Value.ToShortDateString();
                         has_changed = !(temp1 == temp2);
                         break;
+                    case "System.Windows.Forms.NumericUpDown":
+                        temp1 = stored_state[control_identity].ToString();
+                        temp2 = ((System.Windows.Forms.NumericUpDown)sub_control).Value.ToString();
+                        has_changed = !(temp1 == temp2);
+                        break;
                     case "System.Windows.Forms.TabControl":
                     case "System.Windows.Forms.Panel":
                     case "System.Windows.Forms.GroupBox":
                     case "System.Windows.Forms.UserControl":
                     case "System.Windows.Forms.TabPage":
                     default:
-                        // Anything stored as a container must have a Hashtable here. A leaf type
-                        // listed only in StoreControlStructure (NumericUpDown, for example) lands
-                        // here and fails the cast.
+                        // Anything stored as a container must have a Hashtable here.
                         System.Collections.Hashtable stored_state1 = (System.Collections.Hashtable)stored_state[control_identity];
                         has_changed = this.HasControlChanged(stored_state1, sub_control);
                         break;
