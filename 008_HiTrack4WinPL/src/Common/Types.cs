@@ -70,7 +70,7 @@ namespace HiTrack_4_Win_PL.Common
 		{
 			// A null element counts as equal only when this table has no rows, so an empty grid
 			// matches "nothing stored"; a non-empty one never does.
-			if(m_datasource.Rows.Count == 0 && element == null)
+			if((m_datasource == null || m_datasource.Rows.Count == 0) && element == null)
 				return true;
 			else if (element == null)
 				return false;
