@@ -60,6 +60,9 @@ namespace HiTrack_4_Win_PL.Context
             m_HasRisks = false;
             m_PendingLetters = false;
             m_HasLoss = false;
+            messages = new DataTable("BabyMessages");
+            messages.Columns.Add("Message",System.Type.GetType("System.String"));
+            messages.Columns.Add("flag",System.Type.GetType("System.String"));
             // Must run after m_TrackingStatus is assigned, because it reads the new code.
             Baby_is_Deceased = tracking_status_is_deceased(m_TrackingStatus.TrackingStatusCode);
         }
