@@ -313,7 +313,15 @@ namespace HiTrack_4_Win_PL.Context {
         }
 
         public void Remove(string key) {
-            Remove(List.IndexOf(key));
+            int idx = -1;
+            for (int i = 0; i < List.Count; i++) {
+                AccessRight ar = List[i] as AccessRight;
+                if (ar != null && ar.Name == key) {
+                    idx = i;
+                    break;
+                }
+            }
+            Remove(idx);
         }
 
         public AccessRight this[int index] {
