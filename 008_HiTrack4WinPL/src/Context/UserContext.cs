@@ -27,11 +27,12 @@ namespace HiTrack_4_Win_PL.Context
         }
 
         /// <summary>
-        /// This path leaves m_AccessRights null. AccessRightsC then returns null, and
-        /// setAccessRights throws until rights are assigned.
+        /// This path starts with an empty m_AccessRights. AccessRightsC then returns null
+        /// until rights are assigned.
         /// </summary>
         internal UserContext(string user_name, System.Guid user_id, GroupCollection groups, FacilityCollection facilities)
         {
+            m_AccessRights = new AccessRightCollection();
             m_strName = user_name;
             m_gidUserId = user_id;
             m_Groups = groups;
