@@ -672,9 +672,10 @@ namespace HiTrack_4_Win_PL.Controls
                     }
                     break;
 				case 6: //Request Letter
-					// Both the property set by the host and the user's "Letters" right must allow
-					// letters. Otherwise the option list is hidden and Proceed is disabled.
-					if (this.bAllowLetters && bHasLetters)
+					// The property set by the host must allow letters, and the user needs the "Letters"
+					// and "Add New Records" rights, as for one baby's letters. Otherwise the option list
+					// is hidden and Proceed is disabled.
+					if (this.bAllowLetters && bHasLetters && bHasAdd)
 					{
 						System.Data.DataSet dsLetters = HiTrack_4_Win_PL.Forms.MainForm.Session.Facility.LetterGen.LettersForBabyState(HiTrack_4_Win_PL.Forms.MainForm.Session.Facility.Id, System.Guid.Empty);
 						HiTrack_4_Win_PL.Common.CommonFunctions.SetupDropDownList(ref this.ddlActionSpecificOption, ref dsLetters, "Letter_Is_For_State_And_Baby_Role", "title", "letter_id", "", "");
@@ -1471,7 +1472,7 @@ namespace HiTrack_4_Win_PL.Controls
                             this.addRecomActionCtl.TargetDatePck.Checked ? this.addRecomActionCtl.TargetDatePck.Date : HiTrack_4.BusinessLayer.Common.DATE_NULL,     //Target_Date,
                             this.addRecomActionCtl.ConfirmedDatePck.Checked ? this.addRecomActionCtl.ConfirmedDatePck.Date : HiTrack_4.BusinessLayer.Common.DATE_NULL,     //Confirmed_Date,
                             (System.Guid)this.addRecomActionCtl.StatusDDL.SelectedValue,   //Status_id,
-                            this.addRecomActionCtl.StatusDDL.SelectedText,  //Status_Code,
+                            this.addRecomActionCtl.StatusDDL.Text,  //Status_Code,
                             this.addRecomActionCtl.NotesBox.Text,      //Notes,
                             this.addRecomActionCtl.PersonRdo.Checked,     //Responsible_Human,
                             this.addRecomActionCtl.RespPersonLastNameBox.Text,  //Responsible_Human_Last_name,
