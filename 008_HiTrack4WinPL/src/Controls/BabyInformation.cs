@@ -702,6 +702,7 @@ namespace HiTrack_4_Win_PL.Controls
                     {
                         foundRows = dsRaceDescriptions.Tables[0].Select("code='" + dr["race_code"].ToString() + "'");
                         if (foundRows.Length != 1) MessageBox.Show("Did not find expected Race Code '" + dr["race_code"] + "' in the system Race table.", "HI*TRACK", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                        if (foundRows.Length == 0) continue;
                         // The assignment yields the source row's values, and Rows.Add(object[])
                         // copies them into a new row. Races with visibility 1 go to the visible
                         // assigned list. Any other value goes to the hidden list, which is kept so
@@ -1736,7 +1737,8 @@ namespace HiTrack_4_Win_PL.Controls
                 return false;
             }
 
-            // This flag is passed to UpdateProtocol after the save.
+            // This flag is passed to UpdateProtocol after the save as its take-automatic-transitions
+            // flag: it is set for an edited baby only, so a baby just added takes none.
             bool bBabyJustAdded = false;
             if (mode == SAVE_MODE.Edit)
                 bBabyJustAdded = true;
@@ -2313,6 +2315,7 @@ namespace HiTrack_4_Win_PL.Controls
                     }
                 }
             }
+            else return false;
             return true;
         }
 
