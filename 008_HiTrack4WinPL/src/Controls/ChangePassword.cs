@@ -51,13 +51,14 @@ namespace HiTrack_4_Win_PL.Controls
 
         /// <summary>
         /// Lets the host save on leaving the panel. With both boxes empty it returns true and saves
-        /// nothing. If either box has text, it runs the full save, and false means nothing was
-        /// saved.
+        /// nothing. If either box has text, a strong password runs the full save and a weak one
+        /// saves nothing; false means nothing was saved.
         /// </summary>
         public bool Validate()
         {
             if (txtConfirmPwd.Text != string.Empty || txtNewPwd.Text != string.Empty)
-                return SaveChangedPassword();
+                return HiTrack_4.BusinessLayer.Common.IsPasswordStrong(txtNewPwd.Text, WindowsIdentity.GetCurrent().Name.ToString())
+                    && SaveChangedPassword();
             else
                 return true;
         }
@@ -185,7 +186,7 @@ namespace HiTrack_4_Win_PL.Controls
         /// </summary>
         private void KeyboardShortcuts(KeyEventArgs e)
         {
-            if (e.KeyCode == Keys.Return)
+            if (e.KeyCode == Keys.Return && btnChange.Enabled)
                 SaveChangedPassword();
 
             // Escape cancels only while the Cancel button is shown.
