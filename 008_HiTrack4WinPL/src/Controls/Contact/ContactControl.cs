@@ -518,6 +518,12 @@ namespace HiTrack_4_Win_PL.Controls.Contact
             DataRowView dataView = (DataRowView) HTCurrencyManager.Current;
             string information = string.Empty;
             
+            if (dataView["PersonID"] == System.DBNull.Value)
+            {
+                System.Windows.Forms.MessageBox.Show(CANNOT_LOAD_CONTACT_MESSAGE, "HI*TRACK");
+                return;
+            }
+
             Guid contact_role = (Guid) dataView["contact_role_type"];
             Guid contact_id = (Guid)dataView["PersonID"];
 
