@@ -199,17 +199,20 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
 			lckAudiologist.LockedText = vwCurrentSelectedRow["Tester_FullName"].ToString();
 
 			// Find the proper value for the Result Option dropdown.
+			bool resultFound = false;
 			for(int i=1 /* Skip the first blank item. */ ; i < ddlResult.Items.Count; i++ )
 			{
-				// If no row matches, the loop ends with the last result selected rather than the
-				// blank row; only the stage loop falls back to index 0.
+				// If no row matches, the blank row is selected after the loop, as for the stage.
 				ddlResult.SelectedIndex = i;
 				// Unboxing fails if "result" is DBNull.
 				if ((Guid)ddlResult.SelectedValue == (Guid)vwCurrentSelectedRow["result"])
 				{
+					resultFound = true;
 					break;
 				}
 			}
+			if (!resultFound)
+				ddlResult.SelectedIndex = 0;
 			// Find the proper value for the Test Stage dropdown.
 			bool found = false;
 			for(int i=1 /* Skip the first blank item. */ ; i < ddlStage.Items.Count; i++ )
