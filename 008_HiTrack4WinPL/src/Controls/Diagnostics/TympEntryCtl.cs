@@ -173,14 +173,17 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics {
             lckAudiologist.SelectedValue = vwCurrentSelectedRow["screener_id"] == DBNull.Value ? Guid.Empty : (Guid)vwCurrentSelectedRow["screener_id"];
             lckAudiologist.LockedText = vwCurrentSelectedRow["Tester_FullName"].ToString();
             
-            // The search starts at 1 to skip the blank row; if no result matches, the last item
-            // stays selected.
+            // The search starts at 1 to skip the blank row; if no result matches, the blank row
+            // is selected.
+            bool resultSelected = false;
             for (int i = 1; i < ddlResult.Items.Count; i++) {
                 ddlResult.SelectedIndex = i;
                 if ((Guid)ddlResult.SelectedValue == (Guid)vwCurrentSelectedRow["result"]) {
+                    resultSelected = true;
                     break;
                 }
             }
+            if (!resultSelected) ddlResult.SelectedIndex = 0;
 
             bool stageSelected = false;
             for (int i = 1; i < ddlStage.Items.Count; i++) {
