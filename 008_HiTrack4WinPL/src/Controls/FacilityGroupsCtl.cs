@@ -925,6 +925,11 @@ namespace HiTrack_4_Win_PL.Controls
 
 		private bool Save()
 		{
+			// An entered contact that can't be saved stops the save before the group is written, so
+			// a new group is not left saved while the screen stays in Add mode.
+			if (personDetails1.PersonEntered() && !personDetails1.Validate())
+				return false;
+
 			if (action == Action.Edit)
 			{
 				// In Edit mode the combo's SelectedValue is the group's Guid from the "id" column.
@@ -958,7 +963,8 @@ namespace HiTrack_4_Win_PL.Controls
 			// Save the contact if one has been entered
 			if (personDetails1.PersonEntered())
 			{
-				SaveContact();
+				if (SaveContact() == false)
+					return false;
 			}
 
 			blnEditGrpName = false;
