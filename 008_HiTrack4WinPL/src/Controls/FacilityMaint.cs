@@ -1129,6 +1129,10 @@ namespace HiTrack_4_Win_PL.Controls
 					{
 						fdMergeSourcePath.Path=(string)row["File_Location"];
 					}
+					else
+					{
+						fdMergeSourcePath.Path="";
+					}
 					txtSourceName.Text=(string)row["EquipmentName"];
 					m_merge_source_id=(int)row["ID"];
 					// Setting SelectedValue to a type not in the list leaves the previous
