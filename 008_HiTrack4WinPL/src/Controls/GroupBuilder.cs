@@ -237,7 +237,7 @@ namespace HiTrack_4_Win_PL.Controls
 				{
 					throw new HiTrack_4.BusinessLayer.Exceptions.HiTrackException("There should be atleast one element to be selected in the group.");
 				}
-				else if (minItemsInSelectedGroup != 0 && minItemsInSelectedGroup == maxItemsInSelectedGroup)
+				else if (minItemsInSelectedGroup != 0 && value <= minItemsInSelectedGroup)
 				{
 					throw new HiTrack_4.BusinessLayer.Exceptions.HiTrackException("Maximum items to be allowed in a group should be more than Minimum items to be allowed in the group");
 				}
@@ -263,7 +263,7 @@ namespace HiTrack_4_Win_PL.Controls
 				{
 					throw new HiTrack_4.BusinessLayer.Exceptions.HiTrackException("There should be atleast one element to be selected in the group.");
 				}
-				else if (minItemsInSelectedGroup != 0 && minItemsInSelectedGroup == maxItemsInSelectedGroup)
+				else if (maxItemsInSelectedGroup != 0 && value >= maxItemsInSelectedGroup)
 				{
 					throw new HiTrack_4.BusinessLayer.Exceptions.HiTrackException("Maximum items to be allowed in a group should be more than Minimum items to be allowed in the group");
 				}
@@ -1165,7 +1165,7 @@ namespace HiTrack_4_Win_PL.Controls
 			DataRow dr,dr1;
 
 			int numberOfItemsToMove = indexes.Count;
-			for(int singleRowVal=0;singleRowVal<numberOfItemsToMove;singleRowVal++)
+			for(int singleRowVal=numberOfItemsToMove-1;singleRowVal>=0;singleRowVal--)
 			{
 				int fetchThisRow = indexes[singleRowVal];
 				if (fetchThisRow!=this.dsNotInGroup.Tables[0].Rows.Count)
