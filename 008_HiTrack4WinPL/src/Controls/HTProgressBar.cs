@@ -281,8 +281,8 @@ namespace HiTrack_4_Win_PL.Controls
 				int iPBarMaxWidth = (iBackgroundWidth);
 				// The multiplication happens in long before the division, so fractions are not
 				// lost. For example, width 296, value 30 and a 0 to 100 range give 88 pixels.
-				int iWidth = (int)(iPBarMaxWidth * lValue/(lMaximum-lMinimum));
-				if(iWidth == 0)
+				int iWidth = (int)(iPBarMaxWidth * (lValue-lMinimum)/(lMaximum-lMinimum));
+				if(iWidth <= 0)
 				{
 					DrawBorder(e.Graphics);
 					return;
