@@ -199,6 +199,9 @@ namespace HiTrack_4_Win_PL.Controls
 
             int exitCode = 0;
 
+            if (File.Exists(WordEditingTemplateFile) == false)
+                this.LoadTemplate();
+
             // OpenOnDesktop opens the .docx with its associated program. It returns null when no
             // new process was started, and exitCode then stays 0, so the change check below runs
             // at once.
