@@ -217,7 +217,7 @@ namespace HiTrack_4_Win_PL.Controls
             }
             set
             {
-                ddlList.SelectedText = value;
+                ddlList.Text = value;
             }
         }
         #endregion
