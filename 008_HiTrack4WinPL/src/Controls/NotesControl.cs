@@ -149,8 +149,8 @@ namespace HiTrack_4_Win_PL.Controls
 		{
 			System.Data.DataTable BindData;
 
-			// Nothing is filtered before the grid is bound by its first load.
-			if (property_grid.DataSource == null)
+			// Nothing is filtered before the grid is bound by its first load, or by an empty filter.
+			if (property_grid.DataSource == null || String.IsNullOrEmpty(strProperty_Name_Filter))
 				return;
 
 			BindData = (System.Data.DataTable)property_grid.DataSource;
@@ -347,15 +347,15 @@ namespace HiTrack_4_Win_PL.Controls
 				return;
             
             // Sections below pick the preselected note if it is found, and otherwise the last row.
-            props = property_data_source.Tables["procPropertySelect"];
+            props = (DataTable)property_grid.DataSource;
 
             if (props != null && props.Rows.Count > 0)
 			{
 				if (guidPreselectedNote != System.Guid.Empty)
 				{
-					for (; iCount < property_data_source.Tables["procPropertySelect"].Rows.Count; iCount++)
+					for (; iCount < props.Rows.Count; iCount++)
 					{
-						if ((System.Guid)property_data_source.Tables["procPropertySelect"].Rows[iCount]["id"] == guidPreselectedNote)
+						if (new System.Guid(props.Rows[iCount]["id"].ToString()) == guidPreselectedNote)
 						{
 							highlightItemFound = true;
 							break;
@@ -495,7 +495,8 @@ namespace HiTrack_4_Win_PL.Controls
 			//cancel editing on current entry
 			if (manager.PendingChanges)
 			{
-				Validation();
+				if (!Validation())
+					return;
 			}
 
 			// The dropdown handler is reused to enter add mode for whatever category is currently
