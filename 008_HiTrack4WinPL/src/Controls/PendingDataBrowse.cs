@@ -2013,7 +2013,7 @@ namespace HiTrack_4_Win_PL.Controls
 				// later - if/when we need it
 				batch_keys.GetValuesFromRow(batchdata[i]);
 				
-				for(FieldIndex = 0; FieldIndex < Cols.Length; FieldIndex++)
+				for(FieldIndex = 0; FieldIndex < Cols.Length && FieldIndex < MaxPreviewCols; FieldIndex++)
 				{
 					// now set the UI value to the underlyng field value - 
 					// translatong control codes as 
@@ -2849,7 +2849,8 @@ namespace HiTrack_4_Win_PL.Controls
 					// value and the restore value is not overwritten by the edit.
 					if(!list_row.IsNull("original_value")) 
 					{
-						list_row["field_value"] = (string)list_row["original_value"];
+						if((string)list_row["original_value"] == PreviouslyNullFlag) list_row["field_value"] = System.DBNull.Value;
+						else list_row["field_value"] = (string)list_row["original_value"];
 						list_row["original_value"] = System.DBNull.Value;
 					}
 					if((string)list_row["flag"]==mstrUnknownCodeFlag)
