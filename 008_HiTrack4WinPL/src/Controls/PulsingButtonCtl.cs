@@ -111,6 +111,9 @@ namespace HiTrack_4_Win_PL.Controls
 				{
 					components.Dispose();
 				}
+				PulseButtonTimer.Stop();
+				PulseButtonTimer.Tick -= new EventHandler(PulseButtonTimer_Tick);
+				PulseButtonTimer.Dispose();
 			}
 			base.Dispose( disposing );
 		}
