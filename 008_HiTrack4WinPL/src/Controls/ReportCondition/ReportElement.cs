@@ -465,12 +465,12 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
                             myElement.Value2 = calEndDate.Value;
                             break;
                         case HiTrack_4_Reports.Reports.FilterType.NumericFilter:
-                            // Convert.ToInt16 accepts only -32768 to 32767; "40000" or "abc"
+                            // Convert.ToInt32 accepts only 32-bit integers; text such as "abc"
                             // throws and the row yields null. Max is read only for Between, so
                             // other operators leave Value2 unset.
-                            myElement.Value1 = Convert.ToInt16(txtMinNumber.Text);
+                            myElement.Value1 = Convert.ToInt32(txtMinNumber.Text);
                             if (myElement.OperatorValue=="Between")
-                                myElement.Value2 = Convert.ToInt16(txtMaxNumber.Text);
+                                myElement.Value2 = Convert.ToInt32(txtMaxNumber.Text);
                             break;
                         case HiTrack_4_Reports.Reports.FilterType.Boolean:
                             myElement.Value1 = "Yes";
