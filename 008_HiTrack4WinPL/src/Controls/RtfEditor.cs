@@ -608,11 +608,11 @@ namespace HiTrack_4_Win_PL.Controls
             if (bShowingSelectionFormat || m_fontSize.SelectedIndex == -1 || this.m_fontName.SelectedIndex == -1)
                 return;
 
-            // Applies the chosen family at 10 pt regular; the current size and style are not
-            // carried over.
-            FontStyle fontStyle = FontStyle.Regular;
+            // Applies the chosen family, keeping the selection's size and style; a selection with
+            // no single font takes the size box's size, regular.
+            FontStyle fontStyle = m_textBox.SelectionFont != null ? m_textBox.SelectionFont.Style : FontStyle.Regular;
 
-            var size = (float)10;
+            var size = m_textBox.SelectionFont != null ? m_textBox.SelectionFont.Size : float.Parse(m_fontSize.Items[m_fontSize.SelectedIndex].ToString());
 
             try
             {
@@ -1003,12 +1003,12 @@ namespace HiTrack_4_Win_PL.Controls
             {
                 if (m_textBox.SelectionLength == 0)
                 {
-                    // Backspace right after » removes the whole field back to its «. This expects
-                    // a matching « before it; without one firstPos is -1 and Remove throws, which
-                    // nothing here catches.
+                    // Backspace right after » removes the whole field back to its «. Without a
+                    // matching « before it, the key is handled as a normal Backspace.
                     if (e.KeyCode == Keys.Back
                         && start > 0
-                        && prevChar == '»')
+                        && prevChar == '»'
+                        && m_textBox.Text.LastIndexOf('«', start - 1) >= 0)
                     {
                         int firstPos = m_textBox.Text.LastIndexOf('«', start - 1);
                         m_textBox.Text = m_textBox.Text.Remove(firstPos, start - firstPos);
@@ -1016,7 +1016,8 @@ namespace HiTrack_4_Win_PL.Controls
                         bShouldUpdateUndoHistory = true;
                     }
                     else if (e.KeyCode == Keys.Delete
-                        && curChar == '«')
+                        && curChar == '«'
+                        && m_textBox.Text.IndexOf('»', start) >= 0)
                     {
                         int lastPos = m_textBox.Text.IndexOf('»', start);
                         // remove the whole merge field
