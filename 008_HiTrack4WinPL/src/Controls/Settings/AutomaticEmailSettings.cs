@@ -61,16 +61,16 @@ namespace HiTrack_4_Win_PL.Controls.Settings
         switch (Convert.ToInt16(dtMySettings.Select("code_id='4415242A-BBBB-4398-9230-045D3CE5A828'")[0]["NiceValue"].ToString()))
         {
           case 1:
-            this.rbAuthWindows.Select();
+            this.rbAuthWindows.Checked = true;
             break;
           case 2:
-            this.rbAuthSpecify.Select();
+            this.rbAuthSpecify.Checked = true;
             this.txtUserName.Text = dtMySettings.Select("code_id='4415242A-BBBB-4398-9230-045D3CE5A823'")[0]["NiceValue"].ToString();
             this.txtPassword.Text = dtMySettings.Select("code_id='4415242A-BBBB-4398-9230-045D3CE5A824'")[0]["NiceValue"].ToString();
             this.txtDomain.Text = dtMySettings.Select("code_id='4415242A-BBBB-4398-9230-045D3CE5A825'")[0]["NiceValue"].ToString();
             break;
           default:
-            this.rbAuthNone.Select();
+            this.rbAuthNone.Checked = true;
             break;
         }
 
