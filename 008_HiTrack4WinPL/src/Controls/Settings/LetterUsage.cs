@@ -165,7 +165,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
                 // The GUID is embedded in a DataTable filter expression and compared as text
                 // against letter_id.
                 bool bOld = letters_for_facility.Select("letter_id = '" + id + "'").Length > 0;
-                bool bNew = (bool) dgdletterusage[i, LetterUsageConstants.USE_INDEX];
+                bool bNew = (bool) letters_usage.Rows[i]["use"];
                 bUsageValidation[i] = bNew;
             
                 if ( (bOld == true) && (bNew == false) )
@@ -210,7 +210,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
         {
             for(int i = 0; i < letters_usage.Rows.Count; i++)
             {
-                if ( ((bool) dgdletterusage[i, LetterUsageConstants.USE_INDEX]) != bUsageValidation[i])
+                if ( ((bool) letters_usage.Rows[i]["use"]) != bUsageValidation[i])
                     return true;
             }
             return false;
@@ -251,8 +251,8 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 
         private void BindDataGridToDataSourceForLetterUsage()
         {
-            // The view blocks adding and deleting rows so grid row indexes stay aligned with
-            // letters_usage and bUsageValidation.
+            // The view blocks adding and deleting rows. A click on a header sorts the grid, so
+            // SaveData and ValidateChangesPending read letters_usage, not grid rows.
             DataView dv = new DataView(letters_usage);
             dv.AllowNew = dv.AllowDelete = false;
             dgdletterusage.DataSource = dv;
