@@ -512,9 +512,16 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 
 						case "DATETIME":
 							DateTimePicker dtDateTime = (DateTimePicker)EntryControl;
-							// Convert.ToDateTime parses using the current culture and throws on
-							// empty or unparseable text. There is no fallback here.
-							dtDateTime.Value = Convert.ToDateTime(value.ToString());
+							// Convert.ToDateTime parses using the current culture. Empty or
+							// unparseable text leaves the picker's current value.
+							try
+							{
+								dtDateTime.Value = Convert.ToDateTime(value.ToString());
+							}
+							catch
+							{
+								//Do nothing
+							}
 							break;
 
 						case "FOLDER_PATH":
