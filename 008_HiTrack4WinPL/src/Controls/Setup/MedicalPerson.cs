@@ -253,6 +253,18 @@ namespace HiTrack_4_Win_PL.Controls.Setup
 			DisplayDataOnGrid(true);
 		}
 		#endregion
+		private static string EscapeLikeValue(string value)
+		{
+			System.Text.StringBuilder sb = new System.Text.StringBuilder(value.Length);
+			foreach (char c in value)
+			{
+				if (c == '*' || c == '%' || c == '[' || c == ']')
+					sb.Append('[').Append(c).Append(']');
+				else
+					sb.Append(c);
+			}
+			return sb.ToString();
+		}
 		#region Method 'DisplayDataOnGrid'
 		private void DisplayDataOnGrid(bool forcerefresh)
 		{
@@ -274,9 +286,9 @@ namespace HiTrack_4_Win_PL.Controls.Setup
 			if (txtSearch.Text != string.Empty)
 			{
 				// Single quotes are doubled so a name like O'Brien stays a valid RowFilter
-				// literal; other LIKE wildcard characters typed by the user are passed through as
-				// typed.
-				string search_text = txtSearch.Text.Trim().Replace("'", "''");
+				// literal; LIKE wildcard and bracket characters typed by the user are matched
+				// literally.
+				string search_text = EscapeLikeValue(txtSearch.Text.Trim()).Replace("'", "''");
 				filter = filter + " AND (fullName LIKE '%" + search_text + "%' OR organization LIKE '%" + search_text + "%')"; 
 			}
 
