@@ -231,13 +231,18 @@ namespace HiTrack_4_Win_PL.Controls
         /// </summary>
         internal bool ValidateSelf()
         {
+            Action actionBeforeExpirySave = action;
+            bool pendingBeforeExpirySave = manager.PendingChanges;
             if (decDBPasswordExpireDays != numUpDownPasswordExpireDays.Value || chkLockAccountsAfter.Checked != HiTrack_4.BusinessLayer.Common.AccountLockoutEnabled(MainForm.Session.DataConnection.ConnectString))
             {
                 if (CommonFunctions.ValidationPromptWithoutCancel("Password Expiration/Lockout"))
+                {
                     btnSavePasswordExpiration_Click(null, null);
+                    action = actionBeforeExpirySave;
+                }
             }
             System.Windows.Forms.DialogResult Result;
-            if (this.pnlChgPwd.Visible && manager.PendingChanges)
+            if (this.pnlChgPwd.Visible && pendingBeforeExpirySave)
             {
                 Result = CommonFunctions.ValidationPrompt("users");
                 if (Result == DialogResult.Yes)
@@ -245,7 +250,7 @@ namespace HiTrack_4_Win_PL.Controls
                 else
                     return (Result == DialogResult.No ? true : false);
             }
-            else if (!this.pnlChgPwd.Visible && manager.PendingChanges
+            else if (!this.pnlChgPwd.Visible && pendingBeforeExpirySave
                 && action != UsersCtl.Action.ChangePassword && action != UsersCtl.Action.SystemWideUserSettings)
             {
                 Result = CommonFunctions.ValidationPrompt("users");
