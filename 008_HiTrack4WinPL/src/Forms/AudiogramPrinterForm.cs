@@ -140,8 +140,8 @@ namespace HiTrack_4_Win_PL.Forms
                 this.PageWidth = this.HTPrintDocument.DefaultPageSettings.PaperSize.Height;
                 this.PageHeight = this.HTPrintDocument.DefaultPageSettings.PaperSize.Width;
             }
-            // These copies are taken once here, and DrawLabels uses them instead of the live page
-            // settings.
+            // These copies are taken here and refreshed after page setup, and DrawLabels uses them
+            // instead of the live page settings.
             this.TopMargin = this.HTPrintDocument.DefaultPageSettings.Margins.Top;
             this.BottomMargin = this.HTPrintDocument.DefaultPageSettings.Margins.Bottom;
             this.LeftMargin = this.HTPrintDocument.DefaultPageSettings.Margins.Left;
@@ -178,7 +178,8 @@ namespace HiTrack_4_Win_PL.Forms
             // The document and the print dialog share one PrinterSettings object, so the dialog
             // later opens on the same printer and orientation.
             this.HTPrintDocument.PrinterSettings = this.dlgPrint.PrinterSettings;
-            this.HTPrintDocument.PrinterSettings.DefaultPageSettings.Landscape = true;
+            this.HTPrintDocument.DefaultPageSettings.Landscape = true;
+            this.HTPrintDocument.DefaultPageSettings.Margins = new Margins(50, 50, 50, 50);
 
             if (!this.HTPrintDocument.PrinterSettings.IsValid)
             {
@@ -441,9 +442,11 @@ namespace HiTrack_4_Win_PL.Forms
                 strStateText = "Printing Page: ";
 
                 HTPrintDocument.PrinterSettings = this.dlgPrint.PrinterSettings;
+                int copies = this.dlgPrint.PrinterSettings.Copies;
+                HTPrintDocument.PrinterSettings.Copies = 1;
                 // Each copy is sent as a separate print job, with the page counter reset before
                 // each one.
-                for (int i = 0; i < dlgPrint.PrinterSettings.Copies; i++)
+                for (int i = 0; i < copies; i++)
                 {
                     if (this.dlgPrint.PrinterSettings.PrintRange == System.Drawing.Printing.PrintRange.SomePages)
                     {
@@ -476,8 +479,20 @@ namespace HiTrack_4_Win_PL.Forms
             {
                 HTPrintDocument.DefaultPageSettings = dlgPageSetup.PageSettings;
                 HTPrintDocument.PrinterSettings = dlgPageSetup.PrinterSettings;
+                UpdatePageMetrics();
                 RegeneratePreview();
             }
+        }
+
+        private void UpdatePageMetrics()
+        {
+            PageSettings ps = this.HTPrintDocument.DefaultPageSettings;
+            this.PageWidth = ps.Landscape ? ps.PaperSize.Height : ps.PaperSize.Width;
+            this.PageHeight = ps.Landscape ? ps.PaperSize.Width : ps.PaperSize.Height;
+            this.TopMargin = ps.Margins.Top;
+            this.BottomMargin = ps.Margins.Bottom;
+            this.LeftMargin = ps.Margins.Left;
+            this.RightMargin = ps.Margins.Right;
         }
 
         private void btnZoomIn_Click(object sender, System.EventArgs e)
@@ -636,7 +651,7 @@ namespace HiTrack_4_Win_PL.Forms
             rectTitle.Height = TitleHeaderFontLarge.SizeInPoints * 2;
             MainG.DrawString(Header1, TitleHeaderFontLarge, ForeBrush, rectTitle);
             rectTitle.Y += rectTitle.Height;
-            rectTitle.Width = TitleHeaderFontLarge.SizeInPoints * Header1.Length;
+            rectTitle.Width = TitleHeaderFontLarge.SizeInPoints * Header2.Length;
             MainG.DrawString(Header2, TitleHeaderFontLarge, ForeBrush, rectTitle);
 
             Header1 = "Printed on " + DateTime.Now.ToShortDateString();
