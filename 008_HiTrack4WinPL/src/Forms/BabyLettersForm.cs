@@ -515,7 +515,7 @@ namespace HiTrack_4_Win_PL.Forms
                 if ((bool)current_row["Resend"])
                 {
                     fileFormat = "";
-                    if (current_row["data_format"] != null)
+                    if (current_row["data_format"] != null && current_row["data_format"] != DBNull.Value)
                         fileFormat = (string)current_row["data_format"];
                     // A blank or "NO TEXT" format is replaced by the format of the current mode,
                     // and the user is warned once after the loop that new text will be generated.
@@ -810,6 +810,7 @@ namespace HiTrack_4_Win_PL.Forms
 
             // Remove these letter_copies from the system
             DiscardPulledBatch();
+            FetchDatabaseResources();
             tabControlLetters_SelectedIndexChanged(null, null);
         }
 
