@@ -741,6 +741,7 @@ namespace HiTrack_4_Win_PL.Forms
                     MainForm.ShowUserWaitUI(false);
                     MessageBox.Show("Your criteria is too complex for HI*TRACK to process successfully.\n\nPlease simplify your criteria and try again.", "HI*TRACK");
                     ListParametersLoaded = false;
+                    bNeedToSetBaby = true;
                     return;
                 }
 
@@ -822,6 +823,7 @@ namespace HiTrack_4_Win_PL.Forms
                     MessageBox.Show("HI*TRACK was unable to load the baby list.  You may need to restrict the range of data on the filters."
                         + "\n\nError Details:\n\n" + ex.Message, "HI*TRACK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
                     ListParametersLoaded = false;
+                    bNeedToSetBaby = true;
                     return;
                 }
             }
@@ -950,11 +952,11 @@ namespace HiTrack_4_Win_PL.Forms
             if (AdvancedFilterPanel.Visible)
             {
                 if (MedicalIDBox.Text.Trim() != string.Empty)
-                    criteriaList.Add("Medical ID: " + MedicalIDBox.Text.Trim().Replace("'", "&apos;"));
+                    criteriaList.Add("Medical ID: " + System.Security.SecurityElement.Escape(MedicalIDBox.Text.Trim()));
                 if (LastNameBox.Text.Trim() != string.Empty)
-                    criteriaList.Add("Last Name: " + LastNameBox.Text.Trim().Replace("'", "&apos;"));
+                    criteriaList.Add("Last Name: " + System.Security.SecurityElement.Escape(LastNameBox.Text.Trim()));
                 if (FirstNameBox.Text.Trim() != string.Empty)
-                    criteriaList.Add("First Name: " + FirstNameBox.Text.Trim().Replace("'", "&apos;"));
+                    criteriaList.Add("First Name: " + System.Security.SecurityElement.Escape(FirstNameBox.Text.Trim()));
                 if (ResultDDL.SelectedIndex > 0)
                     criteriaList.Add("Results: " + ResultDDL.Text);
 
@@ -965,7 +967,7 @@ namespace HiTrack_4_Win_PL.Forms
                 for (HowManyItemsAdded = 1; HowManyItemsAdded < BirthFacilityBox.SelectedItems.Count + 1; HowManyItemsAdded++)
                 {
                     System.Data.DataRowView rv = (System.Data.DataRowView)BirthFacilityBox.SelectedItems[(HowManyItemsAdded - 1)];
-                    BirthFacList += rv.Row[1].ToString().Replace("'", "&apos;");
+                    BirthFacList += System.Security.SecurityElement.Escape(rv.Row[1].ToString());
                     if (HowManyItemsAdded < BirthFacilityBox.SelectedItems.Count)
                         BirthFacList += ", ";
 
@@ -2121,7 +2123,7 @@ namespace HiTrack_4_Win_PL.Forms
         {
             PrintTableView view = new PrintTableView();
             string headerStr = "<DataTemplate xmlns='http://schemas.microsoft.com/winfx/2006/xaml/presentation'  xmlns:x='http://schemas.microsoft.com/winfx/2006/xaml'><StackPanel><TextBlock FontSize='12' FontFamily='Arial' Text='HI*TRACK Version 4.6.4'></TextBlock><TextBlock FontSize='12' FontFamily='Arial' Text='"
-                + MainForm.htNav.TitleHeader.Replace("'", "&apos;") + " (" + MainForm.htNav.TitleHeaderCount + " of " + MainForm.htNav.TitleHeaderTotalCount + ")'></TextBlock>";
+                + System.Security.SecurityElement.Escape(MainForm.htNav.TitleHeader) + " (" + MainForm.htNav.TitleHeaderCount + " of " + MainForm.htNav.TitleHeaderTotalCount + ")'></TextBlock>";
             System.Collections.ArrayList criteriaList = BuildCriteriaListForPrinting();
             if (criteriaList.Count > 0)
             {
