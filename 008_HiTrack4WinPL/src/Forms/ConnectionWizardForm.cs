@@ -220,7 +220,7 @@ namespace HiTrack_4_Win_PL.Forms
 			catch (Exception e)
 			{
 				// r is still null if the line had no usable '=' before NewRow ran.
-				MessageBox.Show("A problem occurred while parsing the profile '" + r["Name"].ToString() + "': " + e.Message + "\nThis data could be lost.", 
+				MessageBox.Show("A problem occurred while parsing the profile '" + (r == null ? "" : r["Name"].ToString()) + "': " + e.Message + "\nThis data could be lost.", 
 					"HI*TRACK", MessageBoxButtons.OK, MessageBoxIcon.Warning);
 			}			
 		}
@@ -1263,6 +1263,8 @@ namespace HiTrack_4_Win_PL.Forms
 		/// </summary>
 		private void btnTestConn2_Click(object sender, System.EventArgs e)
 		{
+			if(HTCurrencyManager.Position < 0)
+				return;
 			TestConnection(dtProfiles.Rows[HTCurrencyManager.Position]["ConnectionString"].ToString(), dtProfiles.Rows[HTCurrencyManager.Position]["Name"].ToString());			
 		}
 
@@ -1296,6 +1298,8 @@ namespace HiTrack_4_Win_PL.Forms
 		private void btnEdit_Click(object sender, System.EventArgs e)
 		{
 			int rowIndex = HTCurrencyManager.Position;
+			if(rowIndex < 0)
+				return;
 			
 			mode = MODE.Edit;
 			DataRow r = dtProfiles.Rows[rowIndex];
@@ -1349,6 +1353,8 @@ namespace HiTrack_4_Win_PL.Forms
 		{
 			
 			int rowIndex = dgProfiles.CurrentRowIndex;
+			if(HTCurrencyManager.Position < 0)
+				return;
 
             string str = "This action will delete the profile '" + dtProfiles.Rows[HTCurrencyManager.Position]["Name"].ToString() + "'. " +
                 "Do you wish to continue?";
