@@ -251,12 +251,15 @@ namespace HiTrack_4_Win_PL.Forms
 			System.Windows.Forms.BindingSource MyBindingSource = new System.Windows.Forms.BindingSource(MyTable,string.Empty);
 			System.Windows.Forms.CurrencyManager HTCurrencyManager = MyBindingSource.CurrencyManager;
 			System.Windows.Forms.DataGridTableStyle MyStyle = new System.Windows.Forms.DataGridTableStyle(HTCurrencyManager);
-			// Style column i is matched to grid column i; this holds only while every grid column
-			// is visible, since hidden columns are not copied.
+			// Style column i is matched to the i-th visible grid column, since hidden columns are
+			// not copied.
+			int GridColumnIndex = 0;
 			for(i=0;i<MyStyle.GridColumnStyles.Count;i++)
 			{
+				while (!MyDataGridView.Columns[GridColumnIndex].Visible)
+					GridColumnIndex++;
 				HorizontalAlignment TempAlign = HorizontalAlignment.Left;
-                System.Windows.Forms.DataGridViewContentAlignment MyColummnAlign = MyDataGridView.Columns[i].DefaultCellStyle.Alignment;
+                System.Windows.Forms.DataGridViewContentAlignment MyColummnAlign = MyDataGridView.Columns[GridColumnIndex].DefaultCellStyle.Alignment;
 				// Alignment is read from the enum name, so TopCenter, MiddleCenter and
 				// BottomCenter all map to Center, and likewise for Right.
 				if (MyColummnAlign.ToString().IndexOf("Center") > -1) 
@@ -265,7 +268,8 @@ namespace HiTrack_4_Win_PL.Forms
 					TempAlign = HorizontalAlignment.Right;
 
 				MyStyle.GridColumnStyles[i].Alignment = TempAlign;				
-				MyStyle.GridColumnStyles[i].Width = MyDataGridView.Columns[i].Width;
+				MyStyle.GridColumnStyles[i].Width = MyDataGridView.Columns[GridColumnIndex].Width;
+				GridColumnIndex++;
 			}
 
 			return SetDataSource(ref HTCurrencyManager, MyStyle,Title,CriteriaList);
@@ -366,7 +370,9 @@ namespace HiTrack_4_Win_PL.Forms
 				// Each copy is a separate Print call, so the page cursor, row cursor, header flag
 				// and progress counter must be reset at the top of every pass or later copies
 				// would start where the previous one stopped.
-				for (int j = 0;j < dlgPrint.PrinterSettings.Copies;j++)
+				int CopyCount = dlgPrint.PrinterSettings.Copies;
+				dlgPrint.PrinterSettings.Copies = 1;
+				for (int j = 0;j < CopyCount;j++)
 				{
 					if (ddlHeaderSelect.SelectedIndex == (int)PrintTitleHeaderStatus.NoPages)
 						bPrintTitleHeader = false;
