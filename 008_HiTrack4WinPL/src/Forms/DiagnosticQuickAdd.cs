@@ -403,10 +403,13 @@ namespace HiTrack_4_Win_PL.Forms
 
       bool success = false;
       // SaveData runs after every section has made its inserts through etf. A failure is reported,
-      // but the method still returns Item_Saved.
+      // and the method returns without claiming the entries were saved.
       success = etf.SaveData();
       if (!success)
+      {
         MessageBox.Show("An error occurred when saving data to the database.\n" + etf.GetErrorMessages(), "HI*TRACK");
+        return SectionStatusResult.Data_Entry_Problems;
+      }
 
       bool UpdateSuccess = false;
 
@@ -493,8 +496,8 @@ namespace HiTrack_4_Win_PL.Forms
           return SectionStatusResult.Data_Entry_Problems;
       }
 
-      // IsOkayToSave reports through DataEntered for each ear; the early return depends on both
-      // flags together.
+      // IsOkayToSave reports through DataEntered whether each ear is empty, so nothing is saved
+      // only when both ears are empty.
       if (DataEntered[0] && DataEntered[1])
       {
         return SectionStatusResult.Nothing_Entered;
