@@ -130,7 +130,7 @@ namespace HiTrack_4_Win_PL.Forms
             // progress.
             lnkActionNeeded.LinkColor = Color.Black;
             //
-            if ((!e.Cancelled) && (e.Result != null))
+            if ((!e.Cancelled) && (e.Error == null) && (e.Result != null))
             {
                 DataSet ds = (DataSet)e.Result;
                 SetActionNeededLabelCount(ref ds);
