@@ -643,10 +643,9 @@ namespace HiTrack_4_Win_PL.Forms
                     
                     // Update datasource
                     DataTable rptDataTable = (DataTable)dgSelectedGrid.DataSource;
-                    // The grid row index is used directly as the row index in the bound table, so
-                    // both must be in the same order. The table is not reloaded from the database
-                    // here.
-                    rptDataTable.Rows.RemoveAt(dgSelectedGrid.CurrentCellAddress.Y); //removes the current row
+                    // The bound table row is taken from the current grid row, so the grid's sort
+                    // order does not matter. The table is not reloaded from the database here.
+                    rptDataTable.Rows.Remove(((DataRowView)dgSelectedGrid.Rows[dgSelectedGrid.CurrentCellAddress.Y].DataBoundItem).Row); //removes the current row
                     // Refreshes the buttons. When the last definition was removed, only New
                     // remains and the hint text is shown.
                     tabControlReportList_SelectedIndexChanged(dgSelectedGrid, null); //refresh the screen
