@@ -495,10 +495,9 @@ namespace HiTrack_4_Win_PL.Forms
             if (RiskIndicatorEntriesForBaby != null)
             {
                 int groupIndex = 0;
-                // groupIndex is declared outside the loop, but the inner break only leaves the
-                // inner loop. The outer loop always runs to the end, so groupIndex is always
-                // Length here.
-                for (; groupIndex < RiskIndicatorEntriesForBaby.Length; ++groupIndex)
+                // groupIndex is declared outside the loop. The outer loop stops once a change is
+                // found, so groupIndex is one past the changed group here.
+                for (; groupIndex < RiskIndicatorEntriesForBaby.Length && !ColumnChanged; ++groupIndex)
                 {
                     for (int i = 0; i < RiskIndicatorEntriesForBaby[groupIndex].Length; ++i)
                         if (RiskIndicatorEntriesForBaby[groupIndex][i].Changed)
@@ -509,7 +508,7 @@ namespace HiTrack_4_Win_PL.Forms
                 }
                 if (ColumnChanged)
                 {
-                    // Length minus 1 selects the last group tab.
+                    // groupIndex minus 1 selects the group tab that changed.
                     RiskIndicatorGrpTab.SelectedIndex = groupIndex-1;
                     DialogResult Dres = CommonFunctions.ValidationPrompt("risk indicators");
                     if (Dres == System.Windows.Forms.DialogResult.Yes)
@@ -759,8 +758,8 @@ namespace HiTrack_4_Win_PL.Forms
 
         private void RiskIndicatorGrpTab_SelectedIndexChanged(object sender, System.EventArgs e)
         {
-            // This ignores re-entrant events raised by NavigateToTabPage and by rebuilding the
-            // tabs, which reset the selection to the current tab or to -1.
+            // This ignores re-entrant events raised by NavigateToTabPage, which resets the
+            // selection to the current tab, and a selection of -1.
             if (RiskIndicatorGrpTab.SelectedIndex == current_tabpage_index || RiskIndicatorGrpTab.SelectedIndex < 0)
                 return;
 
@@ -771,7 +770,7 @@ namespace HiTrack_4_Win_PL.Forms
             //we only check whether the current tabpage has changed provided it is a pure risk group tab
             //and not the history tab nor the OtherRisks Tab
 
-            if (RiskIndicatorGrpTab.TabPages[selected_tabpage_index].Tag.ToString() == "IsRiskGroup")
+            if (RiskIndicatorGrpTab.TabPages[current_tabpage_index].Tag.ToString() == "IsRiskGroup")
             {
                 if (HasEntriesOnTabPageChanged(current_tabpage_index))
                 {
@@ -835,9 +834,14 @@ namespace HiTrack_4_Win_PL.Forms
                 SaveValuesToDataBase(current_tabpage_index, ref ProtocolTransition);
 
                 //refresh the tab page collection and reset the tabpage selection to zero
+                // The selection moves while the pages are removed and added, so the handler is
+                // detached until the tabs are rebuilt.
+                this.RiskIndicatorGrpTab.SelectedIndexChanged -= new System.EventHandler(this.RiskIndicatorGrpTab_SelectedIndexChanged);
                 this.RiskIndicatorGrpTab.Controls.Clear();
                 if (!CreateTabPagesForRiskIndGroups())
                     throw new DBNonExistantRowException("No Risk Indicator Groups defined");
+                CreateHistoryTabPage();
+                this.RiskIndicatorGrpTab.SelectedIndexChanged += new System.EventHandler(this.RiskIndicatorGrpTab_SelectedIndexChanged);
             }
             else
             {
