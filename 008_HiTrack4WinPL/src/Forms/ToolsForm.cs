@@ -1412,9 +1412,9 @@ namespace HiTrack_4_Win_PL.Forms
                 //HANDLE PROCESSING
                 string hiddenTO = HiTrack_4.BusinessLayer.Common.GetTransferEmailContactParameter(ref _s).Trim();
 
-                // Auto email runs only when a transfer contact address is configured. A blank or
-                // whitespace-only value skips the whole block.
-                if (hiddenTO != string.Empty)
+                // Auto email runs only when data was exported and a transfer contact address is
+                // configured. A blank or whitespace-only value skips the whole block.
+                if (hiddenTO != string.Empty && result != string.Empty)
                 {
                     // On success the result lists the created file paths one per line. The same
                     // text was just shown to the user.
@@ -1629,13 +1629,13 @@ namespace HiTrack_4_Win_PL.Forms
                             return;
                         }
 
-                        // The file name is appended straight onto the folder path with no
-                        // separator added, for example "ViewsLogBefore..._on_.xml".
+                        // The file name is joined to the folder path, for example
+                        // "ViewsLogBefore..._on_.xml".
                         fName = logTypeString + @"Log" + beforeString + @".xml";
-                        dSet.WriteXml(fdExportChangLog.Path + fName, XmlWriteMode.WriteSchema);
+                        dSet.WriteXml(System.IO.Path.Combine(fdExportChangLog.Path, fName), XmlWriteMode.WriteSchema);
 
                         MainForm.ShowUserWaitUI(false);
-                        MessageBox.Show(fdExportChangLog.Path + fName + @" created!");
+                        MessageBox.Show(System.IO.Path.Combine(fdExportChangLog.Path, fName) + @" created!");
                     }
                 }
                 catch (Exception ex)
@@ -1705,9 +1705,9 @@ namespace HiTrack_4_Win_PL.Forms
             _obj.MultiBabyProcessedCount += new BabyTransitions.MultiBabyProcessedCountEventHandler(x_MultiBabyProcessedCount);
 
             MainForm.ShowUserWaitUI(true);
-            // The DOB filter is passed as a text condition built from the picker's short date
-            // string. It includes babies born on or after that date.
-            if (!_obj.UpdateClassificationsMultiBaby(" baby.birth_datetime >='" + dteRec_StartingDOB.Value.ToShortDateString() + "'", MainForm.Session.Facility.Id, true))
+            // The DOB filter is passed as a text condition built from the picker's date. It
+            // includes babies born on or after that date.
+            if (!_obj.UpdateClassificationsMultiBaby(" baby.birth_datetime >='" + dteRec_StartingDOB.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) + "'", MainForm.Session.Facility.Id, true))
             {
                 MainForm.ShowUserWaitUI(false);
                 MessageBox.Show("Could not update classifications:" + _obj.Messages, "HI*TRACK");
@@ -1784,6 +1784,7 @@ namespace HiTrack_4_Win_PL.Forms
                 // enabled. Disabling the button first makes it run straight away, since the user
                 // already agreed to the long run above.
                 btnRefreshClass_Click(sender, e);
+                btnRefreshClass.Enabled = true;
             }
         }
 
