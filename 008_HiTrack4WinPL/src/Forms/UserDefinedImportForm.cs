@@ -232,6 +232,8 @@ namespace HiTrack_4_Win_PL.Forms
                 dgdCustomMapping.Select(dgdCustomMapping.CurrentRowIndex);
             }
 
+            if (cmIC == null || cmIC.Current == null || !e.Data.GetDataPresent(typeof(DataRowView))) return;
+
             // cmIC.Current is the row set in dataGrid1_MouseDown when the drag started.
             DataRowView incoming = (DataRowView)cmIC.Current;
             DataRowView mapping = (DataRowView)cmTC.Current;
@@ -252,7 +254,8 @@ namespace HiTrack_4_Win_PL.Forms
                 dgdCustomMapping.Select(dgdCustomMapping.CurrentRowIndex);
             }
 
-            e.Effect = DragDropEffects.Move;
+            if (e.Data.GetDataPresent(typeof(DataRowView))) e.Effect = DragDropEffects.Move;
+            else e.Effect = DragDropEffects.None;
         }
 
         /// <summary>
@@ -890,7 +893,7 @@ namespace HiTrack_4_Win_PL.Forms
             {
                 // When editing, every existing mapping row for this import is marked deleted. The
                 // full set is then re-added below with new Guid ids.
-                foreach (DataRow existing_row in dt_sm.Rows)
+                foreach (DataRow existing_row in dt_sm.Select())
                 {
                     if ((int)existing_row["custom_etype_Id"] == selected_udi_id)
                         existing_row.Delete();
