@@ -1339,6 +1339,7 @@ namespace HiTrack_4_Win_PL
 							// Validation failed, so the combo box goes back to the facility still
 							// in the session and the switch is dropped.
 							cbClicked.Text = MainForm.Session.Facility.Name;
+							this.FormAlreadyValidated = false;
 															
 							return;
 						}
@@ -1777,6 +1778,7 @@ namespace HiTrack_4_Win_PL
 					{
 						// Restarting clears last_title and last_control_name, so the count starts
 						// again from this tick.
+						idle_minutes = 0;
 						Start_Inactivity_Timer(true, "");
 						if (MainForm.frmCurrent.ActiveControl != null)
 							last_control_name = MainForm.frmCurrent.ActiveControl.Name;
