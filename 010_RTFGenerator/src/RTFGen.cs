@@ -78,7 +78,7 @@ namespace RTFGenerator
 		{
 			// \pard after the closing brace resets paragraph formatting such as alignment and
 			// indents for the next paragraph.
-			rtfText.Append("}\\pard");
+			rtfText.Append("}\\pard ");
 		}
 
 		/// <summary>
