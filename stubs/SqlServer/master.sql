@@ -1,5 +1,5 @@
 -- Stand-in for SQL Server: the server catalog the tools read (sysdatabases, sys.databases, sysusers, sysfiles, sysfilegroups,
--- sysobjects, sysindexes, systypes, sys.server_principals, ident_incr), as views in MariaDB's `master` database over MariaDB's own catalog.
+-- sysobjects, sysindexes, systypes, sys.server_principals, syslogins, ident_incr), as views in MariaDB's `master` database over MariaDB's own catalog.
 -- (@@datadir is put in by start.sh: a view may not read it.) The translator points the SQL Server names at these views. Loaded by start.sh on every start.
 CREATE TABLE IF NOT EXISTS master.standin_db_state (
     name VARCHAR(64) NOT NULL PRIMARY KEY,
@@ -22,6 +22,10 @@ CREATE OR REPLACE VIEW master.server_principals AS
 SELECT DISTINCT u.User AS name, 'S' AS type, 'SQL_LOGIN' AS type_desc, 'master' AS default_database_name
   FROM mysql.user u
  WHERE u.User <> '' AND u.User NOT IN ('mariadb.sys', 'PUBLIC');
+
+CREATE OR REPLACE VIEW master.syslogins AS
+SELECT name, default_database_name AS dbname
+  FROM master.server_principals;
 
 CREATE OR REPLACE VIEW master.sysusers AS
 SELECT name, CAST(CRC32(name) % 32000 AS SIGNED) AS uid, 1 AS hasdbaccess, 0 AS issqlrole, 1 AS issqluser
