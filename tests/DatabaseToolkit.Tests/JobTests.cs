@@ -120,6 +120,30 @@ namespace DatabaseToolkit.Tests
             Assert.True(Common.AreUsersInHiTrackDatabases(ref dc));
         }
 
+        // A release that adds a table with a char column: the column keeps its length
+        [Fact]
+        public void Update_AddsANewTableWithItsCharColumnLength()
+        {
+            string script = Path.Combine(folder, "CREATEHT4.sql");
+            File.Copy(Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../004_HiTrack4DatabaseManager/src/bin/Debug/CREATEHT4.sql")), script);
+            File.AppendAllText(script, "USE HITRACK_4\nGO\nCREATE TABLE Release_Code (code char(5) NULL)\nGO\n");
+            Database_Updater updater = new Database_Updater(ref dc, Path.Combine(folder, "Temp"), Path.Combine(folder, "Logs"), new string[0], false, false, "");
+            DatabaseConnection ht4 = new DatabaseConnection(Server + ";Initial Catalog=HiTrack_4");
+            try
+            {
+                Assert.True(updater.UpdateDatabases(script), updater.Messages);
+                System.Data.DataSet ds = new System.Data.DataSet();
+                ht4.Fill("exec sp_columns Release_Code", ref ds);
+                Assert.Equal("5", ds.Tables[0].Rows[0]["PRECISION"].ToString());
+            }
+            finally
+            {
+                updater.Dispose();
+                ht4.ExecuteNonQuery("DROP TABLE Release_Code");
+                ht4.Dispose();
+            }
+        }
+
         [Fact]
         public void RebuildIndexes_RunsWithoutErrors()
         {
