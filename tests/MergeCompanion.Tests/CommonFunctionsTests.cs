@@ -42,16 +42,17 @@ namespace MergeCompanion.Tests
         }
 
         [Fact]
-        public void RenameAndTimeStamp_DotInFolderName_FailsAndKeepsTheFile()
+        public void RenameAndTimeStamp_DotInFolderName_StampsTheFileInItsFolder()
         {
             string dotted = Path.Combine(folder, "v1.2");
             Directory.CreateDirectory(dotted);
             string source = Path.Combine(dotted, "merge.dat");
             File.WriteAllText(source, "rows");
 
-            // the folder's dot is replaced too, so the copy points into a folder that is not there
-            Assert.ThrowsAny<IOException>(() => RenameAndTimeStamp(source));
-            Assert.True(File.Exists(source));
+            // only the file name's dots are replaced, so the copy lands beside the upload
+            RenameAndTimeStamp(source);
+            Assert.False(File.Exists(source));
+            Assert.Matches(@"^merge_dat_.*\.old$", Path.GetFileName(Assert.Single(Directory.GetFiles(dotted))));
         }
     }
 }
