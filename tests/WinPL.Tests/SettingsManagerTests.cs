@@ -85,6 +85,34 @@ namespace WinPL.Tests
             return panel;
         }
 
+        // A spin box's new number and a first choice in a drop-down that had none are changes too.
+        [Fact]
+        public void ANumberOrAFirstChoiceIsPending()
+        {
+            TextBox box;
+            Panel panel = Screen(out box);
+            NumericUpDown days = new NumericUpDown();
+            days.Name = "numExpireDays";
+            panel.Controls.Add(days);
+            LockableDDL status = new LockableDDL();
+            status.Name = "lckStatus";
+            panel.Controls.Add(status);
+            System.Data.DataTable codes = new System.Data.DataTable();
+            codes.Columns.Add("code");
+            status.SetParameters(codes, "code", "code");
+            SettingsManager manager = new SettingsManager(new SettingRequest(panel, new IgnoreControlTypeRequest(), string.Empty, 1));
+            manager.LoadNewSettings();
+            Assert.False(manager.PendingChanges);
+
+            days.Value = 90;
+            Assert.True(manager.PendingChanges);
+
+            manager.StoreSettingsInMemory();
+            codes.Rows.Add("A");
+            status.SelectedValue = "A";
+            Assert.True(manager.PendingChanges);
+        }
+
         [Fact]
         public void StoringBeforeLoadingIsRefused()
         {
