@@ -70,9 +70,18 @@ namespace WinPL.Tests
         [InlineData("Data Source=127.0.0.1,1433;Initial Catalog=HiTrack_4;", true)]
         [InlineData("Data Source=(local)\\SQLEXPRESS;Initial Catalog=HiTrack_4;", true)]
         [InlineData("Server=localhost;Database=HiTrack_4;", false)]
+        [InlineData("Initial Catalog=HiTrack_4;Data Source=127.0.0.1,1433", true)]
         public void OnlyThisMachineCountsAsLocal(string connection, bool local)
         {
             Assert.Equal(local, (bool)Call("DoesConnectionStringPointToLocalDB", new object[] { connection }));
+        }
+
+        // A profile's connection need not end with ';': its last setting is read too.
+        [Fact]
+        public void TheLastSettingOfAProfileIsRead()
+        {
+            System.Collections.Hashtable settings = new HiTrack_4_Win_PL.Common.ConnectionString().ConvertToProperties("Data Source=127.0.0.1,1433;User ID=sa;Password=HiTrack4");
+            Assert.Equal("HiTrack4", settings["Password"]);
         }
     }
 }
