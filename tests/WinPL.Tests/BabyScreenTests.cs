@@ -84,6 +84,34 @@ namespace WinPL.Tests
             Assert.Equal(1000, entry.ddlType.SelectedValue);
         }
 
+        // Diagnostics, OAE and Tympanometry, Edit of a test whose result the baby's lists no
+        // longer offer: the result is shown blank, not as the list's last result.
+        [Fact]
+        public void AnEditedTestWithAnUnlistedResultShowsNoResult()
+        {
+            OpenBaby();
+            MainForm.Session.Baby.ResponsibleFacility.Id = MainForm.Session.Facility.Id;
+            MainForm.Session.Baby.ProtocolUsed.Id = new Guid("ABABABAB-FA1C-4398-9230-045D31321600");
+            MainForm.Session.Baby.ProtocolState.StateId = new Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643");
+            DataTable tests = new DataTable();
+            foreach (string column in new string[] { "ear", "Tester_FullName" })
+                tests.Columns.Add(column);
+            tests.Columns.Add("tymp_probe_frequency", typeof(int));
+            tests.Columns.Add("test_date", typeof(DateTime));
+            foreach (string column in new string[] { "screener_id", "result", "stage_code", "test_type" })
+                tests.Columns.Add(column, typeof(Guid));
+            tests.Rows.Add("R", "", 1000, DateTime.Today, null, Guid.NewGuid(), Guid.Empty, new Guid("DAF0BBBB-FA1C-4398-9230-045D3CE59699"));
+
+            OAEEntryCtl oae = new OAEEntryCtl();
+            oae.Bind(tests.DefaultView[0]);
+            TympEntryCtl tymp = new TympEntryCtl();
+            tymp.Bind(tests.DefaultView[0]);
+
+            Assert.True(oae.ddlResult.Items.Count > 1 && tymp.ddlResult.Items.Count > 1);
+            Assert.Equal(0, oae.ddlResult.SelectedIndex);
+            Assert.Equal(0, tymp.ddlResult.SelectedIndex);
+        }
+
         // Amplification: a right ear's entry, opened again and saved, stays on the right ear.
         [Fact]
         public void AnEditedAmplificationEntryIsSavedAgain()
