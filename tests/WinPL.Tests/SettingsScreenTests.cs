@@ -1,6 +1,7 @@
 using System;
 using System.Collections;
 using System.Data;
+using System.Data.SqlClient;
 using System.IO;
 using System.Linq;
 using System.Reflection;
@@ -78,6 +79,60 @@ namespace WinPL.Tests
                 foreach (DataRow saved in sources.MyDataSet().Tables["Equipment"].Select("EquipmentName = '" + name + "'"))
                     sources.DeleteEquipment((int)saved["ID"], ref message);
                 Directory.Delete(folder);
+            }
+        }
+
+        // Main Facility's Merge Sources, a source with a path picked, then one stored without a
+        // path: the path box is emptied, so a Save does not give it the first source's path.
+        [Fact]
+        public void AMergeSourceWithoutAPathShowsNone()
+        {
+            Display.Ensure();
+            MainForm.Session.DataConnection.ConnectString = TestDb.ConnectionString;
+            MainForm.Session.User.Name = "admin";
+            Guid facility = new Guid("115A570F-AA48-547A-B5AE-B920032BB189");
+            string name = "Ward " + Guid.NewGuid().ToString("N").Substring(0, 8);
+            using (SqlConnection cn = new SqlConnection(TestDb.ConnectionString))
+            {
+                cn.Open();
+                foreach (object path in new object[] { Path.GetTempPath(), DBNull.Value })
+                    using (SqlCommand cmd = new SqlCommand("INSERT INTO Equipment (ID, Equipment_Type, EquipmentName, File_Location) SELECT MAX(ID) + 1, 80, @name, @path FROM Equipment; " +
+                        "INSERT INTO Equipment_Used_At_Facility (equip_id, facility_id) SELECT MAX(ID), @facility FROM Equipment", cn))
+                    {
+                        cmd.Parameters.AddWithValue("@name", name);
+                        cmd.Parameters.AddWithValue("@path", path);
+                        cmd.Parameters.AddWithValue("@facility", facility);
+                        cmd.ExecuteNonQuery();
+                    }
+            }
+            Equipment sources = new Equipment(TestDb.ConnectionString, "admin", 60);
+            try
+            {
+                using (Form form = new Form())
+                {
+                    FacilityMaint page = new FacilityMaint();
+                    page.ShowMergeSourcesForFacilityExternal(facility, "Main Facility");
+                    page.Dock = DockStyle.Fill;
+                    form.Size = new System.Drawing.Size(900, 700);
+                    form.Controls.Add(page);
+                    form.Show();
+                    Application.DoEvents();
+
+                    DataGrid grid = (DataGrid)Field(page, "dgdMergeSources");
+                    DataView shown = (DataView)grid.DataSource;
+                    foreach (bool withPath in new bool[] { true, false })
+                        for (int row = 0; row < shown.Count; row++)
+                            if (name.Equals(shown[row]["EquipmentName"]) && shown[row].Row.IsNull("File_Location") != withPath)
+                                grid.CurrentRowIndex = row;
+                    Assert.Equal(string.Empty, ((FolderDialog)Field(page, "fdMergeSourcePath")).Path);
+                }
+            }
+            finally
+            {
+                sources.LoadData(facility);
+                string message = "";
+                foreach (DataRow saved in sources.MyDataSet().Tables["Equipment"].Select("EquipmentName = '" + name + "'"))
+                    sources.DeleteEquipment((int)saved["ID"], ref message);
             }
         }
 
