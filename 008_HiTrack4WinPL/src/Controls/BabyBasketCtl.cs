@@ -471,16 +471,16 @@ namespace HiTrack_4_Win_PL.Controls
 			}
 			set
 			{
-				// Proceed is only toggled when the letter action is the current selection. For any
-				// other action, the flag takes effect the next time setUpForCurrentAction reaches
-				// case 6.
+				// When the letter action is the current selection, it is set up again, so Proceed
+				// follows the flag and the user's rights. For any other action, the flag takes effect
+				// the next time setUpForCurrentAction reaches case 6.
 				if (this.bAllowLetters != value)
 				{
+					this.bAllowLetters = value;
 					if (this.ddlAction.SelectedIndex == LETTER_REQUEST_INDEX)
 					{
-						this.btnProceed.Enabled = value;
+						this.setUpForCurrentAction();
 					}
-					this.bAllowLetters = value;
 				}
 			}
 		}
