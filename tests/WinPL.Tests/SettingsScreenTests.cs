@@ -346,5 +346,57 @@ namespace WinPL.Tests
                 }
             }
         }
+
+        // Settings, Letters, the list sorted by a click on its Description header, the first
+        // letter shown unticked, Save: that letter is the one Main Facility no longer uses.
+        [Fact]
+        public void TheLetterUntickedInASortedListIsTheOneLeftUnused()
+        {
+            BabyScreenTests.OpenBaby();
+            HiTrack_4_Win_PL.Controls.Settings.LetterUsage page = new HiTrack_4_Win_PL.Controls.Settings.LetterUsage();
+            page.LoadData();
+            try
+            {
+                using (Form form = new Form())
+                {
+                    page.Dock = DockStyle.Fill;
+                    form.Size = new System.Drawing.Size(700, 500);
+                    form.Controls.Add(page);
+                    form.Show();
+                    Application.DoEvents();
+                    DataGrid grid = (DataGrid)Field(page, "dgdletterusage");
+                    System.Drawing.Rectangle first = grid.GetCellBounds(0, 0);
+                    typeof(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(grid, new object[] { new MouseEventArgs(MouseButtons.Left, 1, first.Left + 5, first.Top - 5, 0) });
+                    grid.CurrentCell = new DataGridCell(0, 1);
+                    Call(page, "dgdletterusage_Click");
+                    Guid unticked = (Guid)((DataRowView)((CurrencyManager)grid.BindingContext[grid.DataSource]).List[0])["id"];
+
+                    Assert.True(page.SaveData());
+                    Assert.Equal(new[] { unticked }, UnusedLetters("SELECT id FROM letter WHERE id NOT IN (SELECT letter_id FROM letter_usage WHERE facility_id = @f)"));
+                }
+            }
+            finally
+            {
+                UnusedLetters("INSERT INTO letter_usage (letter_id, facility_id, change_datetime, change_user_id) SELECT id, @f, GETDATE(), 'admin' FROM letter WHERE id NOT IN (SELECT letter_id FROM letter_usage WHERE facility_id = @f)");
+            }
+        }
+
+        // Main Facility's letters that a statement on letter and letter_usage reads.
+        private static Guid[] UnusedLetters(string sql)
+        {
+            using (System.Data.SqlClient.SqlConnection cn = new System.Data.SqlClient.SqlConnection(TestDb.ConnectionString))
+            using (System.Data.SqlClient.SqlCommand cmd = new System.Data.SqlClient.SqlCommand(sql, cn))
+            {
+                cmd.Parameters.AddWithValue("@f", new Guid("115A570F-AA48-547A-B5AE-B920032BB189"));
+                cn.Open();
+                using (System.Data.SqlClient.SqlDataReader reader = cmd.ExecuteReader())
+                {
+                    System.Collections.Generic.List<Guid> ids = new System.Collections.Generic.List<Guid>();
+                    while (reader.Read())
+                        ids.Add(new Guid(reader[0].ToString()));
+                    return ids.ToArray();
+                }
+            }
+        }
     }
 }
