@@ -184,6 +184,32 @@ namespace WinPL.Tests
             }
         }
 
+        // Medical People, "Lee [" typed in Search, Audiologist picked: the one audiologist whose
+        // name holds it is listed.
+        [Fact]
+        public void ASearchWithABracketListsTheNameThatHoldsIt()
+        {
+            Display.Ensure();
+            MedicalPerson page = new MedicalPerson();
+            page.SetupUI();
+            DataTable audiologists = new DataTable("MedicalPersons");
+            audiologists.Columns.Add("fullName");
+            audiologists.Columns.Add("organization");
+            audiologists.Columns.Add("visibility", typeof(int));
+            audiologists.Rows.Add("Lee [Jr], Ann", "", 1);
+            audiologists.Rows.Add("Lee, Bob", "", 1);
+            page.GetType().GetField("tables", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(page, new DataTable[] { null, audiologists, null, null });
+            using (Form form = new Form())
+            {
+                form.Controls.Add(page);
+                form.Show();
+                ((TextBox)Field(page, "txtSearch")).Text = "Lee [";
+                ((ComboBox)Field(page, "ddlPersonType")).SelectedIndex = 1;
+                Call(page, "ddlPersonType_SelectedIndexChanged");
+                Assert.Equal(1, ((CurrencyManager)Field(page, "manager")).Count);
+            }
+        }
+
         // Medical People selects the saved person by scrolling to it; both people fit the list.
         [Fact]
         public void TheOtherPeopleStayInSightWhenTheSavedOneIsSelected()
