@@ -125,8 +125,9 @@ Partial Public Class MedicalPerson
       Dim searchText As String = txtSearch.Text.Trim()
 
       ' Doubling quotes keeps the search text inside the RowFilter string literal. For example,
-      ' O'Neil becomes O''Neil.
-      searchText = searchText.Replace("'", "''")
+      ' O'Neil becomes O''Neil. LIKE wildcard and bracket characters are bracketed, so they are
+      ' matched as typed.
+      searchText = System.Text.RegularExpressions.Regex.Replace(searchText, "[*%\[\]]", "[$0]").Replace("'", "''")
 
       ' Both parts are optional and joined with "and". Searching "Lee" with hidden rows excluded
       ' gives " (fullName LIKE '%Lee%' OR organization LIKE '%Lee%') and (visibility = 1)".
