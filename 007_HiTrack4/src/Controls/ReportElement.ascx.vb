@@ -130,11 +130,11 @@ Public Class ReportElement
                 fe.Value1 = d1
                 fe.Value2 = d2
             Case FilterType.NumericFilter
-                Dim n1, n2 As Short
-                If Not Short.TryParse(value1, n1) Then Return Nothing
+                Dim n1, n2 As Integer
+                If Not Integer.TryParse(value1, n1) Then Return Nothing
                 fe.Value1 = n1
                 If range Then
-                    If Not Short.TryParse(value2, n2) Then Return Nothing
+                    If Not Integer.TryParse(value2, n2) Then Return Nothing
                     fe.Value2 = n2
                 End If
             Case FilterType.StringFilter
