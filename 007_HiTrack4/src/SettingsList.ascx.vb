@@ -429,7 +429,11 @@ Public Class SettingsList
                         End Try
                     Case "DATETIME"
                         htdtDateBox = CType(EntryControl, HTDateBox)
-                        htdtDateBox.CalendarDate = Convert.ToDateTime(value.ToString)
+                        ' Empty or unparseable text leaves the box's current date.
+                        Try
+                            htdtDateBox.CalendarDate = Convert.ToDateTime(value.ToString)
+                        Catch ex As Exception
+                        End Try
                     Case Else
                         Common.PopupMessage(System.Web.HttpContext.Current.Response, "Entry:Set Value" + ControlChars.Lf + ControlChars.Lf + _
                             "A handler was not set up to handle a data_domain item of type: " + drData("data_domain") + ControlChars.Lf + _
