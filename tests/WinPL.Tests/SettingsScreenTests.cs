@@ -306,6 +306,53 @@ namespace WinPL.Tests
             }
         }
 
+        // Users, the lockout box changed, a user opened with Edit and changed, the screen left
+        // and its lockout change saved: the user's change is still asked about, and Cancel stays.
+        [Fact]
+        public void LeavingUsersAfterSavingTheLockoutStillAsksAboutTheEditedUser()
+        {
+            BabyScreenTests.OpenBaby();
+            // The wait cursor is set on the main window: its Form part is made.
+            typeof(Form).GetConstructor(Type.EmptyTypes).Invoke(MainForm.htNav.MainForm, null);
+            bool lockout = HiTrack_4.BusinessLayer.Common.AccountLockoutEnabled(TestDb.ConnectionString);
+            bool asked = false;
+            Timer answer = new Timer { Interval = 200 };
+            answer.Tick += delegate
+            {
+                foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList())
+                {
+                    asked |= f.Text == "HI*TRACK Unsaved Changes";
+                    f.DialogResult = f.Text == "HI*TRACK Unsaved Changes" ? DialogResult.Cancel : DialogResult.Yes;
+                }
+            };
+            try
+            {
+                using (Form form = new Form())
+                {
+                    UsersCtl page = new UsersCtl();
+                    page.Dock = DockStyle.Fill;
+                    form.Size = new System.Drawing.Size(1000, 800);
+                    form.Controls.Add(page);
+                    page.LoadData();
+                    form.Show();
+                    Application.DoEvents();
+                    ((CheckBox)Field(page, "chkLockAccountsAfter")).Checked = !lockout;
+                    Call(page, "btnEdit_Click");
+                    ((TextBox)Field(page.ctrlDemographics, "txtCity")).Text += "x";
+                    answer.Start();
+
+                    Assert.False((bool)typeof(UsersCtl).GetMethod("ValidateSelf", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(page, null));
+                    Assert.True(asked);
+                }
+            }
+            finally
+            {
+                answer.Dispose();
+                Settings settings = MainForm.Session.Facility.Settings;
+                HiTrack_4.BusinessLayer.Common.SaveLockoutParameterSetting(ref settings, lockout ? "Y" : "N");
+            }
+        }
+
         // Nurseries: a hidden level whose description is corrected stays hidden.
         [Fact]
         public void AnEditedHiddenNurseryStaysHidden()
