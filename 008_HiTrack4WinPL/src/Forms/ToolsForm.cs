@@ -1751,7 +1751,7 @@ namespace HiTrack_4_Win_PL.Forms
 
             MainForm.ShowUserWaitUI(true);
             _obj.MultiBabyProcessedCount += new MostConclusiveResults.MultiBabyProcessedCountEventHandler(mc_MultiBabyProcessedCount);
-            if (!_obj.GenerateMCRsForMultiBaby(" baby.birth_datetime >='" + dteRec_StartingDOB.Value.ToShortDateString() + "'", ref msgFault))
+            if (!_obj.GenerateMCRsForMultiBaby(" baby.birth_datetime >='" + dteRec_StartingDOB.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) + "'", ref msgFault))
             {
                 MainForm.ShowUserWaitUI(false);
                 MessageBox.Show(@"Could not update MCRS:" +  msgFault);
