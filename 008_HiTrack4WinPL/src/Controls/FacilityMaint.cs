@@ -1366,9 +1366,9 @@ namespace HiTrack_4_Win_PL.Controls
 			if(btold.ChangeProtocolUsedForBabiesAtFacility(facility_id,new_protocol,tstdt,true,MainForm.Session.DatabaseTimeout*10))
 			{
 				MainForm.ShowUserWaitUI(true);
-				// The filter is a SQL fragment built from the short date string of the cutoff. The
+				// The filter is a SQL fragment built from the cutoff date. The
 				// same cutoff is used for the classification update below.
-				if(!btold.TakeAutosForMultiBaby(" baby.birth_datetime >='"+tstdt.ToShortDateString()+"'",true,facility_id))
+				if(!btold.TakeAutosForMultiBaby(" baby.birth_datetime >='"+tstdt.ToString("yyyyMMdd",System.Globalization.CultureInfo.InvariantCulture)+"'",true,facility_id))
 				{
 					MainForm.ShowUserWaitUI(false);
 					MessageBox.Show("Could not TakeAutosForMultiBaby:"+btold.Messages,"HI*TRACK");
@@ -1378,7 +1378,7 @@ namespace HiTrack_4_Win_PL.Controls
 					// Subscribe before the update starts so that every progress callback reaches
 					// the progress bar.
 					btold.MultiBabyProcessedCount+=new HiTrack_4.BusinessLayer.BabyTransitions.MultiBabyProcessedCountEventHandler(x_MultiBabyProcessedCount);
-					btold.UpdateClassificationsMultiBaby(" baby.birth_datetime >='"+tstdt.ToShortDateString()+"'",facility_id,true);
+					btold.UpdateClassificationsMultiBaby(" baby.birth_datetime >='"+tstdt.ToString("yyyyMMdd",System.Globalization.CultureInfo.InvariantCulture)+"'",facility_id,true);
 				}
 
 				MainForm.ShowUserWaitUI(false);
