@@ -1417,7 +1417,7 @@ namespace HiTrack_4_Database_Manager
                 {
                     this.Cursor = Cursors.WaitCursor;
                     if (frmPB == null || frmPB.IsDisposed)
-                        ThreadStart();
+                        OpenProgressBarForm();
                 }
                 else
                 {
@@ -1452,7 +1452,7 @@ namespace HiTrack_4_Database_Manager
         /// <summary>
         /// Shows the HI*TRACK logo progress bar, on the UI thread (Mono's Windows Forms keeps one)
         /// </summary>
-        private void ThreadStart()
+        private void OpenProgressBarForm()
         {
             try
             {

@@ -143,7 +143,7 @@ namespace HiTrack_4_Win_PL
 					MainForm.Cursor = Cursors.WaitCursor;
 
 					if (ProgBarForm == null)
-						ThreadStart();
+						OpenProgressBarForm();
 				}
 				else
 				{
@@ -162,22 +162,22 @@ namespace HiTrack_4_Win_PL
 		}
 
 
-		private void ThreadStart()
+		private void OpenProgressBarForm()
 		{
 			try
 			{
-				frmProgBar  ThreadForm = new frmProgBar();
+				frmProgBar  ProgressForm = new frmProgBar();
 				// The progress bar gets a delegate instead of the flag; ShowProgressBar(false)
 				// closes the form before the bar's timer reads it again.
 				HTProgBar = new HTProgressBar(new ProgressBarStatusDelegate(ShouldShowProgressBar),true);
 				HTProgBar.LauncherForm = MainForm;
-				ThreadForm.Icon = MainForm.Icon;
-				ThreadForm.Controls.Add(HTProgBar);
+				ProgressForm.Icon = MainForm.Icon;
+				ProgressForm.Controls.Add(HTProgBar);
 				// The extra 32 pixels allow for the form's caption and border around the bar.
-				ThreadForm.Height = HTProgBar.Height + 32;
-				ProgBarForm = ThreadForm;
-				ThreadForm.Show();
-				ThreadForm.Refresh();
+				ProgressForm.Height = HTProgBar.Height + 32;
+				ProgBarForm = ProgressForm;
+				ProgressForm.Show();
+				ProgressForm.Refresh();
 			}
 			catch (Exception ex)
 			{
