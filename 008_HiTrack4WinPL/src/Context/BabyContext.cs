@@ -126,7 +126,7 @@ namespace HiTrack_4_Win_PL.Context
 		}
 
 		// baby objects use this function to update their own data
-		public bool UpdateBabyProtocolState(bool blnTakeAutoTransitions, ref BabyTransitions PE, ref string strErrorthisssage, ref bool blnTransitionsOccured, ref DataSet dsRATemplate)
+		public bool UpdateBabyProtocolState(bool blnTakeAutoTransitions, ref BabyTransitions PE, ref string strErrorMessage, ref bool blnTransitionsOccured, ref DataSet dsRATemplate)
 		{
 			// initialize
 			dsRATemplate = null;
@@ -168,7 +168,7 @@ namespace HiTrack_4_Win_PL.Context
         /// baby.
         /// </summary>
         public bool ModifyBabyTrackingStatus(Guid gidOldTrackingStatus, Context.TrackingStatusContext newTrackingStatus, 
-            ref BabyTransitions PE, ref string strErrorthismessage, DateTime dteOptionalDateOccurred)
+            ref BabyTransitions PE, ref string strErrorMessage, DateTime dteOptionalDateOccurred)
         {
 			// point the baby to the right baby and set their current state
 			if (!PE.SetCurrentBaby(Id, m_StateContext.StateId, m_TrackingStatus.TrackingStatusCode))
@@ -189,11 +189,11 @@ namespace HiTrack_4_Win_PL.Context
         /// Reads the connection string and facility from MainForm.Session, so the session facility
         /// must be set before calling.
         /// </summary>
-        public bool CalculateMCRs(ref string strthisssage, string user_name, short dbtimeout)
+        public bool CalculateMCRs(ref string strMessage, string user_name, short dbtimeout)
         {
             Settings setVal = MainForm.Session.Facility.Settings;
             MostConclusiveResults mc = new MostConclusiveResults(MainForm.Session.DataConnection.ConnectString, MainForm.Session.Facility.Id, ref setVal, user_name, dbtimeout);
-            return mc.GenerateMCRsForBaby(Id, ref strthisssage);
+            return mc.GenerateMCRsForBaby(Id, ref strMessage);
         }
 
         /// <summary>
