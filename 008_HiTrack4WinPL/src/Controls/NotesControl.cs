@@ -540,7 +540,7 @@ namespace HiTrack_4_Win_PL.Controls
 
 			ResizeControl();
 
-			//fix #375, user entering a new note but if he clicks on a previous note
+			//user entering a new note but if he clicks on a previous note
 			//to see the contents hitrack doesn't reset to new note. Now it does.
 			FocusOnValue();
 

@@ -72,7 +72,7 @@ namespace HiTrack_4_Win_PL.Forms
         /// </summary>
         private void FileCabinetOverlay_Deactivate(object sender, EventArgs e)
         {
-            // Bug #6214 - Changed the way Action Needed works. If you click somewhere in the window otehr than the File cabinet then it should close it and not really 
+            // Changed the way Action Needed works. If you click somewhere in the window otehr than the File cabinet then it should close it and not really 
             // mess with any currently open forms.
             Visible = false;  
         }
