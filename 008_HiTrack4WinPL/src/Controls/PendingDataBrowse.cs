@@ -1931,19 +1931,19 @@ namespace HiTrack_4_Win_PL.Controls
 			int this_view_id = (int)MergeView["id"];
 			// " and " is added only when a key query will come before the view condition; without
 			// keys the condition is used alone as the filter.
-			if(pk != null && pk.KeyCount >0 && (this_view_id == 2 || this_view_id ==38))
+			if(pk != null && pk.KeyCount >0 && (this_view_id == (int)Merger.MergeViews.Person || this_view_id ==(int)Merger.MergeViews.System_Person))
 			{
 				filter_append = " and ";
 			}
 
-			// View 38 reads from the System_Person table and keeps rows with a system_use_type;
-			// view 2 keeps the rows without one.
-			if(this_view_id==38)
+			// The System_Person view reads from the System_Person table and keeps rows with a system_use_type;
+			// the Person view keeps the rows without one.
+			if(this_view_id==(int)Merger.MergeViews.System_Person)
 			{
 				filter_append += " system_use_type is not null";
 				vn = "System_Person";
 			}
-			if(this_view_id==2)
+			if(this_view_id==(int)Merger.MergeViews.Person)
 				filter_append += " system_use_type is null"; 
 
 			// select the applicable data and set current...
@@ -2328,7 +2328,7 @@ namespace HiTrack_4_Win_PL.Controls
 				int this_view_id = (int)MergeView["id"];
 				
 				// hack to trick interface to display system people in content preview for SPU
-				if(this_view_id==38) current_view_name = "System_Person";
+				if(this_view_id==(int)Merger.MergeViews.System_Person) current_view_name = "System_Person";
 
 				// Select the row and set current access object so that
 				// it will appear in the object resolve detail ui 
@@ -3052,7 +3052,7 @@ namespace HiTrack_4_Win_PL.Controls
 			long this_row_count=0;
 			long i = 0;
 			string baby_hack  = "";
-			if(drwMV.ID == 38) baby_hack = "System_Person";
+			if(drwMV.ID == (int)Merger.MergeViews.System_Person) baby_hack = "System_Person";
 			else baby_hack = m.GetBaseDataBaseTableName(ref drwMV,true);
 			if(((dsHT4Merge)dsMergeData).Tables[baby_hack]!=null)
 			{
@@ -3074,9 +3074,9 @@ namespace HiTrack_4_Win_PL.Controls
 							// Deleted rows are skipped but still count toward the progress total.
 							if(drwDataRows[i].RowState == DataRowState.Deleted) continue;
 
-							if(drwMV.ID == 38 || drwMV.ID == 3) 
+							if(drwMV.ID == (int)Merger.MergeViews.System_Person || drwMV.ID == (int)Merger.MergeViews.Baby) 
 								MainForm.htNav.HTProgBar.SetProgressBarInfo("Organizing " + mviewnoderoot.Text + " data: ", i, this_row_count);
-							if(i == 0 && drwMV.ID == 38) this.chkDependantDataView.Text = "Organize Pending Records";
+							if(i == 0 && drwMV.ID == (int)Merger.MergeViews.System_Person) this.chkDependantDataView.Text = "Organize Pending Records";
 							
 							// Reset the tree node element with the primary key pk and 
 							// add the formatted text for the underlying db data...
