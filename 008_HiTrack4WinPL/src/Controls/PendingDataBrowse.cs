@@ -3044,19 +3044,19 @@ namespace HiTrack_4_Win_PL.Controls
 			
 			HTKeySet pk = new HTKeySet();
 			
-			SubjectViewMerger hack = new SubjectViewMerger(ref m,false);
+			SubjectViewMerger view_merger = new SubjectViewMerger(ref m,false);
 
 			// Efficiency
 			if(this.dsMergeData==null || !dsMergeData.Equals(m.GetMergeDataSet)) 
 				dsMergeData = m.GetMergeDataSet;
 			long this_row_count=0;
 			long i = 0;
-			string baby_hack  = "";
-			if(drwMV.ID == (int)Merger.MergeViews.System_Person) baby_hack = "System_Person";
-			else baby_hack = m.GetBaseDataBaseTableName(ref drwMV,true);
-			if(((dsHT4Merge)dsMergeData).Tables[baby_hack]!=null)
+			string table_name  = "";
+			if(drwMV.ID == (int)Merger.MergeViews.System_Person) table_name = "System_Person";
+			else table_name = m.GetBaseDataBaseTableName(ref drwMV,true);
+			if(((dsHT4Merge)dsMergeData).Tables[table_name]!=null)
 			{
-				if(hack.GetRowsToMergeForView(ref drwDataRows , drwMV , independant_view , dependantfilter, false,false) == Merger.BatchStatus.MergeInProgress)
+				if(view_merger.GetRowsToMergeForView(ref drwDataRows , drwMV , independant_view , dependantfilter, false,false) == Merger.BatchStatus.MergeInProgress)
 				{
 					this_row_count = drwDataRows.Length;
 
