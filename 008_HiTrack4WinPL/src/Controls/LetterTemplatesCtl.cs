@@ -482,12 +482,12 @@ namespace HiTrack_4_Win_PL.Controls
 
             //TEMPLATE LOADS HERE...
 
-            byte[] test2 = (byte[])dtTemplate.Rows[0]["letter_template_file"];
+            byte[] templateBytes = (byte[])dtTemplate.Rows[0]["letter_template_file"];
             currTemplateId = (Guid)dtTemplate.Rows[0]["id"];
             
             // Encoding.Default is the system ANSI code page, so the RTF bytes are read as
             // single-byte text.
-            string asciiString = Encoding.Default.GetString(test2);
+            string asciiString = Encoding.Default.GetString(templateBytes);
 
             bool formatted = false;
 
@@ -503,7 +503,7 @@ namespace HiTrack_4_Win_PL.Controls
                 // The fixed temp file is deleted and rewritten for each selection. The stamp taken
                 // right after the write is the baseline that WordTempFileChanged compares against.
                 this.ClearWordEditingTempFile();
-                MainForm.Session.Facility.LetterGen.WriteTemplateToFile(test2, WordEditingTemplateFile);
+                MainForm.Session.Facility.LetterGen.WriteTemplateToFile(templateBytes, WordEditingTemplateFile);
                 WordTemporaryFileStamp = WordTemporaryFileInfo();
 
 

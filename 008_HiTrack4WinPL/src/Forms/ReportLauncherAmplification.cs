@@ -354,7 +354,7 @@ namespace HiTrack_4_Win_PL.Forms
                 manager.StoreSettingsInMemory();
 
                 System.Data.DataSet ds;
-                string sortBy = "", criteria2 = "";
+                string sortBy = "", sortByText = "";
 
                 MainForm.ShowUserWaitUI(true);
 
@@ -363,11 +363,11 @@ namespace HiTrack_4_Win_PL.Forms
                 if (ddlSortBy.SelectedIndex != 0)
                 {
                     sortBy = (string)ddlSortBy.SelectedValue;
-                    criteria2 = ddlSortBy.Text;
+                    sortByText = ddlSortBy.Text;
                 }
                 else
                 {
-                    criteria2 = "Child's Name";
+                    sortByText = "Child's Name";
                 }
 
                 HiTrack_4_Reports.Amplification rptDocument = new HiTrack_4_Reports.Amplification();
@@ -380,7 +380,7 @@ namespace HiTrack_4_Win_PL.Forms
 
                 ds = AmplificationReport.winRun(whereClause(), IncludeContactInfo,
                     MainForm.Session.Facility.Id, reportGeneralCondition1.getMethodDesc(), sortBy, MainForm.Session.Facility.Name,
-                    criteria2, criteria(), advCriteria());
+                    sortByText, criteria(), advCriteria());
 
                 // The wait cursor is cleared before the message box on every exit path, including
                 // the catch blocks, so it is not left showing.
