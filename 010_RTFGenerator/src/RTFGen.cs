@@ -209,16 +209,16 @@ namespace RTFGenerator
 
 		/// <summary> Returns the page margin insertion string for margins given in inches, 1 inch being 1440 twips.
 		/// </summary>
-		public string getPageMarginInsertString(float left_margin_inches, float top_margin_inches, float right_margin_twips, float bottom_margin_twips)
+		public string getPageMarginInsertString(float left_margin_inches, float top_margin_inches, float right_margin_inches, float bottom_margin_inches)
 		{
 			// Inches are converted to twips and cast to short, so values past about 22.75 inches
 			// (32767 / 1440) overflow; 1.25 inches gives 1800.
 			short left_margin_twips = (short) System.Math.Round((double) (TWIPS_PER_INCH * left_margin_inches));
 			short top_margin_twips = (short) System.Math.Round((double) (TWIPS_PER_INCH * top_margin_inches));
 			
-			short right_margin_twips_l = (short) System.Math.Round((double) (TWIPS_PER_INCH * right_margin_twips));
-			short bottom_margin_twips_b = (short) System.Math.Round((double) (TWIPS_PER_INCH * bottom_margin_twips));
-			return getPageMarginInsertString(left_margin_twips, top_margin_twips,right_margin_twips_l, bottom_margin_twips_b);
+			short right_margin_twips = (short) System.Math.Round((double) (TWIPS_PER_INCH * right_margin_inches));
+			short bottom_margin_twips = (short) System.Math.Round((double) (TWIPS_PER_INCH * bottom_margin_inches));
+			return getPageMarginInsertString(left_margin_twips, top_margin_twips,right_margin_twips, bottom_margin_twips);
 		}
 
 		/// <summary> Sets the page margins in inches by inserting them after the
