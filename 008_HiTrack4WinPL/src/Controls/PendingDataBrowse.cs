@@ -951,19 +951,19 @@ namespace HiTrack_4_Win_PL.Controls
 			// Each click toggles the row: unchecked becomes checked with the incoming value copied
 			// to the output cell, and checked becomes unchecked with the candidate value restored,
 			// each shown in that side's color.
-			if(dgvAdvancedCombine.Rows[ri].Cells[3].Value!=null)
+			if(dgvAdvancedCombine.Rows[ri].Cells[CHECKBOX_CELL_INDEX].Value!=null)
 			{
-				if(!(bool)dgvAdvancedCombine.Rows[ri].Cells[3].Value)
+				if(!(bool)dgvAdvancedCombine.Rows[ri].Cells[CHECKBOX_CELL_INDEX].Value)
 				{
-					dgvAdvancedCombine.Rows[ri].Cells[4].Value = dgvAdvancedCombine.Rows[ri].Cells[2].Value;
-					dgvAdvancedCombine.Rows[ri].Cells[4].Style.BackColor = incomingcolor;
-					dgvAdvancedCombine.Rows[ri].Cells[3].Value = true;
+					dgvAdvancedCombine.Rows[ri].Cells[OUTPUT_CELL_INDEX].Value = dgvAdvancedCombine.Rows[ri].Cells[INCOMING_CELL_INDEX].Value;
+					dgvAdvancedCombine.Rows[ri].Cells[OUTPUT_CELL_INDEX].Style.BackColor = incomingcolor;
+					dgvAdvancedCombine.Rows[ri].Cells[CHECKBOX_CELL_INDEX].Value = true;
 				}
 				else
 				{
-					dgvAdvancedCombine.Rows[ri].Cells[4].Value = dgvAdvancedCombine.Rows[ri].Cells[1].Value;
-					dgvAdvancedCombine.Rows[ri].Cells[4].Style.BackColor = candidatecolor;
-					dgvAdvancedCombine.Rows[ri].Cells[3].Value = false;
+					dgvAdvancedCombine.Rows[ri].Cells[OUTPUT_CELL_INDEX].Value = dgvAdvancedCombine.Rows[ri].Cells[CANDIDATE_CELL_INDEX].Value;
+					dgvAdvancedCombine.Rows[ri].Cells[OUTPUT_CELL_INDEX].Style.BackColor = candidatecolor;
+					dgvAdvancedCombine.Rows[ri].Cells[CHECKBOX_CELL_INDEX].Value = false;
 				}
 
 				// Moving the current cell to row 0 and clearing the selection keeps the clicked
@@ -1115,13 +1115,13 @@ namespace HiTrack_4_Win_PL.Controls
 			// user_ow to hold a bool in every row.
 			for(int i =0 ; i < dgvAdvancedCombine.Rows.Count; i++)
 			{
-				dgvAdvancedCombine.Rows[i].Cells[1].Style.BackColor = candidatecolor;
-				dgvAdvancedCombine.Rows[i].Cells[2].Style.BackColor =incomingcolor;
-				dgvAdvancedCombine.Rows[i].Cells[4].Style.BackColor =candidatecolor;
-				if((bool)dgvAdvancedCombine.Rows[i].Cells[3].Value)
+				dgvAdvancedCombine.Rows[i].Cells[CANDIDATE_CELL_INDEX].Style.BackColor = candidatecolor;
+				dgvAdvancedCombine.Rows[i].Cells[INCOMING_CELL_INDEX].Style.BackColor =incomingcolor;
+				dgvAdvancedCombine.Rows[i].Cells[OUTPUT_CELL_INDEX].Style.BackColor =candidatecolor;
+				if((bool)dgvAdvancedCombine.Rows[i].Cells[CHECKBOX_CELL_INDEX].Value)
 				{
-					dgvAdvancedCombine.Rows[i].Cells[4].Style.BackColor = incomingcolor;
-					dgvAdvancedCombine.Rows[i].Cells[4].Value = dgvAdvancedCombine.Rows[i].Cells[2].Value;
+					dgvAdvancedCombine.Rows[i].Cells[OUTPUT_CELL_INDEX].Style.BackColor = incomingcolor;
+					dgvAdvancedCombine.Rows[i].Cells[OUTPUT_CELL_INDEX].Value = dgvAdvancedCombine.Rows[i].Cells[INCOMING_CELL_INDEX].Value;
 				}
 			}
 		}
@@ -2974,7 +2974,7 @@ namespace HiTrack_4_Win_PL.Controls
 		private void dgdImportedRow_MouseUp(object sender, MouseEventArgs e)
 		{
 			DataGrid.HitTestInfo hti = dgdImportedRow.HitTest(e.X,e.Y);
-			if(hti.Type == DataGrid.HitTestType.Cell && hti.Column == 4)
+			if(hti.Type == DataGrid.HitTestType.Cell && hti.Column == USER_OVERWRITE_COL_INDEX)
 			FieldValues.Tables[0].Rows[hti.Row]["user_ow"] = !(bool)FieldValues.Tables[0].Rows[hti.Row]["user_ow"];
 		}
 
