@@ -51,7 +51,7 @@ namespace HiTrack_4_Database_Manager
 		/// Since we want to know how long this thing has been going, the system time is
 		/// recorded when this class is instantiated.
 		/// </summary>
-		/// <param name="PBStatusDelegate">delegate queried on each tick; false ends the thread</param>
+		/// <param name="PBStatusDelegate">delegate queried on each tick; false closes the bar's form</param>
 		/// <param name="ShowTime">whether to show the elapsed time</param>
 		/// --------------------------------------------------------------------------------
 		public HTProgressBar(MainForm.ProgressBarStatusDelegate PBStatusDelegate, bool ShowTime)
