@@ -4,9 +4,10 @@ using System.Data;
 namespace HiTrack_4_Win_PL.Forms
 {
     /// <summary>
-    /// Where-clause and criteria pieces shared by the report launchers written after the first
-    /// ones: the general and advanced conditions joined, restricted to the current facility and,
-    /// unless the facility's setting includes them, without babies needing inpatient screening.
+    /// Where-clause and criteria pieces shared by the early intervention, hearing loss, summary and
+    /// user defined report launchers: the general and advanced conditions joined, restricted to the
+    /// current facility and, unless the facility's setting includes them, without babies needing
+    /// inpatient screening.
     /// </summary>
     internal static class ReportLauncherWhere
     {
