@@ -182,7 +182,7 @@ namespace HiTrack_4_Win_PL.Controls
 				for (int i = 0; i < this.Items.Count; i++)
 				{
 					bool check = this.GetItemChecked(i);
-					RowAt(i)[booleanMember] = isBool ? (object)check : (object)(check ? "Y" : "N");
+					RowAt(i)[booleanMember] = isBool ? (object)check : (check ? "Y" : "N");
 				}
 			}
 			return table == null ? null : table.Copy();

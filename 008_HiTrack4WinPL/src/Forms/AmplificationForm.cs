@@ -156,7 +156,7 @@ namespace HiTrack_4_Win_PL.Forms
 
         private static object CodeValue(ComboBox ddl)
         {
-            return (ddl.SelectedValue == null || (Guid)ddl.SelectedValue == Guid.Empty) ? (object)DBNull.Value : ddl.SelectedValue;
+            return (ddl.SelectedValue == null || (Guid)ddl.SelectedValue == Guid.Empty) ? DBNull.Value : ddl.SelectedValue;
         }
 
         private void btnNew_Click(object sender, EventArgs e)
@@ -185,7 +185,7 @@ namespace HiTrack_4_Win_PL.Forms
             R["style"] = CodeValue(ampEntry.AmpStyleDDL);
             R["processing_type"] = CodeValue(ampEntry.ProcessTypeDDL);
             object fitter = ampEntry.lckAudiologist.SelectedValue;
-            R["fitter_id"] = (fitter == null || fitter == DBNull.Value || (Guid)fitter == Guid.Empty) ? (object)DBNull.Value : fitter;
+            R["fitter_id"] = (fitter == null || fitter == DBNull.Value || (Guid)fitter == Guid.Empty) ? DBNull.Value : fitter;
             R["manufacturer"] = ampEntry.Manufacturer.Text.Trim();
             R["model_number"] = ampEntry.ModelNumber.Text.Trim();
             R["serial_number"] = ampEntry.SerialNumber.Text.Trim();

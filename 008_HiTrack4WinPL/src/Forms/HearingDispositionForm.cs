@@ -141,7 +141,7 @@ namespace HiTrack_4_Win_PL.Forms
         private static void SelectIfPresent(ComboBox ddl, Guid id)
         {
             if (id == Guid.Empty) return;
-            foreach (DataRowView drv in (DataView)((DataTable)ddl.DataSource).DefaultView)
+            foreach (DataRowView drv in ((DataTable)ddl.DataSource).DefaultView)
             {
                 if ((Guid)drv["id"] == id) { ddl.SelectedValue = id; return; }
             }
@@ -223,7 +223,7 @@ namespace HiTrack_4_Win_PL.Forms
                 return;
             }
 
-            object config = ((Guid)ddlConfigurationOfLoss.SelectedValue == Guid.Empty) ? (object)DBNull.Value : ddlConfigurationOfLoss.SelectedValue;
+            object config = ((Guid)ddlConfigurationOfLoss.SelectedValue == Guid.Empty) ? DBNull.Value : ddlConfigurationOfLoss.SelectedValue;
             // Confirmed without a date leaves date_confirmed out, as unconfirmed does.
             object dateConfirmed = (cbConfirmed.Checked && dtpDateConfirmed.Checked) ? (object)dtpDateConfirmed.Value.Date : DBNull.Value;
             object[] values = new object[] {

@@ -32,7 +32,7 @@ namespace HiTrack_4_Win_PL.Forms
             Resize += new EventHandler(ReportLauncher_Resize);
 
             EIReport = new HiTrack_4_Reports.EarlyInterventionReport(MainForm.Session.DataConnection.ConnectString);
-            ((HiTrack_4_Reports.IReport)EIReport).SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
+            EIReport.SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
 
             reportExtraConditionGrid1.SetParentForm(this);
             if (HiTrack_4_Win_PL.Controls.ReportCondition.ReportElement.m_Elements != null)

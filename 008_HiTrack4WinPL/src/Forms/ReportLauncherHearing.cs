@@ -33,7 +33,7 @@ namespace HiTrack_4_Win_PL.Forms
             Resize += new EventHandler(ReportLauncher_Resize);
 
             HearingLossReport = new HiTrack_4_Reports.HearingLossReport(MainForm.Session.DataConnection.ConnectString);
-            ((HiTrack_4_Reports.IReport)HearingLossReport).SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
+            HearingLossReport.SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
             int m1 = 0, m2 = 0, m3 = 0;
             MainForm.Session.Facility.LoadMilestoneNumbers(ref m1, ref m2, ref m3, MainForm.Session.User.Id);
             HearingLossReport.SetMileStones(m1, m2, m3);

@@ -39,7 +39,7 @@ namespace HiTrack_4_Win_PL.Forms
             panelAdvCriteria.Location = new System.Drawing.Point(24, 24);
 
             generator = new UserDefinedReportGenerator(MainForm.Session.DataConnection.ConnectString);
-            ((IReport)generator).SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
+            generator.SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
 
             reportExtraConditionGrid1.SetParentForm(this);
             if (HiTrack_4_Win_PL.Controls.ReportCondition.ReportElement.m_Elements != null)
@@ -193,7 +193,7 @@ namespace HiTrack_4_Win_PL.Forms
             DataTable adv = reportExtraConditionGrid1.AdvancedCriteriaData;
             adv.TableName = "advCriteria";
             ((DataSet)udr).Tables.Add(adv);
-            return ((DataSet)udr).GetXml();
+            return udr.GetXml();
         }
 
         private void SetUIFromUDRDefinition(DSUserDefinedReport udr)
