@@ -51,7 +51,7 @@ namespace SqlServerStandIn
             if (isFn && !error)
             {
                 w.U8(0xAC); w.U16(0); w.BVarChar(""); w.U8(2); w.I32(0); w.U16(1);
-                var t = fnValue == null ? TdsType.Int(4) : TdsType.For(fnValue.GetType(), fnValue is string s ? Math.Max(1, s.Length) : 0, 38, fnValue is decimal dv ? Math.Min(38, (int)((decimal.GetBits(dv)[3] >> 16) & 0xFF)) : 0);
+                var t = fnValue == null ? TdsType.Int(4) : TdsType.For(fnValue.GetType(), fnValue is string s ? Math.Max(1, s.Length) : 0, 38, fnValue is decimal dv ? Math.Min(38, (decimal.GetBits(dv)[3] >> 16) & 0xFF) : 0);
                 t.Write(w); t.WriteValue(w, fnValue);
             }
             else if (!error) { w.U8(0x79); w.I32(status); }

@@ -225,16 +225,16 @@ namespace SqlServerStandIn
                 case 0x3C: return MoneyFrom(r, 8);
                 case 0x7A: return MoneyFrom(r, 4);
             }
-            if (Plp) { var b = r.Plp(); return b == null ? null : IsBinary ? b : (object)Decode(b); }
+            if (Plp) { var b = r.Plp(); return b == null ? null : IsBinary ? b : Decode(b); }
             if (Id == 0x23 || Id == 0x63 || Id == 0x22)
             {
                 int n = r.I32(); if (n == -1) return null;
-                var b = r.Bytes(n); return Id == 0x22 ? b : (object)Decode(b);
+                var b = r.Bytes(n); return Id == 0x22 ? b : Decode(b);
             }
             if (Id == 0xA7 || Id == 0xAF || Id == 0xE7 || Id == 0xEF || Id == 0xA5 || Id == 0xAD)
             {
                 int n = r.U16(); if (n == 0xFFFF) return null;
-                var b = r.Bytes(n); return IsBinary ? b : (object)Decode(b);
+                var b = r.Bytes(n); return IsBinary ? b : Decode(b);
             }
             int len = r.U8();
             if (len == 0) return null;
