@@ -1918,7 +1918,7 @@ namespace HiTrack_4_Database_Toolkit {
 				// dropped.
 				if (ds.Tables.Count > 2) {
 					foreach (DataRow dr in ds.Tables[2].Rows) {
-						ThisRow = (DataRow)dr;
+						ThisRow = dr;
 						strFKTableName = ThisRow[0].ToString();
 						int iTemp = strFKTableName.LastIndexOf(".") + 1;
 						// This gets the table name between the last dot and the colon. For
@@ -1942,7 +1942,7 @@ namespace HiTrack_4_Database_Toolkit {
 				dcSourceConnection.Fill("sp_helpconstraint " + TableName, ref ds);
 				if (ds.Tables.Count > 1) {
 					foreach (DataRow dr in ds.Tables[1].Rows) {
-						ThisRow = (DataRow)dr;
+						ThisRow = dr;
 						// Rows with an empty name are extra lines of the constraint above them and
 						// are skipped.
 						if (ThisRow["CONSTRAINT_NAME"].ToString().Trim() != string.Empty) {

@@ -380,7 +380,7 @@ namespace HiTrack_4_MergeCompanion.Common
 		    // The seed is the current millisecond, 0 to 999, and the first Next() from a given
 		    // seed is always the same. The suffix therefore takes at most 1000 values, and two
 		    // calls in the same millisecond get the same one.
-		    r = new Random((int)d.Millisecond);
+		    r = new Random(d.Millisecond);
 		    
 		    // The stamp comes from UseDate, not the current time. hh is the 12-hour hour with no
 		    // AM/PM marker, so 1 AM and 1 PM format alike.
@@ -721,10 +721,10 @@ namespace HiTrack_4_MergeCompanion.Common
 			// disables the second check, while an empty entered date with a known birthdate is
 			// rejected as earlier than the birth.
 			if (dateEntered != null && dateEntered.ToString() != String.Empty)
-				dtDateEntered = (DateTime) Convert.ToDateTime(dateEntered);
+				dtDateEntered = Convert.ToDateTime(dateEntered);
 
 			if (birthdate != null && birthdate.ToString() != String.Empty)
-				dtBirthdate = (DateTime) Convert.ToDateTime(birthdate);
+				dtBirthdate = Convert.ToDateTime(birthdate);
 
 			// Dates are compared by calendar day only, so today itself passes.
 			if (dtDateEntered.Date > todaysDate) {
