@@ -432,7 +432,7 @@ namespace HiTrack_4_Win_PL.Common
 					// current row (Position -1) an empty, unbound DataView is returned.
 					if (cm.Position == -1) return new DataView();
 					DataRowView drv = (DataRowView) cm.Current;
-					currentdataview = (DataView) drv.DataView;
+					currentdataview = drv.DataView;
 					return currentdataview;
 
 				default:
@@ -446,7 +446,7 @@ namespace HiTrack_4_Win_PL.Common
 		public static DataView GetDataViewForGrid(ref ScrollableDataGrid HTDataGrid)
 		{
 			// ScrollableDataGrid is cast to DataGrid to reuse the DataGrid overload.
-			DataGrid dg = (DataGrid) HTDataGrid;
+			DataGrid dg = HTDataGrid;
 			return GetDataViewForGrid( ref dg );
 		}
 

@@ -542,7 +542,7 @@ namespace HiTrack_4_Win_PL.Common
                         }
                         else
                         {
-                            element1 = new DataGridStorageElement((System.Data.DataTable)null, style, CommonFunctions.GetDataViewForGrid(ref hold_grid).Sort);
+                            element1 = new DataGridStorageElement(null, style, CommonFunctions.GetDataViewForGrid(ref hold_grid).Sort);
                             has_changed = !element1.IsEqualBasic(element2);
                         }
                         break;
@@ -560,7 +560,7 @@ namespace HiTrack_4_Win_PL.Common
                         }
                         else
                         {
-                            element1 = new DataGridStorageElement((System.Data.DataTable)null, hold_grid_v);
+                            element1 = new DataGridStorageElement(null, hold_grid_v);
                             has_changed = !element1.IsEqualBasic(element3);
                         }
                         break;

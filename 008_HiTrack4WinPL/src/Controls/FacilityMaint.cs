@@ -1677,7 +1677,7 @@ namespace HiTrack_4_Win_PL.Controls
 
 			// The id is read from the table row at the grid index. This relies on the grid being
 			// unsorted.
-			int m_SourceID=System.Convert.ToInt32(((DataTable)dsequip.Equipment).Rows[rowindex]["id"]);
+			int m_SourceID=System.Convert.ToInt32(dsequip.Equipment.Rows[rowindex]["id"]);
 
 			msources.DeleteEquipment(m_SourceID,ref strErrorMessage);
 

@@ -1695,7 +1695,7 @@ namespace HiTrack_4_Win_PL.Controls
 		private void UpdateCurrentMergeViewRow(string view_name , byte merge_status)
 		{
 			// Takes the first view with this name. If none matches, indexing [0] throws.
-			MergeView = ((DsMergeViews)dsMergeViews).Merge_View.Select("view_name='" + view_name + "'")[0];
+			MergeView = dsMergeViews.Merge_View.Select("view_name='" + view_name + "'")[0];
 			MergeStatus = (Merger.MergeRowStatus)merge_status;
 
 			// Animal-Specific UI
@@ -1908,7 +1908,7 @@ namespace HiTrack_4_Win_PL.Controls
 				
 					DecodeViewStatusTagWithFilter(independant_parent.Tag.ToString(),ref vw,ref stat , ref strPKs);
 
-					DataRow  currView = ((DsMergeViews)this.dsMergeViews).Merge_View.Select("view_name = '" + vw + "'")[0];
+					DataRow  currView = this.dsMergeViews.Merge_View.Select("view_name = '" + vw + "'")[0];
 					
 					if(currView!=null)
 						{
@@ -1976,7 +1976,7 @@ namespace HiTrack_4_Win_PL.Controls
 			ObjectPreview.Tables[0].Clear();
 
 			// For structure selection...
-			DataRow [] Cols = ((DsMergeViews)this.dsMergeViews).Merge_View_Field.Select(
+			DataRow [] Cols = this.dsMergeViews.Merge_View_Field.Select(
 				"view_id = " + MergeView["id"].ToString() + " and ui_usage in ('P','U')", "UI_sequence");
 
 			if(Cols.Length!=0)
@@ -1986,8 +1986,8 @@ namespace HiTrack_4_Win_PL.Controls
 			else
 			{
 				MessageBox.Show("could not load field data for view #" + MergeView["id"].ToString());
-				MessageBox.Show("total MVF:" + ((DsMergeViews)this.dsMergeViews).Merge_View_Field.Rows.Count);
-				MessageBox.Show("total MV:" + ((DsMergeViews)this.dsMergeViews).Merge_View.Rows.Count);
+				MessageBox.Show("total MVF:" + this.dsMergeViews.Merge_View_Field.Rows.Count);
+				MessageBox.Show("total MV:" + this.dsMergeViews.Merge_View.Rows.Count);
 			}
 			
 			// Now that the UI structure is correctly displaying the underlying rows
@@ -2224,7 +2224,7 @@ namespace HiTrack_4_Win_PL.Controls
 			string merge_field = "";
 
 			// add each mvf data to the row...
-			DataRow [] Cols = ((DsMergeViews)this.dsMergeViews).Merge_View_Field.Select("view_id = " + drwMV["id"].ToString() + " and ui_usage in ('P')", "UI_sequence");
+			DataRow [] Cols = this.dsMergeViews.Merge_View_Field.Select("view_id = " + drwMV["id"].ToString() + " and ui_usage in ('P')", "UI_sequence");
 
 			for(int i = 0 ; i < Cols.Length; i++)
 			{
@@ -2586,7 +2586,7 @@ namespace HiTrack_4_Win_PL.Controls
 				
 				// Fill this with each field of the main merge row
 				// for which a MVF exists in LOAD mode
-				DataRow [] flds = ((DsMergeViews)this.dsMergeViews).Tables["Merge_View_Field"].Select("view_id = " + MergeView["id"].ToString() + 
+				DataRow [] flds = this.dsMergeViews.Tables["Merge_View_Field"].Select("view_id = " + MergeView["id"].ToString() + 
 					" and (ui_usage ='P' or ui_usage='L' or ui_usage='U')", "UI_sequence");
 				
 				DataRow newrow;
@@ -2696,7 +2696,7 @@ namespace HiTrack_4_Win_PL.Controls
 				// The copy records any unknown-code field names in strUCProblems, and those fields
 				// get the "*" flag below.
 				DataRow newmergerow = m.CopyCurrentMergeRow(ref MergeRow , true , true , (int)MergeView["ID"] , ref strUCProblems);
-				DataRow [] flds = ((DsMergeViews)this.dsMergeViews).Merge_View_Field.Select("view_id = " + MergeView["id"].ToString() + 
+				DataRow [] flds = this.dsMergeViews.Merge_View_Field.Select("view_id = " + MergeView["id"].ToString() + 
 					" and (ui_usage ='P' or ui_usage='L' or ui_usage='U' )", "UI_sequence");
 				for(i = 0; i< flds.Length; i++)
 				{
@@ -2992,7 +2992,7 @@ namespace HiTrack_4_Win_PL.Controls
 		
 			// Only views with no dependencies (MVDeps=0) are roots; dependent views are added
 			// beneath each record through AddDependenciesToTreeForMV.
-			DataRow [] drwAllMVs = ((DataTable)((DsMergeViews)this.dsMergeViews).Merge_View).Select("MVDeps=0", "view_sequence");
+			DataRow [] drwAllMVs = this.dsMergeViews.Merge_View.Select("MVDeps=0", "view_sequence");
 
 			// efficiency...
 			string strErrMsg = "";
@@ -3021,12 +3021,12 @@ namespace HiTrack_4_Win_PL.Controls
 
 		private bool IndependantViewSelected()
 		{
-			return ((DataTable)((DsMergeViews)this.dsMergeViews).Merge_View).Select("MVDeps=0 and id = " + MergeView["id"].ToString()).Length>0;
+			return this.dsMergeViews.Merge_View.Select("MVDeps=0 and id = " + MergeView["id"].ToString()).Length>0;
 		}
 
 		private bool IsIndependantView(string view_name)
 		{
-			return ((DataTable)((DsMergeViews)this.dsMergeViews).Merge_View).Select("MVDeps=0 and view_name = '" + view_name + "'").Length>0;
+			return this.dsMergeViews.Merge_View.Select("MVDeps=0 and view_name = '" + view_name + "'").Length>0;
 
 		}
 
@@ -3054,7 +3054,7 @@ namespace HiTrack_4_Win_PL.Controls
 			string table_name  = "";
 			if(drwMV.ID == (int)Merger.MergeViews.System_Person) table_name = "System_Person";
 			else table_name = m.GetBaseDataBaseTableName(ref drwMV,true);
-			if(((dsHT4Merge)dsMergeData).Tables[table_name]!=null)
+			if(dsMergeData.Tables[table_name]!=null)
 			{
 				if(view_merger.GetRowsToMergeForView(ref drwDataRows , drwMV , independant_view , dependantfilter, false,false) == Merger.BatchStatus.MergeInProgress)
 				{
@@ -3114,12 +3114,12 @@ namespace HiTrack_4_Win_PL.Controls
 			HTKeySet parent_key, string dep_type)
 		{
 			short q;
-			DataRow [] drwDeps = ((DataTable)((DsMergeViews)this.dsMergeViews).Merge_View_Dependency).Select("dep_type = '" + dep_type +"' and dependant_on_view = " + drwMV.ID.ToString(), "dep_order");
+			DataRow [] drwDeps = this.dsMergeViews.Merge_View_Dependency.Select("dep_type = '" + dep_type +"' and dependant_on_view = " + drwMV.ID.ToString(), "dep_order");
 			
 			for(q = 0; q < drwDeps.Length; q++)
 			{
 				// locate the default MV and attach it to this node
-				DataRow [] drwMVs = ((DataTable)((DsMergeViews)this.dsMergeViews).Merge_View).Select("ID = " + drwDeps[q]["view_id"]);
+				DataRow [] drwMVs = this.dsMergeViews.Merge_View.Select("ID = " + drwDeps[q]["view_id"]);
 				if(drwMVs.Length == 1)
 				{
 

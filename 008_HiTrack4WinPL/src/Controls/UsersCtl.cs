@@ -211,7 +211,7 @@ namespace HiTrack_4_Win_PL.Controls
                 {
                     // Checks each facility whose id appears among the group's facilities and
                     // unchecks the rest, so the group replaces any manual selection.
-                    if (dsFacilities.Tables[0].Select("id='" + ((Guid)dbChkListBoxFacility.Values[intLoop]).ToString() + "'").Length > 0)
+                    if (dsFacilities.Tables[0].Select("id='" + dbChkListBoxFacility.Values[intLoop].ToString() + "'").Length > 0)
                         dbChkListBoxFacility.SetItemChecked(intLoop, true);
                     else
                         dbChkListBoxFacility.SetItemChecked(intLoop, false);

@@ -162,7 +162,7 @@ namespace HiTrack_4_Win_PL.Controls.MultiSelectLauncher
 				DataRow row;
 				foreach(DataRow tempRow in gbGroupBuilder.InGroupDataSet.Tables[0].Rows)
 				{
-					row = (DataRow)tempRow;
+					row = tempRow;
 					txtSelection.Text += row[strDisplayMember] + ", ";
 				}
 				// A set with no tables gives no hidden names; visible names come first, then
@@ -171,7 +171,7 @@ namespace HiTrack_4_Win_PL.Controls.MultiSelectLauncher
 				{
 					foreach(DataRow tempRow in dsNotVisible.Tables[0].Rows)
 					{
-						row = (DataRow)tempRow;
+						row = tempRow;
 						txtSelection.Text += row[strDisplayMember] + ", ";
 					}
 				}

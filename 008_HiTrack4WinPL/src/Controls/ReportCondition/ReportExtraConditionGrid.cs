@@ -63,7 +63,7 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
 
         private void grid_menu_item_add_Click(object sender, EventArgs  e)
         {
-            this.btnAdd_Click((object)sender, (EventArgs)e);
+            this.btnAdd_Click(sender, e);
         }
 
 
@@ -399,10 +399,10 @@ namespace HiTrack_4_Win_PL.Controls.ReportCondition
                 {
                     FilterCondition newCondition = condition.Copy();
                     int currRow = this.dgConditions.CurrentRowIndex;
-                    this.dtAdvCriteria.Rows[currRow][0] = (string)condition.Name;
-                    this.dtAdvCriteria.Rows[currRow][1] = (string)condition.PrettySQL;
-                    this.dtAdvCriteria.Rows[currRow][3] = (string)newCondition.Serialize();
-                    this.m_Conditions[currRow] = (FilterCondition)newCondition;
+                    this.dtAdvCriteria.Rows[currRow][0] = condition.Name;
+                    this.dtAdvCriteria.Rows[currRow][1] = condition.PrettySQL;
+                    this.dtAdvCriteria.Rows[currRow][3] = newCondition.Serialize();
+                    this.m_Conditions[currRow] = newCondition;
                     process_dgConditions(mode);
                 }
             }

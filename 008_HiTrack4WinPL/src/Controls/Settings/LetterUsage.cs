@@ -240,13 +240,13 @@ namespace HiTrack_4_Win_PL.Controls.Settings
             letters_usage_source = letter_generator.GetFacilityUsageDataSet();
             // Works on a copy so the extra "use" column does not alter the letter generator's own
             // table.
-            letters_usage = ((DsLetterIsForStateAndBabyRole) letters_usage_source).Letter.Copy();
+            letters_usage = letters_usage_source.Letter.Copy();
 
             DataColumn dc = new DataColumn( "use", typeof( bool ));
             dc.DefaultValue = false;
             letters_usage.Columns.Add(dc);
            
-            letters_for_facility = ((DsLetterIsForStateAndBabyRole) letters_usage_source).Letter_Usage;
+            letters_for_facility = letters_usage_source.Letter_Usage;
         }
 
         private void BindDataGridToDataSourceForLetterUsage()
@@ -294,7 +294,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
                 LetterUsageConstants.Display_Names,
                 LetterUsageConstants.Mapping_Names,
                 LetterUsageConstants.WIDTHS,
-                ((DsLetterIsForStateAndBabyRole) letters_usage_source).Letter.TableName,
+                letters_usage_source.Letter.TableName,
                 LetterUsageConstants.BOOL_INDICES
                 );
         }

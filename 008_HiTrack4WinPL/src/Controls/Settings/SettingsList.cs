@@ -119,10 +119,10 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 
 			for (int i = 0; i < SettingsData.Rows.Count; i++)
 			{
-				int Y = (int)(i * ITEM_Y_SPACING);
+				int Y = i * ITEM_Y_SPACING;
 				AllSettingsEntries[i] = new SettingsEntry(SettingsData.Rows[i],ObjectType);
 				AllSettingsEntries[i].Location = new Point(0,Y);
-				AllSettingsEntries[i].Size = new Size(700,(int)ITEM_Y_SPACING);
+				AllSettingsEntries[i].Size = new Size(700,ITEM_Y_SPACING);
 				// Even-numbered rows use gridcolor1 and odd rows use gridcolor2.
 				AllSettingsEntries[i].BackColor = ((i%2)==0)?darkcolor:lightcolor; //Alternating colors
 				panel1.Controls.Add(AllSettingsEntries[i]);
@@ -284,7 +284,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 						FSTxt.Location = new Point(ENTRY_CONTROL_X,4);
 						// For example, a FLOAT box is 50 pixels wide and a STRING box is 250.
 						FSTxt.Width = 50 + ((drData["data_domain"].ToString().ToUpper() == "STRING")?200:0);
-						EntryControl = (object)FSTxt;
+						EntryControl = FSTxt;
 
 						this.Value = drData["NiceValue"].ToString();   //We use NiceValue in case it is a floating-point number, so our input box won't be restricted
 						break;
@@ -296,7 +296,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 						Boolean.Name = this.Name + drData["data_domain"].ToString(); 
 						Boolean.Location = new Point(ENTRY_CONTROL_X,4);
 						Boolean.Size = new Size(200,20);
-						EntryControl = (object)Boolean;
+						EntryControl = Boolean;
 						this.Value = drData["NiceValue"].ToString();
 						break;
 
@@ -312,7 +312,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 						// shown. The setter then falls back to 0.
 						numInt.Maximum = 255; 
 						numInt.Minimum = 0;
-						EntryControl = (object)numInt;
+						EntryControl = numInt;
 						this.Value = drData["NiceValue"].ToString();
 						break;
 
@@ -323,7 +323,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 						clrEntry.Name = this.Name + drData["data_domain"].ToString(); 
 						clrEntry.Location = new Point(ENTRY_CONTROL_X,4);
 						clrEntry.Size = new Size(200,20);
-						EntryControl = (object)clrEntry;
+						EntryControl = clrEntry;
 						this.Value = drData["NiceValue"].ToString();
 						break;
 
@@ -344,7 +344,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 						// The "-Blank-" item carries Guid.Empty as its value, and SaveEntry treats
 						// that value as a request to remove the setting.
 						CommonFunctions.SetupDropDownList(ref cmbFacility,dvFMgmt,"party_name","id", Guid.Empty.ToString(), "-Blank-");
-						EntryControl = (object)cmbFacility;
+						EntryControl = cmbFacility;
 						// Lists are filled from the raw Value (an id or code), not from NiceValue,
 						// because SelectedValue matches on the value member.
 						this.Value = drData["Value"].ToString();
@@ -365,7 +365,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 						DataView dvCodeTable = new DataView(CodeTable.getFullCodeTableList(drData["data_domain"].ToString()).Tables[0]);
 						dvCodeTable.RowFilter = "visibility <> 0";
 						CommonFunctions.SetupDropDownList(ref cmbCodeTable,dvCodeTable,"description","code", Guid.Empty.ToString(),"-Blank-");
-						EntryControl = (object)cmbCodeTable;
+						EntryControl = cmbCodeTable;
 						this.Value = drData["Value"].ToString();
 						break;
 
@@ -377,7 +377,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 						dtDateTime.Location = new Point(ENTRY_CONTROL_X,4);
 						dtDateTime.Font = CommonFunctions.GetHITRACKFont(CommonFunctions.HITRACKFonts.data_entry);
 						CommonFunctions.ApplyCalendarTemplate(ref dtDateTime);
-						EntryControl = (object)dtDateTime;
+						EntryControl = dtDateTime;
 						this.Value = drData["NiceValue"].ToString();
 						break;
 
@@ -387,7 +387,7 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 						this.Controls.Add(Dialog);
 						Dialog.Name = this.Name + drData["data_domain"].ToString(); 
 						Dialog.Location = new Point(300,4);
-						EntryControl = (object)Dialog;
+						EntryControl = Dialog;
 						// The path is assigned directly, not through the Value setter.
 						Dialog.Path = drData["NiceValue"].ToString(); 
 						break;

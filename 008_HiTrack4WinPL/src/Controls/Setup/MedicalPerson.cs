@@ -568,7 +568,7 @@ namespace HiTrack_4_Win_PL.Controls.Setup
 
 
 			int index = this.ddlPersonType.SelectedIndex;
-			Guid medperson_type = ((MedicalPersonType)this.types[index]).Type;
+			Guid medperson_type = this.types[index].Type;
 
 			// LoadData must come before SystemUseType and the required-field colouring, since it
 			// resets the detail control for the chosen record.
