@@ -45,7 +45,7 @@ namespace HiTrack_4_Win_PL.Forms
 
             // Initialize amplification report class
             AmplificationReport = new HiTrack_4_Reports.AmplificationReport(MainForm.Session.DataConnection.ConnectString);
-            ((HiTrack_4_Reports.IReport)AmplificationReport).SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id,
+            AmplificationReport.SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id,
                 MainForm.Session.Facility.FacilityDoctors);
 
             reportExtraConditionGrid1.SetParentForm(this);

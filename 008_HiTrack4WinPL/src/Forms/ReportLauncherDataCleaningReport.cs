@@ -415,7 +415,7 @@ namespace HiTrack_4_Win_PL.Forms
             DataSet ddldata = ReportCommon.getReportDDL(MainForm.Session.DataConnection.ConnectString);
 
             // Set up criteria that might be need for eligibility checking / formatting
-            ((HiTrack_4_Reports.IReport)this.customDup).SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
+            this.customDup.SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
 
             // set up general condition
             this.reportGeneralCondition.loadDDLData(ref ddldata);

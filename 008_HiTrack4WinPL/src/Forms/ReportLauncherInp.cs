@@ -73,7 +73,7 @@ namespace HiTrack_4_Win_PL.Forms
 			this.Resize += new EventHandler(ReportLauncher_Resize);
 
 			InpScrnReport = new InpatientScreeningReport(MainForm.Session.DataConnection.ConnectString);
-			((IReport)InpScrnReport).SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
+			InpScrnReport.SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
 
 			// pass reference to this dialog to the grid control, so that whenever the user clicks "Add More Custom Test Result", the code
 			// knows from which dialog it was invoked. 
@@ -509,7 +509,7 @@ namespace HiTrack_4_Win_PL.Forms
 				{
 					// The data source is set before Refresh so the report renders the newly
 					// retrieved data.
-					InpScrnRpt.SetDataSource((System.Data.DataSet)InpScrnData);
+					InpScrnRpt.SetDataSource(InpScrnData);
 					InpScrnRpt.Refresh();
 					// Hide Contact Info
 					if (sContactInfoYN == "Y")
@@ -558,7 +558,7 @@ namespace HiTrack_4_Win_PL.Forms
 				if (chkListStatus.CheckedItems.Count < chkListStatus.Items.Count)
 				{
 					str += "vwBabyFullForFacility.id in (select baby_id from baby_classification where ";
-					str += (string)chkListStatus.GenerateWhereClause("classf_code") + ")";
+					str += chkListStatus.GenerateWhereClause("classf_code") + ")";
 				}
 
 			}

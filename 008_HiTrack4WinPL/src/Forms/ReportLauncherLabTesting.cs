@@ -72,7 +72,7 @@ namespace HiTrack_4_Win_PL.Forms
 			this.Resize += new EventHandler(ReportLauncher_Resize);
 
 			LabReportGen= new LabTestingReport(MainForm.Session.DataConnection.ConnectString);
-			((IReport) LabReportGen).SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
+			LabReportGen.SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
 
 			reportExtraConditionGrid1.SetParentForm(this);
 

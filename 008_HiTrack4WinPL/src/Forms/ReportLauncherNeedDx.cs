@@ -73,7 +73,7 @@ namespace HiTrack_4_Win_PL.Forms
      
       NeedDxReport = new NeedDxReport(MainForm.Session.DataConnection.ConnectString);
 
-      ((IReport)NeedDxReport).SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
+      NeedDxReport.SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
 
     
       this.reportExtraConditionGrid1.SetParentForm(this);

@@ -56,7 +56,7 @@ namespace HiTrack_4_Win_PL.Forms
 			// The report object must exist and have its criteria set before the advanced condition
 			// control is given it in showPanelAdvCriteria.
 			OutpScrnReport = new NeedOutpatientScreeningReport(MainForm.Session.DataConnection.ConnectString);
-            ((IReport)OutpScrnReport).SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
+            OutpScrnReport.SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
 			this.reportExtraConditionGrid1.SetParentForm(this);
 			
             //disable Hearing Loss Diagnosis for this specific report only:

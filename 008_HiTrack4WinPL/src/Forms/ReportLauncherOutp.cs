@@ -56,7 +56,7 @@ namespace HiTrack_4_Win_PL.Forms
 			panelAdvCriteria.Visible = false;
 			this.Resize += new EventHandler(ReportLauncher_Resize);
 			OutpScrnReport = new OutpatientScreeningReport(MainForm.Session.DataConnection.ConnectString);
-			((IReport) OutpScrnReport).SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
+			OutpScrnReport.SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
 			reportExtraConditionGrid1.SetParentForm (this);
 			panelAdvCriteria.Location = panelCriteria.Location;
 			// ReportElement.m_Elements is static and outlives this form, so elements from an

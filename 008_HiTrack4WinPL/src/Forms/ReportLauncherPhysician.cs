@@ -55,7 +55,7 @@ namespace HiTrack_4_Win_PL.Forms
 			radioOnlyStatus.CheckedChanged += new EventHandler(radioOnlyStatus_CheckedChanged);
 
 			PhysicianReport = new HiTrack_4_Reports.PhysicianReport(MainForm.Session.DataConnection.ConnectString);
-			((IReport)PhysicianReport).SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id,MainForm.Session.Facility.FacilityDoctors);
+			PhysicianReport.SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id,MainForm.Session.Facility.FacilityDoctors);
 
 			reportExtraConditionGrid1.SetParentForm(this);
 			
@@ -135,7 +135,7 @@ namespace HiTrack_4_Win_PL.Forms
 			// The extra-condition control is initialized against the report only the first time it
 			// is shown. Later calls only reload the mode and condition.
 			if(!isAdvCriteriaSetUp) {
-				IReport r = (IReport) PhysicianReport;
+				IReport r = PhysicianReport;
 				reportExtraCondition1.initializeVariables(ref r);
 				isAdvCriteriaSetUp = true;
 			}

@@ -109,12 +109,12 @@ namespace HiTrack_4_Win_PL.Forms
 			// Criteria are set for the current facility, user and facility doctors. Everything
 			// bound later comes from this generator.
 			report_generator = new RiskIndicatorReport(MainForm.Session.DataConnection.ConnectString);
-			((IReport)report_generator).SetUpCriteria( MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors );
+			report_generator.SetUpCriteria( MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors );
 		}
 
 		private void BindControlsToDatabase()
 		{
-			System.Data.DataSet ddl_resources = ((IReport)report_generator).getReportDDL();
+			System.Data.DataSet ddl_resources = report_generator.getReportDDL();
 			BindDDLToRiskIndicators( ddl_resources );
 			BindDDLToSortByOptions( ddl_resources );
 			reportGeneralCondition1.loadDDLData( ref ddl_resources );
@@ -224,7 +224,7 @@ namespace HiTrack_4_Win_PL.Forms
 				txtObj = (TextObject) report.Section1.ReportObjects["HTVersionInfo"];
 				txtObj.Text = "HI*TRACK Version 4.6.4";
                 
-				CrystalDecisions.CrystalReports.Engine.Section section = (CrystalDecisions.CrystalReports.Engine.Section) report.Section13;
+				CrystalDecisions.CrystalReports.Engine.Section section = report.Section13;
 				// The generator fills the explanation section of the report (Section13).
 				report_generator.SetExplanationText(ref section);
 

@@ -54,7 +54,7 @@ namespace HiTrack_4_Win_PL.Forms
 			reportExtraConditionGrid1.SetParentForm(this);
 
 			ScreenerProfile_ReportData = new HiTrack_4_Reports.ScreenerProfileReport(MainForm.Session.DataConnection.ConnectString);
-			((HiTrack_4_Reports.IReport)ScreenerProfile_ReportData).SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
+			ScreenerProfile_ReportData.SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
 
 			DataSet dds = ReportCommon.getReportDDL(MainForm.Session.DataConnection.ConnectString);
 			reportGeneralCondition1.loadDDLData(ref dds);
