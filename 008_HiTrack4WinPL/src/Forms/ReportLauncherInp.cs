@@ -460,8 +460,8 @@ namespace HiTrack_4_Win_PL.Forms
 
 				string sContactInfoYN = reportGeneralCondition1.getContactInfo();
 
-				TextObject tob1 = (TextObject)InpScrnRpt.Section1.ReportObjects["HTVersionInfo"];
-				tob1.Text = "HI*TRACK Version 4.6.4";
+				TextObject rptVersion = (TextObject)InpScrnRpt.Section1.ReportObjects["HTVersionInfo"];
+				rptVersion.Text = "HI*TRACK Version 4.6.4";
 
 				if (reportGeneralCondition1.getMethodDesc())
 				{

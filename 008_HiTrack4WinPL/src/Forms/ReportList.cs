@@ -586,8 +586,8 @@ namespace HiTrack_4_Win_PL.Forms
                         // A non-numeric id that is not a valid Guid throws FormatException here.
                         // The catch below reports it to the user.
                         Guid reportId = new Guid(reportid);      //eventually, the 2nd column needs to contain the Id. This is to handle that
-                        ReportLauncherUserDefinedReportForm ehl = new ReportLauncherUserDefinedReportForm(reportId);
-                        MainForm.htNav.ChangeCurrentFormToForm(ehl, Navigator.NavigationAction.UserDefinedReport);
+                        ReportLauncherUserDefinedReportForm reportForm = new ReportLauncherUserDefinedReportForm(reportId);
+                        MainForm.htNav.ChangeCurrentFormToForm(reportForm, Navigator.NavigationAction.UserDefinedReport);
                     }
                     catch (Exception exc)
                     {
