@@ -117,13 +117,13 @@ Public Class MedicalPersons
             ' Extra criteria per dependant view: views 2 and 3 count only rows with deleted='N'.
             ' Views 20 and 40 count only rows whose person is not deleted. View 13 skips one
             ' contact role type.
-            If x.view_id = 3 OrElse x.view_id = 2 Then
+            If x.view_id = Merger.MergeViews.Baby OrElse x.view_id = Merger.MergeViews.Person Then
                 DateCriteria = " and deleted='N' "
-            ElseIf x.view_id = 20 Then
+            ElseIf x.view_id = Merger.MergeViews.Baby_Medical_ID Then
                 DateCriteria = " and person_id in (select b2.id from baby b2 where b2.deleted='N') "
-            ElseIf x.view_id = 40 Then
+            ElseIf x.view_id = Merger.MergeViews.Person_Medical_ID Then
                 DateCriteria = " and person_id in (select p2.id from person p2 where p2.deleted='N') "
-            ElseIf x.view_id = 13 Then
+            ElseIf x.view_id = Merger.MergeViews.Contact_Role Then
                 DateCriteria = " and contact_role_type !='CAAABBBB-FA1C-4398-9230-045D3CE59655'"
             End If
 
@@ -161,9 +161,9 @@ Public Class MedicalPersons
         Next
 
         ' The Contact Role check always runs when quick_method is False. In quick mode it runs
-        ' only when no dependant was found and the subject view is System_Person, Person, 1 or
+        ' only when no dependant was found and the subject view is System_Person, Person, Party or
         ' Facility.
-        If Not quick_method OrElse (Not retVal AndAlso (subject_view_id = Merger.MergeViews.System_Person OrElse subject_view_id = Merger.MergeViews.Person OrElse subject_view_id = 1 OrElse subject_view_id = Merger.MergeViews.Facility)) Then
+        If Not quick_method OrElse (Not retVal AndAlso (subject_view_id = Merger.MergeViews.System_Person OrElse subject_view_id = Merger.MergeViews.Person OrElse subject_view_id = Merger.MergeViews.Party OrElse subject_view_id = Merger.MergeViews.Facility)) Then
             'Next, we need to check the Contact Role table.
             'No way this is the best way to do this.  
             'Best way probably is to run a lookup of whether 

@@ -455,7 +455,7 @@ Partial Public Class Merger
       For i = 0 To mvrDS.Length - 1
         mvR = Merge_ViewDataRow(mvrDS(i).view_id)
         ' View 44 is never cleared by this walk.
-        If Not mvR Is Nothing AndAlso mvR.ID <> 44 Then
+        If Not mvR Is Nothing AndAlso mvR.ID <> MergeViews.Change_log Then
           pkNext = New Common.HTKeySet
           pkDep = New Common.HTKeySet(mvR.primary_keys)
           'select the dependant rows by the parent's key values

@@ -96,7 +96,7 @@ Partial Public Class Merger
                         If Not cmdReal.Transaction Is Nothing Then
                             cmdReal.Transaction.Commit()
                         End If
-                        If drwMergeView.ID = 1 OrElse drwMergeView.ID = 3 OrElse drwMergeView.ID = 38 Then 'merge extracts to this candidate db since we have a match at the current facility.
+                        If drwMergeView.ID = MergeViews.Party OrElse drwMergeView.ID = MergeViews.Baby OrElse drwMergeView.ID = MergeViews.System_Person Then 'merge extracts to this candidate db since we have a match at the current facility.
                             cmdReal.CommandTimeout = 8
                             cmdReal.CommandText = InsertValuesFromRowsIntoQuery("insert into party_known_to_facility (party_id,facility_id) " &
                                                                                 "select  @id ,'" & mstrFacilityID & "' " &
@@ -116,7 +116,7 @@ Partial Public Class Merger
                         Return MergeRowStatus.MergerErrorOccurred
                     End Try
                     CloseConnection(cnnReal)
-                    If drwMergeView.ID = 5 Then
+                    If drwMergeView.ID = MergeViews.Facility Then
                         PostProcessFacilityAdd(drwMerge("id"), mgidProtocol)
                     End If
                     Return MergeRowStatus.NoMatchFoundAdded
@@ -132,7 +132,7 @@ Partial Public Class Merger
                     If UserSpecifiedOverwriteFields IsNot Nothing AndAlso UserSpecifiedOverwriteFields.Count = 0 Then
                         UserSpecifiedOverwriteFields = Nothing
                     End If
-                    If drwMergeView.ID = 5 Then
+                    If drwMergeView.ID = MergeViews.Facility Then
                         CheckForCurrentFacilityMatched(drwMerge, drwMatched)
                     End If
 
@@ -178,7 +178,7 @@ Partial Public Class Merger
                         If Not cmdReal.Transaction Is Nothing Then
                             cmdReal.Transaction.Commit()
                         End If
-                        If drwMergeView.ID = 3 OrElse drwMergeView.ID = 1 OrElse drwMergeView.ID = 38 Then 'merge extracts to this candidate db since we have a match at the current facility.
+                        If drwMergeView.ID = MergeViews.Baby OrElse drwMergeView.ID = MergeViews.Party OrElse drwMergeView.ID = MergeViews.System_Person Then 'merge extracts to this candidate db since we have a match at the current facility.
                             cmdReal.CommandTimeout = 8
                             cmdReal.CommandText = InsertValuesFromRowsIntoQuery("insert into party_known_to_facility (party_id,facility_id) " &
                                                                                 "select  @id ,'" & mstrFacilityID & "' " &

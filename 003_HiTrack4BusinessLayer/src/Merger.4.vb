@@ -111,7 +111,7 @@ Partial Public Class Merger
 
        Private Function CascadingKeyValueForView(ByVal intViewID As Short, ByRef ksValues As Common.HTKeySet) As String
            Select Case intViewID
-               Case HTViews.IdentifiersViewCode, HTViews.HouseHoldViewCode, 20
+               Case HTViews.IdentifiersViewCode, HTViews.HouseHoldViewCode, MergeViews.Baby_Medical_ID
                    Return ksValues(1).ToString
                Case Else
                    Return ksValues(0).ToString
@@ -231,7 +231,7 @@ Partial Public Class Merger
            field_name = field_name.Replace("_", " ")
            field_name = field_name.ToLower
            Dim aryIncomingRows() As HiTrack_4.BusinessLayer.DataAccess.dsHT4Merge.Change_logRow
-           If merge_view_id = 8 Then
+           If merge_view_id = MergeViews.Test Then
                aryIncomingRows = mdsMerge.Change_log.Select("test_id='" & incoming_party_id.ToString & "' and change_field ='" & _
                     field_name & "' and merge_view_id = " & merge_view_id.ToString, _
                     "change_datetime desc")

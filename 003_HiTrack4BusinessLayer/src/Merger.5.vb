@@ -383,7 +383,7 @@ Partial Public Class Merger
             strNewSelect = strNewSelect & " and object_id='" & drwMergeRow.Item(strFirstKeyName).ToString.Replace("'", "''") _
              & "' and batch_id = '" & mBatch.GetBatchID.ToString & "' "
             mdsReal.MRDac.cmdSelect.CommandText = strNewSelect & strOrderBy
-            If intSelectFieldsViewID = 3 Then
+            If intSelectFieldsViewID = MergeViews.Baby Then
 
                 mdsReal.MRDac.cmdSelect.CommandText &= " select isnull(UsedMethod+' ','') as field_name, isnull(TestType+' ','') + ISNULL(TestResult+' ','')" _
                      & " + replace(CONVERT(varchar(20),isnull(TestDate,'')),' 12:00AM','') as field_value, dbo.vwBabyMCRs.ID as baby_id" _

@@ -139,8 +139,8 @@ Partial Public Class Merger
           colDataParams = pk_child.ToHashTable(colDataParams)
           mdsMerge.Fill(colDataParams, GetBaseDataBaseTableName(mv_child, True))
           dtMergeTable = mdsMerge.Tables(GetBaseDataBaseTableName(mv_child, True))
-          If deps(intDepIndex).view_id = 2 _
-              OrElse deps(intDepIndex).view_id = 1 Then
+          If deps(intDepIndex).view_id = MergeViews.Person _
+              OrElse deps(intDepIndex).view_id = MergeViews.Party Then
             strCriteria = "(" & strFK & " = " & Common.GetDelimitedStringData(strPKGuid) & ") or (" & strFK & " = '" & strPKGuid.ToString & "')"
           Else
             strCriteria = ""
@@ -186,17 +186,17 @@ Partial Public Class Merger
     ht.Add("object_id", pk(0))
     ht.Add("obj_id", pk(0))
 
-    If view_id = 3 Then
+    If view_id = MergeViews.Baby Then
       ht.Add("baby_id", pk(0))
       ht.Add("person_id", pk(0))
-    ElseIf view_id = 2 _
-           OrElse view_id = 38 Then
+    ElseIf view_id = MergeViews.Person _
+           OrElse view_id = MergeViews.System_Person Then
       ht.Add("baby_id", DBNull.Value)
       ht.Add("person_id", pk(0))
       ht.Add("contact_id", pk(0))
     End If
     Select Case view_id
-      Case 1, 5, 2, 3, 38
+      Case MergeViews.Party, MergeViews.Facility, MergeViews.Person, MergeViews.Baby, MergeViews.System_Person
         ht.Add("for_party_id", pk(0))
         ht.Add("party_id", pk(0))
       Case Else
@@ -270,11 +270,11 @@ Partial Public Class Merger
           Else
             strSQLForChildRows = "update " & GetBaseDataBaseTableName(mv_child, False) & " set " & deps(intDepIndex).for_key & "=NULL"
           End If
-          If mv_child.ID = 13 AndAlso strPreviousMatch = "NULL" Then
+          If mv_child.ID = MergeViews.Contact_Role AndAlso strPreviousMatch = "NULL" Then
             strSQLForChildRows = "delete from contact_role where batch_id =  '" & BatchID.ToString & "' and " & deps(intDepIndex).for_key & " in ('" & strSingleKey & "','{" & strSingleKey & "}') "
-          ElseIf (mv_child.ID = 20 OrElse mv_child.ID = 40) AndAlso strPreviousMatch = "NULL" Then
+          ElseIf (mv_child.ID = MergeViews.Baby_Medical_ID OrElse mv_child.ID = MergeViews.Person_Medical_ID) AndAlso strPreviousMatch = "NULL" Then
             strSQLForChildRows = "delete from Person_Assigned_Medical_ID_for_Birth_at_Facility where batch_id =  '" & BatchID.ToString & "' and " & deps(intDepIndex).for_key & " in ('" & strSingleKey & "','{" & strSingleKey & "}') "
-          ElseIf (mv_child.ID = 21 OrElse mv_child.ID = 15) Then
+          ElseIf (mv_child.ID = MergeViews.Person_Has_Race OrElse mv_child.ID = MergeViews.Person_Has_Ethnicity) Then
             If (strPreviousMatch = "NULL") Then
               strSQLForChildRows = "delete from " & GetBaseDataBaseTableName(mv_child, False) & " where batch_id =  '" & BatchID.ToString & "' and " & deps(intDepIndex).for_key & " in ('" & strSingleKey & "','{" & strSingleKey & "}') "
             Else

@@ -244,9 +244,9 @@ Partial Public Class Merger
             If arrDeleteRows.Length = 1 Then
                 ' Only these view IDs cascade foreign key changes and release waiting parents
                 ' before the row is deleted. All other views just delete the row.
-                If drwMergeView.ID = 38 OrElse _
-                    drwMergeView.ID = 1 OrElse _
-                    drwMergeView.ID = 5 OrElse _
+                If drwMergeView.ID = MergeViews.System_Person OrElse _
+                    drwMergeView.ID = MergeViews.Party OrElse _
+                    drwMergeView.ID = MergeViews.Facility OrElse _
                     drwMergeView.ID = 32 OrElse _
                     drwMergeView.ID = 34 OrElse _
                     drwMergeView.ID = 36 Then

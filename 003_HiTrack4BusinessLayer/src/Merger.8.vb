@@ -122,13 +122,13 @@ Partial Public Class Merger
                 ' deletes every row of the batch, the merging facility's row included.
                 If Not blnDeleteAll Then
 
-                    If drBatches(i).ID = 5 Then 'hosp - dont delete facility row
+                    If drBatches(i).ID = MergeViews.Facility Then 'hosp - dont delete facility row
 
                         ' Keeps the row of the facility this merge runs for, even though it
                         ' carries this batch id.
                         cmdM.CommandText &= " and id !='" & mgidMergingFacility.ToString & "'"
 
-                    ElseIf drBatches(i).ID = 1 Then  'facility...only delete ones not referenced in current data taht has just been merged
+                    ElseIf drBatches(i).ID = MergeViews.Party Then  'facility...only delete ones not referenced in current data taht has just been merged
 
                         ' Removes only batch facility rows whose id is absent from the
                         ' facility table.
@@ -309,7 +309,7 @@ Partial Public Class Merger
             ByRef mv As Merge_ViewRow, ByVal datasetuse As Boolean) As String
 
         If datasetuse = True Then
-            If mv.ID = 40 OrElse mv.ID = 20 Then  'pamid,mother
+            If mv.ID = MergeViews.Person_Medical_ID OrElse mv.ID = MergeViews.Baby_Medical_ID Then  'pamid,mother
                 Return "Person_Assigned_Medical_ID"
             Else
                 If Not mv.Isalias_forNull Then

@@ -47,7 +47,7 @@ Public Class SubjectViewMerger
         End If
         ' View 3 reloads code table values before its rows are read. A failed load stops the view
         ' with ErrorOccured.
-        If drwMV.ID = 3 Then
+        If drwMV.ID = Merger.MergeViews.Baby Then
             If Not mMerger.LoadCodeTableValues(True, Not merge_is_executing) Then
                 Return Merger.BatchStatus.ErrorOccured
             End If
@@ -106,7 +106,7 @@ Public Class SubjectViewMerger
         Dim strBaseTable As String = mMerger.GetBaseDataBaseTableName(drwMV, True)
         ' When not executing, view 38 reads its rows from System_Person instead of its usual base
         ' table.
-        If Not merge_is_executing AndAlso drwMV.ID = 38 Then
+        If Not merge_is_executing AndAlso drwMV.ID = Merger.MergeViews.System_Person Then
             strBaseTable = "System_Person"
         End If
         ' For independent views, the cache is filled using the status and join filters. The filter
@@ -115,9 +115,9 @@ Public Class SubjectViewMerger
         If Independant_View Then
             mMerger.FillMergeDataSet(strBaseTable, command_order, strStatus, join_filter, String.Empty, strAlias)
             join_filter = ""
-            If drwMV.ID = 38 Then
+            If drwMV.ID = Merger.MergeViews.System_Person Then
                 strStatus = " and system_use_type is not null "
-            ElseIf drwMV.ID = 2 Then
+            ElseIf drwMV.ID = Merger.MergeViews.Person Then
                 strStatus = " and system_use_type is null "
             Else
                 strStatus = ""
@@ -166,7 +166,7 @@ Public Class SubjectViewMerger
             End If
             dtrRow = dtrRows(intCurrentMergeRow)
             ' Progress events are raised only for views 38 and 3.
-            If drwMV.ID = 38 Or drwMV.ID = 3 Then
+            If drwMV.ID = Merger.MergeViews.System_Person Or drwMV.ID = Merger.MergeViews.Baby Then
                 mMerger.RaiseMergeRowProcessedEvent(drwMV.view_name.Replace("_", " "), intCurrentMergeRow + 1, dtrRows.Length)
             End If
 
@@ -237,7 +237,7 @@ Public Class SubjectViewMerger
                             strSubjectID = strSubjectID.Replace("'", "''")
                             ' Each queued update only moves record_change_datetime forward or
                             ' fills a null; it never sets an older value.
-                            If drwMV.ID = 3 Then
+                            If drwMV.ID = Merger.MergeViews.Baby Then
                                 'backup data that has no tables but instead are columns within  
                                 'tables.  Baby_computed_data is the best example of a table
                                 'that is not visible to the user and has only one row associated with
@@ -253,7 +253,7 @@ Public Class SubjectViewMerger
                                     Common.SQLDateTimeString(mdtMostRecentChangeDate) & _
                                     "' or record_change_datetime is null)")
                             End If
-                            If drwMV.ID = 38 OrElse drwMV.ID = 2 Then
+                            If drwMV.ID = Merger.MergeViews.System_Person OrElse drwMV.ID = Merger.MergeViews.Person Then
                                 mMerger.AddCommandToSQLQueue(drwMV.ID, "update " & _
                                     mMerger.MainDatabaseName & _
                                     "..person set record_change_datetime='" & _
@@ -265,7 +265,7 @@ Public Class SubjectViewMerger
                                     Common.SQLDateTimeString(mdtMostRecentChangeDate) & _
                                     "' or record_change_datetime is null)")
                             End If
-                            If drwMV.ID = 1 OrElse drwMV.ID = 5 Then
+                            If drwMV.ID = Merger.MergeViews.Party OrElse drwMV.ID = Merger.MergeViews.Facility Then
                                 mMerger.AddCommandToSQLQueue(drwMV.ID, "update " & _
                                     mMerger.MainDatabaseName & _
                                     "..party set record_change_datetime='" & _
@@ -289,7 +289,7 @@ Public Class SubjectViewMerger
         If Independant_View AndAlso count_tried <> 0 Then
             mMerger.ClearCachedRows(mMerger.GetBaseDataBaseTableName(drwMV, True), "")
             ' Search statistics are logged only for views 3 and 38.
-            If drwMV.ID = 3 OrElse drwMV.ID = 38 Then
+            If drwMV.ID = Merger.MergeViews.Baby OrElse drwMV.ID = Merger.MergeViews.System_Person Then
                 Dim m As New MergeMatcher(mMerger.Matchers(drwMV.view_name))
                 Dim flt As DsMergeMatcher.Merge_View_FilterRow
                 Dim avgf As Single

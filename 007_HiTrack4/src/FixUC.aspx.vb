@@ -102,7 +102,7 @@ Public Class FixUC
                         RemoveRows(filtered_ds.Tables(0), mpObj.GENERATED_ROW_FILTER)
                         RemoveRows(filtered_ds.Tables(0), "party_name is null or len(party_name)=0")
                         ' Facility rows are kept only in view 5.
-                        If merge_view <> 5 Then RemoveRows(filtered_ds.Tables(0), "Tablename='Facility'")
+                        If merge_view <> Merger.MergeViews.Facility Then RemoveRows(filtered_ds.Tables(0), "Tablename='Facility'")
                         filtered_ds.Tables(0).Columns.Remove("alt_id")
                         filtered_ds.Tables(0).Columns.Remove("use_type_desc")
                         filtered_ds.Tables(0).Columns.Remove("system_use_type")
@@ -134,7 +134,7 @@ Public Class FixUC
 
                         ' In view 5 the current facility is refused, since a merge in that view
                         ' removes the facility from the session.
-                        If merge_view = 5 AndAlso system_use_id.Equals(sessionContext.Facility.Id) Then
+                        If merge_view = Merger.MergeViews.Facility AndAlso system_use_id.Equals(sessionContext.Facility.Id) Then
                             Response.Write(CreateMessageXml("error", "This item cannot be changed because it is the current facility. Please change the current facility to resolve this item."))
                         Else
 
@@ -190,7 +190,7 @@ Public Class FixUC
                         ' accepted twice.
                         GetNewAuth()
 
-                        If merge_view = 5 Then sessionContext.RemoveFacility(id_to_be_changed)
+                        If merge_view = Merger.MergeViews.Facility Then sessionContext.RemoveFacility(id_to_be_changed)
 
                         If merge_view = Merger.MergeViews.System_Person Then
                             Dim facility As facility = CType(GetBLObject("Facility", Session), Facility)
