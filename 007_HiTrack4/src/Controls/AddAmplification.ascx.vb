@@ -70,7 +70,7 @@ Partial Class AddAmplification
     Private Sub BindAudiologistsDDL()
         Dim objFac As New BusinessLayer.Facility(Common.ConnectionString, sc.User.Name, sc.DatabaseTimeout)
         ' One audiologist table feeds both ears' lists.
-        Dim dtAudiologistsList As DataTable = objFac.PersonKnownToFacilityBySystemUseType(sc.Facility.Id, New Guid("CCCCCCCC-FA1C-4398-9230-045D3CE59642")).Tables(0)
+        Dim dtAudiologistsList As DataTable = objFac.PersonKnownToFacilityBySystemUseType(sc.Facility.Id, New Guid(StaticData.SystemUseType.Audiologist)).Tables(0)
 
         ' The Guid.Empty passed here matches the value the ear checks and insert methods treat as
         ' no audiologist chosen.

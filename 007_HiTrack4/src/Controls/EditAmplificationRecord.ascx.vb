@@ -95,7 +95,7 @@ Namespace Controls
             Dim f As New BusinessLayer.Facility(Common.ConnectionString, sc.User.Name, sc.DatabaseTimeout)
 
             'audiologist
-            Dim dt As DataTable = f.PersonKnownToFacilityBySystemUseType(sc.Facility.Id, New System.Guid("CCCCCCCC-FA1C-4398-9230-045D3CE59642")).Tables(0)
+            Dim dt As DataTable = f.PersonKnownToFacilityBySystemUseType(sc.Facility.Id, New System.Guid(StaticData.SystemUseType.Audiologist)).Tables(0)
             ' No person is preselected here; setDdls sets the fitter afterwards from the record.
             lckAudiologist.SetParameters(dt, "", System.Guid.Empty, "FullName", "id")
             lckAudiologist.LockingAvailable = False

@@ -13,8 +13,6 @@ Public Class OAEEntry
     Public Event AudiologistChanged(ByVal guidAudID As Guid)
     Public Event StageChanged(ByVal strStageID As String)
 
-    Private Const AUDIOLOGIST_USE_TYPE As String = "CCCCCCCC-FA1C-4398-9230-045D3CE59642"
-
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not IsPostBack Then SetupUI()
     End Sub
@@ -31,17 +29,17 @@ Public Class OAEEntry
         ddlEar.Items.Add(New ListItem("[Blank]", "Blank"))
         BindList(ddlStage, ddl.Tables("EHDI_Stage"), "description", "code")
         Dim types As DataTable = ddl.Tables("TestTypes4Stages")
-        types = etf.GetTestTypesforStage(types, New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643")).Tables("TestTypes4Stages")
+        types = etf.GetTestTypesforStage(types, New Guid(StaticData.EHDIStage.Inpatient)).Tables("TestTypes4Stages")
         Dim oae As DataRow = types.NewRow()
-        oae("test_type_code") = New Guid("DAF0BBBB-FA1C-4398-9230-045D3CE59699")
-        oae("stage_code") = New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643")
+        oae("test_type_code") = New Guid(StaticData.TestType.Generic_OAE)
+        oae("stage_code") = New Guid(StaticData.EHDIStage.Inpatient)
         oae("description") = "OAE"
         types.Rows.Add(oae)
         BindList(ddlType, types, "description", "test_type_code")
         Dim results As DataTable = ddl.Tables("TestResults4Types")
-        BindList(ddlResult, etf.GetTestResultsforTestType(results, New Guid("DAF0BBBB-FA1C-4398-9230-045D3CE59602")).Tables("TestResults4Types"), "description", "result_code")
+        BindList(ddlResult, etf.GetTestResultsforTestType(results, New Guid(StaticData.TestType.DPOAE)).Tables("TestResults4Types"), "description", "result_code")
         Dim fac As New Facility(Common.ConnectionString, sc.User.Name, sc.DatabaseTimeout)
-        BindList(lckAudiologist, fac.PersonKnownToFacilityBySystemUseType(sc.Facility.Id, New Guid(AUDIOLOGIST_USE_TYPE)).Tables(0), "FullName", "id")
+        BindList(lckAudiologist, fac.PersonKnownToFacilityBySystemUseType(sc.Facility.Id, New Guid(StaticData.SystemUseType.Audiologist)).Tables(0), "FullName", "id")
     End Sub
 
     ''' <summary>Fills ddl from table with a blank first entry whose value is Guid.Empty.</summary>
