@@ -224,7 +224,7 @@ Public Class UserMaintainence
 		Using cmd As New SqlClient.SqlCommand("delete from contact_role where contact_id = @contact_id and for_party_id = @for_party_id and contact_role_type = @contact_role_type", New SqlClient.SqlConnection(m_ConnectionString))
 			cmd.Parameters.Add("@contact_id", SqlDbType.UniqueIdentifier).Value = id
 			cmd.Parameters.Add("@for_party_id", SqlDbType.UniqueIdentifier)
-			cmd.Parameters.Add("@contact_role_type", SqlDbType.UniqueIdentifier).Value = New Guid("CAAABBBB-FA1C-4398-9230-045D3CE59655")
+			cmd.Parameters.Add("@contact_role_type", SqlDbType.UniqueIdentifier).Value = New Guid(StaticData.ContactRoleType.Employee)
 			cmd.Connection.Open()
 			Try
 				For Each f As Guid In facilities_unchecked

@@ -190,10 +190,10 @@ Partial Public Class MedicalPerson
     If ViewState("selectedId") IsNot Nothing Then selectedId = CType(ViewState("selectedId"), Guid)
 
     If Not IsPostBack Then
-      ddlSysUseType.Items.Add(New ListItem("Screener", "CCCCCCCC-FA1C-4398-9230-045D3CE59648"))
-      ddlSysUseType.Items.Add(New ListItem("Audiologist", "CCCCCCCC-FA1C-4398-9230-045D3CE59642"))
-      ddlSysUseType.Items.Add(New ListItem("Physician", "CCCCCCCC-FA1C-4398-9230-045D3CE59641"))
-      ddlSysUseType.Items.Add(New ListItem("Early Intervention", "CCCCCCCC-FA1C-4398-9230-045D3CE59651"))
+      ddlSysUseType.Items.Add(New ListItem("Screener", StaticData.SystemUseType.Screener))
+      ddlSysUseType.Items.Add(New ListItem("Audiologist", StaticData.SystemUseType.Audiologist))
+      ddlSysUseType.Items.Add(New ListItem("Physician", StaticData.SystemUseType.Physician))
+      ddlSysUseType.Items.Add(New ListItem("Early Intervention", StaticData.SystemUseType.EIServiceCoordinator))
       grdMedPerson.DataKeyField = "id"
       BindGrid()
     ElseIf Session("MedicalPerson_Refresh") IsNot Nothing Then
