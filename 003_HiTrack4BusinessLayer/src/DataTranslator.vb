@@ -372,7 +372,7 @@ Partial Public Class DataTranslator
 
             ' Merge level 10 is an HT3.5 conversion. A failed cleanup is only logged and the
             ' import still goes on.
-            If intDataSourceMergeLevel = 10 Then  'ht35 perform data cleanup if merge level is ht35 on blank(target) 
+            If intDataSourceMergeLevel = Merger.MergeLevel.Conversion_into_Blank_HT4_DB Then  'ht35 perform data cleanup if merge level is ht35 on blank(target) 
                If PreprocessHT35data(cnnSource) = False Then
                   Me.LogTranslationError("Could not preprocess HT35 data.")
                End If
@@ -424,7 +424,7 @@ Partial Public Class DataTranslator
 
       ' For a conversion, code values are translated in the merge database after the batch is
       ' finished. A failure here returns False without raising ImportFinished.
-      If intDataSourceMergeLevel = 10 Then 'ht35 on blank iff 
+      If intDataSourceMergeLevel = Merger.MergeLevel.Conversion_into_Blank_HT4_DB Then 'ht35 on blank iff 
          Try
             Dim strCodeErrors As String = ""
             dsDestination.TranslateCodeValuesForBatch(New SqlClient.SqlConnection(mstrConnectMergeDB), gidBatchID, mgidFacility, 0, False, strCodeErrors, conversion_sut_associate_method, Merger.MergeLevel.Conversion_into_Blank_HT4_DB)
@@ -441,7 +441,7 @@ Partial Public Class DataTranslator
       End If
 
       ' Only a successful, non-conversion import records its merge source.
-      If ImportData AndAlso intDataSourceMergeLevel <> 10 Then 'not mark for HT35 conversion merge - system uaer association for it comes from UI
+      If ImportData AndAlso intDataSourceMergeLevel <> Merger.MergeLevel.Conversion_into_Blank_HT4_DB Then 'not mark for HT35 conversion merge - system uaer association for it comes from UI
          MarkMergeSourceID(gidBatchID, intDataSourceID)
       End If
 

@@ -514,7 +514,7 @@ Partial Public Class DataTranslator
             Return False
         End If
         mgidFacility = gidConvSourceID
-        Dim blnResult As Boolean = ImportData(strSourcePath, strSourceFileName, intDataSourceID, 10, strLastDFN, gidBatchID, strSourcePath + strSourceFileName, sut_associate, False)
+        Dim blnResult As Boolean = ImportData(strSourcePath, strSourceFileName, intDataSourceID, Merger.MergeLevel.Conversion_into_Blank_HT4_DB, strLastDFN, gidBatchID, strSourcePath + strSourceFileName, sut_associate, False)
 
         strMessage = strLastDFN
         If blnResult Then

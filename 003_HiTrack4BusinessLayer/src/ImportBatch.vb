@@ -68,7 +68,7 @@ Public Class ImportBatch
         newBatchRow = dsIB.Import_Batch.NewImport_BatchRow
         gidCurrentBatch = dsIB.GetNewID
         newBatchRow.id = gidCurrentBatch
-        newBatchRow.batch_status = 90 '(90)
+        newBatchRow.batch_status = Merger.BatchStatus.Imported '(90)
         newBatchRow.data_source_id = intDataSourceID
         newBatchRow.facility_id = gidFacilityID
         newBatchRow.start_datetime = Now()

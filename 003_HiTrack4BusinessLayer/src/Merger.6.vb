@@ -417,7 +417,7 @@ Partial Public Class Merger
           ' update  status so that row is waiting to be merged again
           ' keep row as ingested (0)
           If intMergeStatus = MergeRowStatus.WaitingForManualResolution _
-          OrElse intMergeStatus = MergeRowStatus.MergerErrorOccurred Then drFound(0).Item("merge_status") = 0
+          OrElse intMergeStatus = MergeRowStatus.MergerErrorOccurred Then drFound(0).Item("merge_status") = MergeRowStatus.Imported
 
 
           mdsMerge.UpdateWithParams(colDataParams, New String() {strBaseTableName})

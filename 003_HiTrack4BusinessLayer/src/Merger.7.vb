@@ -102,7 +102,7 @@ Partial Public Class Merger
                 blnMatched = True
                 ' At merge level 10 the row is not treated as matched. A successful merge marks
                 ' the batch as waiting for manual resolution instead.
-                If intMergeLevel = 10 Then
+                If intMergeLevel = MergeLevel.Conversion_into_Blank_HT4_DB Then
                     blnMatched = False
                     If MergeStatus = MergeRowStatus.Matched Or MergeStatus = MergeRowStatus.NoMatchFoundAdded Then
                         mCurrentMergeResult = BatchStatus.WaitingForManualResolution
@@ -321,7 +321,7 @@ Partial Public Class Merger
         Dim mergestatus As MergeRowStatus = smerge.ManualMergeFromMatchCandidate(gidBatchId, drwSubject, gidCandidateMatchID, intMergeViewID, intMergeLevel, strMessage, UserSpecifiedOverwriteFields, hKey)
 
         Dim blnMatched As Boolean = True
-        If intMergeLevel = 10 Then
+        If intMergeLevel = MergeLevel.Conversion_into_Blank_HT4_DB Then
             blnMatched = False
             If mergestatus = MergeRowStatus.Matched Then
                 mCurrentMergeResult = BatchStatus.WaitingForManualResolution
@@ -356,7 +356,7 @@ Partial Public Class Merger
             End If
             ' At level 10 a match is reported as waiting, to agree with the batch result set
             ' above.
-            If intMergeLevel = 10 AndAlso _
+            If intMergeLevel = MergeLevel.Conversion_into_Blank_HT4_DB AndAlso _
                mrStatus = MergeRowStatus.Matched Then
 
                 Return MergeRowStatus.WaitingForManualResolution
