@@ -13,8 +13,6 @@ Public Class DxABREntryCtl
     Public Event AudiologistChanged(ByVal guidAudID As Guid)
     Public Event StageChanged(ByVal strStageID As String)
 
-    Private Const AUDIOLOGIST_USE_TYPE As String = "CCCCCCCC-FA1C-4398-9230-045D3CE59642"
-
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not IsPostBack Then SetupUI()
     End Sub
@@ -36,7 +34,7 @@ Public Class DxABREntryCtl
             f.BindDDL(ddl.Tables("Response_Type"))
         Next
         Dim fac As New Facility(Common.ConnectionString, sc.User.Name, sc.DatabaseTimeout)
-        BindList(lckAudiologist, fac.PersonKnownToFacilityBySystemUseType(sc.Facility.Id, New Guid(AUDIOLOGIST_USE_TYPE)).Tables(0), "FullName", "id")
+        BindList(lckAudiologist, fac.PersonKnownToFacilityBySystemUseType(sc.Facility.Id, New Guid(StaticData.SystemUseType.Audiologist)).Tables(0), "FullName", "id")
     End Sub
 
     ''' <summary>Fills ddl from table with a blank first entry whose value is Guid.Empty.</summary>

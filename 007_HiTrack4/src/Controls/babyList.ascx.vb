@@ -11,7 +11,6 @@ Namespace Controls
 Public Class babyList
     Inherits System.Web.UI.UserControl
 
-    Public Const ALL_BABIES_STATE As String = "BBBBBBBB-FA1C-4398-9230-045D3CE59640"
     Private sc As SessionContext
 
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -25,7 +24,7 @@ Public Class babyList
                 sc.BabyList.ReloadBabyList = True
             End If
             If sc.BabyList.StateCode = String.Empty Then
-                sc.BabyList.StateCode = ALL_BABIES_STATE
+                sc.BabyList.StateCode = StaticData.ProtocolState.All_Children
                 sc.BabyList.StateName = "All Babies"
             End If
             If Request.QueryString("LoadList") = "N" AndAlso sc.BabyList.ReloadBabyList Then
