@@ -440,8 +440,7 @@ Public Class MedicalPersons
         If v = Merger.MergeViews.Facility Then
             Return " ((system_use_type is null or system_use_type='CCCCCCCC-FA1C-4398-9230-045D3CE59649') and TableName='Facility') "
         End If
-        Dim lmt As New Guid("CCCCCCCC-FA1C-4398-9230-045D3CE59648")
-        If sut.Equals(lmt) Then
+        If sut.Equals(New Guid(StaticData.SystemUseType.Screener)) Then
             Return "(system_use_type ='CCCCCCCC-FA1C-4398-9230-045D3CE59648' or system_use_type='CCCCCCCC-FA1C-4398-9230-045D3CE59642')"
         ElseIf sut.Equals(Guid.Empty) Then
             Return "(1=1)"
