@@ -40,7 +40,7 @@ Public Class AmplificationReport
 
         'Check to make certain that we're not going to generate a query greater than 4000 characters, if so then throw an error.
 
-        If strBabyWhereClause.Length >= 3500 Then
+        If strBabyWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
             Throw New Exceptions.QueryTooComplex()
         End If
 

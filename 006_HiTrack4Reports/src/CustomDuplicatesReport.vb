@@ -32,7 +32,7 @@ Public Class CustomDuplicatesReport
         Dim con As SqlConnection
 
         'error handling on the where clause
-        If strWhereClause.Length >= 3500 Then
+        If strWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
             Throw New Exceptions.QueryTooComplex()
         End If
 

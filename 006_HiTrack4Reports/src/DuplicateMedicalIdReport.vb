@@ -31,7 +31,7 @@ Public Class DuplicateMedicalIdReport
     Public Function GenerateDataCleaningReport(ByVal strWhereClause As String, ByVal facilityName As String, ByVal sortByDisplayName As String, ByVal dsCriteria As DataSet) As DataSet
         Dim dsReport As New DataSet("HiTrackReport")
 
-        If strWhereClause.Length >= 3500 Then
+        If strWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
             Throw New HiTrack_4_Reports.Exceptions.QueryTooComplex
         End If
 

@@ -38,7 +38,7 @@ Public Class EarlyInterventionReport
                            ByVal facilityName As String, ByVal sortByDisplayName As String, _
                            ByVal dsCriteria As DataSet, ByVal dsAdvCriteria As DataSet) As DataSet
 
-        If strBabyWhereClause.Length >= 3500 OrElse strEnrollmentWhereClause.Length >= 3500 Then
+        If strBabyWhereClause.Length >= WHERECLAUSE_MAXLENGTH OrElse strEnrollmentWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
             Throw New Exceptions.QueryTooComplex
         End If
 

@@ -213,7 +213,7 @@ Public Class FlowChartReport
         dsFlowChartBase = New DataSet("HiTrackReport")
 
         ' ]] Added 14Aug2007 for PIR 1884 ...
-        If strWhereClause.Length >= 3500 Then
+        If strWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
             ' 3500 is the size of the @whereClause parameter below, so a clause of that length or
             ' longer is refused here and never sent.
             Throw New Exceptions.QueryTooComplex

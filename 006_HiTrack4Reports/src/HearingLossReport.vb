@@ -45,7 +45,7 @@ Public Class HearingLossReport
 
         Dim ds As New DataSet("HiTrackReport")
 
-        If strWhereClause.Length >= 3500 Then
+        If strWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
             Throw New QueryTooComplex()
         End If
 

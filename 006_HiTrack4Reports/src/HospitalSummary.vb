@@ -94,7 +94,7 @@ Public Class HospitalSummary
 
             Dim ds As New DataSet("HiTrackReport")
 
-            If strWhereClause.Length >= 3500 Then
+            If strWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
                 Throw New Exceptions.QueryTooComplex
             End If
             GetMetaDataForHospitalSummary()

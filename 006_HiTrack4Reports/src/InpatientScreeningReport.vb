@@ -37,7 +37,7 @@ Public Class InpatientScreeningReport
             Dim sql_conn As SqlClient.SqlConnection
             Dim ds As New DataSet("HiTrackReport")
 
-            If strWhereClause.Length >= 3500 Then
+            If strWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
                 Throw New QueryTooComplex()
             End If
 

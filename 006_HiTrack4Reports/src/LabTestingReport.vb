@@ -46,10 +46,10 @@ Imports HiTrack_4.BusinessLayer
 
         Dim dcDataSet As New DataSet("HiTrackReport")
         '   Manage the one very large string parameter issue
-        If (strBabyWhereClause.Length >= 3500) Then
+        If (strBabyWhereClause.Length >= WHERECLAUSE_MAXLENGTH) Then
             Throw New Exceptions.QueryTooComplex
         End If
-        If (strTestWhereClause.Length >= 3500) Then
+        If (strTestWhereClause.Length >= WHERECLAUSE_MAXLENGTH) Then
             Throw New Exceptions.QueryTooComplex
         End If
         ' The header tables are added before Fill, so the table positions read below count them as

@@ -62,7 +62,7 @@ Public Class MilestonesSummary
             Dim LongMilestoneReportTimeout As Long = 0
 
             '   Manage the one very large string parameter issue
-            If (strWhereClause.Length >= 3500) Then
+            If (strWhereClause.Length >= WHERECLAUSE_MAXLENGTH) Then
                 Throw New Exceptions.QueryTooComplex
             End If
 

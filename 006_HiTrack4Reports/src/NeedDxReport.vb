@@ -49,10 +49,10 @@ Public Class NeedDxReport
 
         Dim dcDataSet As New DataSet("HiTrackReport")
         '   Manage the one very large string parameter issue
-        If (strBabyWhereClause.Length >= 3500) Then
+        If (strBabyWhereClause.Length >= WHERECLAUSE_MAXLENGTH) Then
             Throw New Exceptions.QueryTooComplex
         End If
-        If (strActionWhereClause.Length >= 3500) Then
+        If (strActionWhereClause.Length >= WHERECLAUSE_MAXLENGTH) Then
             Throw New Exceptions.QueryTooComplex
         End If
         ReportCommon.winGenerateReportHeader(dcDataSet, "Needing Evaluation Report", facilityName, sortByDisplayName, dsCriteria, dsAdvCriteria)

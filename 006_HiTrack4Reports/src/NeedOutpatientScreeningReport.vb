@@ -257,7 +257,7 @@ Public Class NeedOutpatientScreeningReport
 
            ds = New DataSet("HiTrackReport")
 
-           If strWhereClause.Length >= 3500 Then
+           If strWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
                Throw New Exceptions.QueryTooComplex
            End If
 

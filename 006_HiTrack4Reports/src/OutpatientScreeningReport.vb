@@ -256,7 +256,7 @@ Public Class OutpatientScreeningReport
 
            ds = New DataSet("HiTrackReport")
 
-           If strWhereClause.Length >= 3500 Then
+           If strWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
                Throw New Exceptions.QueryTooComplex
            End If
 

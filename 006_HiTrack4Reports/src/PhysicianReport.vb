@@ -34,7 +34,7 @@ Public Class PhysicianReport
 
            ds = New DataSet("HiTrackReport")
 
-           If strWhereClause.Length >= 3500 Then
+           If strWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
                Throw New Exceptions.QueryTooComplex
            End If
 

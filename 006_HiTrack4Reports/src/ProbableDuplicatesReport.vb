@@ -34,7 +34,7 @@ Public Class ProbableDuplicatesReport
         Dim myData As New DataSet("HiTrackReport")
 
         'Throw exception if strWhereClause is too large
-        If strWhereClause.Length >= 3500 Then
+        If strWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
             Throw New Exceptions.QueryTooComplex
         End If
 

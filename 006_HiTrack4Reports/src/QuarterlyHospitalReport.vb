@@ -193,7 +193,7 @@ Public Class QuarterlyHospitalReport
 
         'Get the metadata for the quarterly report (If there is already existing the metadata
         'then it will not execute 
-        If (strWhereClause.Length >= 3500) Then
+        If (strWhereClause.Length >= WHERECLAUSE_MAXLENGTH) Then
             Throw New Exceptions.QueryTooComplex()
         End If
 

@@ -37,7 +37,7 @@ Public Class RiskIndicatorReport
 
         Public Overrides Function Run(ByVal strWhereClause As String, ByVal isContactIncluded As String, ByVal isMethodDescIncluded As Boolean, ByVal isMCROnly As String, ByVal sortByColumnName As String, ByVal facilityName As String, ByVal sortByDisplayName As String, ByVal dsCriteria As DataSet, ByVal dsAdvCriteria As DataSet) As DataSet
                 Dim ds As DataSet = New DataSet("HiTrackReport")
-                If strWhereClause.Length >= 3500 Then
+                If strWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
                         Throw New Exceptions.QueryTooComplex()
                 End If
 

@@ -45,7 +45,7 @@ Public Class ScreenerProfileReport
 
         Public Function winRun(ByVal strWhereClause As String, ByVal iIncludeMode As Short, ByVal dsCriteria As DataSet, ByVal dsAdvCriteria As DataSet) As DataSet
                 Dim ds As DataSet = New DataSet("ScreenerProfile")
-                If strWhereClause.Length >= 3500 Then
+                If strWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
                         Throw New Exceptions.QueryTooComplex()
                 End If
 

@@ -70,7 +70,7 @@ Public Class TechSummary
         ' The clause travels in an NVarChar(3500) parameter. The check rejects 3500 itself, so at
         ' most 3499 characters are accepted, and longer input raises QueryTooComplex rather than
         ' being cut off.
-        If strWhereClause.Length >= 3500 Then
+        If strWhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
             Throw New Exceptions.QueryTooComplex
         End If
 

@@ -248,7 +248,7 @@ Public Class UserDefinedReportGenerator
     'Returns a dataset filled with data, headers in Element Meta Data Table
     Private Function GetDataFromDataBase(ByVal request As UserDefinedReportGenerationRequest) As DataSet
 
-        If request.WhereClause.Length >= 3500 Then
+        If request.WhereClause.Length >= WHERECLAUSE_MAXLENGTH Then
             Throw New Exceptions.QueryTooComplex
         End If
 
