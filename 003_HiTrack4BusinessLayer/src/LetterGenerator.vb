@@ -443,22 +443,22 @@ Public Class LetterGenerator
     Sub SetPageWidth(ByVal page_width_inches As Single)
         ' PAGE_WIDTH is Shared, so this changes the width for every LetterGenerator in the
         ' process. 8.5 inches gives 12,240 twips.
-        LetterGenerator.PAGE_WIDTH = CType(page_width_inches * 1440, Integer)
+        LetterGenerator.PAGE_WIDTH = CType(page_width_inches * TWIPS_PER_INCH, Integer)
     End Sub
 
 
     ''' <summary>
     ''' 1.25 inches is 1,800 twips and 1 inch is 1,440.
     ''' </summary>
-    Protected Left_Margin_In_Twips As Short = CType(1.25 * 1440, Short)  '1.25 inch margin to maximize the contents on a page
-    Protected Top_Margin_In_Twips As Short = CType(1 * 1440, Short)
-    Protected Right_Margin_In_Twips As Short = CType(1.25 * 1440, Short)
-    Protected Bottom_Margin_In_Twips As Short = CType(1 * 1440, Short)
+    Protected Left_Margin_In_Twips As Short = CType(1.25 * TWIPS_PER_INCH, Short)  '1.25 inch margin to maximize the contents on a page
+    Protected Top_Margin_In_Twips As Short = CType(1 * TWIPS_PER_INCH, Short)
+    Protected Right_Margin_In_Twips As Short = CType(1.25 * TWIPS_PER_INCH, Short)
+    Protected Bottom_Margin_In_Twips As Short = CType(1 * TWIPS_PER_INCH, Short)
 
     Public Const TWIPS_PER_INCH As Short = 1440
 
-    Public Shared PAGE_WIDTH As Integer = CType(8.5 * 1440, Integer)
-    Public Shared PAGE_HEIGHT As Integer = CType(11 * 1440, Integer)
+    Public Shared PAGE_WIDTH As Integer = CType(8.5 * TWIPS_PER_INCH, Integer)
+    Public Shared PAGE_HEIGHT As Integer = CType(11 * TWIPS_PER_INCH, Integer)
 
     ''' <summary>
     ''' Passed to procGetLetterData in this order, after the ids.
