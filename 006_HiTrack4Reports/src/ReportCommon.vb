@@ -722,7 +722,7 @@ Public Module ReportCommon
     ''' <remarks></remarks>
     Friend Function CDCSectionHasASubCategory(ByVal section As Int32) As String
         Select Case section
-            Case 30, 40, 212
+            Case StaticData.CDCReportSection.NO_LOSS_REPORT_SECTION_START, StaticData.CDCReportSection.YES_LOSS_REPORT_SECTION_START, StaticData.CDCReportSection.EI_RECEIVING_LATE
                 Return True
             Case Else
                 Return False
@@ -738,9 +738,9 @@ Public Module ReportCommon
     ''' <remarks></remarks>
     Friend Function CDCSectionIsATotalColumnOrMiscColumn(ByVal section As Int32) As Boolean
         Select Case section
-            Case 50, 225, 400, _
-                206, 210, 500, _
-                600, 650, 99
+            Case StaticData.CDCReportSection.DX_NO_REPORT_SECTION_START, StaticData.CDCReportSection.EI_NONPC_REPORT_SECTION_START, StaticData.CDCReportSection.EI_NO_REPORT_SECTION_START, _
+                StaticData.CDCReportSection.EI_IFSP_REPORT_SECTION_START, StaticData.CDCReportSection.EI_RECEIVING_SECTION_START, StaticData.CDCReportSection.HLPASS_REPORT_SECTION_START, _
+                StaticData.CDCReportSection.EIPASS_REPORT_SECTION_START, StaticData.CDCReportSection.EINODX_REPORT_SECTION_START, StaticData.CDCReportSection.EIREF_REPORT_SECTION
                 Return True
             Case Else
                 Return False
@@ -756,56 +756,56 @@ Public Module ReportCommon
     Public Sub CDCStartAndEndSectionsForSection(ByVal section As Int32, ByRef starts As Int32, ByRef ends As Int32)
         ' Each section sets both bounds only when it matches. Any other section leaves the
         ' caller's values unchanged, so callers must set them first.
-        If section = 30 Then
-            starts = 30
+        If section = StaticData.CDCReportSection.NO_LOSS_REPORT_SECTION_START Then
+            starts = StaticData.CDCReportSection.NO_LOSS_REPORT_SECTION_START
             ends = 39
         End If
-        If section = 40 Then
-            starts = 40
+        If section = StaticData.CDCReportSection.YES_LOSS_REPORT_SECTION_START Then
+            starts = StaticData.CDCReportSection.YES_LOSS_REPORT_SECTION_START
             ends = 49
         End If
-        If section = 50 Then
-            starts = 50
+        If section = StaticData.CDCReportSection.DX_NO_REPORT_SECTION_START Then
+            starts = StaticData.CDCReportSection.DX_NO_REPORT_SECTION_START
             ends = 98
         End If
-        If section = 99 Then
-            starts = 99
-            ends = 104
+        If section = StaticData.CDCReportSection.EIREF_REPORT_SECTION Then
+            starts = StaticData.CDCReportSection.EIREF_REPORT_SECTION
+            ends = StaticData.CDCReportSection.EIREF_REPORT_SECTION_END
         End If
-        If section = 210 Then
-            starts = 210
-            ends = 213
+        If section = StaticData.CDCReportSection.EI_RECEIVING_SECTION_START Then
+            starts = StaticData.CDCReportSection.EI_RECEIVING_SECTION_START
+            ends = StaticData.CDCReportSection.EI_RECEIVING_LATE_REFUSED
         End If
-        If section = 212 Then  'handle referred and not referred in total column under Early Intervention
-            starts = 212
-            ends = 213
+        If section = StaticData.CDCReportSection.EI_RECEIVING_LATE Then  'handle referred and not referred in total column under Early Intervention
+            starts = StaticData.CDCReportSection.EI_RECEIVING_LATE
+            ends = StaticData.CDCReportSection.EI_RECEIVING_LATE_REFUSED
         End If
-        If section = 101 Then
-            starts = 101
-            ends = 101
+        If section = StaticData.CDCReportSection.EINOTREF_REPORT_SECTION Then
+            starts = StaticData.CDCReportSection.EINOTREF_REPORT_SECTION
+            ends = StaticData.CDCReportSection.EINOTREF_REPORT_SECTION
         End If
-        If section = 206 Then
-            starts = 206
+        If section = StaticData.CDCReportSection.EI_IFSP_REPORT_SECTION_START Then
+            starts = StaticData.CDCReportSection.EI_IFSP_REPORT_SECTION_START
             ends = 209
         End If
-        If section = 225 Then
-            starts = 225
+        If section = StaticData.CDCReportSection.EI_NONPC_REPORT_SECTION_START Then
+            starts = StaticData.CDCReportSection.EI_NONPC_REPORT_SECTION_START
             ends = 399
         End If
-        If section = 400 Then
-            starts = 400
+        If section = StaticData.CDCReportSection.EI_NO_REPORT_SECTION_START Then
+            starts = StaticData.CDCReportSection.EI_NO_REPORT_SECTION_START
             ends = 499
         End If
-        If section = 500 Then
-            starts = 500
+        If section = StaticData.CDCReportSection.HLPASS_REPORT_SECTION_START Then
+            starts = StaticData.CDCReportSection.HLPASS_REPORT_SECTION_START
             ends = 599
         End If
-        If section = 600 Then
-            starts = 600
+        If section = StaticData.CDCReportSection.EIPASS_REPORT_SECTION_START Then
+            starts = StaticData.CDCReportSection.EIPASS_REPORT_SECTION_START
             ends = 649
         End If
-        If section = 650 Then
-            starts = 650
+        If section = StaticData.CDCReportSection.EINODX_REPORT_SECTION_START Then
+            starts = StaticData.CDCReportSection.EINODX_REPORT_SECTION_START
             ends = 699
         End If
 
@@ -817,32 +817,32 @@ Public Module ReportCommon
     ''' <returns></returns>
     ''' <remarks></remarks>
     Friend Function CDCBrowseColumnToFilter(ByVal section As Int32) As String
-        If section = 4 Then
+        If section = StaticData.CDCReportSection.NOT_PASS_SECTION Then
             Return "TNP"
         End If
-        If section >= 650 Then
+        If section >= StaticData.CDCReportSection.EINODX_REPORT_SECTION_START Then
             Return "einohl_report_section"
         End If
-        If section >= 600 Then
+        If section >= StaticData.CDCReportSection.EIPASS_REPORT_SECTION_START Then
             Return "eipass_report_section"
         End If
-        If section >= 500 Then
+        If section >= StaticData.CDCReportSection.HLPASS_REPORT_SECTION_START Then
             Return "hlpass_report_section"
         End If
         ' Earlier checks have already returned for 500 and up, so this branch covers 220 and 225
         ' to 499. Together the checks give: 4 is TNP; 650 and up einohl; 600-649 eipass; 500-599
         ' hlpass; 220 and 225-499 ei_report; 210-224 other than 220 eirec; 206-209 ei_report;
         ' 99-205 eiref; below 99 dx. The thresholds must stay in descending order.
-        If section >= 400 OrElse section = 220 OrElse section >= 225 Then  'use ei_report section to hold both section 100 and 300 of CDC report
+        If section >= StaticData.CDCReportSection.EI_NO_REPORT_SECTION_START OrElse section = StaticData.CDCReportSection.EI_MONITORINGONLY_SECTION OrElse section >= StaticData.CDCReportSection.EI_NONPC_REPORT_SECTION_START Then  'use ei_report section to hold both section 100 and 300 of CDC report
             Return "ei_report_section"
         End If
-        If section >= 210 Then
+        If section >= StaticData.CDCReportSection.EI_RECEIVING_SECTION_START Then
             Return "eirec_report_section"
         End If
-        If section >= 206 Then
+        If section >= StaticData.CDCReportSection.EI_IFSP_REPORT_SECTION_START Then
             Return "ei_report_section"
         End If
-        If section >= 99 Then
+        If section >= StaticData.CDCReportSection.EIREF_REPORT_SECTION Then
             Return "eiref_report_section"
         End If
         Return "dx_report_section"    ' 30-99
