@@ -209,12 +209,12 @@ Partial Public Class SettingsConverter
         Dim bottom_margin_in_rows, right_margin_in_rows As Single
 
         'Margin values are decimal inches.
-        top_margin_in_rows = 1
+        top_margin_in_rows = vertical_margin_default
         left_margin_in_rows = horizontal_margin_default
 
         'The right and bottom margins will be calculated matching values so that any margin change
         'in the hitrack 3.5 will cause matching changes in the other two margins.
-        bottom_margin_in_rows = 1
+        bottom_margin_in_rows = vertical_margin_default
         right_margin_in_rows = horizontal_margin_default
 
         ' The comparison is exact and case-sensitive: only "True" enables Word letters. "true" or
@@ -295,12 +295,12 @@ Partial Public Class SettingsConverter
         End If
 
 
-        ' A margin is stored only when it differs from its default: 1 for top and bottom,
-        ' horizontal_margin_default for left and right. The comparison is exact on Single values.
+        ' A margin is stored only when it differs from its default: vertical_margin_default for top
+        ' and bottom, horizontal_margin_default for left and right. The comparison is exact on Single values.
         If Not using_word_templates Then 'Do not convert margins if word templates being used
             'Convert the letter margins if they are not using MS-WORD for their letters and they have been changed from the default.
             'margin already calculated.
-            If Not top_margin_in_rows = 1 Then
+            If Not top_margin_in_rows = vertical_margin_default Then
                 AddorModifySetting(New Guid(TOP_MARGIN_PARAM), "F", group_or_facility_id, top_margin_in_rows.ToString, top_margin_in_rows.ToString, s, dtFacilityList)
             End If
             'margin already calculated.
@@ -312,7 +312,7 @@ Partial Public Class SettingsConverter
                 AddorModifySetting(New Guid(RIGHT_MARGIN_PARAM), "F", group_or_facility_id, right_margin_in_rows.ToString, right_margin_in_rows.ToString, s, dtFacilityList)
             End If
             'margin already calculated.
-            If Not bottom_margin_in_rows = 1 Then
+            If Not bottom_margin_in_rows = vertical_margin_default Then
                 AddorModifySetting(New Guid(BOTTOM_MARGIN_PARAM), "F", group_or_facility_id, bottom_margin_in_rows.ToString, bottom_margin_in_rows.ToString, s, dtFacilityList)
             End If
         End If
