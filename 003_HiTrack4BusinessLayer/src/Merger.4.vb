@@ -198,8 +198,8 @@ Partial Public Class Merger
                cmdExecuteSQLQueue.Parameters("@batch_id").Value = mBatch.GetBatchID
                cmdExecuteSQLQueue.Parameters("@facility_id").Value = Me.mgidMergingFacility
                intRecords = 0
-               cmdExecuteSQLQueue.Parameters("@rowlimit").Value = 1S
-               Do While cmdExecuteSQLQueue.Parameters("@rowlimit").Value = 1S And intRecords < QueueRowLimit
+               cmdExecuteSQLQueue.Parameters("@rowlimit").Value = QueueNotFinished
+               Do While cmdExecuteSQLQueue.Parameters("@rowlimit").Value = QueueNotFinished And intRecords < QueueRowLimit
                    cmdExecuteSQLQueue.Parameters("@rowlimit").Value = Merger.QueueRowLimit
                    cmdExecuteSQLQueue.ExecuteNonQuery()
                    intRecords += 1
