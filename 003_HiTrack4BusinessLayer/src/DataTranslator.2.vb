@@ -35,11 +35,11 @@ Partial Public Class DataTranslator
             With dr
                 strActionName = dr.Action_Name
                 Select Case .Action_Type
-                    Case "S"
+                    Case SequenceActionType
                         Return ProcessSequenceAction(dr, gidParentID)
-                    Case "I"
+                    Case IterativeActionType
                         Return ProcessIterativeAction(dr, gidParentID)
-                    Case "T"
+                    Case TraversalActionType
                         'for the moment we are expecting the only thing you can do in a T action is increment a counter
                         'perform the row increment and set to go on to the next row
                         'used when the source data and the ranges of cells to import are spread across two tables -
@@ -59,13 +59,13 @@ Partial Public Class DataTranslator
                             If PerformIterativeIncr(dr.Boolean_Expr) Then
                             End If
                         End If
-                    Case "D"
+                    Case ConditionalActionType
                         Return ProcessConditionalAction(dr, gidParentID)
-                    Case "C"
+                    Case CreateNewRowActionType
                         Return ProcessRowAction(dr, gidParentID, True)
-                    Case "X"
+                    Case UpdateLastRowActionType
                         Return ProcessRowAction(dr, gidParentID, False)
-                    Case "E"
+                    Case ErrorLoggingActionType
                         'Generate a log event
                         Dim strLogEvent As String = ""
                         If Not Me.mdtSourceTable Is Nothing Then
@@ -77,7 +77,7 @@ Partial Public Class DataTranslator
                             End Try
                         End If
                         Me.LogTranslationError("Error:Action#" & intActionID.ToString & vbCr & strActionName & strLogEvent)
-                    Case "F"
+                    Case CommitDataActionType
                         Dim strError As String = String.Empty
                         If Not CommitImportedData(strError, True) Then
                             Me.LogTranslationError("Commit error on " & strActionName & " Action#" & dr.ID.ToString & vbCr & strError)

@@ -200,7 +200,7 @@ Partial Public Class DataTranslator
 
             Next fld
             'If Flag is Insert then set change_user_id and insert the destrow
-            If action.Action_Type = "C" AndAlso Not mdtDestTable Is Nothing And drDestRow IsNot Nothing Then
+            If action.Action_Type = CreateNewRowActionType AndAlso Not mdtDestTable Is Nothing And drDestRow IsNot Nothing Then
                 SetMergeStatus(drDestRow, status)
                 'Setup merge keys NOTE: primary keys are not enough for a merge, we need to setup merge keys also.
                 ClearLastPrimaryKeys(mdtDestTable.TableName)

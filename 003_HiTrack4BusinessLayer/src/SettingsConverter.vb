@@ -269,7 +269,7 @@ Partial Public Class SettingsConverter
             Not ht4reqfieldparameters(nCount).Equals(Guid.Empty) Then
                 If ReadFromIniFile(indiv_file, "Required Fields", ht35Reqfieldnames(nCount), "False") = "True" Then
                     'Set the required field parameter for the given facility as "true"
-                    If Not AddorModifySetting(ht4reqfieldparameters(nCount), "F", group_or_facility_id, "Y", "Yes", s, dtFacilityList) Then lSaveFailed = True
+                    If Not AddorModifySetting(ht4reqfieldparameters(nCount), FACILITY_OBJECTTYPE, group_or_facility_id, "Y", "Yes", s, dtFacilityList) Then lSaveFailed = True
                 End If
             End If
         Next
@@ -291,7 +291,7 @@ Partial Public Class SettingsConverter
         'Convert the publishgrams field
         publish_grams = ReadFromIniFile(indiv_file, "General", "ShowGrams", "False").Equals("True")
         If publish_grams Then
-            AddorModifySetting(New Guid(SHOWGRAMS_PARAM), "F", group_or_facility_id, "Y", "Yes", s, dtFacilityList)
+            AddorModifySetting(New Guid(SHOWGRAMS_PARAM), FACILITY_OBJECTTYPE, group_or_facility_id, "Y", "Yes", s, dtFacilityList)
         End If
 
 
@@ -301,19 +301,19 @@ Partial Public Class SettingsConverter
             'Convert the letter margins if they are not using MS-WORD for their letters and they have been changed from the default.
             'margin already calculated.
             If Not top_margin_in_rows = vertical_margin_default Then
-                AddorModifySetting(New Guid(TOP_MARGIN_PARAM), "F", group_or_facility_id, top_margin_in_rows.ToString, top_margin_in_rows.ToString, s, dtFacilityList)
+                AddorModifySetting(New Guid(TOP_MARGIN_PARAM), FACILITY_OBJECTTYPE, group_or_facility_id, top_margin_in_rows.ToString, top_margin_in_rows.ToString, s, dtFacilityList)
             End If
             'margin already calculated.
             If Not left_margin_in_rows = horizontal_margin_default Then
-                AddorModifySetting(New Guid(LEFT_MARGIN_PARAM), "F", group_or_facility_id, left_margin_in_rows.ToString, left_margin_in_rows.ToString, s, dtFacilityList)
+                AddorModifySetting(New Guid(LEFT_MARGIN_PARAM), FACILITY_OBJECTTYPE, group_or_facility_id, left_margin_in_rows.ToString, left_margin_in_rows.ToString, s, dtFacilityList)
             End If
             'margin already calculated.
             If Not right_margin_in_rows = horizontal_margin_default Then
-                AddorModifySetting(New Guid(RIGHT_MARGIN_PARAM), "F", group_or_facility_id, right_margin_in_rows.ToString, right_margin_in_rows.ToString, s, dtFacilityList)
+                AddorModifySetting(New Guid(RIGHT_MARGIN_PARAM), FACILITY_OBJECTTYPE, group_or_facility_id, right_margin_in_rows.ToString, right_margin_in_rows.ToString, s, dtFacilityList)
             End If
             'margin already calculated.
             If Not bottom_margin_in_rows = vertical_margin_default Then
-                AddorModifySetting(New Guid(BOTTOM_MARGIN_PARAM), "F", group_or_facility_id, bottom_margin_in_rows.ToString, bottom_margin_in_rows.ToString, s, dtFacilityList)
+                AddorModifySetting(New Guid(BOTTOM_MARGIN_PARAM), FACILITY_OBJECTTYPE, group_or_facility_id, bottom_margin_in_rows.ToString, bottom_margin_in_rows.ToString, s, dtFacilityList)
             End If
         End If
 
@@ -342,7 +342,7 @@ Partial Public Class SettingsConverter
                 dt = GetHT35DataTable("select * from vwZipOutPath")
             End If
             If dt.Rows.Count > 0 AndAlso Not dt.Rows(0).IsNull(0) Then
-                AddorModifySetting(New Guid(BACKUP_PATH_PARAM), "F", group_or_facility_id, CType(dt.Rows(0)(0), String), CType(dt.Rows(0)(0), String), s, dtFacilityList)
+                AddorModifySetting(New Guid(BACKUP_PATH_PARAM), FACILITY_OBJECTTYPE, group_or_facility_id, CType(dt.Rows(0)(0), String), CType(dt.Rows(0)(0), String), s, dtFacilityList)
             End If
         Catch ex4 As Exception
             RaiseEvent NeedToLogConversionMessage("Could not convert HT35 transfer and backup paths:" & ex4.Message)
@@ -454,7 +454,7 @@ Partial Public Class SettingsConverter
 
         For Each dr As DataRow In facility_list.Rows
             gidGroup_or_Facility_id = CType(dr("id"), Guid)
-            s.AddorModifySetting(gidForParameter, "F", gidGroup_or_Facility_id, strValue, strNiceValue)
+            s.AddorModifySetting(gidForParameter, FACILITY_OBJECTTYPE, gidGroup_or_Facility_id, strValue, strNiceValue)
         Next
         Return True
     End Function
