@@ -346,11 +346,11 @@ Partial Public Class Merger
 
     Private Overloads Function InsertValuesFromRowsIntoQuery(ByVal strSQL As String, ByRef row As DataRow) As String
 
-        If InStr(strSQL, "@", CompareMethod.Text) > 0 Then
-            strSQL = InsertFieldValuesIntoQuery(row, "@"c, strSQL)
+        If InStr(strSQL, SQLFieldMarker, CompareMethod.Text) > 0 Then
+            strSQL = InsertFieldValuesIntoQuery(row, SQLFieldMarker, strSQL)
         End If
-        If InStr(strSQL, "|", CompareMethod.Text) > 0 Then
-            strSQL = InsertFieldValuesIntoQuery(row, "|"c, strSQL)
+        If InStr(strSQL, SQLParentFieldMarker, CompareMethod.Text) > 0 Then
+            strSQL = InsertFieldValuesIntoQuery(row, SQLParentFieldMarker, strSQL)
         End If
         Return strSQL
 
@@ -358,15 +358,15 @@ Partial Public Class Merger
 
     Public Shadows Function InsertValuesFromRowsIntoQueryWithParentRow(ByVal strSQL As String, ByRef row As DataRow, Optional ByRef parentrow As DataRow = Nothing) As String
 
-        If InStr(strSQL, "@", CompareMethod.Text) > 0 Then
-            strSQL = InsertFieldValuesIntoQuery(row, "@"c, strSQL)
+        If InStr(strSQL, SQLFieldMarker, CompareMethod.Text) > 0 Then
+            strSQL = InsertFieldValuesIntoQuery(row, SQLFieldMarker, strSQL)
         End If
-        If InStr(strSQL, "|", CompareMethod.Text) > 0 Then
+        If InStr(strSQL, SQLParentFieldMarker, CompareMethod.Text) > 0 Then
             'use | since the parent and the child both could be added at the current facility -- don't want to update the wrong match
             If Not parentrow Is Nothing Then
-                strSQL = InsertFieldValuesIntoQuery(parentrow, "|"c, strSQL)
+                strSQL = InsertFieldValuesIntoQuery(parentrow, SQLParentFieldMarker, strSQL)
             Else
-                strSQL = InsertFieldValuesIntoQuery(row, "|"c, strSQL)
+                strSQL = InsertFieldValuesIntoQuery(row, SQLParentFieldMarker, strSQL)
             End If
 
         End If
@@ -375,27 +375,27 @@ Partial Public Class Merger
     End Function
 
     Public Function InsertValuesFromRowsIntoQueryWithParentMatch(ByVal strSQL As String, ByRef row As DataRow, ByRef parentmatch As MergeKeyMatch) As String
-        If strSQL.IndexOf("@"c) > 0 Then
-            strSQL = InsertFieldValuesIntoQuery(row, "@"c, strSQL)
+        If strSQL.IndexOf(SQLFieldMarker) > 0 Then
+            strSQL = InsertFieldValuesIntoQuery(row, SQLFieldMarker, strSQL)
             If strSQL = String.Empty Then
                 Return String.Empty
             End If
         End If
-        If strSQL.IndexOf("$"c) > 0 Then
+        If strSQL.IndexOf(SQLGrandParentFieldMarker) > 0 Then
             If parentmatch IsNot Nothing AndAlso Not parentmatch.IsEmpty AndAlso parentmatch.Parent IsNot Nothing AndAlso Not parentmatch.Parent.IsEmpty Then
-                strSQL = parentmatch.Parent.Matched.InsertKeyValuesIntoSQL("$", strSQL)
+                strSQL = parentmatch.Parent.Matched.InsertKeyValuesIntoSQL(SQLGrandParentFieldMarker, strSQL)
             ElseIf parentmatch IsNot Nothing AndAlso Not parentmatch.IsEmpty Then
-                strSQL = parentmatch.Matched.InsertKeyValuesIntoSQL("$", strSQL)
+                strSQL = parentmatch.Matched.InsertKeyValuesIntoSQL(SQLGrandParentFieldMarker, strSQL)
             Else
-                strSQL = InsertFieldValuesIntoQuery(row, "$"c, strSQL)
+                strSQL = InsertFieldValuesIntoQuery(row, SQLGrandParentFieldMarker, strSQL)
             End If
         End If
 
-        If strSQL.IndexOf("|"c) > 0 Then
+        If strSQL.IndexOf(SQLParentFieldMarker) > 0 Then
             If parentmatch IsNot Nothing AndAlso Not parentmatch.IsEmpty Then
-                strSQL = parentmatch.Matched.InsertKeyValuesIntoSQL("|", strSQL)
+                strSQL = parentmatch.Matched.InsertKeyValuesIntoSQL(SQLParentFieldMarker, strSQL)
             Else
-                strSQL = InsertFieldValuesIntoQuery(row, "|"c, strSQL)
+                strSQL = InsertFieldValuesIntoQuery(row, SQLParentFieldMarker, strSQL)
             End If
 
         End If
