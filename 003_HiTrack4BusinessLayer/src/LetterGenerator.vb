@@ -53,9 +53,8 @@ Public Class LetterGenerator
     Protected Const TBL_TEMPLATES As Integer = 0
     ''' <summary>
     ''' These are the indexes of the result sets returned by procGetLetterData and must match
-    ''' the procedure's order. Much of the code indexes these tables by literal number (2, 4, 5,
-    ''' 7, 8, 9), so any change here must be repeated there. ConvertGroupToTable also maps merge
-    ''' field groups 0 to 5 onto tables 2 to 7.
+    ''' the procedure's order. ConvertGroupToTable also maps merge field groups 0 to 5 onto
+    ''' tables 2 to 7.
     ''' </summary>
     Protected Const TBL_MERGE_FIELDS As Integer = 1
     Protected Const TBL_BABY_INFO As Integer = 2
@@ -497,7 +496,7 @@ Public Class LetterGenerator
         Dim dsLetterCopy As New LetterCopyDataSet(m_ConnectionString)
         dsLetterCopy.SetSessionVariables(m_Current_User_Name, m_DB_timeout)
 
-        If data.Tables(0).Rows.Count <> 0 Then
+        If data.Tables(TBL_TEMPLATES).Rows.Count <> 0 Then
 
             ' In Word mode the baby row in table 2 is the mail merge source. Values shared by
             ' all of this baby's letters are written into it here, and AcceptChanges then
@@ -507,29 +506,29 @@ Public Class LetterGenerator
                 Dim SignatureInfo As DataRow
 
                 ' Assumes table 2 holds at least one row.
-                SignatureInfo = data.Tables.Item(2).Rows(0)
+                SignatureInfo = data.Tables.Item(TBL_BABY_INFO).Rows(0)
                 FillInCoordinatorSignatureInfo(SignatureInfo)
-                FillInFieldValuesIfContainedInLetterData(data.Tables(4), SignatureInfo, RISK_COLUMNS)
-                FillInFieldValuesIfContainedInLetterData(data.Tables(8), SignatureInfo, HEADER_INFO_COLUMNS)
-                FillInFieldValuesIfContainedInLetterData(data.Tables(7), SignatureInfo, EI_PROGRAM_INFO_COLUMNS)
+                FillInFieldValuesIfContainedInLetterData(data.Tables(TBL_RISK_INDICATORS), SignatureInfo, RISK_COLUMNS)
+                FillInFieldValuesIfContainedInLetterData(data.Tables(TBL_HEADER), SignatureInfo, HEADER_INFO_COLUMNS)
+                FillInFieldValuesIfContainedInLetterData(data.Tables(TBL_EI_PROGRAM), SignatureInfo, EI_PROGRAM_INFO_COLUMNS)
 
                 ' The grid is built only when the degree-of-loss table has rows and more than
                 ' one column, and the procedure left Disposition_Grid null.
-                If data.Tables(5).Rows.Count > 0 AndAlso data.Tables(5).Columns.Count > 1 AndAlso _
+                If data.Tables(TBL_DEGREE_OF_LOSS).Rows.Count > 0 AndAlso data.Tables(TBL_DEGREE_OF_LOSS).Columns.Count > 1 AndAlso _
                         SignatureInfo.IsNull("Disposition_Grid") Then
 
-                    SignatureInfo("Disposition_Grid") = TabGridFromTable(data.Tables(5))
+                    SignatureInfo("Disposition_Grid") = TabGridFromTable(data.Tables(TBL_DEGREE_OF_LOSS))
                 End If
 
-                data.Tables.Item(2).AcceptChanges()
+                data.Tables.Item(TBL_BABY_INFO).AcceptChanges()
             Else
                 'RTF
-                FillInCoordinatorSignatureInfoRTF(data.Tables(3))
+                FillInCoordinatorSignatureInfoRTF(data.Tables(TBL_HOSPITAL_INFO))
             End If
 
             Dim i As Integer
 
-            For i = 0 To data.Tables(0).Rows.Count - 1
+            For i = 0 To data.Tables(TBL_TEMPLATES).Rows.Count - 1
 
                 Dim contact_id As Guid
                 Dim letter_id As Guid
@@ -537,19 +536,19 @@ Public Class LetterGenerator
 
                 ' A null contact or language becomes Guid.Empty here and is written back as
                 ' DBNull below.
-                If data.Tables(0).Rows(i)("contact_id") Is DBNull.Value Then
+                If data.Tables(TBL_TEMPLATES).Rows(i)("contact_id") Is DBNull.Value Then
                     contact_id = Guid.Empty
                 Else
-                    contact_id = New Guid(data.Tables(0).Rows(i)("contact_id").ToString)
+                    contact_id = New Guid(data.Tables(TBL_TEMPLATES).Rows(i)("contact_id").ToString)
                 End If
-                If data.Tables(0).Rows(i)("preferred_lang_code") Is DBNull.Value Then
+                If data.Tables(TBL_TEMPLATES).Rows(i)("preferred_lang_code") Is DBNull.Value Then
                     language_code = Guid.Empty
                 Else
-                    language_code = New Guid(data.Tables(0).Rows(i)("preferred_lang_code").ToString)
+                    language_code = New Guid(data.Tables(TBL_TEMPLATES).Rows(i)("preferred_lang_code").ToString)
                 End If
 
                 If Me.RTFMode = False Then
-                    Me.ProcessLetterDataForMailMerge(data, data.Tables(0).Rows(i)("letter_id"), language_code)
+                    Me.ProcessLetterDataForMailMerge(data, data.Tables(TBL_TEMPLATES).Rows(i)("letter_id"), language_code)
                 End If
 
                 Dim strErrors As String = String.Empty
@@ -594,7 +593,7 @@ Public Class LetterGenerator
                 ' then fails, the row stays saved with its new generated_on.
                 dsLetterCopy.Update("Letter_Copy")
 
-                Dim letter_template_file_data As Byte() = data.Tables(0).Rows(i)("letter_template_file")
+                Dim letter_template_file_data As Byte() = data.Tables(TBL_TEMPLATES).Rows(i)("letter_template_file")
 
 
                 If Me.RTFMode = True Then
@@ -604,7 +603,7 @@ Public Class LetterGenerator
 
                     ' The template id comes from table 0 and the letter id from table 9 at the
                     ' same index, so both tables must list the letters in the same order.
-                    template_description = ReplaceMergeFieldsWithValues(data, template_description, data.Tables(0).Rows(i)("id"), New Guid(data.Tables(9).Rows(i)("letter_id").ToString), language_code)
+                    template_description = ReplaceMergeFieldsWithValues(data, template_description, data.Tables(TBL_TEMPLATES).Rows(i)("id"), New Guid(data.Tables(TBL_HEADER_TYPE).Rows(i)("letter_id").ToString), language_code)
 
                     Me.letter = New RTFGen
                     Me.letter.addText(template_description)
@@ -622,12 +621,12 @@ Public Class LetterGenerator
                     Dim letter_template_file_stream As New System.IO.MemoryStream(letter_template_file_data, True)
                     Dim letter_document As New Aspose.Words.Document(letter_template_file_stream)
 
-                    letter_document.MailMerge.Execute(data.Tables(2))
+                    letter_document.MailMerge.Execute(data.Tables(TBL_BABY_INFO))
                     letter_template_file_stream.Close()
                     ' Restores the recipient addresses and screening results set for this
                     ' letter to the accepted baseline, so the next letter starts from
                     ' untranslated results.
-                    data.Tables(2).RejectChanges()
+                    data.Tables(TBL_BABY_INFO).RejectChanges()
 
                     If writeLetterDataToDatabase(notification_id, letter_document, strErrors) = False Then
                         Throw New HiTrackException("Could not add row to Letter_Copy_File table - either HI*TRACK lost the connection with your database, or the data was invalid. " & Environment.NewLine & "Error:" & strErrors)
@@ -640,7 +639,7 @@ Public Class LetterGenerator
 
         ' Counts the template rows returned, which can differ from the number of ids passed
         ' in.
-        Return data.Tables(0).Rows.Count
+        Return data.Tables(TBL_TEMPLATES).Rows.Count
 
     End Function
 
@@ -654,11 +653,11 @@ Public Class LetterGenerator
         Dim contact_role_recipient As DataRow
 
 
-        If LetterData.Tables(2).Rows.Count > 0 Then
+        If LetterData.Tables(TBL_BABY_INFO).Rows.Count > 0 Then
 
-            Potential_recipient = LetterData.Tables(2).Rows(0)
+            Potential_recipient = LetterData.Tables(TBL_BABY_INFO).Rows(0)
             ' Select(...)(0) throws if table 9 has no row for this letter.
-            contact_role_recipient = LetterData.Tables(9).Select("letter_id='" & Letter_ID.ToString() & "'")(0)
+            contact_role_recipient = LetterData.Tables(TBL_HEADER_TYPE).Select("letter_id='" & Letter_ID.ToString() & "'")(0)
 
             Dim Letter_Recipient_Type As New Guid(contact_role_recipient("contact_role_type").ToString)
             Dim gidPCVPCP As New Guid("CAAABBBB-FA1C-4398-9230-045D3CE59657")
@@ -1635,7 +1634,7 @@ Public Class LetterGenerator
         ' Fields are applied from the highest position down, so inserting a value never shifts
         ' the offsets of fields still waiting to be inserted. In ascending order every later
         ' field would land too far right by the length of the values already inserted.
-        Dim drsMergeFields() As DataRow = dsLetter.Tables(1).Select("template_id='" & template_id.ToString() & "'", "merge_field_position DESC")
+        Dim drsMergeFields() As DataRow = dsLetter.Tables(TBL_MERGE_FIELDS).Select("template_id='" & template_id.ToString() & "'", "merge_field_position DESC")
         Dim merge_string As String = str
         Dim merge_fld As DataRow
         Dim query_labels() As String
@@ -1705,17 +1704,17 @@ Public Class LetterGenerator
     Private Function ConvertGroupToTable(ByVal grpNum As Integer) As Integer
         Select Case grpNum
             Case 0
-                Return 2
+                Return TBL_BABY_INFO
             Case 1
-                Return 3
+                Return TBL_HOSPITAL_INFO
             Case 2
-                Return 4
+                Return TBL_RISK_INDICATORS
             Case 3
-                Return 5
+                Return TBL_DEGREE_OF_LOSS
             Case 4
-                Return 6
+                Return TBL_RECOMMENDED_ACTION
             Case 5
-                Return 7
+                Return TBL_EI_PROGRAM
         End Select
     End Function
 
@@ -2029,7 +2028,7 @@ Public Class LetterGenerator
         BabyInfoCols = New RTFGen.Column(2) {}
         BabyInfoValues = New String(2) {}
 
-        BabyInfoRow = dsLetter.Tables(2).Rows(0)
+        BabyInfoRow = dsLetter.Tables(TBL_BABY_INFO).Rows(0)
 
         BabyInfoCols(0) = New RTFGen.Column(0, WIDTH_HDR_CHILDINFO_COL1, RTFGen.Alignment.right)
         BabyInfoCols(1) = New RTFGen.Column(1, WIDTH_HDR_CHILDINFO_COL2, RTFGen.Alignment.justified)
@@ -2075,10 +2074,10 @@ Public Class LetterGenerator
         PCCityStateZip = ""
         PCName = String.Empty
 
-        If dsLetter.Tables(8).Rows.Count = 0 Then
+        If dsLetter.Tables(TBL_HEADER).Rows.Count = 0 Then
             Return ""
         Else
-            tempRow = dsLetter.Tables(8).Rows(0)
+            tempRow = dsLetter.Tables(TBL_HEADER).Rows(0)
         End If
 
         PCName = GetPCName(tempRow)
@@ -2138,12 +2137,12 @@ Public Class LetterGenerator
         PCCityStateZip = ""
 
         ' An empty header table still gets one blank cell, so the column exists.
-        If dsLetter.Tables(8).Rows.Count = 0 Then
+        If dsLetter.Tables(TBL_HEADER).Rows.Count = 0 Then
 
             t.AddCellToSingleColumnTable(0, "")
 
         Else
-            tempRow = dsLetter.Tables(8).Rows(0)
+            tempRow = dsLetter.Tables(TBL_HEADER).Rows(0)
             PCName = GetPCName(tempRow)
             If Not PCName.Equals(String.Empty) Then
                 t.AddCellToSingleColumnTable(0, PCName)
@@ -2251,10 +2250,10 @@ Public Class LetterGenerator
         PCPCityStateZip = ""
 
 
-        If dsLetter.Tables(8).Rows.Count = 0 Then
+        If dsLetter.Tables(TBL_HEADER).Rows.Count = 0 Then
             t.AddCellToSingleColumnTable(0, "")
         Else
-            tempRow = dsLetter.Tables(8).Rows(0)
+            tempRow = dsLetter.Tables(TBL_HEADER).Rows(0)
             Dim is_pcp_an_org As Boolean = False
 
             Dim PCPName As String = GetPCPName(tempRow, is_pcp_an_org)
@@ -2309,10 +2308,10 @@ Public Class LetterGenerator
         Dim PCPCityStateZip As String
         PCPCityStateZip = ""
 
-        If dsLetter.Tables(8).Rows.Count = 0 Then
+        If dsLetter.Tables(TBL_HEADER).Rows.Count = 0 Then
             Return ""
         Else
-            tempRow = dsLetter.Tables(8).Rows(0)
+            tempRow = dsLetter.Tables(TBL_HEADER).Rows(0)
         End If
 
 
@@ -2366,10 +2365,10 @@ Public Class LetterGenerator
         Dim EICityStateZip As String
         EICityStateZip = ""
 
-        If dsLetter.Tables(7).Rows.Count = 0 Then
+        If dsLetter.Tables(TBL_EI_PROGRAM).Rows.Count = 0 Then
             Return ""
         Else
-            tempRow = dsLetter.Tables(7).Rows(0)
+            tempRow = dsLetter.Tables(TBL_EI_PROGRAM).Rows(0)
         End If
 
         Dim EIProgName As String
@@ -2418,10 +2417,10 @@ Public Class LetterGenerator
         Dim EICityStateZip As String
         EICityStateZip = ""
 
-        If dsLetter.Tables(7).Rows.Count = 0 Then
+        If dsLetter.Tables(TBL_EI_PROGRAM).Rows.Count = 0 Then
             t.AddCellToSingleColumnTable(0, "")
         Else
-            tempRow = dsLetter.Tables(7).Rows(0)
+            tempRow = dsLetter.Tables(TBL_EI_PROGRAM).Rows(0)
             Dim EIProgName As String
             EIProgName = ""
             EIProgName = GetEIProgName(tempRow)
