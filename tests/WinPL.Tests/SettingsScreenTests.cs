@@ -33,6 +33,28 @@ namespace WinPL.Tests
             return owner.GetType().GetMethod(name, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(owner, new object[] { null, e ?? EventArgs.Empty });
         }
 
+        // A facility's Merge Sources page, shown on the form.
+        private static FacilityMaint MergeSourcesPage(Form form, Guid facility)
+        {
+            FacilityMaint page = new FacilityMaint();
+            page.ShowMergeSourcesForFacilityExternal(facility, "Main Facility");
+            page.Dock = DockStyle.Fill;
+            form.Size = new System.Drawing.Size(900, 700);
+            form.Controls.Add(page);
+            form.Show();
+            Application.DoEvents();
+            return page;
+        }
+
+        private static void DeleteMergeSources(Guid facility, string name)
+        {
+            Equipment sources = new Equipment(TestDb.ConnectionString, "admin", 60);
+            sources.LoadData(facility);
+            string message = "";
+            foreach (DataRow saved in sources.MyDataSet().Tables["Equipment"].Select("EquipmentName = '" + name + "'"))
+                sources.DeleteEquipment((int)saved["ID"], ref message);
+        }
+
         // Main Facility's page, Add, a name and a path, Save: the new source is in the grid, which
         // takes a click.
         [Fact]
@@ -48,13 +70,7 @@ namespace WinPL.Tests
             {
                 using (Form form = new Form())
                 {
-                    FacilityMaint page = new FacilityMaint();
-                    page.ShowMergeSourcesForFacilityExternal(facility, "Main Facility");
-                    page.Dock = DockStyle.Fill;
-                    form.Size = new System.Drawing.Size(900, 700);
-                    form.Controls.Add(page);
-                    form.Show();
-                    Application.DoEvents();
+                    FacilityMaint page = MergeSourcesPage(form, facility);
 
                     Call(page, "btnAdd_Click");
                     ((TextBox)Field(page, "txtSourceName")).Text = name;
@@ -73,11 +89,7 @@ namespace WinPL.Tests
             }
             finally
             {
-                Equipment sources = new Equipment(TestDb.ConnectionString, "admin", 60);
-                sources.LoadData(facility);
-                string message = "";
-                foreach (DataRow saved in sources.MyDataSet().Tables["Equipment"].Select("EquipmentName = '" + name + "'"))
-                    sources.DeleteEquipment((int)saved["ID"], ref message);
+                DeleteMergeSources(facility, name);
                 Directory.Delete(folder);
             }
         }
@@ -105,18 +117,11 @@ namespace WinPL.Tests
                         cmd.ExecuteNonQuery();
                     }
             }
-            Equipment sources = new Equipment(TestDb.ConnectionString, "admin", 60);
             try
             {
                 using (Form form = new Form())
                 {
-                    FacilityMaint page = new FacilityMaint();
-                    page.ShowMergeSourcesForFacilityExternal(facility, "Main Facility");
-                    page.Dock = DockStyle.Fill;
-                    form.Size = new System.Drawing.Size(900, 700);
-                    form.Controls.Add(page);
-                    form.Show();
-                    Application.DoEvents();
+                    FacilityMaint page = MergeSourcesPage(form, facility);
 
                     DataGrid grid = (DataGrid)Field(page, "dgdMergeSources");
                     DataView shown = (DataView)grid.DataSource;
@@ -129,10 +134,7 @@ namespace WinPL.Tests
             }
             finally
             {
-                sources.LoadData(facility);
-                string message = "";
-                foreach (DataRow saved in sources.MyDataSet().Tables["Equipment"].Select("EquipmentName = '" + name + "'"))
-                    sources.DeleteEquipment((int)saved["ID"], ref message);
+                DeleteMergeSources(facility, name);
             }
         }
 
