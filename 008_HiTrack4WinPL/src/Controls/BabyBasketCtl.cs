@@ -671,7 +671,7 @@ namespace HiTrack_4_Win_PL.Controls
                         HiTrack_4_Win_PL.Common.CommonFunctions.SetupDropDownList(ref this.ddlActionSpecificOption, clinicians, "FullName", "id", "", "");
                     }
                     break;
-				case 6: //Request Letter
+				case LETTER_REQUEST_INDEX: //Request Letter
 					// The property set by the host must allow letters, and the user needs the "Letters"
 					// and "Add New Records" rights, as for one baby's letters. Otherwise the option list
 					// is hidden and Proceed is disabled.
@@ -1395,7 +1395,7 @@ namespace HiTrack_4_Win_PL.Controls
 
                 this.setUpForCurrentAction();
             }
-			else if (this.ddlAction.SelectedIndex == 6) //Request Letter
+			else if (this.ddlAction.SelectedIndex == LETTER_REQUEST_INDEX) //Request Letter
 			{
 				if (!bHasAdd) return;
 				try
