@@ -113,7 +113,7 @@ namespace HiTrack_4_Win_PL.Context
             System.Text.StringBuilder b = new  System.Text.StringBuilder("");
 			b.Append("<BabyContext>");
 		    b.Append("<SessionContext>");
-			b.Append("<thismbers>");
+			b.Append("<Members>");
 				b.Append("<Variable name =\"isset\" type=\"Boolean\">");
 					b.Append("<Value>" + Baby.isset);
 					b.Append("</Value>");
@@ -160,7 +160,7 @@ namespace HiTrack_4_Win_PL.Context
 						b.Append("</Value>");
 					b.Append("</Variable>");
 				b.Append("</Context>");
-			b.Append("</thismbers>");
+			b.Append("</Members>");
 			b.Append("</SessionContext>");
 			b.Append("</BabyContext>");
 			return b.ToString();
