@@ -324,12 +324,12 @@ Public Class FacilityContext
         Return m_audiologists
     End Function
 
-    Public Sub LoadMilestoneNumbers(ByRef m1 As Int32, ByRef m2 As Int32, ByRef m3 As Int32, ByVal user_id As System.Guid)
+    Public Sub LoadMilestoneNumbers(ByRef screened_by_months As Int32, ByRef loss_id_by_months As Int32, ByRef enrolled_by_months As Int32, ByVal user_id As System.Guid)
 
         If m_settings Is Nothing Then
-            m1 = 1
-            m2 = 3
-            m3 = 6
+            screened_by_months = 1
+            loss_id_by_months = 3
+            enrolled_by_months = 6
         Else
             Dim set_not_found As Boolean = False
             Dim result As String = String.Empty
@@ -340,21 +340,21 @@ Public Class FacilityContext
             ' non-numeric value throws FormatException, and a value above 32767 throws
             ' OverflowException.
             If set_not_found OrElse result.Equals(String.Empty) Then
-                m1 = 1
+                screened_by_months = 1
             Else
-                m1 = Convert.ToInt16(result)
+                screened_by_months = Convert.ToInt16(result)
             End If
             result = m_settings.RequestSettingValue("Loss_ID_by_Age_(months)", Guid.Empty, m_gidId, Guid.Empty, user_id, set_not_found)
             If set_not_found OrElse result.Equals(String.Empty) Then
-                m2 = 3
+                loss_id_by_months = 3
             Else
-                m2 = Convert.ToInt16(result)
+                loss_id_by_months = Convert.ToInt16(result)
             End If
             result = m_settings.RequestSettingValue("Enrolled_by_Age_(months)", Guid.Empty, m_gidId, Guid.Empty, user_id, set_not_found)
             If set_not_found OrElse result.Equals(String.Empty) Then
-                m3 = 6
+                enrolled_by_months = 6
             Else
-                m3 = Convert.ToInt16(result)
+                enrolled_by_months = Convert.ToInt16(result)
             End If
         End If
 
