@@ -154,24 +154,24 @@ Partial Public Class DataTranslator
         ' file_facility_id is still Guid.Empty here. The value returned on success is whatever
         ' it holds after CheckForMergeType.
         Dim CheckForMerge As New MergeTypeChecker(mstrConnect, file_facility_id, current_user_id)
-        Dim x As MergeTypeChecker.HT4_MERGE_TYPE = CheckForMerge.CheckForMergeType(FacilityHiTrackID, file_facility_id, protocol_id)
+        Dim merge_type As MergeTypeChecker.HT4_MERGE_TYPE = CheckForMerge.CheckForMergeType(FacilityHiTrackID, file_facility_id, protocol_id)
 
         ' Only the two merge results count as permitted. USER_NO_ACCESS_RIGHTS and
         ' FACILITY_NOT_FOUND both end in the no-access message.
         Dim permitted As Boolean = _
-            (x = MergeTypeChecker.HT4_MERGE_TYPE.CURRENT_FACILITY_MERGE) OrElse _
-            (x = MergeTypeChecker.HT4_MERGE_TYPE.NON_CURRENT_FACILITY_MERGE)
+            (merge_type = MergeTypeChecker.HT4_MERGE_TYPE.CURRENT_FACILITY_MERGE) OrElse _
+            (merge_type = MergeTypeChecker.HT4_MERGE_TYPE.NON_CURRENT_FACILITY_MERGE)
         If permitted = False Then
             message = "HI*TRACK cannot import data from this file.  Current user does not have access rights to import from this facility."
         Else
             ' This branch sets a message but still permits. A non-empty message does not by
             ' itself mean the merge was refused.
-            If x = MergeTypeChecker.HT4_MERGE_TYPE.NON_CURRENT_FACILITY_MERGE Then
+            If merge_type = MergeTypeChecker.HT4_MERGE_TYPE.NON_CURRENT_FACILITY_MERGE Then
                 If facility_group_merging = False Then
                     'We test at a later point to see if the destination facility in the current system matches
                     message = "HI*TRACK is importing data for the facility specified by this file."
                 End If
-            ElseIf x = MergeTypeChecker.HT4_MERGE_TYPE.FACILITY_NOT_FOUND Then
+            ElseIf merge_type = MergeTypeChecker.HT4_MERGE_TYPE.FACILITY_NOT_FOUND Then
                 permitted = False
                 If preview_only Then
                     message = "HI*TRACK cannot find the facility associated with this data transfer.  " & _
@@ -207,7 +207,7 @@ Partial Public Class DataTranslator
         Dim permitted As Boolean
         Dim facility_returned As Guid
         Dim CheckForMerge As MergeTypeChecker
-        Dim x As MergeTypeChecker.HT4_MERGE_TYPE
+        Dim merge_type As MergeTypeChecker.HT4_MERGE_TYPE
         Dim dt As DataTable
         Dim dr As DataRow
         message = ""
@@ -259,23 +259,23 @@ Partial Public Class DataTranslator
         facility_returned = Guid.Empty
         ' A non-empty facility_returned replaces the id read from the file. That replaced id
         ' is the one returned and the one quoted in the not-found message.
-        x = CheckForMerge.CheckForMergeType(file_facility_id, facility_name, current_protocol_id, facility_returned)
+        merge_type = CheckForMerge.CheckForMergeType(file_facility_id, facility_name, current_protocol_id, facility_returned)
         If Not facility_returned.Equals(Guid.Empty) Then
             file_facility_id = facility_returned
         End If
 
         ' Unlike the 3.5 path, every result except USER_NO_ACCESS_RIGHTS starts out permitted.
         ' FACILITY_NOT_FOUND is turned into a refusal below.
-        permitted = (x <> MergeTypeChecker.HT4_MERGE_TYPE.USER_NO_ACCESS_RIGHTS)
+        permitted = (merge_type <> MergeTypeChecker.HT4_MERGE_TYPE.USER_NO_ACCESS_RIGHTS)
         If permitted = False Then
             message &= "HI*TRACK cannot import data from this file.  Current user does not have access rights to import from this facility."
         Else
-            If x = MergeTypeChecker.HT4_MERGE_TYPE.NON_CURRENT_FACILITY_MERGE Then
+            If merge_type = MergeTypeChecker.HT4_MERGE_TYPE.NON_CURRENT_FACILITY_MERGE Then
                 If facility_group_merging = False Then
                     'We test at a later point to see if the destination facility in the current system matches
                     message &= "HI*TRACK is importing data for the facility specified by this file."
                 End If
-            ElseIf x = MergeTypeChecker.HT4_MERGE_TYPE.FACILITY_NOT_FOUND Then
+            ElseIf merge_type = MergeTypeChecker.HT4_MERGE_TYPE.FACILITY_NOT_FOUND Then
                 permitted = False
                 If preview_only Then
                     message &= "HI*TRACK cannot find the facility associated with this data transfer.  " & _
