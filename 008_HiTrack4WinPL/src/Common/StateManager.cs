@@ -93,7 +93,7 @@ namespace HiTrack_4_Win_PL.Common
         private void StoreControlStructure(System.Windows.Forms.Control current_control, ref System.Collections.Hashtable store_state)
         {
             string value = string.Empty;
-            System.Collections.Hashtable store1 = null;
+            System.Collections.Hashtable container_state = null;
             StateManager.STORAGE_TYPE storage_mode;
             foreach (System.Windows.Forms.Control sub_control in current_control.Controls)
             {
@@ -269,9 +269,9 @@ namespace HiTrack_4_Win_PL.Common
                         }
                         // Tab controls are recorded as a nested table of their pages, unlike other
                         // leaves.
-                        store1 = new System.Collections.Hashtable();
-                        StoreControlStructure(sub_control, ref store1);
-                        store_state.Add(sub_control.Name + (sub_control.Parent != null ? sub_control.Parent.Name : ""), store1);
+                        container_state = new System.Collections.Hashtable();
+                        StoreControlStructure(sub_control, ref container_state);
+                        store_state.Add(sub_control.Name + (sub_control.Parent != null ? sub_control.Parent.Name : ""), container_state);
                         break;
                     case "System.Windows.Forms.DataGrid":
                     case "HiTrack_4_Win_PL.Common.ScrollableDataGrid":
@@ -343,9 +343,9 @@ namespace HiTrack_4_Win_PL.Common
                     // Panels, group boxes, user controls, tab pages and any type not listed are
                     // recursed into as containers, each with its own nested table.
                     default:
-                        store1 = new System.Collections.Hashtable();
-                        StoreControlStructure(sub_control, ref store1);
-                        store_state.Add(sub_control.Name + (sub_control.Parent != null ? sub_control.Parent.Name : ""), store1);
+                        container_state = new System.Collections.Hashtable();
+                        StoreControlStructure(sub_control, ref container_state);
+                        store_state.Add(sub_control.Name + (sub_control.Parent != null ? sub_control.Parent.Name : ""), container_state);
                         break;
                 }
             }
@@ -439,9 +439,9 @@ namespace HiTrack_4_Win_PL.Common
                         HiTrack_4_Win_PL.Controls.DataBoundCheckedListBox hold_temp = (HiTrack_4_Win_PL.Controls.DataBoundCheckedListBox)sub_control;
                         if (storage_mode == StateManager.STORAGE_TYPE.COMPLETE)
                         {
-                            DBCheckedListBoxStorageElement ele1 = new DBCheckedListBoxStorageElement(Converter.GetDataTableFromDataSource(hold_temp.DataSource));
-                            DBCheckedListBoxStorageElement ele2 = (DBCheckedListBoxStorageElement)stored_state[control_identity];
-                            has_changed = !ele1.IsEqual(ele2);
+                            DBCheckedListBoxStorageElement current_element = new DBCheckedListBoxStorageElement(Converter.GetDataTableFromDataSource(hold_temp.DataSource));
+                            DBCheckedListBoxStorageElement stored_element = (DBCheckedListBoxStorageElement)stored_state[control_identity];
+                            has_changed = !current_element.IsEqual(stored_element);
                         }
                         else
                         {
