@@ -268,6 +268,19 @@ namespace WinPL.Tests
             }
         }
 
+        // Users, loaded and shown on the form.
+        private static UsersCtl UsersPage(Form form)
+        {
+            UsersCtl page = new UsersCtl();
+            page.Dock = DockStyle.Fill;
+            form.Size = new System.Drawing.Size(1000, 800);
+            form.Controls.Add(page);
+            page.LoadData();
+            form.Show();
+            Application.DoEvents();
+            return page;
+        }
+
         // Users after a user's save (which reloads the settings the list shows, as after any
         // save but the first, and lists the users again): a click on the new row makes it the
         // one Edit opens.
@@ -279,13 +292,7 @@ namespace WinPL.Tests
             Guid user = Guid.NewGuid();
             using (Form form = new Form())
             {
-                UsersCtl page = new UsersCtl();
-                page.Dock = DockStyle.Fill;
-                form.Size = new System.Drawing.Size(1000, 800);
-                form.Controls.Add(page);
-                page.LoadData();
-                form.Show();
-                Application.DoEvents();
+                UsersCtl page = UsersPage(form);
                 bl.CreateUser(user, "u" + user.ToString("N").Substring(0, 8), "Passw0rd!", DateTime.Today.AddYears(1), true, Guid.Empty, new Guid[0]);
                 try
                 {
@@ -331,13 +338,7 @@ namespace WinPL.Tests
             {
                 using (Form form = new Form())
                 {
-                    UsersCtl page = new UsersCtl();
-                    page.Dock = DockStyle.Fill;
-                    form.Size = new System.Drawing.Size(1000, 800);
-                    form.Controls.Add(page);
-                    page.LoadData();
-                    form.Show();
-                    Application.DoEvents();
+                    UsersCtl page = UsersPage(form);
                     ((CheckBox)Field(page, "chkLockAccountsAfter")).Checked = !lockout;
                     Call(page, "btnEdit_Click");
                     ((TextBox)Field(page.ctrlDemographics, "txtCity")).Text += "x";
