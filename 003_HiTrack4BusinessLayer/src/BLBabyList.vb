@@ -434,10 +434,14 @@ Public Class babyList
                 .Add(New SqlClient.SqlParameter("@IDNumber", SqlDbType.VarChar, 50)).Value = medId
             End With
             .Connection = New SqlClient.SqlConnection(m_conn)
-            .Connection.Open()
-            Dim Da As New SqlClient.SqlDataAdapter(myCommand)
-            Da.Fill(ds)
-            .Connection.Close()
+            Try
+                .Connection.Open()
+                Dim Da As New SqlClient.SqlDataAdapter(myCommand)
+                Da.Fill(ds)
+            Finally
+                .Connection.Close()
+                .Connection.Dispose()
+            End Try
         End With
 
         If ds.Tables(0).Rows.Count > 0 Then
