@@ -73,8 +73,9 @@ Public Class BabyTransfer
             End If
 
             m_BabyTransferDataSet.Update("procBabyTransferSelect")
+            Return True
         Catch ex As System.Exception
-            m_ErrorMessages = String.Empty
+            m_ErrorMessages = ex.Message
             Return False
         End Try
 
@@ -172,6 +173,7 @@ Public Class BabyTransfer
                                                   ByVal Change_User_ID As Guid, _
                                                   ByVal Change_User_Name As String) As Boolean
         m_ErrorMessages = String.Empty
+        Dim bProtocolAligned As Boolean = True
 
         Try
             ' An empty new facility ID skips the facility change, the move back into tracking
@@ -200,7 +202,7 @@ Public Class BabyTransfer
                 If TrackingStatusCode = New Guid("AD105D1A-B10F-ACE0-0000-000000000003") Then
                     transferBackIntoSystem(BabyID, NewResponsibleFacilityID)
                 End If
-                FixBabyProtocolStateForNewFacility(BabyID, NewResponsibleFacilityID, BabyProtocolStateID)
+                bProtocolAligned = FixBabyProtocolStateForNewFacility(BabyID, NewResponsibleFacilityID, BabyProtocolStateID)
             End If
 
             ' This runs whether or not a new facility was set. An empty new facility or a
@@ -215,7 +217,7 @@ Public Class BabyTransfer
             Return False
         End Try
 
-        ChangeBabyResponsibleFacility = True
+        ChangeBabyResponsibleFacility = bProtocolAligned
 
     End Function
 
@@ -225,7 +227,7 @@ Public Class BabyTransfer
         Dim cmd As SqlCommand
         Dim da As SqlDataAdapter
         Dim ds As DataSet
-        Dim conn As SqlConnection
+        Dim conn As SqlConnection = Nothing
 
         Try
 
@@ -285,6 +287,7 @@ Public Class BabyTransfer
 
         Catch ex As Exception
             m_ErrorMessages = ex.Message
+            If conn IsNot Nothing Then conn.Close()
             Return False
         End Try
 

@@ -316,10 +316,18 @@ Public Class WebPLTests
         Dim sc As SessionContext = CType(host.Session("sessionContext"), SessionContext)
         Dim other As Guid = New BusinessLayer.Facility(TestDb.ConnectionString, "admin", 60).AddFacility(BusinessLayer.Common.Hash("party_name", "T " & Guid.NewGuid.ToString("N"),
             "facility_type", New Guid("FFF0BBBB-FA1C-4398-9230-045D3CE59601"), "visibility", 1S, "alt_id", DBNull.Value, "aggregate_site_id", DBNull.Value, "change_user_id", "admin"))
+        ' The other facility uses a protocol, which the baby is moved onto.
+        Dim twoStage As New Guid("ABABABAB-FA1C-4398-9230-045D31321600")
+        Scalar("insert into Protocol_Used_By_Facility (facility_id, protocol_id) values (@p0, @p1)", other, twoStage)
+        Dim bd As New BusinessLayer.babyDetail(TestDb.ConnectionString, "admin", 60)
+        Dim baby As Guid = bd.GetNextGuid(), fresh As String = Guid.NewGuid.ToString("N")
+        bd.BabyDetailInsert(baby, "Doe" & fresh.Substring(0, 10), "Jane", "", "T" & fresh.Substring(10, 10), New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"),
+                            sc.Facility.Id, Guid.Empty, -1, "", "N"c, "N"c, 38, "", 3200, "N"c, -1, sc.Facility.Id, New DateTime(2026, 3, 4, 10, 0, 0), "N"c, "", "", "", "F"c, "admin",
+                            twoStage, New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643"), New Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now)
         sc.User.Id = New Guid("B7CC33E8-1D38-53AB-8357-F456BE15A8C6")
         sc.FacilityList.Columns.Add("id", GetType(Guid)) : sc.FacilityList.Columns.Add("party_name")
         sc.FacilityList.Rows.Add(other, "Other Facility")
-        sc.Baby = New BabyContext With {.Name = "Doe, Jane", .Id = Guid.NewGuid, .ResponsibleFacility = sc.Facility}
+        sc.Baby = New BabyContext With {.Name = "Doe, Jane", .Id = baby, .ResponsibleFacility = sc.Facility}
         Dim transfer As New ShownBabyTransfer(host)
         transfer.Transfer()
         Assert.Equal(200, host.Response.StatusCode)
