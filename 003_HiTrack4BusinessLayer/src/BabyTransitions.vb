@@ -312,6 +312,7 @@ Partial Public Class BabyTransitions
         Catch x As Exception
             mstrMessages = mstrMessages & "baby= " & Me.mguidForBabyid.ToString & ", , " & x.Message
             Me.ErrorsExist = True
+            cnnMBNextGuid.Close()
             Return False
         End Try
     End Function
@@ -376,6 +377,13 @@ Partial Public Class BabyTransitions
         htPostVals.Add("transition_code", gidTransitionCode)
         If Not strReason = "" Then htPostVals.Add("reason", strReason)
         If Not dteOptionalDateOccured.Equals(New DateTime(1900, 1, 1)) Then htPostVals.Add("entered_datetime", dteOptionalDateOccured)
+        tblPossTransFromData = Me.mBabyXnsDataSet.Possible_Transitions.Rows.Find(gidTransitionCode)
+        If tblPossTransFromData Is Nothing AndAlso (strOptionalExplicitToStateGuid Is Nothing OrElse strOptionalExplicitToStateName Is Nothing OrElse _
+                strOptionalExplicitToStateGuid = "" OrElse strOptionalExplicitToStateName = "") Then
+            Me.mstrMessages = Me.mstrMessages & "Invalid transition code passed for this baby: " & gidTransitionCode.ToString
+            Me.ErrorsExist = True
+            Return Me.mdsXnsTaken
+        End If
         Me.mBabyXnsDataSet.AddRow("State_History", htPostVals)
         If Not SaveStateHistoryRecord() Then Return Me.mdsXnsTaken
 
@@ -393,7 +401,11 @@ Partial Public Class BabyTransitions
         End If
 
         If Not tblPossTransFromData Is Nothing Then
-            UpdateBabyState(CType(tblPossTransFromData("to_State_code"), Guid), CType(tblPossTransFromData("from_State_code"), Guid))
+            Try
+                UpdateBabyState(CType(tblPossTransFromData("to_State_code"), Guid), CType(tblPossTransFromData("from_State_code"), Guid))
+            Catch x As Exception
+                Return Me.mdsXnsTaken
+            End Try
             If Not tblPossTransFromData.IsNull("transition_action") Then
                 Me.strCurrentTransitionAction = CStr(tblPossTransFromData("transition_action"))
                 strCurrentTransAction = strCurrentTransitionAction
@@ -408,13 +420,17 @@ Partial Public Class BabyTransitions
         ElseIf Not strOptionalExplicitToStateGuid Is Nothing AndAlso Not strOptionalExplicitToStateName Is Nothing AndAlso _
                 Not strOptionalExplicitToStateGuid = "" AndAlso Not strOptionalExplicitToStateName = "" Then
             Dim guidToState As New Guid(strOptionalExplicitToStateGuid)
-            UpdateBabyState(guidToState, Me.mguidCurrentBabyState)
+            Try
+                UpdateBabyState(guidToState, Me.mguidCurrentBabyState)
+            Catch x As Exception
+                Return Me.mdsXnsTaken
+            End Try
             If Not cnnHT4.State = ConnectionState.Closed Then cnnHT4.Close()
+            strFrStateCode = mguidCurrentBabyState.ToString()
             Me.mguidCurrentBabyState = New Guid
             Me.mguidCurrentBabyState = guidToState
             Me.mstrCurStateName = strOptionalExplicitToStateName
             strToStateCode = guidToState.ToString()
-            strFrStateCode = mguidCurrentBabyState.ToString()
         Else
             Me.mstrMessages = Me.mstrMessages & "Invalid transition code passed for this baby: " & gidTransitionCode.ToString
             Me.ErrorsExist = True
@@ -590,6 +606,8 @@ Partial Public Class BabyTransitions
                 Catch x As Exception
                     Me.mstrMessages = Me.mstrMessages & x.Message & " x_code = " & CType(drArrAllowedAutos(i), HiTrack_4.BusinessLayer.DataAccess.DsBabyTransitions.Possible_TransitionsRow).code.ToString & vbCr
                     Me.ErrorsExist = True
+                    If Not Me.cnnHT4.State = ConnectionState.Closed Then cnnHT4.Close()
+                    Return False
                 End Try
 
 
@@ -665,6 +683,9 @@ Partial Public Class BabyTransitions
             End If
         Catch x As Exception
             Me.mstrMessages = Me.mstrMessages & "Could not take transistion!->" & x.Message & vbCr
+            Me.ErrorsExist = True
+            cnnHT4.Close()
+            Throw
         End Try
 
         cnnHT4.Close()
@@ -918,6 +939,7 @@ Partial Public Class BabyTransitions
         Catch x As Exception
             mstrMessages = mstrMessages & " classify multi, baby= " & babyid_curr.ToString & ", " & x.Message
             Me.ErrorsExist = True
+            cnnMBNextGuid.Close()
             Return False
         End Try
     End Function
@@ -1101,6 +1123,8 @@ Partial Public Class BabyTransitions
             Return True
         Catch x As Exception
             Return False
+        Finally
+            cnnProtocolChange.Close()
         End Try
 
     End Function
@@ -1205,6 +1229,7 @@ Partial Public Class BabyTransitions
             "TrackingHistory:" & Environment.NewLine & _
             recParamTrackingHist.Value.ToString
 
+        If close_it Then Me.cnnHT4.Close()
 
         Return Textreturned
 
