@@ -121,11 +121,15 @@ Public MustInherit Class BaseDataSet
             .CommandType = CommandType.StoredProcedure
             .CommandText = "procGetNextGuid"
             .Connection = New SqlConnection(ConnectionString)
-            .Parameters.Add(New SqlParameter("@NextID", SqlDbType.UniqueIdentifier, 16, ParameterDirection.Output, True, 10, 0, "", DataRowVersion.Current, Nothing))
-            .Connection.Open()
-            .ExecuteNonQuery()
-            GetNextGuid = CType(.Parameters("@NextID").Value, Guid)
-            .Connection.Close()
+            Try
+                .Parameters.Add(New SqlParameter("@NextID", SqlDbType.UniqueIdentifier, 16, ParameterDirection.Output, True, 10, 0, "", DataRowVersion.Current, Nothing))
+                .Connection.Open()
+                .ExecuteNonQuery()
+                GetNextGuid = CType(.Parameters("@NextID").Value, Guid)
+            Finally
+                .Connection.Close()
+                sqlCmd.Dispose()
+            End Try
         End With
     End Function
 
