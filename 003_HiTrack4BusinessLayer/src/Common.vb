@@ -118,12 +118,15 @@ Public Module Common
         Dim Conn As SqlConnection = New SqlConnection(ConnectionString)
         Dim Rows As Integer
         Conn.Open()
-        objCmd.Connection = Conn
-        If CommandTimeOut <> -1 Then objCmd.CommandTimeout = CommandTimeOut
-        objCmd.CommandType = CommandType.Text
-        objCmd.CommandText = CommandText
-        Rows = objCmd.ExecuteNonQuery()
-        Conn.Close()
+        Try
+            objCmd.Connection = Conn
+            If CommandTimeOut <> -1 Then objCmd.CommandTimeout = CommandTimeOut
+            objCmd.CommandType = CommandType.Text
+            objCmd.CommandText = CommandText
+            Rows = objCmd.ExecuteNonQuery()
+        Finally
+            Conn.Close()
+        End Try
         objCmd = Nothing
         Return Rows
     End Function
@@ -268,7 +271,7 @@ Public Module Common
             Catch ex As InvalidCastException
                 Throw New Exceptions.InvalidCastException(ex.ToString)
             Catch ex As SqlException
-                If InStr(ex.Message.ToUpper, "TIMEOUT EXPIRED", CompareMethod.Text) > 0 Then shortRetry += 1 Else Throw New Exceptions.SQLException(ex.ToString)
+                If InStr(ex.Message.ToUpper, "TIMEOUT EXPIRED", CompareMethod.Text) = 0 Then Throw New Exceptions.SQLException(ex.ToString)
             Catch ex As Exception
                 Throw New Exceptions.HiTrackException(ex.ToString)
             End Try
@@ -871,8 +874,8 @@ Public Module Common
                     Dim datarow As DataRow = dt.Rows(row_counter)
                     straLine = ""
                     For col_counter = 0 To table_col_count - 1
-                        If datarow.ItemArray(col_counter).ToString.IndexOf(",") > 0 OrElse datarow.ItemArray(col_counter).ToString.IndexOf(vbCr) > 0 OrElse datarow.ItemArray(col_counter).ToString.IndexOf(vbCrLf) > 0 Then
-                            straLine = straLine & Chr(34) & datarow.ItemArray(col_counter).ToString & Chr(34)
+                        If datarow.ItemArray(col_counter).ToString.IndexOf(",") >= 0 OrElse datarow.ItemArray(col_counter).ToString.IndexOf(vbCr) >= 0 OrElse datarow.ItemArray(col_counter).ToString.IndexOf(vbLf) >= 0 OrElse datarow.ItemArray(col_counter).ToString.IndexOf("""") >= 0 Then
+                            straLine = straLine & Chr(34) & datarow.ItemArray(col_counter).ToString.Replace("""", """""") & Chr(34)
                         Else
                             straLine = straLine & datarow.ItemArray(col_counter).ToString
                         End If
@@ -1164,10 +1167,21 @@ Public Module Common
                                    """" & OutputPDFFile & """"
             myCMD.StandardInput.WriteLine(strStdIn)
             'send end of file marker
-            myCMD.StandardInput.WriteLine("\x3")
+            myCMD.StandardInput.Close()
 
             'wait up to 1 minute for a response 
-            myCMD.WaitForExit(60000)
+            If Not myCMD.WaitForExit(60000) Then
+                myCMD.Kill()
+                myCMD.Dispose()
+                ErrorMessage = "PDF export did not finish in time"
+                Return False
+            End If
+            Dim exitCode As Integer = myCMD.ExitCode
+            myCMD.Dispose()
+            If exitCode <> 0 Then
+                ErrorMessage = "PDF export failed with exit code " & exitCode.ToString
+                Return False
+            End If
 
             ErrorMessage = String.Empty
             Return True
@@ -1407,6 +1421,7 @@ Public Module Common
             End If
             If strDBDirectTablePreface Is Nothing Then strDBDirectTablePreface = ""
             Dim objValue As String
+            Dim strTablePreface As String = strDBDirectTablePreface
 
 
             For intIndex = 0 To mCount - 1
@@ -1414,6 +1429,7 @@ Public Module Common
                     strDataType = mValues(intIndex).GetType.ToString
                     objValue = mValues(intIndex).ToString
                     If objValue.IndexOf("'") > -1 Then objValue = objValue.Replace("'", "''")
+                    strDBDirectTablePreface = strTablePreface
                     If strDBDirectTablePreface <> "" Then
                         If mKeyNames(intIndex).IndexOf(".") > 0 Then strDBDirectTablePreface = "" 'table prefaces not used if source specified in key name
                     End If
@@ -1455,13 +1471,13 @@ Public Module Common
                     End If
 
                     strValueWithDelimiters = strDelimiter1 & objValue & strDelimiter2
+                    If strWhere <> "" Then strWhere = strWhere & " and "
                     If Not blnLooseCheckIncludedGuid Then
                         strWhere = strWhere & strDBDirectTablePreface & mKeyNames(intIndex) & " = " & strValueWithDelimiters
                     Else
                         strWhere = strWhere & "(" & strDBDirectTablePreface & mKeyNames(intIndex) & " = " & strValueWithDelimiters & ")"
                     End If
 
-                    If intIndex < mCount - 1 Then strWhere = strWhere & " and "
                 End If
             Next
             If strWhere IsNot Nothing AndAlso Not strWhere.Trim = "" Then
@@ -1553,8 +1569,8 @@ Public Module Common
             Dim guidParam As Guid
             Dim lngParam As Long
             mCount = keys.Length
-            ReDim Preserve mValues(mCount)
-            ReDim Preserve mKeyNames(mCount)
+            ReDim Preserve mValues(mCount - 1)
+            ReDim Preserve mKeyNames(mCount - 1)
             For shortIndex = 0 To mCount - 1
                 mKeyNames(shortIndex) = keys(shortIndex)
                 If Common.IsStringGuid(values(shortIndex)) Then
@@ -1587,7 +1603,10 @@ Public Module Common
                 intmarkerindex = InStr(strFixedSQL, field_marker)
                 If intmarkerindex > 0 And intmarkerindex < strFixedSQL.Length Then
                     intspaceindex = InStr(intmarkerindex, strFixedSQL, " ", CompareMethod.Text)
-                    If intspaceindex = 0 Then intspaceindex = strFixedSQL.Length
+                    If intspaceindex = 0 Then
+                        strFixedSQL &= " "
+                        intspaceindex = strFixedSQL.Length
+                    End If
                     'only if there is a field named like the character
                     Try
                         If sbUpdate.Length > 0 Then sbUpdate.Remove(0, sbUpdate.Length)
