@@ -42,9 +42,9 @@ Public Class ConnectionWizard
 
 
         cnTest = New SqlConnection
-        cnTest.ConnectionString = ConnectStr
 
         Try
+            cnTest.ConnectionString = ConnectStr
             ' Failures to open, such as an unreachable server or a rejected login, raise
             ' exceptions. Their text is shown as is, and False is returned.
             cnTest.Open()
@@ -54,6 +54,7 @@ Public Class ConnectionWizard
         End Try
 
         If cnTest.State = ConnectionState.Open Then
+            cnTest.Dispose()
             ' In Visual Basic, Nothing compares equal to "", so a missing name also gives the
             ' generic message.
             If strConnNameInMsg = "" Then
