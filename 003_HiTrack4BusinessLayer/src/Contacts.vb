@@ -277,6 +277,8 @@ Public Class Contacts
 		' before returning.
 		If cnnHT4.State = ConnectionState.Closed Then cnnHT4.Open()
 		Dim cmdHT4 As New SqlClient.SqlCommand
+		Dim rdr As SqlDataReader = Nothing
+		Try
 		With cmdHT4
 			.Connection = cnnHT4
 			.CommandType = CommandType.StoredProcedure
@@ -286,7 +288,7 @@ Public Class Contacts
 			Dim parProgID As SqlParameter = .Parameters.Add(New SqlParameter("@role_id", _
 						SqlDbType.UniqueIdentifier, 16))
 			parProgID.Value = role_id
-			Dim rdr As SqlDataReader = .ExecuteReader()
+			rdr = .ExecuteReader()
 			' When no row comes back, the result is Guid.Empty and Is_Person keeps whatever value
 			' the caller passed in.
 			If rdr.Read Then
@@ -308,8 +310,11 @@ Public Class Contacts
 			' The reader is closed before the shared connection is closed.
 			rdr.Close()
 		End With
+		Finally
+			If Not rdr Is Nothing Then rdr.Close()
+			cnnHT4.Close()
+		End Try
 		cmdHT4 = Nothing
-		cnnHT4.Close()
 	End Function
 	Public Function GetDataSet() As DataSet
 		GetDataSet = mdsContacts
@@ -482,6 +487,7 @@ Public Class Contacts
 		' If any add fails, the flag is cleared and no Update is issued here.
 		If Not (intCounterOK = intCounter) Then
 			StopTrans()
+			CarpSet.Tables("procContact_RoleListForParty").RejectChanges()
 			Return False
 		Else
 			' FinishTrans, with Error Report
@@ -565,7 +571,9 @@ Public Class Contacts
 		Try
 			mdsContacts.ModifyRow(obPar, "procContact_RoleListForParty", hshValues)
 			If Not mblnTransInProgress Then
-				SaveData(strMessage, "procContact_RoleListForParty")
+				If Not SaveData(strMessage, "procContact_RoleListForParty") Then
+					Return False
+				End If
 			End If
 		Catch excpt As Exception
 			If InStr(excpt.Message, "is already present", CompareMethod.Text) Then
