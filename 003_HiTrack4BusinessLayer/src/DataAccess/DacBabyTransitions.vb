@@ -275,7 +275,7 @@ Public Class DacBabyTransitions
         'daMessages
         '
         Me.daMessages.SelectCommand = Me.cmdBabyMessages
-        Me.daMessages.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "HasRisks", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("BabyMessages", "BabyMessages")})})
+        Me.daMessages.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "BabyMessages", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("BabyMessages", "BabyMessages")})})
 
         ' Each adapter is registered in m_Adapters under a string key. Lookups must use these
         ' exact keys.
@@ -334,11 +334,13 @@ Public Class DacBabyTransitions
         ' connection by itself. Testing the state first avoids the InvalidOperationException
         ' raised by opening an already open connection.
         If Me.SqlConnection1.State = ConnectionState.Closed Then Me.SqlConnection1.Open()
-        Me.cmdPostProcess.ExecuteNonQuery()
-        ' If ExecuteNonQuery throws, this line is skipped and the connection stays open. Neither
-        ' ByRef argument is changed in that case. A later call finds the connection open and does
-        ' not reopen it.
-        Me.SqlConnection1.Close()
+        Try
+            Me.cmdPostProcess.ExecuteNonQuery()
+        Finally
+            ' If ExecuteNonQuery throws, the connection is still closed here. Neither
+            ' ByRef argument is changed in that case.
+            Me.SqlConnection1.Close()
+        End Try
 
         ' Only one ByRef value is written back. With blnOnlyProtocolState True the caller gets the
         ' new protocol state and gidTrackingStatus keeps the value passed in. With False only
