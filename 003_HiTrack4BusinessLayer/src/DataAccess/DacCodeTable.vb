@@ -126,9 +126,12 @@ Namespace DataAccess
 
 			params = Nothing
 
-			cmd.ExecuteNonQuery()
-			' Closes the shared connection even if it was open before this call.
-			cmd.Connection.Close()
+			Try
+				cmd.ExecuteNonQuery()
+			Finally
+				' Closes the shared connection even if it was open before this call.
+				cmd.Connection.Close()
+			End Try
 
 			' Only the flag "Y" counts as a duplicate. Any other value returns False.
 			If cmd.Parameters("@exists").Value = "Y" Then
