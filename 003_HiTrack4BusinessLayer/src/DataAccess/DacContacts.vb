@@ -195,10 +195,11 @@ Namespace DataAccess
 
             Dim retVal As Integer
             With Me.cmdBasketRoleInsert
-                ' The connection is opened only when it is Closed, and it stays open after the
-                ' call. A later adapter fill will find it open and leave it open, because a fill
-                ' only closes a connection it opened itself.
-                If .Connection.State = ConnectionState.Closed Then .Connection.Open()
+                ' The connection is opened only when it is Closed, and in that case it is closed
+                ' again after the call. A connection that was already open is left open.
+                Dim openedHere As Boolean = (.Connection.State = ConnectionState.Closed)
+                If openedHere Then .Connection.Open()
+                Try
                 With .Parameters
                     ' The same command object is reused, so each call overwrites the previous
                     ' call's parameter values.
@@ -209,8 +210,11 @@ Namespace DataAccess
                 End With
                 ' This is the total of rows affected by the procedure's statements. It is -1 when
                 ' the procedure sets NOCOUNT ON, so 0 or -1 does not on its own mean nothing was
-                ' inserted. A SqlException propagates, and the connection is left open.
+                ' inserted. A SqlException propagates, and a connection opened here is closed.
                 retVal = .ExecuteNonQuery
+                Finally
+                    If openedHere Then .Connection.Close()
+                End Try
             End With
 
             ' The @RETURN_VALUE parameter is filled by the call but not read or returned here.
