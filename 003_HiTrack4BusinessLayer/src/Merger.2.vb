@@ -140,7 +140,11 @@ Partial Public Class Merger
       LogMergeError("Could not finish batch record", 0, "N-A")
     If MergingLevel = MergeLevel.HT3X_Upstream_Transfer_Data OrElse MergingLevel = MergeLevel.HT4X_Upstream_Transfer_Data Then
       If Not mdsMerge Is Nothing Then
-        mdsMerge.ShareBatchDataSourceWithFacility(BatchID, mgidMergingFacility)
+        Try
+          mdsMerge.ShareBatchDataSourceWithFacility(BatchID, mgidMergingFacility)
+        Catch ex As Exception
+          LogMergeError("Could not share the batch's data source with the facility", 0, ex.Message)
+        End Try
       End If
     End If
 

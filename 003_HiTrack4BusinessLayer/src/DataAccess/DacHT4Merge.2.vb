@@ -72,8 +72,8 @@ Partial Public Class DacHT4Merge
             & "' and e2.equip_id in (select b2.data_source_id from " + dbName + "..import_batch b2 where b2.id = '" _
             & gidBatchID.ToString() _
             & "'))", Me.SqlConnection1)
-        ' Any error from opening or executing is discarded, so the caller cannot tell whether a
-        ' row was inserted.
+        ' Any error from opening or executing is passed on to the caller, so the caller can tell
+        ' whether a row was inserted.
         Try
             ' Opens only a closed connection. The connection is always closed on exit, even if the
             ' caller had it open.
@@ -83,7 +83,7 @@ Partial Public Class DacHT4Merge
             cmdShareEquip.ExecuteNonQuery()
             Me.SqlConnection1.Close()
         Catch ex As Exception
-            ex = Nothing
+            Throw
         Finally
             If Not Me.SqlConnection1 Is Nothing AndAlso Me.SqlConnection1.State = ConnectionState.Open Then
                 Me.SqlConnection1.Close()
