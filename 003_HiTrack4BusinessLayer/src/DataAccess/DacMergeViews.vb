@@ -136,6 +136,7 @@ Public Class DacMergeViews
         If Not Me.SqlConnection1.State = ConnectionState.Open Then
             Me.SqlConnection1.Open()
         End If
+        Try
         cmdProto.Connection = Me.SqlConnection1
         cmdProto.CommandType = CommandType.Text
         cmdProto.CommandTimeout = intConnectTimeout
@@ -166,7 +167,9 @@ Public Class DacMergeViews
         ' Babies that already have an EHDI stage keep it.
         RecordsAffected = cmdProto.ExecuteNonQuery
 
-        Me.SqlConnection1.Close()
+        Finally
+            Me.SqlConnection1.Close()
+        End Try
     End Sub
 
     Friend Sub SetSourceFacilityForImportedBabies(ByVal gidBatch As Guid, ByVal gidFacility As Guid, ByVal intConnectTimeout As Short)
@@ -176,6 +179,7 @@ Public Class DacMergeViews
         If Not Me.SqlConnection1.State = ConnectionState.Open Then
             Me.SqlConnection1.Open()
         End If
+        Try
         cmdImportBabies.Connection = Me.SqlConnection1
         cmdImportBabies.CommandType = CommandType.Text
         cmdImportBabies.CommandTimeout = intConnectTimeout
@@ -186,7 +190,9 @@ Public Class DacMergeViews
         ' Only babies with no source facility are given this one.
         RecordsAffected = cmdImportBabies.ExecuteNonQuery
 
-        Me.SqlConnection1.Close()
+        Finally
+            Me.SqlConnection1.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -198,6 +204,7 @@ Public Class DacMergeViews
         If cmdErrorMessage.Connection.State = ConnectionState.Closed Then
             cmdErrorMessage.Connection.Open()
         End If
+        Try
 
         ' Cut to 996 characters plus "???", which is 999 in total and under the 1000 limit. For
         ' example, a 1500-character message becomes 999 characters. The line-break replacements
@@ -230,7 +237,9 @@ Public Class DacMergeViews
 
         cmdErrorMessage.ExecuteNonQuery()
 
-        cmdErrorMessage.Connection.Close()
+        Finally
+            cmdErrorMessage.Connection.Close()
+        End Try
 
 
 
