@@ -409,6 +409,7 @@ Namespace DataAccess
                 c.Connection.Open()
             End If
 
+            Try
             Dim value As Object = cmdGetLatestHearingDisposition.ExecuteScalar
             ' ExecuteScalar gives Nothing when the query returns no row and DBNull when the first
             ' column is null; both come back as Guid.Empty, which callers treat as "none found".
@@ -417,7 +418,9 @@ Namespace DataAccess
             Else
                 GetGuidResultFromCommand = CType(value, Guid)
             End If
+            Finally
             c.Connection.Close()
+            End Try
         End Function
 
         ''' <summary>
