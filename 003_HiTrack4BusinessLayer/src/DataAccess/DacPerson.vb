@@ -128,7 +128,7 @@ Public Class DacPerson
 		Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@last_name", System.Data.SqlDbType.VarChar, 50, "last_name"))
 		Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@first_name", System.Data.SqlDbType.VarChar, 50, "first_name"))
 		Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@middle_names", System.Data.SqlDbType.VarChar, 50, "middle_names"))
-		Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@national_id", System.Data.SqlDbType.VarChar, 9, "national_id"))
+		Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@national_id", System.Data.SqlDbType.VarChar, 20, "national_id"))
 		Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@birthdate_dy", System.Data.SqlDbType.TinyInt, 1, System.Data.ParameterDirection.Input, False, CType(3, Byte), CType(0, Byte), "birthdate_dy", System.Data.DataRowVersion.Current, Nothing))
 		Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@birthdate_mo", System.Data.SqlDbType.TinyInt, 1, System.Data.ParameterDirection.Input, False, CType(3, Byte), CType(0, Byte), "birthdate_mo", System.Data.DataRowVersion.Current, Nothing))
 		Me.SqlUpdateCommand1.Parameters.Add(New System.Data.SqlClient.SqlParameter("@birthdate_yr", System.Data.SqlDbType.SmallInt, 2, System.Data.ParameterDirection.Input, False, CType(5, Byte), CType(0, Byte), "birthdate_yr", System.Data.DataRowVersion.Current, Nothing))
