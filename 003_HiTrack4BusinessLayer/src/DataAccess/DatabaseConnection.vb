@@ -134,22 +134,25 @@ Namespace DataAccess
             ' delete commands for this table. This command keeps its own default timeout, not
             ' Timeout.
             daLookup.SelectCommand = New SqlClient.SqlCommand("SELECT * FROM " & TableToUpdate, DBConnection)
-            Dim cb As New SqlClient.SqlCommandBuilder(daLookup)
-            daLookup.Fill(daUpdate)
+            Try
+                Dim cb As New SqlClient.SqlCommandBuilder(daLookup)
+                daLookup.Fill(daUpdate)
 
-            'Clear out the table to update and replace the old data
-            daUpdate.Tables(0).Rows.Clear()
-            For Each rw As DataRow In NewData.Rows
-                Dim NewRow As DataRow = daUpdate.Tables(0).NewRow
-                ' Values are copied by position, so NewData's columns must be in the same order as
-                ' the table's SELECT * columns.
-                NewRow.ItemArray = rw.ItemArray
-                daUpdate.Tables(0).Rows.Add(NewRow)
-            Next
+                'Only the new data is inserted: the local copy is cleared, and the caller deletes the rows it replaces
+                daUpdate.Tables(0).Rows.Clear()
+                For Each rw As DataRow In NewData.Rows
+                    Dim NewRow As DataRow = daUpdate.Tables(0).NewRow
+                    ' Values are copied by position, so NewData's columns must be in the same order as
+                    ' the table's SELECT * columns.
+                    NewRow.ItemArray = rw.ItemArray
+                    daUpdate.Tables(0).Rows.Add(NewRow)
+                Next
 
-            daLookup.Update(daUpdate.Tables(0))
-            ' Restores the shared command so later Fill calls run cmdLookup again.
-            daLookup.SelectCommand = cmdLookup
+                daLookup.Update(daUpdate.Tables(0))
+            Finally
+                ' Restores the shared command so later Fill calls run cmdLookup again.
+                daLookup.SelectCommand = cmdLookup
+            End Try
             DBConnection.Close()
         End Sub
 
