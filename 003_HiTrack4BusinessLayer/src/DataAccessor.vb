@@ -43,8 +43,11 @@ Public MustInherit Class DataAccessor
             PrepareCommand(cmd, Params)
 
             If cmd.Connection.State = ConnectionState.Closed Then cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             ' The command is returned after execution, so output parameter values can be read from
             ' its Parameters.
             Return (cmd)
@@ -71,9 +74,12 @@ Public MustInherit Class DataAccessor
             cmd = m_Commands.Item(CommandName)
             PrepareCommand(cmd, Params)
             If cmd.Connection.State = ConnectionState.Closed Then cmd.Connection.Open()
-            Dim value As Object
-            value = cmd.ExecuteScalar
-            cmd.Connection.Close()
+            Dim value As Object = Nothing
+            Try
+                value = cmd.ExecuteScalar
+            Finally
+                cmd.Connection.Close()
+            End Try
             Return value
 
         Catch ex As InvalidCastException
@@ -156,7 +162,7 @@ Public MustInherit Class DataAccessor
                     dataAdapter = m_Adapters(t)
                     Dim tname As String = m_Adapters.Key(dataAdapter)
                     s = m_Adapters.Key(dataAdapter).ToString
-                    If strTableNamesToExclude.IndexOf(tname) < 0 Then
+                    If Array.IndexOf(TableNames, tname) < 0 Then
                         PrepareCommand(dataAdapter.SelectCommand, Params)
                         If intMaxRows = -1 Then
                             dataAdapter.Fill(data_set, tname)
@@ -166,15 +172,16 @@ Public MustInherit Class DataAccessor
                     End If
                 Next
             End If
-            ' PrepareCommand opens the select connections, and Fill leaves a connection it found
-            ' open still open, so they are closed here.
-            If m_Adapters(0) IsNot Nothing Then FinishWithAdapter(m_Adapters)
         Catch ex As InvalidCastException
             Throw New Exceptions.InvalidCastException(s & vbTab & "ex=" & ex.ToString)
         Catch ex As SqlException
             Throw New Exceptions.SQLException(s & " ex=" & ex.ToString)
         Catch ex As Exception
             Throw New Exceptions.HiTrackException(s & " ex=" & ex.ToString)
+        Finally
+            ' PrepareCommand opens the select connections, and Fill leaves a connection it found
+            ' open still open, so they are closed here.
+            FinishWithAdapter(m_Adapters)
         End Try
         If blnTableDoesNotExist Then Throw New Exceptions.TableDoesNotExistException("The table - " & strFailSafe & " - does not exist.")
     End Sub
@@ -204,7 +211,7 @@ Public MustInherit Class DataAccessor
     ''' </summary>
     Private Sub PrepareModifiedRowsForUser(ByRef ds As DataSet)
         Dim t As DataTable
-        Dim i As Int16
+        Dim i As Integer
         Dim rows() As DataRow
         If m_Current_User_name = String.Empty Then
             Return
@@ -314,8 +321,8 @@ Public MustInherit Class DataAccessor
 
             End If
 
-            If (m_Adapters(0) IsNot Nothing) Then FinishWithAdapter(m_Adapters)
         Finally
+            FinishWithAdapter(m_Adapters)
             ' Throwing here replaces any exception already leaving the Try.
             If dbce.Errors.Count Then Throw dbce
         End Try
