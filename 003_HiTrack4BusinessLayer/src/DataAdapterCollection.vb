@@ -15,6 +15,10 @@ Public Class DataAdapterCollection
         m_Order.Add(Key)
 
     End Sub
+    Public Overrides Sub Clear()
+        MyBase.Clear()
+        m_Order.Clear()
+    End Sub
     Public Overloads Sub Remove(ByVal Key As Object)
         MyBase.Remove(Key)
         For t As Integer = 1 To m_Order.Count
