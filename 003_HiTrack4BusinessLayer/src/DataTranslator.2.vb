@@ -44,7 +44,7 @@ Partial Public Class DataTranslator
                         'perform the row increment and set to go on to the next row
                         'used when the source data and the ranges of cells to import are spread across two tables -
                         'the source table and an 'actuals' table
-                        If Not dr.IsIterative_INIT_EXPRNull AndAlso dr.Iterative_INIT_EXPR.Substring(0, 12) = "gotoprevvars" Then
+                        If Not dr.IsIterative_INIT_EXPRNull AndAlso dr.Iterative_INIT_EXPR.Length >= 12 AndAlso dr.Iterative_INIT_EXPR.Substring(0, 12) = "gotoprevvars" Then
                             ' Expected form is "gotoprevvars", optionally followed by a comma and
                             ' an action name; without the name an empty string is passed.
                             Dim prevVariable() As String = dr.Iterative_INIT_EXPR.Split(",")
