@@ -76,7 +76,7 @@ Partial Public Class DataTranslator
                         'the subsequent column which will be copied into the column, probably a translation variable @Col_Name
                         If aryExpr(3).Substring(0, 1) = "@" Then
                             objMatch = GetTranslationVariable("", aryExpr(3).Replace("@", ""))
-                            If Not objMatch.Equals(DBNull.Value) Then
+                            If objMatch IsNot Nothing AndAlso Not objMatch.Equals(DBNull.Value) Then
                                 aryExpr(3) = objMatch.ToString.ToUpper
                             Else
                                 aryExpr(3) = DBNull.Value.ToString
@@ -142,10 +142,10 @@ Partial Public Class DataTranslator
 
                             ' Tests whether the source value appears inside the list. With
                             ' "RIGHTCOMMALEFT" the list becomes "RIGHT,LEFT", so "LEFT" matches,
-                            ' but so does the fragment "IGH".
+                            ' but a fragment such as "IGH" does not.
                             Case "["
                                 strTemp1 = aryExpr(3).ToUpper.Replace("COMMA", ",")
-                                If InStr(1, strTemp1, objSource.ToString.ToUpper, CompareMethod.Text) > 0 Then
+                                If strTemp1.Split(","c).Any(Function(s) s.Trim = objSource.ToString.ToUpper) Then
                                     Return True
                                 Else
                                     Return False
@@ -161,7 +161,21 @@ Partial Public Class DataTranslator
                                     Return False
                                 End If
 
-                            ' Any operator not listed, such as "=" or "<=", is treated as
+                            Case "<="
+                                If IsNumeric(aryExpr(3)) Then
+                                    Return objSource <= Val(aryExpr(3))
+                                Else
+                                    Return objSource.ToString.ToUpper <= aryExpr(3).ToUpper
+                                End If
+
+                            Case ">="
+                                If IsNumeric(aryExpr(3)) Then
+                                    Return objSource >= Val(aryExpr(3))
+                                Else
+                                    Return objSource.ToString.ToUpper >= aryExpr(3).ToUpper
+                                End If
+
+                            ' Any operator not listed, such as "=", is treated as
                             ' equality.
                             Case Else
                                 If IsNumeric(aryExpr(3)) AndAlso IsNumeric(objSource) Then
