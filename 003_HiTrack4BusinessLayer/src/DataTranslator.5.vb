@@ -327,10 +327,13 @@ Partial Public Class DataTranslator
                         If Len(objInput.ToString.ToUpper) > 0 Then
 
                             ' Ten underscores mark a blank medical id. The row is flagged for
-                            ' manual resolution, and the early return skips the apply step.
+                            ' manual resolution, and the fill value is written to the target
+                            ' before the early return skips the apply step.
                             If objInput.ToString.Trim = "__________" Then
 
                                 objRes = "9999999999"
+
+                                objTarget = objRes
 
                                 LogTranslationError("Blank Medical ID was filled with '9999999999'")
 
