@@ -37,6 +37,9 @@ Partial Public Class DataTranslator
         Catch e As Exception
             LogTranslationError("Could not create conversion source:" & e.Message)
             GetConversionSource = False
+        Finally
+            cmd.Dispose()
+            cnn.Dispose()
         End Try
 
     End Function
