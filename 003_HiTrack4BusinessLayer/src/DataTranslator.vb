@@ -413,7 +413,7 @@ Partial Public Class DataTranslator
       gidBatchID = mBatch.GetBatchID
       If mblnImportFromConnection AndAlso Not cnnSource Is Nothing Then       'added 4-2-10 - file reading connection is closed explocitly 
          Try
-            dsSource.Dispose()
+            If dsSource IsNot Nothing Then dsSource.Dispose()
             dsSource = Nothing
             cnnSource.Close()
             cnnSource.Dispose()
@@ -525,7 +525,7 @@ Partial Public Class DataTranslator
       ' Rewrites a four-digit time such as "1234" into "12:34", but only when it is numeric, not
       ' already a date and has no dot.
       SqlCleanup(5) = "update baby set birthtime = " & SubstrFunction & "(birthtime,1,2) + ':' + " & SubstrFunction & "(birthtime,3,2) where birthtime is not null " & _
-                       "and isnumeric(birthtime)=1 and len(birthtime)=4 and isdate(birthtime)=0 and birthtime not like '" & LikeCharPercent & "." & LikeCharPercent & "' " 'Birth_time
+                       "and isnumeric(birthtime)<>0 and len(birthtime)=4 and isdate(birthtime)=0 and birthtime not like '" & LikeCharPercent & "." & LikeCharPercent & "' " 'Birth_time
       ' Must run after statements 4 and 5, or times they could have reformatted into valid times
       ' would be nulled instead.
       SqlCleanup(6) = "update baby set birthtime = null where birthtime is not null and isdate(birthtime)=0"
@@ -567,6 +567,7 @@ Partial Public Class DataTranslator
          If mstrLogFilePath <> "" Then
             If mfileLog IsNot Nothing Then
                mfileLog.Close()
+               mfileLog = Nothing
             End If
          End If
       Catch ex As Exception
@@ -699,7 +700,7 @@ Partial Public Class DataTranslator
    ''' </summary>
    Public Function GetDestinationDataSet() As DataSet
       If dsDestination Is Nothing Then
-         dsDestination = New HT4MergeDataSet(mstrConnect, HT4MergeDataSet.State.Merge, mintDBTimeout)
+         dsDestination = New HT4MergeDataSet(mstrConnectMergeDB, HT4MergeDataSet.State.Merge, mintDBTimeout)
       End If
 
       dsDestination.EnforceConstraints = False
