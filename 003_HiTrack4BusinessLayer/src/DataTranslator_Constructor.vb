@@ -11,7 +11,7 @@ Partial Public Class DataTranslator
         Try
             cnData.ConnectionString = strConnect
             cnData.Open()
-            cmdSelect = New Odbc.OdbcCommand("Select * From " & strSourceFileName & "'", cnData)
+            cmdSelect = New Odbc.OdbcCommand("Select * From " & strSourceFileName, cnData)
             dsSource = New DataSet
             adData.SelectCommand = cmdSelect
             adData.Fill(dsSource, "Ltextimport")
@@ -20,6 +20,7 @@ Partial Public Class DataTranslator
             cnData = Nothing
 
         Catch ex As Exception
+            If cnData IsNot Nothing Then cnData.Close()
             Me.LogTranslationError("Could not load data from dbf file: " & ex.Message)
             Return False
         End Try
@@ -38,7 +39,7 @@ Partial Public Class DataTranslator
 
             Try
 
-                If lngErrors = 1 Or lngWarnings = 0 Then
+                If lngErrors = 1 And lngWarnings = 0 Then
                     mfileLog.WriteLine("Time" + vbTab + "Message" + vbCr)
                 End If
                 mfileLog.WriteLine(DateAndTime.Now.ToString + vbTab + strMessage + vbCr)
@@ -119,6 +120,7 @@ Partial Public Class DataTranslator
         lngWarnings += 1
         If mstrLogFilePath <> "" Then
             Try
+                If mfileLog Is Nothing Then OpenLogFile()
                 If lngErrors = 0 Or lngWarnings = 1 Then
                     mfileLog.WriteLine("Time" + vbTab + "Message" + vbCr)
                 End If
@@ -253,6 +255,9 @@ Partial Public Class DataTranslator
     End Sub
     Private Sub ClearTranslationVariables(Optional ByVal strTableName As String = "")
         mhtLastTransVarsForTable = CType(mhtTransVarsForTable.Clone, Hashtable)
+        For Each de As DictionaryEntry In mhtTransVarsForTable
+            mhtLastTransVarsForTable(de.Key) = CType(de.Value, Hashtable).Clone
+        Next
         If strTableName <> "" Then
             strTableName = strTableName.ToUpper
             If Not mhtTransVarsForTable.Item(strTableName) Is Nothing Then
@@ -343,8 +348,9 @@ Partial Public Class DataTranslator
         End If
         Dim lngRows As Long = 0
 
+        Dim cnMerge As SqlClient.SqlConnection = Nothing
         Try
-            Dim cnMerge As New SqlClient.SqlConnection(mstrConnectMergeDB)
+            cnMerge = New SqlClient.SqlConnection(mstrConnectMergeDB)
             Dim cmdUpdateDates As New SqlClient.SqlCommand("procMarkInvalidDates", cnMerge)
             cmdUpdateDates.Parameters.Add(New SqlParameter("@batch_id", gidBatchID))
             cmdUpdateDates.CommandType = CommandType.StoredProcedure
@@ -355,6 +361,7 @@ Partial Public Class DataTranslator
             Return lngRows
 
         Catch ex As Exception
+            If cnMerge IsNot Nothing Then cnMerge.Close()
             Me.LogTranslationError("Could not mark bad dates:" + ex.Message)
             Return -1
 
@@ -367,8 +374,9 @@ Partial Public Class DataTranslator
         End If
         Dim lngRows As Long = 0
 
+        Dim cnMerge As SqlClient.SqlConnection = Nothing
         Try
-            Dim cnMerge As New SqlClient.SqlConnection(mstrConnectMergeDB)
+            cnMerge = New SqlClient.SqlConnection(mstrConnectMergeDB)
             Dim cmdUpdateMergeSourceID As New SqlClient.SqlCommand("update test set merge_source_id = " + merge_source_id.ToString + " where test.batch_id = '" & gidBatchID.ToString & "' and merge_source_id is null ", cnMerge)
             cmdUpdateMergeSourceID.CommandType = CommandType.Text
             cmdUpdateMergeSourceID.CommandTimeout = 200
@@ -378,6 +386,7 @@ Partial Public Class DataTranslator
             Return lngRows
 
         Catch ex As Exception
+            If cnMerge IsNot Nothing Then cnMerge.Close()
             Me.LogTranslationError("Could not fill in merge source id:" + ex.Message)
             Return -1
 
@@ -402,6 +411,7 @@ Partial Public Class DataTranslator
             cnMerge.Close()
             cnMerge = Nothing
         Catch ex As Exception
+            cnMerge.Close()
             Me.LogTranslationError("Could not load system use people:" + ex.Message)
         End Try
 
@@ -447,10 +457,10 @@ Partial Public Class DataTranslator
         End If
         If InStr(1, UCase$(strLastName), "2", CompareMethod.Text) > 0 Then
             strRecordNo = "O"
-            strLastName = UCase$(Mid$(strLastName, 1, InStr(1, strLastName, "2", CompareMethod.Text)))
+            strLastName = UCase$(Mid$(strLastName, 1, InStr(1, strLastName, "2", CompareMethod.Text) - 1))
         ElseIf InStr(1, UCase$(strLastName), "1", CompareMethod.Text) > 0 Then
             strRecordNo = "I"
-            strLastName = UCase$(Mid$(strLastName, 1, InStr(1, strLastName, "1", CompareMethod.Text)))
+            strLastName = UCase$(Mid$(strLastName, 1, InStr(1, strLastName, "1", CompareMethod.Text) - 1))
         Else
             strRecordNo = "I"
             strLastName = UCase$(Trim$(strLastName))
