@@ -41,7 +41,7 @@ Public Class Database_History
 
     Public Function InsertDatabaseHistoryEntry(ByVal Category As String, ByVal Details As String) As Boolean
         ' Stamps the entry with the current schema version, read first in a separate call.
-        Call InsertDatabaseHistoryEntry(Category, Details, GetDatabaseVersion())
+        Return InsertDatabaseHistoryEntry(Category, Details, GetDatabaseVersion())
     End Function
     Public Function InsertDatabaseHistoryEntry(ByVal Category As String, ByVal Details As String, ByVal DB_Version As Short) As Boolean
         ' Over-long text is cut to 50 and 500 characters. A Nothing argument throws here.
