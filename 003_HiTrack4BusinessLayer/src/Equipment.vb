@@ -73,11 +73,12 @@ Public Class Equipment
                 ' The match is on the device's own name containing "User Defined"
                 ' (case-sensitive), not on the type's is_user_defined flag.
                 If Not dr.IsNull("EquipmentName") AndAlso dr("EquipmentName").ToString.Contains("User Defined") Then
-                    ' Delete only marks the row as Deleted. It stays in the table as a pending
-                    ' change, and reading its fields throws until the change is accepted or saved.
+                    ' Delete only marks the row as Deleted; accepting the changes below takes it out
+                    ' of the table, so no later save removes the device.
                     dr.Delete()
                 End If
             Next
+            mdsE.Tables("Equipment").AcceptChanges()
         End If
     End Sub
     Public Sub LoadData()
@@ -410,11 +411,14 @@ Public Class Equipment
             .Parameters.Add("@facility_id", SqlDbType.UniqueIdentifier).Value = facility_id
             .Parameters.Add("@source_id", SqlDbType.Int).Value = source_id
             .Parameters.Add("@id", SqlDbType.UniqueIdentifier).Direction = ParameterDirection.Output
-            If Not cnn.State = ConnectionState.Open Then
-                cnn.Open()
-            End If
-            .ExecuteNonQuery()
-            cnn.Close()
+            Try
+                If Not cnn.State = ConnectionState.Open Then
+                    cnn.Open()
+                End If
+                .ExecuteNonQuery()
+            Finally
+                cnn.Close()
+            End Try
             If Not .Parameters("@id").Value.Equals(DBNull.Value) Then
                 Return .Parameters("@id").Value
             Else
@@ -470,11 +474,14 @@ Public Class Equipment
 
             .Parameters.Add("@source_id", SqlDbType.Int).Value = source_id
             .Parameters.Add("@id", SqlDbType.UniqueIdentifier).Direction = ParameterDirection.Output
-            If Not cnn.State = ConnectionState.Open Then
-                cnn.Open()
-            End If
-            .ExecuteNonQuery()
-            cnn.Close()
+            Try
+                If Not cnn.State = ConnectionState.Open Then
+                    cnn.Open()
+                End If
+                .ExecuteNonQuery()
+            Finally
+                cnn.Close()
+            End Try
             If Not .Parameters("@id").Value.Equals(DBNull.Value) Then
                 Return .Parameters("@id").Value
             Else
