@@ -389,7 +389,7 @@ Public Class EventTestFreq
             ' The Remove must come after the Add above; otherwise the value would be stored in
             ' both columns.
             If frequency_type = "D" Then
-                ht.Add("percentage_correct", db_level)
+                If Not (db_level = -999) Then ht.Add("percentage_correct", db_level)
                 ht.Remove("db_level")
             End If
             ht.Add("db_level_qualifier", db_level_qualifier)
@@ -592,8 +592,8 @@ Public Class EventTestFreq
                     If Not htProcessedEvents.ContainsKey(arrEvt(i)("event_id").ToString) And _
                          Not (arrEvt(i)("event_id").Equals(Guid.Empty)) Then
 
-                        htProcessedEvents.Add(arrEvt(i).Item("event_id"), "Used")
-                        Return True
+                        htProcessedEvents.Add(arrEvt(i).Item("event_id").ToString, "Used")
+                        Continue For
 
                         'both cases found and handled above
                         '1)The user deleted the event test.. 
@@ -1014,7 +1014,7 @@ Public Class EventTestFreq
                 row.Item("test_id") = rows(i).Item("test_id")
                 ' The text shown is the short date, test type, ear and result joined with
                 ' spaces, e.g. "1/2/2020 OAE Left Pass".
-                row.Item("description") = rows(i).Item("test_date").ToShortDateString & " " & rows(i).Item("test_type_desc") & " " & rows(i).Item("ear_desc") & " " & rows(i).Item("Test_Result_desc")
+                row.Item("description") = If(rows(i).IsNull("test_date"), "", CDate(rows(i).Item("test_date")).ToShortDateString) & " " & rows(i).Item("test_type_desc") & " " & rows(i).Item("ear_desc") & " " & rows(i).Item("Test_Result_desc")
                 row.Item("method_id") = arrDDLs(i1, 1)
                 row.Item("ear") = rows(i).Item("ear")
                 row.Item("stage_id") = rows(i).Item("stage_code")
