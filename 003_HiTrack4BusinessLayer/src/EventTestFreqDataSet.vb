@@ -18,14 +18,14 @@ Public Class EventTestFreqDataSet
 	End Sub
 
 	Public Sub Update(ByVal ParamArray TableNames() As String)
-		' A missing-row error or a concurrency clash during Update is swallowed here. The
-		' caller gets no sign that the save did not fully apply.
+		' A missing-row error or a concurrency clash during Update is passed on here. The
+		' caller is told that the save did not fully apply.
 		Try
 			m_DacEventTestFreq.Update(Me, TableNames)
 		Catch dbEx As Exceptions.DBNonExistantRowException
-
+			Throw
 		Catch cEx As DBConcurrencyException
-
+			Throw
 		End Try
 	End Sub
 
