@@ -197,7 +197,7 @@ Namespace Exceptions
                     ' Nothing.
                     If IsDate(Mid$(astrTempString, 1, i)) Then ErrorInfo.ChangeDate = Mid$(astrTempString, 1, i)
                     'Row ID of failed record
-                    astrTempString = Mid$(strExceptionMessage, (InStr(strExceptionMessage, "<HTrow>", CompareMethod.Text) + 8))
+                    astrTempString = Mid$(strExceptionMessage, (InStr(strExceptionMessage, "<HTrow>", CompareMethod.Text) + 7))
                     i = (InStr(astrTempString, "</HTrow>", CompareMethod.Text) - 1)
                     ErrorInfo.RowID = Mid$(astrTempString, 1, i)
                 End If
