@@ -273,7 +273,7 @@ Public Class Facility
     End Function
     Public Function RemoveProtocolForFacility(ByVal gidFacility As System.Guid, ByVal gidProtocol As System.Guid) As Boolean
         Dim rows() As DsFacility.Protocol_used_by_FacilityRow
-        rows = m_Facility.Protocol_used_by_Facility.Select("protocol_id = '" & gidProtocol.ToString & "'")
+        rows = m_Facility.Protocol_used_by_Facility.Select("protocol_id = '" & gidProtocol.ToString & "' and facility_id = '" & gidFacility.ToString & "'")
         ' A row is deleted only when exactly one cached row matches. Zero or several matches leave
         ' the table unchanged.
         If rows.Length = 1 Then
@@ -542,10 +542,13 @@ Public Class Facility
         ' Open connection
         conn.Open()
 
-        ' Count facilities sharing a name
-        Dim val As Object = sqlCmd.ExecuteScalar
-
-        conn.Close()
+        Dim val As Object
+        Try
+            ' Count facilities sharing a name
+            val = sqlCmd.ExecuteScalar
+        Finally
+            conn.Close()
+        End Try
 
         If val.Equals(DBNull.Value) Then Return False
 
@@ -794,6 +797,8 @@ Public Class Facility
 
         fds.DeleteRow(id, "Facility_Group")
 
+        fds.Update(New String() {"Facility_In_Group"})
+        fds.Update(New String() {"HT_User_uses_Facility_Group"})
         fds.Update(New String() {"Facility_Group"})
 
     End Sub
@@ -839,11 +844,14 @@ Public Class Facility
             .Parameters.Add(New SqlClient.SqlParameter("@alt_id", SqlDbType.VarChar)).Value = alt_id
             .Parameters.Add(New SqlClient.SqlParameter("@retVal", SqlDbType.Int, 4, ParameterDirection.Output, False, 10, 0, "", DataRowVersion.Current, Nothing))
             .Connection.Open()
-            ' The answer comes from the @retVal output parameter, not from the scalar result. Any
-            ' nonzero value converts to True.
-            .ExecuteScalar()
-            ReturnValue = CType(.Parameters.Item("@retVal").Value, Boolean)
-            .Connection.Close()
+            Try
+                ' The answer comes from the @retVal output parameter, not from the scalar result. Any
+                ' nonzero value converts to True.
+                .ExecuteScalar()
+                ReturnValue = CType(.Parameters.Item("@retVal").Value, Boolean)
+            Finally
+                .Connection.Close()
+            End Try
         End With
         Return ReturnValue
     End Function
