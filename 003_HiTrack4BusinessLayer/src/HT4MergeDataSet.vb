@@ -127,8 +127,11 @@ Public Class HT4MergeDataSet
         cmdMSC.Parameters("@ListOfPrevMS").Value = strListOfPrevMS
         ' The connection is closed after the command runs, whatever its state was before. The
         ' function returns True whenever no exception is raised.
-        cmdMSC.ExecuteNonQuery()
-        cmdMSC.Connection.Close()
+        Try
+            cmdMSC.ExecuteNonQuery()
+        Finally
+            cmdMSC.Connection.Close()
+        End Try
         cmdMSC = Nothing
         Return True
     End Function
@@ -146,8 +149,11 @@ Public Class HT4MergeDataSet
         cmdCheckDependency.Parameters("@batch_id").Value = batchID
         cmdCheckDependency.Parameters("@exclude_self_cond").Value = excludeSelfCond
         cmdCheckDependency.Parameters("@res").Value = 0
-        cmdCheckDependency.ExecuteNonQuery()
-        cmdCheckDependency.Connection.Close()
+        Try
+            cmdCheckDependency.ExecuteNonQuery()
+        Finally
+            cmdCheckDependency.Connection.Close()
+        End Try
         ' A null @res is turned into -1. Only a result of exactly 0 returns False, so a missing
         ' result counts as a dependency.
         intcheck = CInt(IIf(Not cmdCheckDependency.Parameters("@res").Value Is DBNull.Value, cmdCheckDependency.Parameters("@res").Value, -1))
@@ -168,6 +174,8 @@ Public Class HT4MergeDataSet
                 Return True
             Catch ex As Exception
                 Return False
+            Finally
+                appCnn.Close()
             End Try
 
     End Function
