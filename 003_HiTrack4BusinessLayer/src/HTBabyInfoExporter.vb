@@ -91,6 +91,7 @@ Public Class HTBabyInfoExporter
     ''' means either no pending batches or that the query could not run.
     ''' </summary>
     Public Function PendingBatchesForFacility() As Integer
+        Dim pending_conn As SqlConnection = Nothing
         Try
             Dim mergedb As String = "HT4Merge"
             ' The merge database is named differently on the newer database layout. The name
@@ -98,7 +99,8 @@ Public Class HTBabyInfoExporter
             If HiTrack_4.BusinessLayer.Common.IsHiTrack5DB(connectionStr) Then
                 mergedb = "HiTrack_Merge"
             End If
-            Dim story_count_cmd As New SqlCommand("select count(*) as v from " & mergedb & "..import_batch with (nolock) where facility_id = '" & facility_id.ToString() & "' and batch_status!=0", New SqlConnection(connectionStr))
+            pending_conn = New SqlConnection(connectionStr)
+            Dim story_count_cmd As New SqlCommand("select count(*) as v from " & mergedb & "..import_batch with (nolock) where facility_id = '" & facility_id.ToString() & "' and batch_status!=0", pending_conn)
             story_count_cmd.CommandType = Data.CommandType.Text
             story_count_cmd.CommandTimeout = 10
             story_count_cmd.Connection.Open()
@@ -116,6 +118,8 @@ Public Class HTBabyInfoExporter
             End If
         Catch ex As Exception
             Return 0
+        Finally
+            If pending_conn IsNot Nothing Then pending_conn.Close()
         End Try
     End Function
     ''' <summary>
@@ -123,11 +127,13 @@ Public Class HTBabyInfoExporter
     ''' GenereateIncludeIPBabiesWhereClause. As above, any error yields 0.
     ''' </summary>
     Public Function InpatientBabiesForFacility() As Integer
+        Dim ip_conn As SqlConnection = Nothing
         Try
 
 
             Dim last_transfer_datetime As DateTime = history_manager.GetLastTransferDateForFacilityFromDatabase()
-            Dim story_count_cmd As New SqlCommand("select count(*) as v from vwBabyFullForFacility with (nolock) inner join Baby_computed_data with (nolock) on Baby_computed_data.baby_id  = [vwBabyFullForFacility].baby_id where facility_id = '" & facility_id.ToString() & "' and Baby_computed_data.record_change_datetime>='" & SQLDateTimeString(last_transfer_datetime) & "'" & GenereateIncludeIPBabiesWhereClause("vwBabyFullForFacility", facility_id), New SqlConnection(connectionStr))
+            ip_conn = New SqlConnection(connectionStr)
+            Dim story_count_cmd As New SqlCommand("select count(*) as v from vwBabyFullForFacility with (nolock) inner join Baby_computed_data with (nolock) on Baby_computed_data.baby_id  = [vwBabyFullForFacility].baby_id where facility_id = '" & facility_id.ToString() & "' and Baby_computed_data.record_change_datetime>='" & SQLDateTimeString(last_transfer_datetime) & "'" & GenereateIncludeIPBabiesWhereClause("vwBabyFullForFacility", facility_id), ip_conn)
             story_count_cmd.CommandType = Data.CommandType.Text
             story_count_cmd.CommandTimeout = 10
             story_count_cmd.Connection.Open()
@@ -147,6 +153,8 @@ Public Class HTBabyInfoExporter
 
         Catch ex As Exception
             Return 0
+        Finally
+            If ip_conn IsNot Nothing Then ip_conn.Close()
         End Try
     End Function
 
@@ -326,9 +334,11 @@ Public Class HTBabyInfoExporter
     Public Function ExportBabyInfoBasedBabyBasket(ByVal transfer_to_location As String, ByVal user_basket_id As Guid) As String
         Dim min As DateTime = DateSerial(2000, 1, 1)
         Dim max As DateTime = Now
+        Dim basket_conn As SqlConnection = Nothing
 
         Try
-            Dim cmd As New SqlCommand("select max(birth_datetime) as maxdob, min(birth_datetime) as mindob from baby with(nolock) inner join baby_basket with(nolock) on baby.id = baby_id where ht_user_id = '" & user_basket_id.ToString & "'", New SqlConnection(connectionStr))
+            basket_conn = New SqlConnection(connectionStr)
+            Dim cmd As New SqlCommand("select max(birth_datetime) as maxdob, min(birth_datetime) as mindob from baby with(nolock) inner join baby_basket with(nolock) on baby.id = baby_id where ht_user_id = '" & user_basket_id.ToString & "'", basket_conn)
             cmd.Connection.Open()
             Dim reader As SqlDataReader
             reader = cmd.ExecuteReader
@@ -345,6 +355,8 @@ Public Class HTBabyInfoExporter
             cmd.Connection.Close()
         Catch ex As Exception
 
+        Finally
+            If basket_conn IsNot Nothing Then basket_conn.Close()
         End Try
 
         ' The basket filter does the real selection; the date range only bounds the fill.
@@ -377,8 +389,11 @@ Public Class HTBabyInfoExporter
         cmd.Parameters.Add("@flag", SqlDbType.TinyInt).Value = 1
         cmd.Connection.Open()
         Dim da As New SqlDataAdapter(cmd)
-        da.Fill(myExportDS)
-        cmd.Connection.Close()
+        Try
+            da.Fill(myExportDS)
+        Finally
+            cmd.Connection.Close()
+        End Try
 
         Dim DateTimeType As Type = GetType(DateTime)
 
@@ -475,6 +490,7 @@ Public Class HTBabyInfoExporter
         ' ASCII encoding makes each Char written one byte, so the widths below are byte
         ' widths.
         Dim MaicoBinWriter As New BinaryWriter(File.Open(transfer_to_location & fileName, FileMode.Create), System.Text.Encoding.ASCII)
+        Try
         ' Each written test is one record: name padded to 30 bytes, ID padded to 30, then
         ' month, day, year, hour and minute as Int16. These are followed by the event number
         ' (Int16), the ear text, the result code (Int16), the screen type (Int16) and 20 zero
@@ -591,7 +607,9 @@ Public Class HTBabyInfoExporter
 
             Next
         Next
-        MaicoBinWriter.Close()
+        Finally
+            MaicoBinWriter.Close()
+        End Try
 
         Return fileName
 
@@ -617,6 +635,7 @@ Public Class HTBabyInfoExporter
         Dim dbcn As OleDbConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Persist Security Info=False;Data Source=" + MDBFilePath)
         cmd = New OleDbCommand("", dbcn)
         dbcn.Open()
+        Try
 
         For Each myItem As Short In ExportItemIndices
             Select Case myItem
@@ -888,7 +907,9 @@ Public Class HTBabyInfoExporter
             End Select
 
         Next
-        dbcn.Close()
+        Finally
+            dbcn.Close()
+        End Try
 
         ' History is written only when at least one baby was inserted. Runs that only refresh
         ' facilities, screeners or physicians leave no history record.
@@ -1110,7 +1131,7 @@ Public Class HTBabyInfoExporter
         Dim i As Integer
         For i = 0 To export_contents.Tables.Count - 1
             If export_contents.Tables(i).TableName <> export_contents.Exporting_Facility.TableName Then
-                is_empty = export_contents.Tables(i).Rows.Count <> 0
+                is_empty = export_contents.Tables(i).Rows.Count = 0
             End If
             If Not is_empty Then Exit For
         Next
