@@ -147,7 +147,9 @@ Public Class HTCrypto
         End If
 
         If blnUnZippedOk = True Then
-            DecryptFile(destTempPath & ENCRYPTED_TEMPORARY_FILE_NAME, destTempPath & ZIPPED_TEMPORARY_FILE_NAME)
+            If DecryptFile(destTempPath & ENCRYPTED_TEMPORARY_FILE_NAME, destTempPath & ZIPPED_TEMPORARY_FILE_NAME) = False Then
+                Throw New HiTrackException("Could not decrypt:" & srcFullFilePath)
+            End If
 
             If UnZip(destTempPath, destTempPath & ZIPPED_TEMPORARY_FILE_NAME, "", strMessage) = True Then 'We have the xml file with data here
                 Dim mergeData As HT4MergeDataSet
@@ -338,6 +340,7 @@ Public Class HTCrypto
             myzip.Dispose()
             Return True
         Catch ex As Exception
+            If myzip IsNot Nothing Then myzip.Dispose()
             strMessage = ex.Message
             Return False
         End Try
@@ -378,6 +381,8 @@ Public Class HTCrypto
             Return False
         Catch ex As Exception
             Return False
+        Finally
+            If myzip IsNot Nothing Then myzip.Dispose()
         End Try
 
     End Function
