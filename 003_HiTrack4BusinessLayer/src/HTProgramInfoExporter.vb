@@ -284,14 +284,14 @@ Public Class HTProgramInfoExporter
             ' Only the name is generated here. The XML entry below is found by swapping ".zip"
             ' for ".XML" in it, so the zip and XML names must differ only in extension.
             Dim ep_zip_file As String = Common.GenerateUniqueExportFileName(g_or_f_id, g_or_f_name, "zip", "EP")
-            If (File.Exists(ep_zip_file)) Then
-                File.Delete(ep_zip_file)
+            If (File.Exists(destination_folder + ep_zip_file)) Then
+                File.Delete(destination_folder + ep_zip_file)
             End If
 
             Dim ep_xml_file As String = Export(destination_folder, only_visible)
 
             ' Nothing is written to disk until Save is called.
-            Dim ep_zip As New Ionic.Zip.ZipFile(destination_folder + ep_zip_file)
+            Using ep_zip As New Ionic.Zip.ZipFile(destination_folder + ep_zip_file)
 
             '  sample of HT3 file names 
             '    if you add an item here please put it in HT3's order (code for now)
@@ -312,7 +312,7 @@ Public Class HTProgramInfoExporter
             ep_zip.AddFile(destination_folder + ep_zip_file.Replace(".zip", ".XML"), "")
 
             ep_zip.Save()
-            ep_zip.Dispose()
+            End Using
             Return destination_folder + ep_zip_file
         Catch ex As Exception
             ' Any failure in this block, including the export itself, is reported as this
