@@ -80,7 +80,7 @@ Public Class HTDate
             ' First, look at day
             Try
                 dteTemp = DateSerial(mintYear, mintMonth, mintDay)
-                Return True
+                Return dteTemp.Day = mintDay
             Catch exc As Exception
                 Return False
             End Try
