@@ -41,6 +41,7 @@ Public Class SettingStateManager
 
         Catch ex As Exception
             'ArgumentException – value does not fall within the expected range
+            Throw
         Finally
             s.Close()
         End Try
@@ -65,7 +66,12 @@ Public Class SettingStateManager
 
         Dim ds As New DataSet()
         Dim da As New SqlClient.SqlDataAdapter(cmd)
-        da.Fill(ds)
+        Try
+            da.Fill(ds)
+        Catch
+            s.Close()
+            Throw
+        End Try
 
         Try
             If ((ds.Tables.Count > 0) AndAlso (ds.Tables(0).Rows.Count >= 1)) Then
