@@ -126,7 +126,7 @@ Public Class ImportBatch
                 Return True
             End If
 
-            If ibRow.source_file.ToUpper.Contains(".XML") Then Return True
+            If Not ibRow.Issource_fileNull AndAlso ibRow.source_file.ToUpper.Contains(".XML") Then Return True
 
             Return False
         End Get

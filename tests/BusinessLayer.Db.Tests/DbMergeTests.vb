@@ -161,14 +161,15 @@ Public Class DbMergeTests
         Assert.Equal({"Baby_Medical_ID"}, counts.Select("view_name like '%Medical_ID'").Select(Function(r) r("view_name").ToString))
     End Sub
 
-    ' A batch imported without its source file's name fails in the merge; the failed merge still ends
+    ' A batch imported without its source file's name merges as a named one does; the merge ends
     ' its merge history row and lets go of its log, which the next import writes to.
     <Fact>
-    Public Sub AFailedMergeEndsItsMergeHistoryAndClosesItsLog()
+    Public Sub ABatchWithoutItsFileNameMergesEndsItsMergeHistoryAndClosesItsLog()
         Dim last As String = UniqueName()
         Dim batch As Guid = Import(ScreeningFile({last & "1", last, "Gil", "2026-08-01T08:30:00", "L", "Pass", "2026-08-02T09:00:00"}), True)
         Dim msg As String = ""
-        Assert.ThrowsAny(Of Exception)(Function() NewMerger().ExecuteBatchMerge(batch, False, False, Level, msg))
+        Assert.Equal(Merger.BatchStatus.MergeSuccessfulNoProblems, NewMerger().ExecuteBatchMerge(batch, False, False, Level, msg))
+        Assert.Equal(1, TestsOfBaby(last, "Gil"))
         File.Open(Folder & "merge.log", FileMode.Append, FileAccess.Write, FileShare.None).Close()
         Assert.IsType(Of Date)(Scalar("select finished_datetime from merge_history_for_facility where batch_id = @p0", batch.ToString))
     End Sub
