@@ -1150,9 +1150,13 @@ Public Class LetterGenerator
             strErrors = String.Empty
             Select Case intDataType
                 Case 1
-                    writeLetterRTFDataToDatabase(NewID, bytLetterData.ToString(), strErrors)
+                    If writeLetterRTFDataToDatabase(NewID, bytLetterData.ToString(), strErrors) = False Then
+                        Throw New HiTrackException("Could not add row to Letter_Copy_File table - either HI*TRACK lost the connection with your database, or the data was invalid. " & Environment.NewLine & "Error:" & strErrors)
+                    End If
                 Case 2
-                    writeLetterDataToDatabase(NewID, bytLetterData, strErrors)
+                    If writeLetterDataToDatabase(NewID, bytLetterData, strErrors) = False Then
+                        Throw New HiTrackException("Could not add row to Letter_Copy_File table - either HI*TRACK lost the connection with your database, or the data was invalid. " & Environment.NewLine & "Error:" & strErrors)
+                    End If
             End Select
         End If
 
@@ -1194,7 +1198,7 @@ Public Class LetterGenerator
         If d.Tables(0).Rows(0).IsNull("data_format") OrElse d.Tables(0).Rows(0)("data_format") = 1 Then
             Dim ASCIIencoding As New System.Text.ASCIIEncoding() 'creates an encoding object 
             data_format = 1
-            Return ASCIIencoding.GetString(bytReturnData)
+            Return System.Text.Encoding.Default.GetString(bytReturnData)
         Else
             If (d.Tables(0).Rows(0)("data_format") = 2) Then
                 data_format = 2
@@ -1204,7 +1208,7 @@ Public Class LetterGenerator
             Else
                 data_format = 1
                 Dim ASCIIencoding As New System.Text.ASCIIEncoding() 'creates an encoding object 
-                Return ASCIIencoding.GetString(bytReturnData)
+                Return System.Text.Encoding.Default.GetString(bytReturnData)
             End If
         End If
     End Function
@@ -1515,19 +1519,22 @@ Public Class LetterGenerator
     End Function
 
     Private Function ReadTemplateFileIntoByteArray(ByVal file_name As String) As Byte()
-        Dim stream As System.IO.Stream = New System.IO.FileStream(file_name, System.IO.FileMode.Open)
+        Dim stream As System.IO.Stream = New System.IO.FileStream(file_name, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.ReadWrite)
         Dim numBytesRead As Integer
         ' VB array bounds are inclusive, so the buffer holds 32,769 bytes.
         Dim byteArray(32768) As Byte
         Dim myMemoryStream As New System.IO.MemoryStream()
-        While True
-            numBytesRead = stream.Read(byteArray, 0, byteArray.Length)
-            If numBytesRead <= 0 Then
-                stream.Close()
-                Return myMemoryStream.ToArray()
-            End If
-            myMemoryStream.Write(byteArray, 0, numBytesRead)
-        End While
+        Try
+            While True
+                numBytesRead = stream.Read(byteArray, 0, byteArray.Length)
+                If numBytesRead <= 0 Then
+                    Return myMemoryStream.ToArray()
+                End If
+                myMemoryStream.Write(byteArray, 0, numBytesRead)
+            End While
+        Finally
+            stream.Close()
+        End Try
         Return Nothing
     End Function
 
@@ -2321,7 +2328,7 @@ Public Class LetterGenerator
         If Not PCPName.Equals(String.Empty) Then
             PCPInfo = PCPInfo & PCPName & System.Environment.NewLine
         Else
-            PCPInfo = PCPInfo & "Dr."
+            PCPInfo = PCPInfo & "Dr." & System.Environment.NewLine
         End If
         If is_pcp_an_org OrElse tempRow("PCP_organization") Is DBNull.Value Then
         ElseIf Not tempRow("PCP_organization") Is DBNull.Value Then
@@ -2682,6 +2689,7 @@ Public Class LetterGenerator
 
                         letter_stream_writer.Write(file_data.ToString)
                         letter_stream_writer.Flush()
+                        letter_data_stream.Position = 0
 
                         my_doc = New Aspose.Words.Document(letter_data_stream)
 
