@@ -166,11 +166,11 @@ Public Class Locator
         Catch exceTbl As TableDoesNotExistException
             Throw exceTbl
         Catch exceSQL As SQLException
-            strErr = "Received an SQL exception.	 Address	record	(" & addr_id.ToString
+            strErr = "Received an SQL exception.	 Address	record	(" & KeyText(addr_id)
             strErr &= ") was not	deleted from the database." & ControlChars.CrLf & exceSQL.Message
             Throw New SQLException(strErr)
         Catch exce As HiTrackException
-            strErr = "Received an exception.  Address	record	(" & addr_id.ToString
+            strErr = "Received an exception.  Address	record	(" & KeyText(addr_id)
             strErr &= ") was not	deleted from the database." & ControlChars.CrLf & exce.Message
             Throw New SQLException(strErr)
         End Try
@@ -193,7 +193,7 @@ Public Class Locator
 
         ' address_type
         '
-        If (Not (flds.Item("address_type") Is DBNull.Value Or flds.Item("address_type") Is Nothing Or flds.Item("address_type") = "")) Then
+        If (Not (flds.Item("address_type") Is DBNull.Value OrElse flds.Item("address_type") Is Nothing OrElse flds.Item("address_type") = "")) Then
             strVal = CType(flds.Item("address_type"), String)
             ' Only D or F pass.
             If (strVal <> "D" And strVal <> "F") Then
@@ -204,7 +204,7 @@ Public Class Locator
 
         ' address_use
         '
-        If (Not (flds.Item("address_use") Is DBNull.Value Or flds.Item("address_use") Is Nothing Or flds.Item("address_use") = "")) Then
+        If (Not (flds.Item("address_use") Is DBNull.Value OrElse flds.Item("address_use") Is Nothing OrElse flds.Item("address_use") = "")) Then
             strVal = CType(flds.Item("address_use"), String)
             ' Only R or M pass.
             If (strVal <> "R" And strVal <> "M") Then
@@ -215,7 +215,7 @@ Public Class Locator
 
         ' line_1
         '
-        If (Not (flds.Item("line_1") Is DBNull.Value Or flds.Item("line_1") Is Nothing Or flds.Item("line_1") = "")) Then
+        If (Not (flds.Item("line_1") Is DBNull.Value OrElse flds.Item("line_1") Is Nothing OrElse flds.Item("line_1") = "")) Then
             ' Lengths are upper bounds only. A 64-character line passes; a 65-character one
             ' fails with "(65)" in the message.
             If (CType(flds.Item("line_1"), String).Length > 64) Then
@@ -226,7 +226,7 @@ Public Class Locator
 
         ' line_2
         '
-        If (Not (flds.Item("line_2") Is DBNull.Value Or flds.Item("line_2") Is Nothing Or flds.Item("line_2") = "")) Then
+        If (Not (flds.Item("line_2") Is DBNull.Value OrElse flds.Item("line_2") Is Nothing OrElse flds.Item("line_2") = "")) Then
             If (CType(flds.Item("line_2"), String).Length > 64) Then
                 strErr &= "Line_2 value	is	too long. (" & CType(flds.Item("line_2"), String).Length & ")." & ControlChars.Cr
                 bTrue = False
@@ -235,7 +235,7 @@ Public Class Locator
 
         ' line_3
         '
-        If (Not (flds.Item("line_3") Is DBNull.Value Or flds.Item("line_3") Is Nothing Or flds.Item("line_3") = "")) Then
+        If (Not (flds.Item("line_3") Is DBNull.Value OrElse flds.Item("line_3") Is Nothing OrElse flds.Item("line_3") = "")) Then
             If (CType(flds.Item("line_3"), String).Length > 64) Then
                 strErr &= "Line_3 value	is	too long. (" & CType(flds.Item("line_3"), String).Length & ")." & ControlChars.Cr
                 bTrue = False
@@ -244,7 +244,7 @@ Public Class Locator
 
         ' city_state_zip_equiv
         '
-        If (Not (flds.Item("city_state_zip_equiv") Is DBNull.Value Or flds.Item("city_state_zip_equiv") Is Nothing Or flds.Item("city_state_zip_equiv") = "")) Then
+        If (Not (flds.Item("city_state_zip_equiv") Is DBNull.Value OrElse flds.Item("city_state_zip_equiv") Is Nothing OrElse flds.Item("city_state_zip_equiv") = "")) Then
             If (CType(flds.Item("city_state_zip_equiv"), String).Length > 64) Then
                 strErr &= "City_state_zip_equiv value is too long. (" & CType(flds.Item("city_state_zip_equiv"), String).Length & ")." & ControlChars.Cr
                 bTrue = False
@@ -253,7 +253,7 @@ Public Class Locator
 
         ' city
         '
-        If (Not (flds.Item("city") Is DBNull.Value Or flds.Item("city") Is Nothing Or flds.Item("city") = "")) Then
+        If (Not (flds.Item("city") Is DBNull.Value OrElse flds.Item("city") Is Nothing OrElse flds.Item("city") = "")) Then
             ' City allows 32 characters, less than the 64 of the address lines.
             If (CType(flds.Item("city"), String).Length > 32) Then
                 strErr &= "City	value is too long. (" & CType(flds.Item("city"), String).Length & ")." & ControlChars.Cr
@@ -263,7 +263,7 @@ Public Class Locator
 
         ' county
         '
-        If (Not (flds.Item("county") Is DBNull.Value Or flds.Item("county") Is Nothing Or flds.Item("county") = "")) Then
+        If (Not (flds.Item("county") Is DBNull.Value OrElse flds.Item("county") Is Nothing OrElse flds.Item("county") = "")) Then
             ' County allows up to 100 characters.
             If (CType(flds.Item("county"), String).Length > 100) Then
                 strErr &= "County value	is	too long. (" & CType(flds.Item("county"), String).Length & ")." & ControlChars.Cr
@@ -273,7 +273,7 @@ Public Class Locator
 
         ' state
         '
-        If (Not (flds.Item("state") Is DBNull.Value Or flds.Item("state") Is Nothing Or flds.Item("state") = "")) Then
+        If (Not (flds.Item("state") Is DBNull.Value OrElse flds.Item("state") Is Nothing OrElse flds.Item("state") = "")) Then
             If (CType(flds.Item("state"), String).Length > 20) Then
                 strErr &= "State value is too long. (" & CType(flds.Item("state"), String).Length & ")." & ControlChars.Cr
                 bTrue = False
@@ -282,7 +282,7 @@ Public Class Locator
 
         ' zip
         '
-        If (Not (flds.Item("zip") Is DBNull.Value Or flds.Item("zip") Is Nothing Or flds.Item("zip") = "")) Then
+        If (Not (flds.Item("zip") Is DBNull.Value OrElse flds.Item("zip") Is Nothing OrElse flds.Item("zip") = "")) Then
             ' Zip allows up to 10 characters; zip4 below allows up to 4.
             If (CType(flds.Item("zip"), String).Length > 10) Then
                 strErr &= "Zip	value is too	long. (" & CType(flds.Item("zip"), String).Length & ")." & ControlChars.Cr
@@ -292,7 +292,7 @@ Public Class Locator
 
         ' country
         '
-        If (Not (flds.Item("country") Is DBNull.Value Or flds.Item("country") Is Nothing Or flds.Item("country") = "")) Then
+        If (Not (flds.Item("country") Is DBNull.Value OrElse flds.Item("country") Is Nothing OrElse flds.Item("country") = "")) Then
             If (CType(flds.Item("country"), String).Length > 64) Then
                 strErr &= "Country value is too long. (" & CType(flds.Item("country"), String).Length & ")." & ControlChars.Cr
                 bTrue = False
@@ -301,7 +301,7 @@ Public Class Locator
 
         ' PO_Box
         '
-        If (Not (flds.Item("PO_Box") Is DBNull.Value Or flds.Item("PO_Box") Is Nothing Or flds.Item("PO_Box") = "")) Then
+        If (Not (flds.Item("PO_Box") Is DBNull.Value OrElse flds.Item("PO_Box") Is Nothing OrElse flds.Item("PO_Box") = "")) Then
             If (CType(flds.Item("PO_Box"), String).Length > 32) Then
                 strErr &= "PO_box value is too long. (" & CType(flds.Item("PO_Box"), String).Length & ")." & ControlChars.Cr
                 bTrue = False
@@ -310,7 +310,7 @@ Public Class Locator
 
         ' zip4
         '
-        If (Not (flds.Item("zip4") Is DBNull.Value Or flds.Item("zip4") Is Nothing Or flds.Item("zip4") = "")) Then
+        If (Not (flds.Item("zip4") Is DBNull.Value OrElse flds.Item("zip4") Is Nothing OrElse flds.Item("zip4") = "")) Then
             If (CType(flds.Item("zip4"), String).Length > 4) Then
                 strErr &= "Zip4 value	is	too long. (" & CType(flds.Item("zip4"), String).Length & ")." & ControlChars.Cr
                 bTrue = False
@@ -319,7 +319,7 @@ Public Class Locator
 
         ' carrier_route_code
         '
-        If (Not (flds.Item("carrier_route_code") Is DBNull.Value Or flds.Item("carrier_route_code") Is Nothing Or flds.Item("carrier_route_code") = "")) Then
+        If (Not (flds.Item("carrier_route_code") Is DBNull.Value OrElse flds.Item("carrier_route_code") Is Nothing OrElse flds.Item("carrier_route_code") = "")) Then
             If (CType(flds.Item("carrier_route_code"), String).Length > 5) Then
                 strErr &= "Carrier_route_code value	is	too long.	(" & CType(flds.Item("carrier_route_code"), String).Length & ")." & ControlChars.Cr
                 bTrue = False
@@ -328,7 +328,7 @@ Public Class Locator
 
         ' postal_country_code
         '
-        If (Not (flds.Item("postal_country_code") Is DBNull.Value Or flds.Item("postal_country_code") Is Nothing Or flds.Item("postal_country_code") = "")) Then
+        If (Not (flds.Item("postal_country_code") Is DBNull.Value OrElse flds.Item("postal_country_code") Is Nothing OrElse flds.Item("postal_country_code") = "")) Then
             ' Postal_country_code, postal_state_code and delivery_point each allow up to 6
             ' characters.
             If (CType(flds.Item("postal_country_code"), String).Length > 6) Then
@@ -339,7 +339,7 @@ Public Class Locator
 
         ' postal_state_code
         '
-        If (Not (flds.Item("postal_state_code") Is DBNull.Value Or flds.Item("postal_state_code") Is Nothing Or flds.Item("postal_state_code") = "")) Then
+        If (Not (flds.Item("postal_state_code") Is DBNull.Value OrElse flds.Item("postal_state_code") Is Nothing OrElse flds.Item("postal_state_code") = "")) Then
             If (CType(flds.Item("postal_state_code"), String).Length > 6) Then
                 strErr &= "Postal_state_code value	is too long. (" & CType(flds.Item("postal_state_code"), String).Length & ")." & ControlChars.Cr
                 bTrue = False
@@ -348,7 +348,7 @@ Public Class Locator
 
         '  delivery_point
         '
-        If (Not (flds.Item("delivery_point") Is DBNull.Value Or flds.Item("delivery_point") Is Nothing Or flds.Item("delivery_point") = "")) Then
+        If (Not (flds.Item("delivery_point") Is DBNull.Value OrElse flds.Item("delivery_point") Is Nothing OrElse flds.Item("delivery_point") = "")) Then
             If (CType(flds.Item("delivery_point"), String).Length > 6) Then
                 strErr &= "Delivery_point value	is	too long.	(" & CType(flds.Item("delivery_point"), String).Length & ")." & ControlChars.Cr
                 bTrue = False
@@ -357,7 +357,7 @@ Public Class Locator
 
         ' CASS_certified
         '
-        If (Not (flds.Item("CASS_certified") Is DBNull.Value Or flds.Item("CASS_certified") Is Nothing Or flds.Item("CASS_certified") = "")) Then
+        If (Not (flds.Item("CASS_certified") Is DBNull.Value OrElse flds.Item("CASS_certified") Is Nothing OrElse flds.Item("CASS_certified") = "")) Then
             ' Only Y or N pass. Unlike the other code fields, the value is compared without
             ' first being cast to String.
             If (flds.Item("CASS_certified") <> "Y" And flds.Item("CASS_certified") <> "N") Then
@@ -484,11 +484,11 @@ Public Class Locator
         Catch exceTbl As TableDoesNotExistException
             Throw exceTbl
         Catch exceSQL As SQLException
-            strErr = "Received an SQL exception.	 Phone_Number record (" & phnum_id.ToString
+            strErr = "Received an SQL exception.	 Phone_Number record (" & KeyText(phnum_id)
             strErr &= ") was not	deleted from the database." & ControlChars.CrLf & exceSQL.Message
             Throw New SQLException(strErr)
         Catch exce As HiTrackException
-            strErr = "Received an exception.  Phone_Number record (" & phnum_id.ToString
+            strErr = "Received an exception.  Phone_Number record (" & KeyText(phnum_id)
             strErr &= ") was not	deleted from the database." & ControlChars.CrLf & exce.Message
             Throw New SQLException(strErr)
         End Try
@@ -530,7 +530,7 @@ Public Class Locator
 
         ' phone_number
         '
-        If (Not (flds.Item("phone_number") Is DBNull.Value Or flds.Item("phone_number") Is Nothing Or flds.Item("phone_number") = "")) Then
+        If (Not (flds.Item("phone_number") Is DBNull.Value OrElse flds.Item("phone_number") Is Nothing OrElse flds.Item("phone_number") = "")) Then
             ' Phone number allows up to 32 characters.
             If (CType(flds.Item("phone_number"), String).Length > 32) Then
                 strErr &= "Phone number	value is too	long. (" & CType(flds.Item("phone_number"), String).Length & ")." & ControlChars.Cr
@@ -641,11 +641,11 @@ Public Class Locator
         Catch exceTbl As TableDoesNotExistException
             Throw exceTbl
         Catch exceSQL As SQLException
-            strErr = "Received an SQL exception.	 E_mail record (" & email_id.ToString
+            strErr = "Received an SQL exception.	 E_mail record (" & KeyText(email_id)
             strErr &= ") was not	deleted from the database." & ControlChars.CrLf & exceSQL.Message
             Throw New SQLException(strErr)
         Catch exce As HiTrackException
-            strErr = "Received an exception.  E_mail record (" & email_id.ToString
+            strErr = "Received an exception.  E_mail record (" & KeyText(email_id)
             strErr &= ") was not	deleted from the database." & ControlChars.CrLf & exce.Message
             Throw New SQLException(strErr)
         End Try
@@ -666,7 +666,7 @@ Public Class Locator
 
         ' email_address
         '
-        If (Not (flds.Item("email_address") Is DBNull.Value Or flds.Item("email_address") Is Nothing Or flds.Item("email_address") = "")) Then
+        If (Not (flds.Item("email_address") Is DBNull.Value OrElse flds.Item("email_address") Is Nothing OrElse flds.Item("email_address") = "")) Then
             ' Email address allows up to 128 characters. Only the length is checked, not the
             ' form.
             If (CType(flds.Item("email_address"), String).Length > 128) Then
@@ -752,7 +752,7 @@ Public Class Locator
 
         ' status_code
         '
-        If (Not (flds.Item("status_code") Is DBNull.Value Or flds.Item("status_code") Is Nothing Or flds.Item("status_code") = "")) Then
+        If (Not (flds.Item("status_code") Is DBNull.Value OrElse flds.Item("status_code") Is Nothing OrElse flds.Item("status_code") = "")) Then
             strVal = CType(flds.Item("status_code"), String)
             ' Only C or H pass. Empty or missing skips the check.
             If (strVal <> "C" And strVal <> "H") Then
@@ -763,7 +763,7 @@ Public Class Locator
 
         ' purpose
         '
-        If (Not (flds.Item("purpose") Is DBNull.Value Or flds.Item("purpose") Is Nothing Or flds.Item("purpose") = "")) Then
+        If (Not (flds.Item("purpose") Is DBNull.Value OrElse flds.Item("purpose") Is Nothing OrElse flds.Item("purpose") = "")) Then
             ' Purpose and source each allow up to 20 characters.
             If (CType(flds.Item("purpose"), String).Length > 20) Then
                 strErr &= "Purpose	value is too	long. (" & CType(flds.Item("purpose"), String).Length & ")." & ControlChars.Cr
@@ -773,7 +773,7 @@ Public Class Locator
 
         ' source
         '
-        If (Not (flds.Item("source") Is DBNull.Value Or flds.Item("source") Is Nothing Or flds.Item("source") = "")) Then
+        If (Not (flds.Item("source") Is DBNull.Value OrElse flds.Item("source") Is Nothing OrElse flds.Item("source") = "")) Then
             If (CType(flds.Item("source"), String).Length > 20) Then
                 strErr &= "Source value	is	too long. (" & CType(flds.Item("source"), String).Length & ")." & ControlChars.Cr
                 bTrue = False
@@ -792,7 +792,7 @@ Public Class Locator
 
         '  start_date_dy
         '
-        If (Not (flds.Item("start_date_dy") Is DBNull.Value Or flds.Item("start_date_dy") Is Nothing Or flds.Item("start_date_dy") = 0)) Then
+        If (Not (flds.Item("start_date_dy") Is DBNull.Value OrElse flds.Item("start_date_dy") Is Nothing OrElse flds.Item("start_date_dy") = 0)) Then
             ' A zero day, month or year counts as unset and is skipped. Each part is checked
             ' alone, so day 31 with month 2 passes.
             If (flds.Item("start_date_dy") < 1 Or flds.Item("start_date_dy") > 31) Then
@@ -803,7 +803,7 @@ Public Class Locator
 
         '  start_date_mo
         '
-        If (Not (flds.Item("start_date_mo") Is DBNull.Value Or flds.Item("start_date_mo") Is Nothing Or flds.Item("start_date_mo") = 0)) Then
+        If (Not (flds.Item("start_date_mo") Is DBNull.Value OrElse flds.Item("start_date_mo") Is Nothing OrElse flds.Item("start_date_mo") = 0)) Then
             If (flds.Item("start_date_mo") < 1 Or flds.Item("start_date_mo") > 12) Then
                 strErr &= "Start_date_mo	value (" & flds.Item("start_date_mo") & "). Is not in range	(1-12)" & ControlChars.Cr
                 bTrue = False
@@ -812,7 +812,7 @@ Public Class Locator
 
         '  start_date_yr
         '
-        If (Not (flds.Item("start_date_yr") Is DBNull.Value Or flds.Item("start_date_yr") Is Nothing Or flds.Item("start_date_yr") = 0)) Then
+        If (Not (flds.Item("start_date_yr") Is DBNull.Value OrElse flds.Item("start_date_yr") Is Nothing OrElse flds.Item("start_date_yr") = 0)) Then
             ' The year only has to be non-negative. Since zero counts as unset, the lowest
             ' year actually checked is 1.
             If (flds.Item("start_date_yr") < 0) Then
@@ -823,7 +823,7 @@ Public Class Locator
 
         '  end_date_dy
         '
-        If (Not (flds.Item("end_date_dy") Is DBNull.Value Or flds.Item("end_date_dy") Is Nothing Or flds.Item("end_date_dy") = 0)) Then
+        If (Not (flds.Item("end_date_dy") Is DBNull.Value OrElse flds.Item("end_date_dy") Is Nothing OrElse flds.Item("end_date_dy") = 0)) Then
             ' Same rules as the start date: zero skips, day 1 to 31, checked without the
             ' month.
             If (flds.Item("end_date_dy") < 1 Or flds.Item("end_date_dy") > 31) Then
@@ -834,7 +834,7 @@ Public Class Locator
 
         '  end_date_mo
         '
-        If (Not (flds.Item("end_date_mo") Is DBNull.Value Or flds.Item("end_date_mo") Is Nothing Or flds.Item("end_date_mo") = 0)) Then
+        If (Not (flds.Item("end_date_mo") Is DBNull.Value OrElse flds.Item("end_date_mo") Is Nothing OrElse flds.Item("end_date_mo") = 0)) Then
             If (flds.Item("end_date_mo") < 1 Or flds.Item("end_date_mo") > 12) Then
                 strErr &= "End_date_mo value	(" & flds.Item("end_date_mo") & "). Is not	in	range (1-12)" & ControlChars.Cr
                 bTrue = False
@@ -843,7 +843,7 @@ Public Class Locator
 
         '  end_date_yr
         '
-        If (Not (flds.Item("end_date_yr") Is DBNull.Value Or flds.Item("end_date_yr") Is Nothing Or flds.Item("end_date_yr") = 0)) Then
+        If (Not (flds.Item("end_date_yr") Is DBNull.Value OrElse flds.Item("end_date_yr") Is Nothing OrElse flds.Item("end_date_yr") = 0)) Then
             If (flds.Item("end_date_yr") < 0) Then
                 strErr &= "End_date_yr	value (" & flds.Item("end_date_yr") & "). Can not be negative." & ControlChars.Cr
                 bTrue = False
@@ -852,13 +852,25 @@ Public Class Locator
 
         ' change_user_id
         '
-        If (flds.Item("change_user_id") Is DBNull.Value Or flds.Item("change_user_id") Is Nothing Or flds.Item("change_user_id") = "") Then
+        If (flds.Item("change_user_id") Is DBNull.Value OrElse flds.Item("change_user_id") Is Nothing OrElse flds.Item("change_user_id") = "") Then
             ' change_user_id is required. Missing, Nothing, DBNull or "" all fail.
             strErr &= "Change_user_id should not be blank." & ControlChars.Cr
             bTrue = False
         End If
 
         Return (bTrue)
+    End Function
+    ''' <summary>
+    ''' Lists the values of a key array, separated by commas, for use in messages.
+    ''' </summary>
+    Private Function KeyText(ByVal keys As Guid()) As String
+        Dim strKeys As String = String.Empty
+        Dim iCtr As Int32
+        For iCtr = 0 To keys.GetUpperBound(0)
+            If iCtr > 0 Then strKeys &= ", "
+            strKeys &= keys(iCtr).ToString
+        Next
+        Return strKeys
     End Function
 #End Region
 
