@@ -127,7 +127,9 @@ Public Class Login
             Return returnDataSet
 
         Catch ex As Exception
+            conn.Dispose()
             ConnectionOpened = False
+            ReturnLoginState = LoginStates.Bad_Username_Or_Password
             ' This holds the full exception text, including the stack trace.
             ErrorMessage &= ex.ToString
             Return Nothing
@@ -218,8 +220,11 @@ Public Class Login
         Dim adpt As New SqlDataAdapter(cmdGetProtocols)
 
         conn.Open()
-        adpt.Fill(dataset, "ht_protocols")
-        conn.Close()
+        Try
+            adpt.Fill(dataset, "ht_protocols")
+        Finally
+            conn.Close()
+        End Try
 
         Return dataset
     End Function
