@@ -108,6 +108,7 @@ Public Class MedicalPersons
         ' One connection is opened once, reused for every dependant check, and closed at the end.
         Dim cmdCheckDependants As New Data.SqlClient.SqlCommand("select 1", New Data.SqlClient.SqlConnection(cnnStr))
         cmdCheckDependants.Connection.Open()
+        Try
         ' The Short counter limits this loop to 32767 dependant views.
         For i As Short = 0 To dependant_views.Length - 1
             DateCriteria = ""
@@ -191,9 +192,11 @@ Public Class MedicalPersons
 
         End If
 
+        Finally
         If Not cmdCheckDependants.Connection.State = ConnectionState.Closed Then
             cmdCheckDependants.Connection.Close()
         End If
+        End Try
 
         Return retVal
     End Function
@@ -488,8 +491,11 @@ Public Class MedicalPersons
 
             .Parameters.Add(New Data.SqlClient.SqlParameter("@change_user_id", change_user))
             .Connection.Open()
-            .ExecuteNonQuery()
-            .Connection.Close()
+            Try
+                .ExecuteNonQuery()
+            Finally
+                .Connection.Close()
+            End Try
         End With
         cmd.Dispose()
         cnn.Dispose()
@@ -588,6 +594,7 @@ Public Class MedicalPersons
             ' A non-null @info output means another record already holds this alternate ID.
             If Not .Parameters("@info").Value Is DBNull.Value Then
                 existing_info = .Parameters("@info").Value.ToString
+                .Connection.Close()
                 Return True
             Else
                 .Connection.Close()
