@@ -41,7 +41,7 @@ Public Class MergeKeyMatch
     Public Function Copy() As MergeKeyMatch
 
         ' The copy has no parent, so its lookups and updates do not climb the chain.
-        Dim mkmClone As New MergeKeyMatch(subjectKS.Copy, matchKS.Copy, view_id)
+        Dim mkmClone As New MergeKeyMatch(If(subjectKS IsNot Nothing, subjectKS.Copy, Nothing), If(matchKS IsNot Nothing, matchKS.Copy, Nothing), view_id)
 
         Return mkmClone
 
