@@ -38,7 +38,7 @@ Public Class MergeMatcher
                     Continue For
                 End If
                 strCand = drwCand(drwClue.candidate_field).ToString.ToUpper
-                strMerge = drwMerge(drwClue.candidate_field).ToString.ToUpper
+                strMerge = drwMerge(drwClue.merge_field).ToString.ToUpper
                 If strCand <> strMerge Then
                     If strCand = "" Then
                         strCand = "[blank]"
@@ -169,7 +169,7 @@ Public Class MergeMatcher
                     Return 1
                 ElseIf fltPrecision = 0 AndAlso objMergeValue.ToString.ToUpper.IndexOf(objCandValue.ToString.ToUpper) > -1 Then
                     Return 1
-                ElseIf fltPrecision > 0 AndAlso objMergeValue.ToString.ToUpper.IndexOf(objCandValue.ToString.ToUpper.Substring(0, CInt(fltPrecision)).Trim) > -1 Then
+                ElseIf fltPrecision > 0 AndAlso objMergeValue.ToString.ToUpper.IndexOf(objCandValue.ToString.ToUpper.Substring(0, Math.Min(CInt(fltPrecision), objCandValue.ToString.Length)).Trim) > -1 Then
                     Return 1
                 Else
                     Return 0
@@ -183,7 +183,7 @@ Public Class MergeMatcher
                     Return 1
                 ElseIf fltPrecision = 0 AndAlso objCandValue.ToString.ToUpper.IndexOf(objMergeValue.ToString.ToUpper) > -1 Then
                     Return 1
-                ElseIf fltPrecision > 0 AndAlso objCandValue.ToString.ToUpper.IndexOf(objMergeValue.ToString.ToUpper.Substring(0, CInt(fltPrecision)).Trim) > -1 Then
+                ElseIf fltPrecision > 0 AndAlso objCandValue.ToString.ToUpper.IndexOf(objMergeValue.ToString.ToUpper.Substring(0, Math.Min(CInt(fltPrecision), objMergeValue.ToString.Length)).Trim) > -1 Then
                     Return 1
                 Else
                     Return 0
