@@ -21,8 +21,8 @@ Public Class MergeMatcherDataSet
     Dim mFRC As DataTable
     Public Sub RecordRowCountForFilterMatchFound(ByVal filter_id As Integer, ByVal rowcount As Long)
         ' The counter rises on every call, even past the cap, so only the first 1000 calls are
-        ' stored and later ones are dropped. ClearFilterCountStats empties the rows but leaves
-        ' this counter as it is.
+        ' stored and later ones are dropped. ClearFilterCountStats empties the rows and resets
+        ' this counter.
         m_nextfrc = m_nextfrc + 1
         If m_nextfrc > 1000 Then
             Exit Sub
@@ -35,6 +35,7 @@ Public Class MergeMatcherDataSet
     End Sub
     Public Sub ClearFilterCountStats()
         mFRC.Clear()
+        m_nextfrc = 0
     End Sub
     Public Sub AverageRowCountForFilter(ByVal filter_id As Integer, ByRef avg As Single, ByRef tot As Long)
         tot = 0
