@@ -69,6 +69,7 @@ Public Class MergeViewsDataSet
                 Dim dw As DataRow = dtbAdvCombine.NewRow
                 dw("field_name") = row.Item("field_name")
                 dw("candidate_value") = row.Item("field_value")
+                dw("output") = row.Item("field_value")
                 dw("incoming_value") = "(results cannot overwrite)"
                 dw("user_ow") = False
                 dtbAdvCombine.Rows.Add(dw)
