@@ -273,6 +273,7 @@ Partial Public Class Merger
         Common.GetDataRowValuesFromReader(recReader, row)
         blnHasroWS = recReader.Read
 
+        Try
         strTrackingStatus = row("tracking_status").ToString
         strResponsibleFacility = row("responsible_facility").ToString
         gidBabyProtocol = row("protocol_used")
@@ -282,7 +283,6 @@ Partial Public Class Merger
         If Not Common.IsStringGuid(strTrackingStatus) Then TranslateCodeValuesForField("tracking_status", strTrackingStatus, strTrackingStatus, 3, True, False)
         If Not Common.IsStringGuid(strResponsibleFacility) Then TranslateCodeValuesForField("responsible_facility", strResponsibleFacility, strResponsibleFacility, 3, True, False)
 
-        Try
           ProcessMergedBaby(row("id"), New Guid(row("baby_state").ToString), New Guid(strTrackingStatus), New Guid(strResponsibleFacility), gidBabyProtocol)
 
           If mblnCaptureEvents Then RaiseEvent BabyTransitionProcessed(currentrow, totalbaby)
@@ -334,6 +334,7 @@ Partial Public Class Merger
     DS = New System.Data.DataSet
     Conn = New SqlClient.SqlConnection(Me.MergeConnectString(False))
     Comm = New System.Data.SqlClient.SqlCommand(strSQl, Conn)
+    Try
     Conn.Open()
     Comm.CommandText = strSQl
     DA.SelectCommand = Comm
@@ -347,11 +348,14 @@ Partial Public Class Merger
       gidResponsibleFacility = DS.Tables(0).Rows(0).Item(3)
       gidBabyProtocol = DS.Tables(0).Rows(0).Item(4)
     End If
+    Finally
     DA.Dispose()
     If Not Conn Is Nothing _
        AndAlso Not Conn.State = ConnectionState.Closed Then
       Conn.Close()
     End If
+    Comm.Dispose()
+    End Try
     Conn = Nothing
 
     If gblnhas Then
