@@ -76,9 +76,11 @@ Partial Public Class Merger
                         Try
                             lngRowsAffected += cmdReal.ExecuteNonQuery
                         Catch ex As Exception
-                            RollBackFailOK(txReal, strTransName)
-                            lngRowsAffected = 0
-                            CloseConnection(cnnReal)
+                            If InStr(ex.Message.ToLower, UnknownCodeExceptionMessageFlag) > 0 OrElse mdrwInsertText(intCounter).fail_ok = "N" Then
+                                RollBackFailOK(txReal, strTransName)
+                                lngRowsAffected = 0
+                                CloseConnection(cnnReal)
+                            End If
                             If InStr(ex.Message.ToLower, UnknownCodeExceptionMessageFlag) > 0 Then
                                 If mblnLogUnknownCodes Then
                                     LogMergeError("Missing alt_code/alt_id value candidate database.", drwMergeView.ID, "Unknown Code:" & strSQL)
@@ -159,9 +161,9 @@ Partial Public Class Merger
                             Try
                                 lngRowsAffected += cmdReal.ExecuteNonQuery
                             Catch ex As Exception
-                                RollBackFailOK(txReal, strTransName)
-                                CloseConnection(cnnReal)
                                 If mdrwUpdateText(intCounter).fail_ok = "N" Then
+                                    RollBackFailOK(txReal, strTransName)
+                                    CloseConnection(cnnReal)
                                     If InStr(ex.Message.ToLower, UnknownCodeExceptionMessageFlag) > 0 Then
                                         Return MergeRowStatus.UnknownCodes
                                     End If
