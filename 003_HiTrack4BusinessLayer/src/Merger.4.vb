@@ -68,8 +68,9 @@ Partial Public Class Merger
                strUpdate = ReplaceMergeStatusPlaceHolder(strMergeSQL, intMergeStatus)
 
            End If
+           Dim blnQueued As Boolean
            Try
-               AddCommandToSQLQueue(drMV.ID, strUpdate)
+               blnQueued = AddCommandToSQLQueue(drMV.ID, strUpdate)
 
            Catch ex As Exception
                LogMergeError("Failed to update merge status", drMV.ID, ex.Message)
@@ -81,6 +82,7 @@ Partial Public Class Merger
            Or intMergeStatus = MergeRowStatus.UnknownCodes Then
                Me.MarkParentsAsWaitingOnDependants(ksMerge, drMV)
            End If
+           Return blnQueued
 
        End Function
 
@@ -100,6 +102,7 @@ Partial Public Class Merger
                                                    CInt(HTOperations.HTChangeLogOperationCode) & "," & CInt(HTOperations.HTHistoryOperationCode) & "," & _
                                                     CInt(HTOperations.MergeViewErrorsOperationCode) & "," & CInt(HTOperations.ImportErrorsOperationCode)), _
                                                      mBatch.GetBatchID)
+               Return True
 
            Catch ex As Exception
                LogMergeError("Cannot update status rows parent Rows. ", drwMV.ID, ex.Message)
@@ -171,6 +174,7 @@ Partial Public Class Merger
                cmdM.ExecuteNonQuery()
                cnnM.Close()
            Catch ex As Exception
+               LogMergeError("Could not add command to SQL queue", intViewID, ex.Message)
                Return False
            Finally
                If Not cnnM Is Nothing Then
@@ -209,6 +213,7 @@ Partial Public Class Merger
                    Me.LogMergeError("Exceeded Limit for executing SQL Queue!", intViewID, " batch = " & mBatch.GetBatchID.ToString)
                End If
                cnnHeavyDutyMerge.Close()
+               Return True
 
            Catch ex As Exception
                LogMergeError("Could not execute batch cmds for view ", intViewID, ex.ToString)
@@ -280,7 +285,7 @@ Partial Public Class Merger
            Dim arrCSFs() As String = strCommaSeperatedFields.Split(",")
            If arrCSFs.Length < 3 Then
 
-               Return "update party set 1 = 1 where 1=0"
+               Return ""
            End If
            Dim NeedToAddFields As Boolean = False
            If UserSpecifiedSubjectFieldsToUseInUpdate Is Nothing Then UserSpecifiedSubjectFieldsToUseInUpdate = New Hashtable Else NeedToAddFields = True
@@ -368,8 +373,8 @@ Partial Public Class Merger
            If intEndingComma - intFieldPosition < 1 Then
                Return
            End If
-           strNew = strNew.Remove(intFieldPosition, intEndingComma - intFieldPosition - 1)
-           strNew = strNew.Insert(intFieldPosition, field_name & "=" & field_name, 1)
+           strNew = strNew.Remove(intFieldPosition, intEndingComma - intFieldPosition)
+           strNew = strNew.Insert(intFieldPosition, field_name & "=" & field_name & " ", 1)
            update_sql = strNew.ToString
 
        End Sub
