@@ -390,6 +390,7 @@ Partial Public Class Merger
                      & " from dbo.vwBabyMCRs" _
                      & " INNER JOIN " & MergeDatabaseName & "..match_candidate on dbo.vwBabyMCRs.id = candidate_id1 where Object_ID='" _
                      & drwMergeRow(strFirstKeyName).ToString.Replace("'", "''") _
+                     & "' and " & MergeDatabaseName & "..match_candidate.batch_id = '" & mBatch.GetBatchID.ToString _
                      & "' and testdate!='1/1/1900' order by UsedMethod "
 
             End If
