@@ -11,7 +11,9 @@ Partial Public Class Merger
     Dim strExistingCodeSQLText As String, strNewCodeSQLText As String, drSearchList() As DataRow
 
     'first select merge view row based on id
-    drMergeViewRow = CType(mdsViews.Merge_View.Select("id = " & intMergeViewID.ToString)(0), DataAccess.DsMergeViews.Merge_ViewRow)
+    drSearch = mdsViews.Merge_View.Select("id = " & intMergeViewID.ToString)
+    If drSearch.Length = 0 Then Return False
+    drMergeViewRow = CType(drSearch(0), DataAccess.DsMergeViews.Merge_ViewRow)
     If drMergeViewRow Is Nothing Then Return False
     Try
       strBaseTableName = GetBaseDataBaseTableName(drMergeViewRow, True)
@@ -84,6 +86,7 @@ Partial Public Class Merger
     cmd.CommandTimeout = CInt(MergeConnectionTimeout)
     mdsDS = New DataSet()
 
+    Try
     cn.Open()
 
     'here we want to bring only rows that are "imported"
@@ -96,7 +99,11 @@ Partial Public Class Merger
     da.SelectCommand = cmd
     da.Fill(mdsMerge, dataset_table_name)
 
-    If Not cn Is Nothing AndAlso Not cn.State = ConnectionState.Closed Then cn.Close()
+    Finally
+      If Not cn Is Nothing AndAlso Not cn.State = ConnectionState.Closed Then cn.Close()
+      cmd.Dispose()
+      da.Dispose()
+    End Try
     cn = Nothing
 
     Return MergeRowStatus.Imported
@@ -149,10 +156,12 @@ Partial Public Class Merger
           'now iterate thru each row caching the tree for that row
           For intIndex = 0 To drMergeTableRows.Length - 1
             pk_child_row.GetValuesFromRow(drMergeTableRows(intIndex))
-            intResult = FillMergeDataSetDependencies(pk_child_row, mv_child)
+            Dim intChildResult As MergeRowStatus = FillMergeDataSetDependencies(pk_child_row, mv_child)
+            If intResult <> MergeRowStatus.MergerErrorOccurred Then intResult = intChildResult
           Next
           'clear colDataParams for next loop
           colDataParams.Clear()
+          GetForiegnKeyParamsForView(colDataParams, parent_pk, mv.ID)
         End If
       Next
       Return intResult
@@ -408,7 +417,7 @@ Partial Public Class Merger
             If Not .Columns.Item(intColIndex).ColumnName.ToUpper = "CHANGE_DATETIME" _
                And Not .Columns.Item(intColIndex).ColumnName.ToUpper = "ID" Then
               If drwMerge.Item(.Columns.Item(intColIndex).ColumnName).GetType.ToString = "System.String" Then
-                drFound(0).Item(.Columns.Item(intColIndex).ColumnName) = Common.SQLText(CStr(drwMerge.Item(.Columns.Item(intColIndex).ColumnName)), True)
+                drFound(0).Item(.Columns.Item(intColIndex).ColumnName) = drwMerge.Item(.Columns.Item(intColIndex).ColumnName)
               Else
                 drFound(0).Item(.Columns.Item(intColIndex).ColumnName) = drwMerge.Item(.Columns.Item(intColIndex).ColumnName)
               End If
