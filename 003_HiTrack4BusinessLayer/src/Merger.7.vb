@@ -78,9 +78,9 @@ Partial Public Class Merger
             ' No match key is supplied, so the only match hint comes from the parent views.
             MergeStatus = smerge.ExecuteMergeForRow(drwMergeView, drwMerge, mkMatch, LoadParentMatch(drwMerge, drwMergeView), blnForceNewRow)
             If MergeStatus <> MergeRowStatus.MergerErrorOccurred Then
-                ' The counts are indexed by view ID, and every non-error outcome goes into the
-                ' matched tally here.
-                IncrementCounts(intMergeViewID, True)
+                ' The counts are indexed by view ID. An added row goes into the added tally and
+                ' every other non-error outcome into the matched tally here.
+                IncrementCounts(intMergeViewID, MergeStatus <> MergeRowStatus.NoMatchFoundAdded)
 
                 blnOKToCleanUp = (MergeStatus = MergeRowStatus.Matched Or MergeStatus = MergeRowStatus.NoMatchFoundAdded)
 
@@ -470,10 +470,11 @@ Partial Public Class Merger
                 cnn.Open()
             End If
             cmd.ExecuteScalar()
-            cnn.Close()
         Catch ex As Exception
             ' A failure is logged, not raised, and the index rebuild below still runs.
             LogMergeError("Could not post process conv", 0, ex.Message)
+        Finally
+            cnn.Close()
         End Try
         strFailed = ""
         If Not Common.RebuildDatabaseIndexes(mstrCandidateConnect, strFailed) Then
