@@ -230,6 +230,7 @@ Partial Public Class Merger
 
             dtHistory = Nothing
             dsHistory = Nothing
+            Return True
 
         Catch objException As Exception
 
@@ -490,7 +491,7 @@ Partial Public Class Merger
     End Function
 
     Public Sub DeleteMergeHistory(ByVal gidFacilityId As Guid)
-        mdsMatchHistory.DeleteMergeHistoryForFacility(mgidMergingFacility)
+        mdsMatchHistory.DeleteMergeHistoryForFacility(gidFacilityId)
     End Sub
 
     Public Function FacilityAlreadyMergingStartDate(ByVal gidFacilityId As Guid) As DateTime
@@ -636,9 +637,13 @@ Partial Public Class Merger
             Finally
 
                 ' cmdM is shared with the text-command methods, which reuse it without
-                ' resetting CommandType. So it is returned here to Text with no parameters.
+                ' resetting CommandType, connection or timeout. So it is returned here to Text
+                ' with no parameters, the default timeout and the merge connection.
                 cmdM.CommandType = CommandType.Text
                 cmdM.Parameters.Clear()
+                cmdM.ResetCommandTimeout()
+                If cnnM Is Nothing Then cnnM = New SqlConnection(MergeConnectString)
+                cmdM.Connection = cnnM
                 LogMergeError("Bulk insert ended", 0, Date.Now.ToString)
 
             End Try
@@ -764,6 +769,7 @@ Partial Public Class Merger
                     al.Add("batch_id", Guid.Empty)
                 End If
                 mdsMatchHistory.UpdateWithParams(al, New String() {"Match_History_Record"})
+                Return True
 
             Catch ex As Exception
 
