@@ -172,7 +172,7 @@ Partial Public Class Merger
             Dim intMaxViewID As Int16
             Try
                 blnNewViews = False
-                ' The views dataset is built once, with the facility current at that time.
+                ' The views dataset is built when missing, with the facility current at that time.
                 ' Neither ClearObjects nor SetFacility replaces it.
                 If mdsViews Is Nothing Then
                     mdsViews = New MergeViewsDataSet(MergeConnectString(False), mgidMergingFacility)
@@ -214,6 +214,7 @@ Partial Public Class Merger
                     ReDim lngViewMatchedCount(intMaxViewID)
                 End If
             Catch ex As Exception
+                mdsViews = Nothing
                 Throw New HiTrackException("could not change/set merge level:" & ex.Message)
             End Try
         End Set
@@ -426,9 +427,15 @@ Partial Public Class Merger
                 mCurrentMergeResult = BatchStatus.ErrorOccured
             End If
         End If
+        If mCurrentMergeResult <> BatchStatus.MergeInProgress Then Return mCurrentMergeResult
         ' Setting the level reloads views and matchers when needed, and sizes the count arrays
         ' that the loop below resets.
-        MergingLevel = mlBatchMergeLevel
+        Try
+            MergingLevel = mlBatchMergeLevel
+        Catch
+            CloseLogFile()
+            Throw
+        End Try
         For intView = 0 To lngViewAddedCount.Length - 1
             lngViewAddedCount(intView) = 0
             lngViewMatchedCount(intView) = 0
