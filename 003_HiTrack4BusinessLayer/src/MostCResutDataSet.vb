@@ -121,6 +121,7 @@ Public Class MostCResutDataSet
         Dim conn As SqlConnection = New SqlConnection
         conn.ConnectionString = m_DacMCRs.ConnectString
         conn.Open()
+        Try
         cmd.Connection = conn
         cmd.CommandType = CommandType.Text
         cmd.CommandText = stmt & "'L')"
@@ -140,7 +141,9 @@ Public Class MostCResutDataSet
 
         objRight = cmd.ExecuteScalar
 
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
 
         conn = Nothing
 
