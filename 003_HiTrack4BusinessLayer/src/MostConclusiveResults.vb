@@ -802,8 +802,9 @@ Public Class MostConclusiveResults
             ' errors when adding or updating manual mcrs would have been affixed to strMessage
             If Not strMessage = "" Then
                 blnSaved = False
+            Else
+                blnSaved = SaveData(strMessage)
             End If
-            blnSaved = SaveData(strMessage)
             If blnSaved Then
                 mdsMCRs.UpdateComputedHearingDisposition(mgidBabyID, hd_left_id, hd_right_id, hd_sf_id, left_first, right_first)
             End If
@@ -1192,7 +1193,8 @@ Public Class MostConclusiveResults
     Public Function GetMethodID(ByVal ears As String, ByVal stage As System.Guid) As System.Guid
         If ears = "L" OrElse ears = "R" OrElse ears = "B" Then
             Dim drMethods As HiTrack_4.BusinessLayer.DataAccess.DsMCRs.Result_Computation_MethodRow() = CType(mdsMCRs.Result_Computation_Method.Select("ears_to_consider='" & ears & "' and stage_code ='" & stage.ToString & "'"), DataAccess.DsMCRs.Result_Computation_MethodRow())
-            Dim drMethod As HiTrack_4.BusinessLayer.DataAccess.DsMCRs.Result_Computation_MethodRow = CType(drMethods(0), DataAccess.DsMCRs.Result_Computation_MethodRow)
+            Dim drMethod As HiTrack_4.BusinessLayer.DataAccess.DsMCRs.Result_Computation_MethodRow = Nothing
+            If drMethods.Length > 0 Then drMethod = CType(drMethods(0), DataAccess.DsMCRs.Result_Computation_MethodRow)
             If Not drMethod Is Nothing Then
                 Return (drMethod.id)
             Else
