@@ -79,7 +79,7 @@ Public Class NurseryGroup
             If date_obsoleted = #1/1/1900# Then
                 dcConnection.ExecuteNonQuery("procNurseryGroupInsert '" & newGuid.ToString & "',NULL,'" & description & "'")
             Else
-                dcConnection.ExecuteNonQuery("procNurseryGroupInsert '" & newGuid.ToString & "','" & date_obsoleted.ToString & "','" & description & "'")
+                dcConnection.ExecuteNonQuery("procNurseryGroupInsert '" & newGuid.ToString & "','" & date_obsoleted.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & description & "'")
             End If
         Catch ex As Exception
             m_ErrorMessages = ex.Message
@@ -96,7 +96,7 @@ Public Class NurseryGroup
             If date_obsoleted = #1/1/1900# Then
                 dcConnection.ExecuteNonQuery("procNurseryGroupUpdate '" & NurseryGroupID.ToString & "',NULL,'" & description & "'")
             Else
-                dcConnection.ExecuteNonQuery("procNurseryGroupUpdate '" & NurseryGroupID.ToString & "','" & date_obsoleted.ToString & "','" & description & "'")
+                dcConnection.ExecuteNonQuery("procNurseryGroupUpdate '" & NurseryGroupID.ToString & "','" & date_obsoleted.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & description & "'")
             End If
         Catch ex As Exception
             m_ErrorMessages = ex.Message
