@@ -60,6 +60,7 @@ Public Class ObjProperty
                 If Not UserID.Equals(Guid.Empty) Then
                     hash.Add("user_id", UserID)
                 End If
+                .Clear()
                 .Fill(hash, "procPropertySelect")
                 getPropertyFromDB = False
             End With
@@ -67,6 +68,7 @@ Public Class ObjProperty
 
         If property_criteria <> "" Then
             FilterOnlyRowsForCriteria(m_propertyDataSet1.Tables("procPropertySelect"), property_criteria)
+            getPropertyFromDB = True
         End If
 
         If Not m_useraccessrights Is Nothing AndAlso m_useraccessrights.Length > 0 Then
