@@ -402,8 +402,8 @@ Public Class PartyInfo
 
         ' An empty or null party name skips the length check; otherwise at most 102
         ' characters.
-        If Not (flds.Item("party_name") Is DBNull.Value Or
-                flds.Item("party_name") Is Nothing Or
+        If Not (flds.Item("party_name") Is DBNull.Value OrElse
+                flds.Item("party_name") Is Nothing OrElse
                 flds.Item("party_name") = "") Then
 
             If (CType(flds.Item("party_name"), String).Length > 102) Then
