@@ -41,7 +41,7 @@ Public Class PartyInfoDataSet
     End Function
 
     Friend Function IsSystemPersonPresent(ByVal altId As String, ByVal sysUseType As Guid, ByVal facilityId As Guid, ByVal party_id As Guid, ByVal party_name As String, ByRef existing_info As String) As Boolean
-        Dim cmd As New SqlCommand
+        Using cmd As New SqlCommand
         existing_info = String.Empty
         With cmd
             .CommandText = "procIsDupAltId"
@@ -58,6 +58,7 @@ Public Class PartyInfoDataSet
                 .Parameters.Add(New SqlClient.SqlParameter("@party_name", SqlDbType.VarChar)).Value = party_name
             End If
 
+            Try
             .Connection.Open()
             .ExecuteScalar()
             If Not .Parameters("@info").Value Is DBNull.Value Then
@@ -68,7 +69,11 @@ Public Class PartyInfoDataSet
                 .Connection.Close()
                 Return False
             End If
+            Finally
+                .Connection.Dispose()
+            End Try
         End With
+        End Using
 
     End Function
 
