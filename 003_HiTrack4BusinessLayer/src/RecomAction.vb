@@ -108,7 +108,6 @@ Public Class RecomAction
         dr.action_type_code = action_code
         dr.status_code = status_code
         dr.status = status_name
-        dr.status = ""
         dr.action_type = action_name
 
         If contact_type_code = "" Then
@@ -409,6 +408,7 @@ Public Class RecomAction
         m_RecomActionDataSet1.ReadXml(xmlReader, Data.XmlReadMode.DiffGram)
         strError = ""
         Dim r As DsRecomAction.procRecomActionSelectRow = Nothing
+        Dim changedRows As New System.Collections.Generic.List(Of DsRecomAction.procRecomActionSelectRow)
         For Each r In m_RecomActionDataSet1.procRecomActionSelect.Rows
             ' Names are resolved only for added or modified rows. The responsible person is
             ' looked up only when is_Person is "Y".
@@ -420,6 +420,7 @@ Public Class RecomAction
                 End If
 
                 Me.process_Med_person(r, mode, strError)
+                changedRows.Add(r)
             End If
             If r.RowState = DataRowState.Added Then
                 ' Added rows get a database-issued id, replacing whatever id the client sent.
@@ -432,9 +433,11 @@ Public Class RecomAction
             Try
                 m_RecomActionDataSet1.Update("procRecomActionSelect")
 
-                If r IsNot Nothing AndAlso Not r.Ismed_person_idNull Then
-                    ProcessContactRolesForAction(r.baby_id, r.action_type_code, r.med_person_id)
-                End If
+                For Each cr As DsRecomAction.procRecomActionSelectRow In changedRows
+                    If Not cr.Isresp_person_idNull() Then
+                        ProcessContactRolesForAction(cr.baby_id, cr.action_type_code, cr.resp_person_id)
+                    End If
+                Next
 
             Catch dbce As Exceptions.DBConcurrencyException
                 strError = "HiTrack was unable to update this information because another user" & _
