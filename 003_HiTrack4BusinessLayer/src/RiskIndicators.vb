@@ -570,7 +570,11 @@ Public Class RiskIndicators
             evalFlds.Add("baby_id", babyId)
             ' i is still 0 here, so the new evaluation takes the first row's change_user_id.
             ' The table needs at least one row.
-            evalFlds.Add("change_user_id", table.Rows(i)("change_user_id"))
+            If table.Rows(i)("change_user_id") Is DBNull.Value Then
+                evalFlds.Add("change_user_id", String.Empty)
+            Else
+                evalFlds.Add("change_user_id", table.Rows(i)("change_user_id"))
+            End If
             evalId = AddRiskEvaluation(evalFlds)
         End If
 
@@ -661,8 +665,11 @@ Public Class RiskIndicators
 
         End With
         cmd.Connection.Open()
-        cmd.ExecuteNonQuery()
-        cmd.Connection.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            cmd.Connection.Close()
+        End Try
     End Sub
 
     ''' <summary>
