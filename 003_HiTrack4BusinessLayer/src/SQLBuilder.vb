@@ -75,6 +75,10 @@ Public Class SQLBuilder
 				' of the first name character. EndLoc is the 1-based position of the ending space.
 				' For "A = @X AND", BegLoc is 5 and EndLoc is 7, giving the name "X" and the
 				' static text "A = " before it.
+				If EndLoc = 0 Then
+					' No ending space: the name runs to the end of the template.
+					EndLoc = CShort(ForSQLString.Length + 1)
+				End If
 				ReferencedFieldName = ForSQLString.Substring(BegLoc, EndLoc - BegLoc - 1)
 
 				Try
@@ -120,6 +124,12 @@ Public Class SQLBuilder
 
 			Else
 				ContinueProcessing = False
+
+				If PreviousEndLoc < ForSQLString.Length Then
+					'Any text after the last field reference is added as static text.
+					SQLComponent = New SQLComponent(ForSQLString.Substring(PreviousEndLoc))
+					parts.Add(SQLComponent)
+				End If
 
 			End If
 
