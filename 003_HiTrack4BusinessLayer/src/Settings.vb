@@ -397,7 +397,7 @@ Public Class Settings
         strParamName = strParamName.Replace("_", " ")
         ' get the parameter info row
         NoSettingForParam = False
-        drwP = mdsSettings.vwParameters.Select("nice_param_name = '" & strParamName & "'")
+        drwP = mdsSettings.vwParameters.Select("nice_param_name = '" & strParamName.Replace("'", "''") & "'")
         ' The name must match exactly one vwParameters row. With zero or several matches the
         ' result is an empty string and NoSettingForParam is True, with no fallback to a
         ' default.
@@ -701,6 +701,7 @@ Public Class Settings
             sqlcmdUpdateParameter.Connection.Close()
         Catch
             ' Failures here return False without adding to ErrorMessages.
+            If sqlcmdUpdateParameter IsNot Nothing AndAlso sqlcmdUpdateParameter.Connection IsNot Nothing Then sqlcmdUpdateParameter.Connection.Close()
             Return False
         End Try
         ' True only when at least one parameter row was changed. An unknown code returns
