@@ -74,6 +74,7 @@ Partial Public Class SettingsConverter
         Dim central_ht35, using_word_templates As Boolean
 
         SetConnectionsStatus(True)
+        Try
 
         'Convert settings data for a single HT35 connection to an HT4 group,
         'or all the HT35 facilities to one group.
@@ -130,7 +131,9 @@ Partial Public Class SettingsConverter
         '(Add HT35 "last transfer date to HT4 Export table")
         result = ConvertLastTransferDate()
 
-        SetConnectionsStatus(False)
+        Finally
+            SetConnectionsStatus(False)
+        End Try
         ' Each step overwrites result, so only the last transfer date step decides the return
         ' value. Earlier problems are reported through NeedToLogConversionMessage or raised as
         ' exceptions.
@@ -389,13 +392,14 @@ Partial Public Class SettingsConverter
                 converted_hospital_temp(4) = sin.ReadLine
                 converted_hospital_temp(5) = sin.ReadLine
             Catch ex5 As Exception
-                ex5 = Nothing
+                RaiseEvent NeedToLogConversionMessage("Could not read hospital.dat:" & ex5.Message)
             Finally
-                sin.Close()
+                If Not sin Is Nothing Then sin.Close()
             End Try
 
             For nCount = 0 To 5
                 ' The fields are stored with double quotes, which are removed before parsing.
+                If converted_hospital_temp(nCount) Is Nothing Then converted_hospital_temp(nCount) = ""
                 converted_hospital_temp(nCount) = converted_hospital_temp(nCount).Replace("""", "")
             Next
 
@@ -803,10 +807,10 @@ Partial Public Class SettingsConverter
                     If Not user("pwexpiredays") = 9999 Then
                         new_pw_expiration = new_pw_expiration.AddDays(user("pwexpiredays"))
                     Else
-                        new_pw_expiration = New Date(Date.Now.Year + 1, Now.Month, Now.Day)
+                        new_pw_expiration = Date.Today.AddYears(1)
                     End If
                 Else
-                    new_pw_expiration = New Date(Date.Now.Year + 1, Now.Month, Now.Day)
+                    new_pw_expiration = Date.Today.AddYears(1)
                 End If
                 Dim person As New Hashtable
                 With person
