@@ -23,7 +23,7 @@ Public Class SubjectRowMerger
             Return mInteractive
         End Get
         Set(ByVal Value As Boolean)
-            mInteractive = True
+            mInteractive = Value
         End Set
 
     End Property
@@ -372,7 +372,7 @@ Public Class SubjectRowMerger
                     lngRowCount = mdsReal.Tables(0).Rows.Count
 
                     For lngCurrentFindRow = 0 To lngRowCount - 1
-                        blnHighConfidenceMatchFound = True
+                        blnHighConfidenceMatchFound = blnIsMatchHistory
                         If blnIsMatchHistory = True Then
                             HighConfidenceMatchRow = mdsReal.Tables(0).Rows(lngCurrentFindRow)
                             Return SearchResult.HighConfMatchFound
@@ -649,7 +649,11 @@ Public Class SubjectRowMerger
             drwCandidateOTB = mMerger.Merge_ViewDataRow(intMergeViewID)
 
 
-            drwMatchCandidate = mMerger.Match_CandidateDataSet.Match_Candidate.Select("id = '" & gidCandidateMatchID.ToString & "'")(0)
+            Dim drwFoundCandidates() As DataRow = mMerger.Match_CandidateDataSet.Match_Candidate.Select("id = '" & gidCandidateMatchID.ToString & "'")
+            drwMatchCandidate = Nothing
+            If drwFoundCandidates.Length > 0 Then
+                drwMatchCandidate = drwFoundCandidates(0)
+            End If
             If drwMatchCandidate Is Nothing Then
                 strMessage = "unknown candidate id"
                 Return Merger.MergeRowStatus.MergerErrorOccurred
