@@ -58,15 +58,15 @@ Public Class TranslatorRulesDataSet
 
         htParams.Add("data_model_id", intDataModel)
 
-        ' Any exception, including a DBNull scalar that fails the cast, yields 0. A scalar of
-        ' Nothing also converts to 0. Callers cannot tell these cases from a real strategy of
-        ' 0.
+        ' Any exception, including a DBNull scalar that fails the cast, is passed on to the
+        ' caller. A scalar of Nothing still converts to 0. Callers cannot tell that case from
+        ' a real strategy of 0.
         Try
             intStrategy = CType(Me.m_DacTR.ExecuteScalar("procStrategySelectForModel", _
                                                          htParams), _
                                 Integer)
         Catch ex As Exception
-            intStrategy = 0
+            Throw
         End Try
 
         Return intStrategy
