@@ -86,6 +86,8 @@ Public Class UserDefinedImport
             If orig_file_date < New FileInfo(mImportingFolderPath & "Schema.ini").LastWriteTime Then
                 File.Delete(mImportingFolderPath & "Schema.ini")
                 Rename(mImportingFolderPath & RENAMED_INSTALLED_SCHEMA_FILE_NAME, mImportingFolderPath & "Schema.ini")
+            Else
+                File.Delete(mImportingFolderPath & RENAMED_INSTALLED_SCHEMA_FILE_NAME)
             End If
 
         End If
