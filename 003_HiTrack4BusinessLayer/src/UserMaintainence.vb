@@ -51,6 +51,7 @@ Public Class UserMaintainence
 			Throw New HiTrack_4.BusinessLayer.Exceptions.UserDoesNotExist("The user - " & id.ToString & " - does not exist.")
 		End If
 
+		CheckForExistingUserName(NewUsername, id)
 		da.ModifyRow(id, "HTUser", Common.Hash("username", NewUsername))
 		da.Update()
 	End Sub
@@ -106,8 +107,11 @@ Public Class UserMaintainence
 		conn)
 		cmd.CommandType = CommandType.Text
 		conn.Open()
-		cmd.ExecuteNonQuery()
-		conn.Close()
+		Try
+			cmd.ExecuteNonQuery()
+		Finally
+			conn.Close()
+		End Try
 	End Sub
 
 	Private Function CheckParameters(ByVal Username As String, ByVal Password As String) As Boolean
@@ -190,13 +194,16 @@ Public Class UserMaintainence
 		Dim iFacility As Integer
 		' One open command is reused, and only @for_party_id changes between calls. An empty array
 		' writes no role rows.
-		For iFacility = 0 To facilities.Length - 1
-			With myCommand
-				.Parameters("@for_party_id").Value = facilities(iFacility)
-				.ExecuteNonQuery()
-			End With
-		Next
-		myCommand.Connection.Close()
+		Try
+			For iFacility = 0 To facilities.Length - 1
+				With myCommand
+					.Parameters("@for_party_id").Value = facilities(iFacility)
+					.ExecuteNonQuery()
+				End With
+			Next
+		Finally
+			myCommand.Connection.Close()
+		End Try
 
 	End Sub
 
@@ -305,6 +312,9 @@ Public Class UserMaintainence
 				.Transaction.Commit()
 			End With
 		Catch ex As Exception
+			If myTran Is Nothing Then
+				Throw
+			End If
 			Try
 				myTran.Rollback("UserKnownToFacility")
 			Catch ex1 As Exception
@@ -315,7 +325,9 @@ Public Class UserMaintainence
 			Return False
 		Finally
 			myCommand.Connection.Close()
-			myTran.Dispose()
+			If myTran IsNot Nothing Then
+				myTran.Dispose()
+			End If
 		End Try
 		Return True
 	End Function
@@ -349,6 +361,9 @@ Public Class UserMaintainence
 				.Transaction.Commit()
 			End With
 		Catch ex As Exception
+			If myTran Is Nothing Then
+				Throw
+			End If
 			Try
 				myTran.Rollback("UserKnownToFacility")
 			Catch ex1 As Exception
@@ -357,7 +372,9 @@ Public Class UserMaintainence
 			Return False
 		Finally
 			myCommand.Connection.Close()
-			myTran.Dispose()
+			If myTran IsNot Nothing Then
+				myTran.Dispose()
+			End If
 		End Try
 		Return True
 	End Function
