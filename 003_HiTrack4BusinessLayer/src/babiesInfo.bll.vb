@@ -355,6 +355,7 @@ Public Class babyDetail
             m_InsDataSet.AddRow("Insurance_Policy", insHash)
         End If
         m_InsDataSet.Update()
+        Return True
     End Function
 
 
@@ -372,5 +373,6 @@ Public Class babyDetail
             Next
             m_InsDataSet.Update()
         End If
+        Return True
     End Function
 End Class
