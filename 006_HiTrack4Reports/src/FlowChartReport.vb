@@ -191,6 +191,7 @@ Public Class FlowChartReport
         Try
             objDA.Fill(flowChartMetaData)
         Catch ex As System.Exception
+            flowChartMetaData = Nothing
             Throw New Exception("Cannot get Meta Data for Hitrack: " + ex.Message)
         End Try
 
