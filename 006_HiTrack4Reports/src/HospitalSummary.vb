@@ -75,6 +75,7 @@ Public Class HospitalSummary
             Try
                 da.Fill(hospitalSummaryMetaData)
             Catch ex As Exception
+                Me.hospitalSummaryMetaData = Nothing
                 Throw New Exception("Cannot Get Meta Data For Hitrack: " + ex.Message)
             End Try
 
