@@ -85,7 +85,9 @@ Imports HiTrack_4.BusinessLayer
         ResultsPresentInDataSet = CBool(IIf(dcDataSet.Tables(2).Rows.Count > 0, True, False))
 
 
-        dcDataSet.Tables(4).TableName = "actions"
+        If dcDataSet.Tables.Count > 4 Then
+            dcDataSet.Tables(4).TableName = "actions"
+        End If
 
         Return dcDataSet
 
