@@ -172,7 +172,7 @@ Public Class NeedDxReport
         Dim strWhereClause As String = String.Empty
         Dim strWhere2 As String = String.Empty
         Dim IDstr As String
-        strWhere2 = "and recommended_action.type" & " in ("
+        strWhere2 = "and (recommended_action.type" & " in ("
 
         For i As Int32 = 0 To SelectedActionTypes.Length - 1
             IDstr = SelectedActionTypes(i).ToString
@@ -192,6 +192,7 @@ Public Class NeedDxReport
 
                 strWhere2 &= " or type is null"
             End If
+            strWhere2 &= ")"
             strWhereClause = strWhere2
         End If
 
