@@ -385,7 +385,7 @@ Public Class QuarterlyHospitalReport
                     updateTable.Rows(rowCounter + i)("bcount") = rows(rowNo)("bcount")
                 End If
                 i = i + 1
-                If (Not bFound And i >= updateTable.Rows.Count) Then
+                If (Not bFound And rowCounter + i >= updateTable.Rows.Count) Then
                     Throw New Exception("HI*TRACK ERROR:No row found with the given description,quarter_number:" & label & "," & quarter_number)
                 End If
             Loop While (bFound = False)
@@ -451,7 +451,7 @@ Public Class QuarterlyHospitalReport
                 End If
 
                 i = i + 1
-                If (Not bFound And i > descriptions.Rows.Count) Then
+                If (Not bFound And i >= descriptions.Rows.Count) Then
                     Throw New Exception("Descriptions do not match for the rows returned")
                 End If
             Loop While (bFound = False)
