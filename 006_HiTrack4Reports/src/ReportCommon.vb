@@ -53,9 +53,10 @@ Public Module ReportCommon
         Return report_path_and_file_prefix & ".xml"
     End Function
     Private Function DateTimeStamp() As String
-        ' The parts are joined with no separators or padding. Day 45, minute 7 and millisecond 30
-        ' give "45730".
-        Return Date.Now.DayOfYear.ToString() & Date.Now.Minute.ToString() & Date.Now.Millisecond.ToString()
+        ' The parts are zero-padded to fixed widths and joined with no separators. Day 45, minute 7
+        ' and millisecond 30 give "04507030".
+        Dim stampNow As Date = Date.Now
+        Return stampNow.DayOfYear.ToString("000") & stampNow.Minute.ToString("00") & stampNow.Millisecond.ToString("000")
     End Function
     ''' <summary>
     ''' Get formatted Date
@@ -177,7 +178,7 @@ Public Module ReportCommon
         For i = LBound(arr, 1) To UBound(arr, 1)
             v = arr(i)
             If IsNumeric(v) Then
-                If IgnoreEmpty = True And IsNothing(v) Then
+                If IgnoreEmpty = True And IsNothing(arr(i)) Then
                 Else
                     n += 1
                     sum1 += v
