@@ -126,8 +126,8 @@ Public Module ReportDataSet
         ' Do not show the Nursery templates that begin with "*" in the combobox
         Dim row As System.Data.DataRow
         Dim description As String
-        ' The table is read by the literal name "nursery", so any other tableName throws here.
-        For Each row In dataSet0.Tables("nursery").Rows
+        ' The table is read by the name the caller passed in tableName.
+        For Each row In dataSet0.Tables(tableName).Rows
             description = CStr(row("description"))
 
             If description.Substring(0, 1) = "*" Then
