@@ -421,11 +421,11 @@ Namespace Reports
             Dim formatter As SoapFormatter = New SoapFormatter
             Try
                 formatter.Serialize(stm, Me)
-                Dim buf(stm.Length) As Byte
+                Dim buf(stm.Length - 1) As Byte
                 stm.Position = 0
                 stm.Read(buf, 0, stm.Length)
 
-                Serialize = System.Text.Encoding.ASCII.GetString(buf)
+                Serialize = System.Text.Encoding.UTF8.GetString(buf)
             Finally
                 If stm Is Nothing = False Then stm.Close()
             End Try
@@ -439,7 +439,7 @@ Namespace Reports
             Dim fc As FilterCondition
             Try
                 Dim buf(contents.Length) As Byte
-                buf = System.Text.Encoding.ASCII.GetBytes(contents)
+                buf = System.Text.Encoding.UTF8.GetBytes(contents)
 
                 stm = New MemoryStream(buf)
                 formatter = New SoapFormatter
