@@ -146,7 +146,7 @@ Public Class ScreenerProfileReport
                                         Else
                                                 If Not row.IsNull("Test_Result_desc") Then
                                                         'a valid value that is not Pass or Refer
-                                                        FacilityProfileRow("Inp_Other") = row("Test_result_count")
+                                                        FacilityProfileRow("Inp_Other") = CLng(FacilityProfileRow("Inp_Other")) + CLng(row("Test_result_count"))
                                                 End If
                                         End If
                                 ElseIf row("stage_code").Equals(EHDI_Stage_OUTP) Then
@@ -160,7 +160,7 @@ Public Class ScreenerProfileReport
                                         Else
                                                 If Not row.IsNull("Test_Result_desc") Then
                                                         'a valid value that is not Pass or Refer
-                                                        FacilityProfileRow("Outp_Other") = row("Test_result_count")
+                                                        FacilityProfileRow("Outp_Other") = CLng(FacilityProfileRow("Outp_Other")) + CLng(row("Test_result_count"))
                                                 End If
                                         End If
                                 End If
