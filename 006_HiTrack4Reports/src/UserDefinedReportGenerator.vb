@@ -291,6 +291,7 @@ Public Class UserDefinedReportGenerator
 
         Dim conn As New SqlConnection(Me.ConnectionString)
         conn.Open()
+        Try
 
         Dim updateCommand As SqlCommand = Me.PrepareUDRCommand(user_id, g_or_f_id, 34)
         updateCommand.Parameters.Add(New SqlParameter("@content", System.Data.SqlDbType.Image))
@@ -320,7 +321,9 @@ Public Class UserDefinedReportGenerator
 
         returned_setting_id = New Guid(next_id_param.Value.ToString)
 
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
         Return returned_setting_id
 
     End Function
@@ -364,9 +367,9 @@ Public Class UserDefinedReportGenerator
 
         Dim returned_settings As New DataSet
         Dim setting_da As New SqlDataAdapter(query_xml_command)
-        setting_da.Fill(returned_settings)
 
         Try
+            setting_da.Fill(returned_settings)
             If returned_settings.Tables(0).Rows.Count > 0 AndAlso returned_settings.Tables(0).Rows(0).IsNull("content") = False Then
 
                 'first test for HT4 content
@@ -415,14 +418,14 @@ Public Class UserDefinedReportGenerator
 
     Private Function StrToByteArray(ByVal str As String) As Byte()
 
-        Dim encoding As New ASCIIEncoding
+        Dim encoding As New UTF8Encoding
         Return encoding.GetBytes(str)
 
     End Function
 
     Private Function ByteArrayToStr(ByVal dBytes As Byte()) As String
 
-        Dim encoding As New ASCIIEncoding
+        Dim encoding As New UTF8Encoding
         Dim str As String = encoding.GetString(dBytes)
         Return str
 
