@@ -59,7 +59,7 @@ Public Class AddEditEIServices
             LoadEntryForm()
 
             ' EditMode comes from the query string only on first load and is kept in session for
-            ' btnSave_Click. Here only "Y" means edit; on save only "N" builds a new row.
+            ' btnSave_Click. Here and on save only "Y" means edit; any other value adds a new row.
             Session("EditMode") = Request.QueryString("EditMode")
             If Session("EditMode") = "Y" Then
                 TitleLbl.Text = "Edit EI Services Entry for " & sc.Baby.Name
@@ -168,9 +168,9 @@ Public Class AddEditEIServices
         Dim ds As BusinessLayer.EnrollmentDataSet = Session("HTBLEnrollment")
         Dim R As DataRow
 
-        ' Only "N" creates a row, with an id from ds.GetNewID(); any other mode edits the session
-        ' row in place.
-        If Session("EditMode") = "N" Then
+        ' Only "Y" edits the session row in place; any other mode creates a row, with an id from
+        ' ds.GetNewID().
+        If Session("EditMode") <> "Y" Then
             R = ds.Tables(0).NewRow()
             R("id") = ds.GetNewID()
 
