@@ -30,7 +30,7 @@ Public Class AddEditProperties
         Dim SessionContext As SessionContext = Session("sessionContext")
         If Not Common.ValidateSessionForPopUp(False, SessionContext, Response) Then Exit Sub
         If Not IsPostBack Then
-            lblTitle.Text = "Notes" & IIf(SessionContext.Baby.Name = "", "", " for " & SessionContext.Baby.Name)
+            lblTitle.Text = "Notes" & IIf(SessionContext.Baby.Name = "", "", " for " & Server.HtmlEncode(SessionContext.Baby.Name))
             If SessionContext.Log_User_Views Then
                 Try
                     SessionContext.Facility.ProtocolEngine.LogUserView(SessionContext.Baby.Id, "Notes", SessionContext.User.Name)
