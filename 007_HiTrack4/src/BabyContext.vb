@@ -36,12 +36,13 @@ Public Class BabyContext
     End Sub
 
     ''' <summary>
-    ''' Marks the baby as set. TrackingStatus, BirthFacility and ResponsibleFacility are not
-    ''' assigned here and stay Nothing until set. GetXML and both update functions read
-    ''' TrackingStatus.
+    ''' Marks the baby as set. TrackingStatus starts as a new empty context. BirthFacility and
+    ''' ResponsibleFacility are not assigned here and stay Nothing until set. GetXML and both
+    ''' update functions read TrackingStatus.
     ''' </summary>
     Public Sub New(ByVal name As String, ByVal id As Guid, ByVal state As ProtocolStateContext, ByVal stage As EHDIStageContext, ByVal change_url As String, ByVal test_context As TestContext, ByVal recommended_action As RecommendedActionContext, ByVal dob As Date, ByVal prot_used As ProtocolContext)
         m_isSet = True
+        m_TrackingStatus = New TrackingStatusContext
         m_strName = name
         m_gidId = id
         m_StateContext = state
