@@ -46,6 +46,7 @@ Public Class BabyScreenForm
 
             btnAdd.Enabled = True
             btnSaveAll.Enabled = False
+            ViewState("AddButtonText") = btnAdd.Text
 
             ' Session.Add replaces an existing key, so every first load resets the unsaved-changes
             ' counter to 0 and leaves edit mode off.
@@ -175,6 +176,7 @@ Public Class BabyScreenForm
 
         If bAdding Then
             btnAdd.Visible = sc.User.AllowUserToAddRecords
+            If Not ViewState("AddButtonText") Is Nothing Then btnAdd.Text = CStr(ViewState("AddButtonText"))
             BabyScreeningResultsEntry1.ShowLeftEar(True)
             BabyScreeningResultsEntry1.ShowRightEar(True)
             BabyScreeningResultsEntry1.ResetLabelColors()
