@@ -274,7 +274,12 @@ Public Class BabyScreeningResultsEntry
         Else
             ' Single quotes are doubled so a facility name containing an apostrophe stays a valid
             ' DataTable.Select filter.
-            Session.Item("Screening_DefaultFacilityID") = New Guid(sc.FacilityList.Select("party_name='" & tmpStr.Replace("'", "''") & "'")(0).Item("id").ToString)
+            Dim facRows() As DataRow = sc.FacilityList.Select("party_name='" & tmpStr.Replace("'", "''") & "'")
+            If facRows.Length > 0 Then
+                Session.Item("Screening_DefaultFacilityID") = New Guid(facRows(0).Item("id").ToString)
+            Else
+                Session.Item("Screening_DefaultFacilityID") = sc.Baby.ResponsibleFacility.Id
+            End If
         End If
 
         lckFacility.SelectedValue = Session.Item("Screening_DefaultFacilityID")
@@ -563,9 +568,9 @@ Public Class BabyScreeningResultsEntry
 
     Public ReadOnly Property EquipmentSelected() As Boolean
         Get
-            ' Returns False when nothing is selected, when the "[blank]" text is selected, or when
-            ' the value is -1.
-            If ddlSource.SelectedItem Is Nothing OrElse ddlSource.SelectedIndex = -1 OrElse ddlSource.SelectedItem.ToString = "[blank]" OrElse ddlSource.SelectedItem.Value = -1 Then
+            ' Returns False when nothing or the inserted blank at index 0 is selected, when the
+            ' "[blank]" text is selected, or when the value is -1.
+            If ddlSource.SelectedItem Is Nothing OrElse ddlSource.SelectedIndex < 1 OrElse ddlSource.SelectedItem.ToString = "[blank]" OrElse ddlSource.SelectedItem.Value = -1 Then
                 Return False
             Else
                 Return True
