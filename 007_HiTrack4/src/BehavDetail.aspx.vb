@@ -150,7 +150,7 @@ Public Class BehavDetail
         End If
 
         tempStr = String.Empty
-        If Session("DxABR_EditMode") = False Then   ' if not editing a single type, then we need to check if the second ear is blank or ready to save.
+        If Session("Behav_EditMode") = False Then   ' if not editing a single type, then we need to check if the second ear is blank or ready to save.
             If be2.ddlEar_SelectedValue <> "Blank" AndAlso Not be2.IsReadyToSave(tempStr) Then
                 errMsg += be2.ddlEar_Text & " Ear:" & tempStr & "\n\n"
             End If
