@@ -112,6 +112,12 @@ Public Class AccessRightCollection
     End Sub
 
     Public Sub Remove(ByVal key As String)
+        For i As Integer = 0 To List.Count - 1
+            If CType(List(i), AccessRight).Name = key Then
+                Remove(i)
+                Return
+            End If
+        Next
         Remove(List.IndexOf(key))
     End Sub
 
