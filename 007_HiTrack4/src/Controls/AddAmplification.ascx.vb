@@ -126,6 +126,12 @@ Partial Class AddAmplification
         Dim isRightEarAdded As Boolean = False
         Dim missingDateFittedField As String = String.Empty
 
+        ' Any filled ear missing its Type stops the whole add before either record is saved.
+        If (Not isLeftEarNull() AndAlso requiredLeftFieldsNotEntered()) OrElse (Not isRightEarNull() AndAlso requiredRightFieldsNotEntered()) Then
+            ThrowError()
+            Return
+        End If
+
         ' Each ear is handled on its own. An ear whose fields are all blank is skipped without a
         ' message. If both are blank, nothing is saved and the window stays open.
         If Not isLeftEarNull() Then
@@ -142,8 +148,8 @@ Partial Class AddAmplification
             End If
         End If
 
-        ' The left record is already saved by the time the right ear's Type check runs. A missing
-        ' right Type then shows the error and leaves the window open with the left entry stored.
+        ' Both ears' Type checks have already passed above, so neither record is saved while the
+        ' other ear is missing its Type.
         If Not isRightEarNull() Then
             If requiredRightFieldsNotEntered() Then
                 ThrowError()
