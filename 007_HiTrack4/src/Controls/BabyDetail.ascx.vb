@@ -337,8 +337,9 @@ Namespace Controls
                     ' being offered again.
                     drs = ds_codepool.Tables(0).Select("code='" & dr("race_code").ToString & "'")
                     If drs.Length <> 1 Then
-                        Common.PopupMessage(Response, "Did not find expected Race Code '" + dr("race_code") + "' in the system Race table.")
+                        Common.PopupMessage(Response, "Did not find expected Race Code '" & dr("race_code").ToString & "' in the system Race table.")
                     End If
+                    If drs.Length = 0 Then Continue For
                     If Convert.ToInt16(drs(0)("visibility")) <> 1 Then 'The race is no longer visible, we want to save it
                         Dim drNew As DataRow
                         drNew = ds_unassigned.Tables(0).NewRow
@@ -592,7 +593,7 @@ Namespace Controls
 
 
             Common.SetCheckBoxFromDataRow(ChkDeceased, babyRow, "deceased", False)
-            If sc.Baby.TrackingStatus.TrackingStatusCode.Equals("AD105D1A-B10F-ACE0-0000-000000000004") Then
+            If sc.Baby.TrackingStatus.TrackingStatusCode.Equals(New Guid("AD105D1A-B10F-ACE0-0000-000000000004")) Then
                 ViewState("deceased") = "Y"
                 ChkDeceased.Checked = True
             End If
@@ -919,7 +920,7 @@ Namespace Controls
                 Session("babyMode") = "edit"
                 sc.Baby.ProtocolState.StateId = status
                 sc.Baby.ProtocolState.StateName = "Need Inpatient"
-                sc.Baby.ResponsibleFacility = New BusinessLayer.Context.FacilityContext(sc.Facility.Id, sc.Facility.Name)
+                sc.Baby.ResponsibleFacility = New BusinessLayer.Context.FacilityContext(FACILITY_ID, Common.GetFacilityNameFromID(Session, FACILITY_ID))
                 sc.Baby.ProtocolUsed.Id = TempProtocolGuid
                 sc.Baby.ProtocolUsed.Name = ""
                 If sc.Log_User_Views Then
@@ -1383,6 +1384,7 @@ Namespace Controls
             ' If anything is in Gestational Age obviously, check if it's within bounds and not non-negative or >100.
             If Not txtGestAge.Text.Equals("") Then
                 Try : intGestAge = Convert.ToByte(txtGestAge.Text)
+                    If intGestAge > 100 Then errs.Append("Gest. Age must be non-negative and cannot be greater than 100.\n")
                 Catch ex As System.FormatException
                     errs.Append("Gest. Age is not an integer number.\n")
                 Catch ex As System.OverflowException
@@ -1421,7 +1423,7 @@ Namespace Controls
                 If Me.calDeceased.CalendarDate.Date > DateTime.Now.Date Then
                     errs.Append("Deceased date cannot be later than today's date: " + DateTime.Now.ToShortDateString())
                 End If
-                If Me.calDeceased.CalendarDate.Date < tmpDOB AndAlso Me.calDeceased.IsFullDate Then
+                If Me.calDeceased.CalendarDate.Date < tmpDOB.Date AndAlso Me.calDeceased.IsFullDate Then
                     errs.Append("Deceased date cannot be earlier than the baby's birthdate. \n")
                 End If
                 ' An incomplete deceased date is reported separately, and the earlier-than-birth
