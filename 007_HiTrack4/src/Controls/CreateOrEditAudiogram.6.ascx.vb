@@ -95,12 +95,12 @@ Partial Class CreateOrEditAudiogram
     Private Sub importAudiogram()
 
         TestSelected.Value = "N"
-        ' Incremented before the checks; setSessionForImport relies on this new value.
-        Session("test_count_for_import") += 1
         Dim baby_id As Guid = Session("baby_id")
         Dim ds As DataSet = Me.m_EventTestFreq.getFreshEventTestFreqDataSet(baby_id, "")
 
         If Me.ddlTestDesc.SelectedItem IsNot Nothing Then
+            ' Incremented once a test is selected; setSessionForImport relies on this new value.
+            Session("test_count_for_import") += 1
             'Import existing setup of frequencies
             EditAudiogram(True)
 
@@ -121,7 +121,7 @@ Partial Class CreateOrEditAudiogram
             ' Unpadded month/day/year, e.g. 3/7/2005.
             Return sc.Baby.DOB.Month.ToString() & "/" & sc.Baby.DOB.Day.ToString() & "/" & sc.Baby.DOB.Year.ToString()
         Else
-            Return New DateTime(1900, 1, 1)
+            Return "1/1/1900"
 
         End If
     End Function
