@@ -364,11 +364,11 @@ Namespace Controls
 
 
             xml &= "<Audiogram>" & _
-                        "<Title>" & audiogram_title & "</Title>" & _
-                        "<Date>" & date_created & "</Date>" & _
-                        "<Image url= '" & ImgUrl & " ' />" & _
-                        "<Audiologist>" & audiologist & "</Audiologist>" & _
-                        "<Stage>" & audiogram_stage & "</Stage>" & _
+                        "<Title>" & System.Security.SecurityElement.Escape(audiogram_title) & "</Title>" & _
+                        "<Date>" & System.Security.SecurityElement.Escape(date_created) & "</Date>" & _
+                        "<Image url= '" & System.Security.SecurityElement.Escape(ImgUrl) & " ' />" & _
+                        "<Audiologist>" & System.Security.SecurityElement.Escape(audiologist) & "</Audiologist>" & _
+                        "<Stage>" & System.Security.SecurityElement.Escape(audiogram_stage) & "</Stage>" & _
                         note & _
                     "</Audiogram>"
 
@@ -618,7 +618,7 @@ Namespace Controls
             ' btnGenerateReport_Click closes the element.
             Dim xml As String = "<?xml version='1.0' ?>" & _
                         "<Baby>" & _
-                            "<Name> " & getBabyName() & "</Name>"
+                            "<Name> " & System.Security.SecurityElement.Escape(getBabyName()) & "</Name>"
 
             dsPlaybackData = m_EventTestFreq.getFreshEventTestFreqDataSet(getBabyId(), "A")
 
@@ -631,7 +631,11 @@ Namespace Controls
                 If Not dsPlaybackData.Tables("procAudiogramSelect").Rows(index).IsNull("date_created") Then
                     date_created = Convert.ToString(dsPlaybackData.Tables("procAudiogramSelect").Rows(index).Item("date_created"))
                     date_created = date_created.Substring(0, date_created.IndexOf(" "))
+                Else
+                    date_created = String.Empty
                 End If
+                audiologist = String.Empty
+                audiogram_stage_code = Guid.Empty
                 Dim audiogram_events As Int32 = dsPlaybackData.Tables("procEventListForBabyTest").Rows.Count
                 For i = 0 To audiogram_events - 1
                     If dsPlaybackData.Tables("procEventListForBabyTest").Rows(i).Item("id").Equals(audiogram_id) Then
@@ -710,6 +714,8 @@ Namespace Controls
 
                 Throw ex
 
+            Finally
+                WebClient.Dispose()
             End Try
 
         End Function
