@@ -111,6 +111,7 @@ Partial Public Class FacilityAssignment
                 lstFacilities.Items(i).Selected = False
             End If
         Next
+        Return True
     End Function
 
     Public Function DuplicateAltIDExistsAtSelectedFacilities(ByVal party_id As System.Guid, _
