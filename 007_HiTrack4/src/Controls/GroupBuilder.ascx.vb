@@ -63,6 +63,7 @@ Public Class GroupBuilder
             dtOriginalNotInGroup = NotInGroup
             strDisplayMember = DisplayMember
             strValueMember = ValueMember
+            strExplanationMember = ExplanationMember
             strInGroupCaption = InGroupCaption
             strNotInGroupCaption = NotInGroupCaption
             strWindowTitle = WindowTitle
