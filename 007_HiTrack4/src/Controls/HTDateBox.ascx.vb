@@ -17,7 +17,7 @@ Public Class HTDateBox
         'Do not modify it using the code editor.
         InitializeComponent()
         overDiv.Attributes.Add("style", "visibility:hidden")
-        overDiv.Attributes.Add("style", "position:absolute")
+        overDiv.Attributes.Add("style", "visibility:hidden;position:absolute")
     End Sub
 
 #End Region
@@ -138,7 +138,7 @@ Public Class HTDateBox
         Dim intMonth, intDay, intYear As Int16
         Dim retval As Boolean
 
-        retval = ParseDate(field.Text, intMonth, intDay, intYear)
+        retval = ParseDate(field.Text, intMonth, intDay, intYear, True)
         If retval Then
             If intMonth >= 1 And intMonth <= 12 Then
                 If intDay = 0 Then
@@ -151,7 +151,7 @@ Public Class HTDateBox
 
     End Function
 
-    Function IsValidDate() As Boolean
+    Function IsValidDate(Optional ByVal ZeroDayAllowed As Boolean = False) As Boolean
         Dim intMonth, intDay, intYear As Int16
         Dim retval As Boolean
 
@@ -159,7 +159,7 @@ Public Class HTDateBox
             Return False
         End If
 
-        retval = ParseDate(field.Text, intMonth, intDay, intYear)
+        retval = ParseDate(field.Text, intMonth, intDay, intYear, ZeroDayAllowed)
         If retval Then
             If intMonth >= 1 And intMonth <= 12 Then
                 ' The year bounds here are exclusive (1901..9998), while ParseDate already rejects
@@ -201,10 +201,10 @@ Public Class HTDateBox
     Function CheckFuzzyDateFormat() As FuzzyDateFormat
         Dim intMonth, intDay, intYear As Int16, retval As Boolean
 
-        retval = ParseDate(field.Text, intMonth, intDay, intYear)
+        retval = ParseDate(field.Text, intMonth, intDay, intYear, True)
 
         'valid dates only
-        If Not retval Or Not IsValidDate() Then
+        If Not retval Or Not IsValidDate(True) Then
             Return FuzzyDateFormat.FormatError
         End If
 
@@ -216,9 +216,10 @@ Public Class HTDateBox
 
     ''' <summary>
     ''' The mask is fixed as month/day/year, and the text must have exactly three slash-separated
-    ''' parts. On any failure the ByRef outputs are left as they were.
+    ''' parts. On any failure the ByRef outputs are left as they were. Day 0, the day of a fuzzy
+    ''' month/year date, parses only when ZeroDayAllowed is given.
     ''' </summary>
-    Private Function ParseDate(ByVal ParseString As String, ByRef Month As Int16, ByRef Day As Int16, ByRef Year As Int16) As Boolean
+    Private Function ParseDate(ByVal ParseString As String, ByRef Month As Int16, ByRef Day As Int16, ByRef Year As Int16, Optional ByVal ZeroDayAllowed As Boolean = False) As Boolean
         Dim intMonth, intDay, intYear As Int16
         intYear = 0 : intMonth = -1 : intDay = 0
 
@@ -235,7 +236,7 @@ Public Class HTDateBox
                     ' Text that is not numeric, or numbers too large for Int16, throw in the
                     ' conversion and end up in the Catch as False.
                     intDay = CInt(FieldValue(i))
-                    If intDay < 1 Or intDay > 31 Then Return False
+                    If intDay < 0 Or intDay > 31 Or (intDay = 0 And Not ZeroDayAllowed) Then Return False
                 Catch
                     Return False
                 End Try
