@@ -118,17 +118,17 @@ Public Class HearingDispositionHistory
         left_id = BLMCrs.SelectedDispositionLeftID
         right_id = BLMCrs.SelectedDispositionRightID
         sf_id = BLMCrs.SelectedDispositionSoundFieldID
-        ' Setting SelectedValue to an id missing from a freshly bound list throws; the Catch then
-        ' clears all three ids, which forces the re-save below.
+        ' An id missing from its freshly bound list is cleared for that side only, which forces the
+        ' re-save below; any other failure in the Try clears all three ids.
         Try
             If Not left_id.Equals(Guid.Empty) Then
-                ddlLeft_MC.SelectedValue = left_id.ToString
+                If ddlLeft_MC.Items.FindByValue(left_id.ToString) Is Nothing Then left_id = Guid.Empty Else ddlLeft_MC.SelectedValue = left_id.ToString
             End If
             If Not right_id.Equals(Guid.Empty) Then
-                ddlRight_MC.SelectedValue = right_id.ToString
+                If ddlRight_MC.Items.FindByValue(right_id.ToString) Is Nothing Then right_id = Guid.Empty Else ddlRight_MC.SelectedValue = right_id.ToString
             End If
             If Not sf_id.Equals(Guid.Empty) Then
-                ddlSF_MC.SelectedValue = sf_id.ToString
+                If ddlSF_MC.Items.FindByValue(sf_id.ToString) Is Nothing Then sf_id = Guid.Empty Else ddlSF_MC.SelectedValue = sf_id.ToString
             End If
         Catch ex As Exception
             left_id = Guid.Empty : right_id = Guid.Empty : sf_id = Guid.Empty
