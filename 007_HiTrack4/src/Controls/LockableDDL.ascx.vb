@@ -73,6 +73,7 @@ Public Class LockableDDL
         End Get
         Set(ByVal Value As DataTable)
             Session("dtListDataSource" & Me.ClientID) = Value
+            Session("dvListDataSource" & Me.ClientID) = Nothing
             ' When the control is locked, the list keeps its single locked row, and the new source
             ' is only stored. Nothing here calls DataBind; that happens in LockList or UnLockList.
             If Not (Locked) Or Not (LockingAvailable) Then
@@ -532,9 +533,9 @@ Public Class LockableDDL
         ddlList.DataTextField = Session("strDisplayMember" & Me.ClientID)
         ddlList.DataValueField = Session("strValueMember" & Me.ClientID)
         ddlList.DataBind()
-        ' This turns the list on again even if Enabled was set to False. Enabled still governs the
-        ' icon.
-        ddlList.Enabled = True
+        ' This turns the list on again unless Enabled was set to False, which the icon still
+        ' records.
+        ddlList.Enabled = imgLocked.Enabled
         ' An empty source leaves nothing selected, so Text returns an empty string.
         If ddlList.Items.Count = 0 Then ddlList.SelectedIndex = -1
     End Sub
