@@ -535,7 +535,7 @@ Public Class NurseryGroup
     End Function
 
     ''' <summary>
-    ''' True when no group is selected, the date is DBNull or Date.MinValue, or reading the row
+    ''' True when no group is selected, the date is DBNull, Date.MinValue or 1900-01-01, or reading the row
     ''' fails for any reason. It indexes the table by the dropdown's selected index.
     ''' </summary>
     Private Function ThatObsoletedDateIsEmpty(ByRef dt As DataTable) As Boolean
@@ -543,7 +543,7 @@ Public Class NurseryGroup
             If GetCurrentSelectedGroup().ToString <> Guid.Empty.ToString Then
                 If Not dt.Rows(Me.DropDownList1.SelectedIndex)("date_obsoleted") Is DBNull.Value Then
                     Dim obsoletedDate As Date = CDate(dt.Rows(Me.DropDownList1.SelectedIndex)("date_obsoleted"))
-                    If obsoletedDate <> Date.MinValue Then
+                    If obsoletedDate <> Date.MinValue AndAlso obsoletedDate.Date <> New Date(1900, 1, 1) Then
                         Return False
                     Else
                         Return True
