@@ -87,6 +87,9 @@ Public Class RecomAction
     End Sub
 
     Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelete.Click
+        If String.IsNullOrEmpty(Me.hidSelectedRow.Value) Then
+            Exit Sub
+        End If
         RecomAction1 = GetBLObject("RecomAction", Session)
         RecomAction1.deleteRecomAction(RecomActionDataSet1.Tables(0).Rows(Me.hidSelectedRow.Value).Item("recom_id"))
 
