@@ -117,7 +117,7 @@ Public Class ReportLauncherHearing1
             Dim ds As DataSet
             Dim uniquefilename As String
             Dim txtVersion As TextObject
-            Dim rpt As HearingLoss
+            Dim rpt As HearingLoss = Nothing
             Dim contact As String
             Dim b As Boolean = False
             Dim conditionChoice As String
@@ -164,7 +164,7 @@ Public Class ReportLauncherHearing1
                 'end prepare report parameters
 
                 'begin error/warning checks
-                If ds Is Nothing Or ds.Tables("BabyInfo").Rows.Count = 0 Then
+                If ds Is Nothing OrElse ds.Tables("BabyInfo").Rows.Count = 0 Then
                     Common.PopupMessage(Response, "No Data Retrieved. Search criteria is too narrow. Please widen your criteria")
                     Exit Sub
                 End If
@@ -221,6 +221,10 @@ Public Class ReportLauncherHearing1
             Catch ex As Exception
                 Common.PopupMessage(Response, ex.Message)
                 Exit Sub
+            Finally
+                If rpt IsNot Nothing Then
+                    rpt.Dispose()
+                End If
             End Try
 
         Finally
