@@ -34,7 +34,12 @@ Partial Public Class ReportList
         Dim sTableName As String
 
         'get report dataset on postback
-        If Not IsPostBack Then
+        If IsPostBack Then
+            'retrieve report complete list in case we need it
+            dsReportCompleteList = CType(Session("dsReportCompleteList"), DataSet)
+        End If
+        ' Loaded on the first request, and again on a postback whose session no longer holds it.
+        If dsReportCompleteList Is Nothing Then
             dsReportCompleteList = ReportCommon.GetReportCompleteList(Common.ConnectionString)
             ' Custom Duplicates (19) and Lab Testing (20) have launchers in the desktop client only.
             For Each tbl As DataTable In dsReportCompleteList.Tables
@@ -43,9 +48,6 @@ Partial Public Class ReportList
                 Next
             Next
             Session("dsReportCompleteList") = dsReportCompleteList
-        Else
-            'retrieve report complete list in case we need it
-            dsReportCompleteList = CType(Session("dsReportCompleteList"), DataSet)
         End If
 
         'Add the tab buttons for each Report category.  One category per table in the DataSet
@@ -273,6 +275,7 @@ Partial Public Class ReportList
         Dim dbc As New HiTrack_4.BusinessLayer.DataAccess.DatabaseConnection(Common.ConnectionString)
         If dbc.ValidateConnection = False Then
             Common.PopupMessage(Response, "An unepected error occurred when connecting to the database.")
+            Exit Sub
         End If
 
         dbc.ExecuteNonQuery("procDeleteFormSetting '" + hidSelectedReportID.Value.Replace("'", "''") + "'")
