@@ -68,6 +68,7 @@ Public Class CustomFieldDetail
                                         "\n\nThe Custom Field view will be refreshed when you click OK.")
                     Common.RefreshParent(Response, "")
                     Common.CloseWindow(Response)
+                    Exit Sub
                 End If
                 Dim row As DataRow = rows(0)
                 Me.txtFieldName.Text = Common.NullValueString(row, "description")
