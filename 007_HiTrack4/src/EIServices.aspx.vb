@@ -31,6 +31,7 @@ Public Class EIServices
         If Not authorized(sessionContext.User, "Diagnostics") Then
             PopupMessage(Response, "You do not have access to EI Services (Diagnostics).")
             browserBack(Response)
+            Response.End()
         End If
 
     End Sub
