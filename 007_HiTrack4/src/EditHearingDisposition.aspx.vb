@@ -114,9 +114,9 @@ Partial Public Class EditHearingDisposition
     Public Sub RefreshHearingDisposition(ByRef TempCtl As HiTrack_4.Controls.EditHearingDisposition)
         ' just going to refresh the selected one, could be both
         On Error Resume Next
-        ' On Error Resume Next is in force. A statement that throws (no session dataset, no
-        ' matching row, a value that is not a Guid) is skipped and the rest still run, leaving the
-        ' control partly filled.
+        ' On Error Resume Next is in force. A statement that throws (such as a value that is not a
+        ' Guid) is skipped and the rest still run, leaving the control partly filled. A missing
+        ' session dataset or matching row stops the load and disables Save.
         If m_HDID.Equals(Guid.Empty) Then
             TempCtl.ddHDDegree.SelectedValue = (Guid.Empty.ToString)
             TempCtl.lckTypeOfLoss.SelectedValue = New Guid("0DD0BBBB-FA1C-4398-9230-045D3CE59603")
@@ -138,6 +138,11 @@ Partial Public Class EditHearingDisposition
             Dim ds As DataSet = Session("Hearing_Disposition_History_dataset")
             ' The id goes in as a quoted string literal, and only the first matching row is used.
             Dim dsHD As DataRow() = ds.Tables("Hearing_Disposition").Select("id = '" & m_HDID.ToString & "'")
+            If dsHD Is Nothing OrElse dsHD.Length = 0 Then
+                btnSave.Enabled = False
+                Common.PopupMessage(Response, "The hearing disposition record could not be loaded.")
+                Exit Sub
+            End If
 
             'here is a test to see if when we change a Typeofloss, we can save the changed datetime
             Session("m_changedatetime") = dsHD(0).Item("change_datetime")
