@@ -217,10 +217,11 @@ Partial Public Class Equipment
         End If
 
         Dim EqType As String = ""
+        Dim ok As Boolean
 
         ' The button caption is the only signal that tells an add apart from applying an edit.
         If btnEquipAdd.Text = "Add" Then
-            m_Equip.AddEquipment(0, CInt(ddlEquipType.SelectedValue), strEquipName, "", "", EqType, file_location, m_FacilityId, _
+            ok = m_Equip.AddEquipment(0, CInt(ddlEquipType.SelectedValue), strEquipName, "", "", EqType, file_location, m_FacilityId, _
                                  CStr(Session("sessionContext").user.name), Errmsg)
         Else
             btnEquipEdit.Enabled = False
@@ -228,8 +229,12 @@ Partial Public Class Equipment
             grdFacilityEquip.SelectedIndex = -1
             btnEquipCancel.Visible = False
             grdFacilityEquip.Visible = True
-            m_Equip.ModifyEquipment(m_EquipId, CInt(ddlEquipType.SelectedValue), txtEquipName.Text, "", "", EqType, file_location, m_FacilityId, _
+            ok = m_Equip.ModifyEquipment(m_EquipId, CInt(ddlEquipType.SelectedValue), strEquipName, "", "", EqType, file_location, m_FacilityId, _
                                     CStr(Session("sessionContext").user.name), Errmsg)
+        End If
+        If Not ok Then
+            Common.PopupMessage(Response, Errmsg)
+            Exit Sub
         End If
         LoadGrid(False)
         btnEquipAdd.Text = "Add"
