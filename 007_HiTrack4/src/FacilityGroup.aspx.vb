@@ -541,9 +541,14 @@ Partial Public Class FacilityGroup
                     ' This runs before the rebind, so SelectedItem.Text still shows the old name.
                     Common.PopupMessage(Response, "Group name has been changed successfully from\n'" & DropDownList1.SelectedItem.Text & "' to '" & Trim(txtBoxGroupName.Value) & "'")
                     BindDSForFacilityGroupDD(True)
-                    ' The index is restored by position. If the new name sorts elsewhere, a
-                    ' different group may end up selected.
+                    ' The renamed group is selected again by its id, since the new name may sort
+                    ' elsewhere. The old position is used only if the id is not in the list.
+                    Dim renamedItem As ListItem = DropDownList1.Items.FindByValue(gdGroupId.ToString())
+                    If renamedItem IsNot Nothing Then
+                        oldIndex = DropDownList1.Items.IndexOf(renamedItem)
+                    End If
                     DropDownList1.SelectedIndex = oldIndex
+                    chkObsoleted.Checked = Not ThatObsoletedDateIsEmpty(CType(Session("AllFacilitiesGroups"), DataSet))
                     Session("SelectedFacilityGroup") = GetCurrentSelectedGroup()
                     BindDSForFacilityGroups()
                     BindDSForUserList(True)
@@ -672,9 +677,9 @@ Partial Public Class FacilityGroup
                 Dim theobsoletedDate As Object = ds.Tables("Facility_Group").Rows(DropDownList1.SelectedIndex)("date_obsoleted")
                 If theobsoletedDate IsNot DBNull.Value Then
                     Dim expiredDate As DateTime = theobsoletedDate
-                    ' A DateTime.MinValue date counts as empty, the same as DBNull, and falls
-                    ' through to the final Return True.
-                    If expiredDate <> DateTime.MinValue Then
+                    ' A DateTime.MinValue date or the 1900 date saved for an unchecked box counts
+                    ' as empty, the same as DBNull, and falls through to the final Return True.
+                    If expiredDate <> DateTime.MinValue AndAlso expiredDate <> Convert.ToDateTime(#1/1/1900#) Then
                         Return False
                     End If
                 Else
