@@ -77,7 +77,7 @@ Public Class FacilityList
                     .DataBind()
                 Catch ex As HttpException
                     If .CurrentPageIndex > .PageCount Then
-                        .CurrentPageIndex = .PageCount - 1
+                        .CurrentPageIndex = Math.Max(.PageCount - 1, 0)
                     ElseIf .CurrentPageIndex = .PageCount Then
                         .CurrentPageIndex -= 1
                     Else
@@ -164,6 +164,14 @@ Public Class FacilityList
             Handles grdFacility.PageIndexChanged
         With grdFacility
             .CurrentPageIndex = e.NewPageIndex
+            .SelectedIndex = -1
+            m_GridIdx = -1
+            With ViewState()
+                .Remove("m_FacilityName")
+                .Remove("m_GridIdx")
+                .Remove("m_SelectedFacilityId")
+            End With
+            enableButtons(False)
             ' Stored so Page_Load restores this page on the next postback before binding.
             If Not IsNothing(ViewState("current_page")) Then
                 ViewState("current_page") = e.NewPageIndex
@@ -178,6 +186,6 @@ Public Class FacilityList
     Private Sub btnAddEquip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddEquip.Click
         PopupWindow(Response, "Popups/AddEditEquipment.aspx", _
                         "height=375,width=650,menubar=no,resizable=no,scrollbars=no,titlebar=yes,toolbar=no", _
-                        "fid=" & Server.UrlEncode(m_SelectedFacilityId.ToString) & "&fn=" & m_FacilityName.Replace("'", "`"), False)
+                        "fid=" & Server.UrlEncode(m_SelectedFacilityId.ToString) & "&fn=" & Server.UrlEncode(m_FacilityName.Replace("'", "`")), False)
     End Sub
 End Class
