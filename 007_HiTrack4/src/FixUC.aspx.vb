@@ -222,7 +222,7 @@ Public Class FixUC
     ''' The root element name is the status the caller reads: error, eluso, sola or terminado.
     ''' </summary>
     Private Function CreateMessageXml(ByVal messagename As String, ByVal message As String) As String
-        Return "<?xml version='1.0' ?><" & messagename & ">" & message & "</" & messagename & ">"
+        Return "<?xml version='1.0' ?><" & messagename & ">" & System.Security.SecurityElement.Escape(message) & "</" & messagename & ">"
     End Function
 
     Private Sub GetNewAuth()
