@@ -42,7 +42,10 @@ Public Class GetExtLinks
                     For i = 0 To dsLink.Rows.Count - 1
                         'Here we just want the attribute/value pair (nice value and nice name)
 
-                        strXML &= CreateExtLinkXML(dsLink.Rows.Item(i)("Link_URL").ToString.Replace(dsLink.Rows.Item(i)("Baby_ID_Parameter_Name").ToString, "%BabyID"), dsLink.Rows.Item(i)("Link_Name").ToString)
+                        Dim paramName As String = dsLink.Rows.Item(i)("Baby_ID_Parameter_Name").ToString
+                        Dim linkURL As String = dsLink.Rows.Item(i)("Link_URL").ToString
+                        If paramName.Length > 0 Then linkURL = linkURL.Replace(paramName, "%BabyID")
+                        strXML &= CreateExtLinkXML(linkURL, dsLink.Rows.Item(i)("Link_Name").ToString)
 
                     Next
                 End If
@@ -76,8 +79,8 @@ Public Class GetExtLinks
         Dim strXML As String
 
 
-        strXML = "<ExtLink name = """ & IIf(linkname.Equals(String.Empty), "Undefined Link", linkname) & """>"
-        strXML &= linkurl
+        strXML = "<ExtLink name = """ & System.Security.SecurityElement.Escape(CStr(IIf(linkname.Equals(String.Empty), "Undefined Link", linkname))) & """>"
+        strXML &= System.Security.SecurityElement.Escape(linkurl)
         strXML &= "</ExtLink>"
 
 
