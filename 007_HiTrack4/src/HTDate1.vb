@@ -52,6 +52,7 @@ Public Class HTDate1
         And mintYear > 1900 And mintYear < 3000 Then
             Try
                 Dim SerialDate As Date = DateSerial(mintYear, mintMonth, mintDay)
+                If SerialDate.Day <> mintDay Then Return False
 
                 Return True
             Catch ex As Exception
