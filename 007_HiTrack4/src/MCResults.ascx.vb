@@ -51,6 +51,7 @@ Public Class MCResults
             Catch ex As Exception
                 ' Clearing the stored object after any failure makes CalcMCRs skip recalculation
                 ' and return False.
+                System.Diagnostics.Trace.WriteLine(ex.ToString(), "MCResults")
                 Session("MCResults") = Nothing
             End Try
         Else
