@@ -55,9 +55,23 @@ Public Class MainPage
         Return "width:725px;"
     End Function
     Protected Overrides Sub SavePageStateToPersistenceMedium(ByVal viewState As Object)
-        Session("MainPage.aspx") = viewState
+        Dim stateKey As String = "MainPage.aspx_" & System.Guid.NewGuid().ToString("N")
+        ' Only the last ten states are kept, so the session does not grow with every visit.
+        Dim stateKeys As Queue = CType(Session("MainPage.aspx_keys"), Queue)
+        If stateKeys Is Nothing Then
+            stateKeys = New Queue
+            Session("MainPage.aspx_keys") = stateKeys
+        End If
+        stateKeys.Enqueue(stateKey)
+        If stateKeys.Count > 10 Then Session.Remove(CStr(stateKeys.Dequeue()))
+        Session(stateKey) = viewState
+        RegisterHiddenField("__MAINPAGESTATEKEY", stateKey)
     End Sub
     Protected Overrides Function LoadPageStateFromPersistenceMedium() As Object
-        Return Session("MainPage.aspx")
+        Dim stateKey As String = Request.Form("__MAINPAGESTATEKEY")
+        If stateKey Is Nothing Then
+            Return Nothing
+        End If
+        Return Session(stateKey)
     End Function
 End Class
