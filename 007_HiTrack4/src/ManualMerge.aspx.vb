@@ -221,6 +221,7 @@ Public Class ManualMerge
 
         ' Must run before BindObjectCountsToGrid, which reads mdsCounts.
         LoadViewCounts()
+        If mdsCounts Is Nothing Then Exit Sub
 
         ' Set up dataview to hold a type of data
         mdsFieldValues = New DataSet("FieldValues")
@@ -315,7 +316,7 @@ Public Class ManualMerge
             .Item("mm_mdsMerge") = mdsMerge
             .Item("mm_mdsViews") = mdsViews
             ' Kept so postbacks reuse the same loader. ClearTempBLObjects removes it before
-            ' merging or deleting.
+            ' merging or once a delete succeeds.
             .Item("mm_DepLoader") = mDependancyLoader
             .Item("mm_mdsFieldValues") = mdsFieldValues
             .Item("mm_mdsRealFieldValues") = mdsRealFieldValues
@@ -561,6 +562,7 @@ Public Class ManualMerge
         strPrimaryKey = mdrwMergeView("primary_keys").ToString().Split(CChar(","))(0)
         ' On failure mdsCandidates stays cleared and is saved that way.
         If Not mMergerWS.LoadMatchCandidatesForObject(dsTempMerge, mintMaxRows, lngRecordCount, strPrimaryKey, strError) Then
+            DisplayMessage("Could not load match candidates " & strError)
         Else
             mdsCandidates = mMergerWS.GetCurrentObjectCandidatesDataSet()
             If Not mdsCandidates.Tables("Merge") Is Nothing Then
@@ -891,15 +893,14 @@ Public Class ManualMerge
         End If
 
         Try
-            'Call another deletion class for temporary BL objects created on this page
-            ClearTempBLObjects()
-
             ' Merge data for the batch is cleared before the batch itself is deleted.
             mMergerWS.ClearMergeDataBase(mgidBatchID, -1)
             If Not mMergerWS.DeleteBatch(mgidBatchID, mgidFacility) Then
                 PopupMessage(Response, "Could not delete batch!")
             Else
                 ' Session state is cleared only when the delete succeeds.
+                'Call another deletion class for temporary BL objects created on this page
+                ClearTempBLObjects()
                 ClearOutSessionMergeObjects()
                 ' With endResponse False, execution continues, so the line below still runs.
                 Response.Redirect("MergeData.aspx", False)
@@ -938,7 +939,7 @@ Public Class ManualMerge
                     .Remove("mm_mdsRealFieldValues")
                     .Remove("mm_mdsCandidates")
 
-                    .Remove("mm_m.intMaxRows")
+                    .Remove("mm_mintMaxRows")
                     .Remove("mm_mdrwCurrentMergeRow")
                     .Remove("mm_mdrwCurrentFieldValueRow")
                     .Remove("mmp_mintMergeTaskCode")
