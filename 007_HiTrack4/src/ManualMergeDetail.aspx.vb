@@ -182,6 +182,8 @@ Public Class ManualMergeDetail
         ' The window closes only when the delete succeeds; on False it stays open.
         If mMergerWS.DeleteMergeRow(CreateCurrentMergeRowDataSet, CInt(mdrwMergeView.Item("ID")), True, msg) Then
             CloseWindow(True)
+        Else
+            DisplayMessage(msg)
         End If
     End Sub
 
@@ -333,6 +335,7 @@ Public Class ManualMergeDetail
                     (mdrwCurrentFieldValueRow.Item("field_name").ToString.ToUpper = "IDNUMBER") AndAlso _
                     InStr(1, mdrwCurrentFieldValueRow("field_value"), ",") > 0 Then
                 ' There is a list of ID numbers for the current subject.
+                fraFix.Visible = False
             Else
                 fraFix.Visible = True
                 If mdrwCurrentFieldValueRow.IsNull("field_value") Then
