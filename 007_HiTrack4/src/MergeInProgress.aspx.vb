@@ -190,6 +190,8 @@ Public Class MergeInProgress
           btnGoBack.Visible = True
           Session.Remove("MergeStarted")
           Session.Remove("AsyncMerger")
+          Session.Remove("AsyncMergerSingleRow")
+          Session.Remove("AsyncMergerCandRow")
         End Try
       Else
         processingMerge = False
