@@ -58,7 +58,7 @@ Public Class PulsingButton
 
     Public WriteOnly Property PulseEnabled() As Boolean
         Set(ByVal value As Boolean)
-            Page.ClientScript.RegisterStartupScript(Type.GetType("System.String"), "PulseEnabled", "PulseEnabled(" & value & ");", True)
+            Page.ClientScript.RegisterStartupScript(Type.GetType("System.String"), "PulseEnabled", "PulseEnabled('" & value & "');", True)
         End Set
     End Property
 End Class
