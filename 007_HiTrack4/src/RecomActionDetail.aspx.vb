@@ -42,12 +42,13 @@ Public Class RecomActionDetail
         If Not Common.authorized(sc.User, "Baby") Then
             Common.PopupMessage(Response, "You do not have access to Recommended Actions (Baby).")
             Common.CloseWindow(Response)
+            Response.End()
         End If
-        ' Only directAdd is checked against add rights here; "new" mode has no check of its
-        ' own in this page.
-        If Request.QueryString("mode") = "directAdd" And Not sc.User.AllowUserToAddRecords Then
+        ' Both add modes, directAdd and new, are checked against add rights here.
+        If (Request.QueryString("mode") = "directAdd" OrElse Request.QueryString("mode") = "new") And Not sc.User.AllowUserToAddRecords Then
             Common.PopupMessage(Response, "You do not have access rights to add new Recommended Actions.")
             Common.CloseWindow(Response)
+            Response.End()
         End If
         ' Date box limits are reset on every request: recommended between DOB and today,
         ' target and confirmed bounded below by DOB only.
@@ -109,7 +110,7 @@ Public Class RecomActionDetail
                 RecomDate.CalendarDate = Now.Date
                 ' Clears any record id left from an earlier edit, so SaveData sees no recom_id
                 ' and adds a record instead of editing or deleting one.
-                If Not Session("RecomID" + UniqueID) Is Nothing Then Session.Remove("RecomID" + UniqueID)
+                If Not ViewState("RecomID" + UniqueID) Is Nothing Then ViewState.Remove("RecomID" + UniqueID)
                 ' New records start with this fixed status preselected; -1 is passed as the
                 ' fallback index.
                 Common.SetDDLIndexForValue(ddlStatus, New Guid("0E00BBBB-FA1C-4398-9230-045D3CE59605"), -1)
@@ -123,9 +124,9 @@ Public Class RecomActionDetail
                 LoadValuesIntoFields(New Guid(sRecomId))
         End Select
 
-        ' SaveData switches on this session value, not the query string, so the mode chosen at
+        ' SaveData switches on this view-state value, not the query string, so the mode chosen at
         ' first load governs the save.
-        Session("RecMode") = Request.QueryString("mode")
+        ViewState("RecMode") = Request.QueryString("mode")
 
         ' In directAdd mode an actionCode in the query string preselects the action type.
         If Request.QueryString("mode") = "directAdd" Then
@@ -140,9 +141,11 @@ Public Class RecomActionDetail
         Dim recomActionDs As DataSet
         recomActionDs = Session("RecomActionDataSet1")
         Dim dr As DataRow
-        ' The filter embeds the Guid text in quotes; indexing (0) throws when the cached
+        ' The filter embeds the Guid text in quotes; Nothing is returned when the cached
         ' dataset has no matching row.
-        dr = recomActionDs.Tables(0).Select("recom_id='" & recom_id.ToString & "'")(0)
+        Dim rows As DataRow() = recomActionDs.Tables(0).Select("recom_id='" & recom_id.ToString & "'")
+        If rows.Length = 0 Then Return Nothing
+        dr = rows(0)
         Return dr
     End Function
 
@@ -165,9 +168,9 @@ Public Class RecomActionDetail
 
         ' RecomID is only present after LoadValuesIntoFields ran (edit or delete). Delete
         ' returns here, before any field parsing or date checks.
-        If Not Session("RecomID" + UniqueID) Is Nothing Then
-            recom_id = DirectCast(Session("RecomID" + UniqueID), Guid)
-            If Session("RecMode") = "delete" Then
+        If Not ViewState("RecomID" + UniqueID) Is Nothing Then
+            recom_id = DirectCast(ViewState("RecomID" + UniqueID), Guid)
+            If ViewState("RecMode") = "delete" Then
                 RecomAction1.deleteRecomAction(recom_id)
                 Return True
             End If
@@ -232,17 +235,17 @@ Public Class RecomActionDetail
         End If
         If hidMedPersonID.Value <> "" Then med_person_id = New Guid(hidMedPersonID.Value)
 
-        Select Case Session("RecMode")
+        Select Case ViewState("RecMode")
             Case "new", "directAdd"
 
                 ' *** resp_org_id : where it is from could depend on whether it is a person or organization.
                 RecomAction1.addRecomAction(sc.Baby.Id, sc.User.Id, action_type_code, lckActionType.SelectedText, target_date,
-                                            confirm_date, status_code, ddlStatus.Text, txtNotes.Text, bIsPerson, txtRespLastName.Text,
+                                            confirm_date, status_code, ddlStatus.SelectedItem.Text, txtNotes.Text, bIsPerson, txtRespLastName.Text,
                                             txtRespFirstName.Text, resp_org_id, txtMedLastName.Text, txtMedFirstName.Text, med_person_id, recom_date, If(bIsPerson, Guid.Empty, resp_org_id), Guid.Empty, -1, -1, "")
             Case "edit"
                 ' *** resp_org_id : where it is from could depend on whether it is a person or organization.
                 RecomAction1.editRecomAction(recom_id, sc.Baby.Id, sc.User.Id, action_type_code, lckActionType.SelectedText, target_date,
-                                            confirm_date, status_code, ddlStatus.Text, txtNotes.Text, bIsPerson, txtRespLastName.Text,
+                                            confirm_date, status_code, ddlStatus.SelectedItem.Text, txtNotes.Text, bIsPerson, txtRespLastName.Text,
                                             txtRespFirstName.Text, resp_org_id, txtMedLastName.Text, txtMedFirstName.Text, med_person_id, recom_date, If(bIsPerson, Guid.Empty, resp_org_id), "")
         End Select
 
@@ -261,7 +264,7 @@ Public Class RecomActionDetail
 
         Else
 
-            Session("RecomID" + UniqueID) = recom_id
+            ViewState("RecomID" + UniqueID) = recom_id
 
             lckActionType.SelectedValue = dr("action_type_code").ToString
             ddlStatus.SelectedValue = dr("status_code").ToString
