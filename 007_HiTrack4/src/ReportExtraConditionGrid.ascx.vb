@@ -187,6 +187,7 @@ Public Class ReportExtraConditionGrid
             End If
         End If
         ' When no mode was recorded, indexToSelect keeps its default of 0.
+        If dgConditions.Items.Count = 0 Then indexToSelect = -1
         setupConditionGrid(indexToSelect)
     End Sub
     Private Sub setupConditionGrid(ByVal indexToSelect As Int16)
