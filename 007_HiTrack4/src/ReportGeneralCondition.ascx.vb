@@ -433,13 +433,13 @@ Public Class ReportGeneralCondition
         ' Indices 2 and 4 are QUARTERLY_REPORT and MILESTONES_REPORT in SUMMARY_TYPE. Only the
         ' texts are blanked, so those date items keep their values.
         If listBoxRpt.SelectedIndex = 2 Or listBoxRpt.SelectedIndex = 4 Then
-            radioListDate.Items(1).Text = ""
-            radioListDate.Items(2).Text = ""
-            radioListDate.Items(3).Text = ""
+            For i As Integer = 1 To radioListDate.Items.Count - 1
+                radioListDate.Items(i).Text = ""
+            Next
         Else
-            radioListDate.Items(1).Text = INP_SCREENING_DATE
-            radioListDate.Items(2).Text = OUT_SCREENING_DATE
-            radioListDate.Items(3).Text = ENTERED_DATE
+            radioListDate.Items.FindByValue("I").Text = INP_SCREENING_DATE
+            If radioListDate.Items.FindByValue("O") IsNot Nothing Then radioListDate.Items.FindByValue("O").Text = OUT_SCREENING_DATE
+            radioListDate.Items.FindByValue("E").Text = ENTERED_DATE
         End If
     End Sub
 
