@@ -327,7 +327,7 @@ Public Class ReportLauncherUserDefinedReport
         ' sort columns:
         Dim ascendText As String
         If reportSort.ddlSort1_SelectedText <> String.Empty Then
-            va = CShort(reportSort.ddlSort1_SelectedIndex + 1)
+            va = reportSort.ddlSort1_SelectedIndex
 
             If reportSort.cbxAscending1_Checked Then
                 ascendText = " ASC,"
@@ -345,7 +345,7 @@ Public Class ReportLauncherUserDefinedReport
         End If
 
         If reportSort.ddlSort2_SelectedText <> String.Empty AndAlso sortNumbers.IndexOf(reportSort.ddlSort2_SelectedText) = -1 Then
-            va = CShort(reportSort.ddlSort2_SelectedIndex + 1)
+            va = reportSort.ddlSort2_SelectedIndex
 
             If reportSort.cbxAscending2_Checked Then
                 ascendText = " ASC,"
@@ -363,7 +363,7 @@ Public Class ReportLauncherUserDefinedReport
         End If
 
         If reportSort.ddlSort3_SelectedText <> String.Empty AndAlso sortNumbers.IndexOf(reportSort.ddlSort3_SelectedText) = -1 Then
-            va = CShort(reportSort.ddlSort3_SelectedIndex + 1)
+            va = reportSort.ddlSort3_SelectedIndex
 
             If reportSort.cbxAscending3_Checked Then
                 ascendText = " ASC,"
@@ -422,7 +422,7 @@ Public Class ReportLauncherUserDefinedReport
 
     Private Sub btnGenerate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGenerate.Click
 
-        Dim errorSorts As Integer = If(reportSort.Sort1Value = reportSort.Sort2Value OrElse reportSort.Sort1Value = reportSort.Sort3Value OrElse reportSort.Sort2Value = reportSort.Sort3Value, 1, 0)
+        Dim errorSorts As Integer = If((reportSort.ddlSort1_SelectedText <> String.Empty AndAlso reportSort.ddlSort2_SelectedText <> String.Empty AndAlso reportSort.Sort1Value = reportSort.Sort2Value) OrElse (reportSort.ddlSort1_SelectedText <> String.Empty AndAlso reportSort.ddlSort3_SelectedText <> String.Empty AndAlso reportSort.Sort1Value = reportSort.Sort3Value) OrElse (reportSort.ddlSort2_SelectedText <> String.Empty AndAlso reportSort.ddlSort3_SelectedText <> String.Empty AndAlso reportSort.Sort2Value = reportSort.Sort3Value), 1, 0)
 
         If errorSorts Then
             PopupMessage(Response, "A column has been specified more than once in the Sort By list. Columns in the Sort By list must be unique.")

@@ -52,6 +52,12 @@ Public Class UserDefinedReportSorting
         ddlSort2.DataBind()
         ddlSort3.DataBind()
 
+        ' Each list starts with a blank entry for no sort, so the second and third sort can be
+        ' left out.
+        ddlSort1.Items.Insert(0, New System.Web.UI.WebControls.ListItem(String.Empty, String.Empty))
+        ddlSort2.Items.Insert(0, New System.Web.UI.WebControls.ListItem(String.Empty, String.Empty))
+        ddlSort3.Items.Insert(0, New System.Web.UI.WebControls.ListItem(String.Empty, String.Empty))
+
         Me.SelectValue(Me.ddlSort1, selectedValue1)
         Me.SelectValue(Me.ddlSort2, selectedValue2)
         Me.SelectValue(Me.ddlSort3, selectedValue3)
