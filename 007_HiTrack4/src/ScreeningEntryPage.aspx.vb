@@ -60,9 +60,11 @@ Public Class ScreeningEntryPage
 
         ProtocolEngine = CType(getBLObject("BabyTransitions", Session), BusinessLayer.BabyTransitions)
 
-        ' Whenever any MCR is overridden, every load shows view mode with the override label
-        ' instead of the plain heading.
-        If MCResults1.MCRBLObject.AnyMCRsAreOverridden() Then
+        ' Outside override editing, whenever any MCR is overridden, every load shows view mode
+        ' with the override label instead of the plain heading. A postback while overrides are
+        ' being edited keeps the editor for its Save or Cancel.
+        If IsPostBack AndAlso Session("bMCREditMode") = True Then
+        ElseIf MCResults1.MCRBLObject.AnyMCRsAreOverridden() Then
             PrepareEditMCRMode(False)
         Else
             lblMostConcResults.Text = "Most Conclusive Results"
@@ -218,7 +220,7 @@ Public Class ScreeningEntryPage
         Else
             Session("bMCREditMode") = False
             btnOverrideMCRs.Text = "Override MCRs"
-            btnOverrideMCRs.Enabled = False
+            btnOverrideMCRs.Enabled = True
             btnResetMCRs.Text = "Reset MCRs"
             btnResetMCRs.Visible = True
             EditingUIEnabled = True
@@ -233,7 +235,7 @@ Public Class ScreeningEntryPage
                 ' gives "... - OP Overridden", and both give "... - IP & OP Overridden".
                 strOPOverride = If(strIPOverride = "", "OP", " & OP")
             End If
-            lblMostConcResults.Text = "Most Conclusive Results - " & strIPOverride & strOPOverride & " Overridden"
+            lblMostConcResults.Text = If(strIPOverride & strOPOverride = "", "Most Conclusive Results", "Most Conclusive Results - " & strIPOverride & strOPOverride & " Overridden")
         End If
     End Sub
 
