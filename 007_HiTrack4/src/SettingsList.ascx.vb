@@ -461,7 +461,8 @@ Public Class SettingsList
 
                     Case "FACILITY", "VWSCREENINGTESTTYPES", "NURSERY_LEVEL", "INSURANCE_TYPE"
                         drpList = CType(EntryControl, DropDownList)
-                        Return drpList.Text.ToString
+                        If drpList.SelectedItem Is Nothing Then Return String.Empty
+                        Return drpList.SelectedItem.Text
 
                     Case Else
                         Common.PopupMessage(System.Web.HttpContext.Current.Response, "Entry:Get NiceValue" + ControlChars.Lf + ControlChars.Lf + _
