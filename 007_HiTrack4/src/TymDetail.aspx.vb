@@ -250,6 +250,9 @@ Public Class TymDetail
         If Session.Item("HTBLEventTestFreq" & Me.ClientID).SaveData() = False Then
             strMessages = Session.Item("HTBLEventTestFreq" & Me.ClientID).GetErrorMessages()
             PopupMessage(Response, "The following error occured when saving data to the database:" & "\n\n" & strMessages & ".")
+            ' The unsaved rows are dropped, so a corrected save adds or changes the test only once.
+            Session.Item("HTBLEventTestFreq" & Me.ClientID).getCurrentEventTestFreqDataSet().RejectChanges()
+            Exit Sub
         End If
 
         Session.Item("Diagnostics_TabIndex") = 2
