@@ -19,10 +19,11 @@ Public Class UserContext
     End Sub
 
     ''' <summary>
-    ''' No access-right collection is created here. AccessRights is Nothing on instances built this
+    ''' An empty access-right collection is created here. AccessRights starts empty on instances built this
     ''' way.
     ''' </summary>
     Public Sub New(ByVal user_name As String, ByVal user_id As Guid, ByVal groups As GroupCollection, ByVal facilities As FacilityCollection, ByVal sites As SiteCollection)
+        m_AccessRights = New AccessRightCollection
         m_strName = user_name
         m_gidUserId = user_id
         m_Groups = groups
