@@ -13,8 +13,8 @@ Public Class PopupChangePassword
 
         If Not IsPostBack Then
 
-            ' This check runs only on the first request; postbacks read the session value below
-            ' without checking it again.
+            ' This check runs only on the first request; on postbacks a missing session value
+            ' closes the window below.
             If Not (Not Session("ChangePasswordVariables") Is Nothing AndAlso _
                 TypeOf Session("ChangePasswordVariables") Is ChangePasswordVariables) Then
                 PopupMessage(Response, "Change Password Session variable was not initalized correctly!\n\n" + _
@@ -31,6 +31,10 @@ Public Class PopupChangePassword
 
 
         MyVariables = CType(Session("ChangePasswordVariables"), ChangePasswordVariables)
+        If MyVariables Is Nothing Then
+            CloseWindow(Response)
+            Exit Sub
+        End If
 
         ' Set the label that identifies the username for who this is happening
         lblUsernameValue.Text = MyVariables.Username
@@ -64,6 +68,9 @@ Public Class PopupChangePassword
     Private Function SaveChangedPassword() As Boolean
         ' Refuses variables built with an empty Guid or without a users object, before any input
         ' is read.
+        If MyVariables Is Nothing Then
+            Return False
+        End If
         If MyVariables.UserID = Guid.Empty OrElse MyVariables.HTBLUsers Is Nothing Then
             PopupMessage(Response, "An error occurred when saving the password." & ControlChars.Lf & ControlChars.Lf & _
                                      "ChangePassword control was not initalized properly." & ControlChars.Lf & ControlChars.Lf & _
@@ -106,17 +113,16 @@ Public Class PopupChangePassword
     End Function
 
     Private Function ValidateChangePassword() As Boolean
-        ' Trimmed values are compared but the untrimmed text is saved, e.g. "abc " and "abc" match
-        ' and "abc " is stored.
-        If txtNewPwd.Text.Trim <> txtConfirmPwd.Text.Trim Then
+        ' The exact text is compared and saved, e.g. "abc " and "abc" do not match.
+        If txtNewPwd.Text <> txtConfirmPwd.Text Then
             PopupMessage(Response, "New and confirm passwords are different." + _
                         ControlChars.Lf + _
                          ControlChars.Lf + _
                            "Please make necessary changes.")
             Return False
-        ElseIf txtNewPwd.Text.Length = 0 Then
-            ' Both fields blank passes the comparison above and is rejected here without a
-            ' message.
+        ElseIf txtNewPwd.Text.Trim.Length = 0 Then
+            ' Both fields blank, or only spaces, passes the comparison above and is rejected here
+            ' without a message.
             Return False
         Else
             Return True
