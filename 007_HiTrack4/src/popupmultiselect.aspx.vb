@@ -44,16 +44,16 @@ Public Class PopupMultiSelect
                 Exit Sub
             Else
                 strSessionData = Request.QueryString("SessionData")
-                ' Kept in session so postbacks read them from there instead of the query string.
-                Session("PopupMultiSelect_strSessionData_" & Me.ClientID) = strSessionData
+                ' Kept in view state so postbacks read them from there instead of the query string.
+                ViewState("PopupMultiSelect_strSessionData") = strSessionData
                 strRefresh = Request.QueryString("Refresh")
-                Session("PopupMultiSelect_strRefresh_" & Me.ClientID) = strRefresh
+                ViewState("PopupMultiSelect_strRefresh") = strRefresh
             End If
         Else
-            'Need to load the variables from session
+            'Need to load the variables from view state
 
-            strSessionData = CStr(Session("PopupMultiSelect_strSessionData_" & Me.ClientID))
-            strRefresh = CStr(Session("PopupMultiSelect_strRefresh_" & Me.ClientID))
+            strSessionData = CStr(ViewState("PopupMultiSelect_strSessionData"))
+            strRefresh = CStr(ViewState("PopupMultiSelect_strRefresh"))
         End If
 
         ' Get the group builder data
