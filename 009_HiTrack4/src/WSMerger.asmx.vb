@@ -110,7 +110,7 @@ Public Class WSMerger
         Dim ht As New Hashtable
         Dim pa() As String = letter_fields_custom_includes_csv.Split(","c)
         For i = 0 To pa.Length - 1
-            ht.Add(pa(i), pa(i))
+            ht(pa(i)) = pa(i)
         Next i
         mMerger.CurrentUser = gidUserId
 
