@@ -121,6 +121,34 @@ Public Class BusinessLayerTests
         Assert.Equal("", fv.checkRequiredFields("Baby_Demographics", Guid.Empty, Guid.Empty, Guid.Empty, Guid.Empty, flds))
     End Sub
 
+    ' A table saved as CSV (reports, flat-file export): a value with a comma (also a leading
+    ' one) or a double quote is quoted, with its quotes doubled, so each row keeps its columns.
+    <Fact>
+    Public Sub WriteDataSetToCSV_QuotesCommasAndDoubleQuotes()
+        Dim dt As New DataTable("Babies")
+        dt.Columns.Add("last_name")
+        dt.Columns.Add("note")
+        dt.Columns.Add("id")
+        dt.Rows.Add(",Smith", "says ""hi""", "7")
+        Dim ds As New DataSet()
+        ds.Tables.Add(dt)
+        Dim file As String = NewTempFolder() & "babies"
+        Common.WriteDataSetToCSV(ds, file, "", True)
+        Assert.Equal({"last_name,note,id", """,Smith"",""says """"hi"""""",7"}, System.IO.File.ReadAllLines(file & ".csv"))
+    End Sub
+
+    ' The where clause of a key set: a key whose value is NULL is left out without leaving a
+    ' dangling "and", and a key named with its own table does not take the table prefix off the
+    ' keys after it.
+    <Fact>
+    Public Sub KeySetQueryString_SkipsNullKeysAndKeepsThePrefix()
+        Dim ks As New Common.HTKeySet()
+        ks.AddKeySet("m.medical_id", "A1")
+        ks.AddKeySet("facility_id", 7)
+        ks.AddKeySet("baby_id", DBNull.Value)
+        Assert.Equal("(m.medical_id = 'A1' and BF.facility_id = 7)", ks.GetQueryString(False, "BF"))
+    End Sub
+
     Private Shared Sub AddParameter(ByVal ds As DataAccess.SettingsDataSet, ByVal name As String, ByVal system_default As String)
         Dim r As DataAccess.DsSettings.vwParametersRow = ds.vwParameters.NewvwParametersRow()
         r.code = Guid.NewGuid()
