@@ -134,6 +134,22 @@ Public Class DbScreeningTests
         Assert.Equal(PassedScreening, State(baby))
     End Sub
 
+    ' A stored test without a date keeps its event, and a dated test entered after it is tied to an
+    ' event, when the baby's tests are saved.
+    <Fact>
+    Public Sub AnUndatedTestKeepsItsEventAndADatedTestSavedAfterItGetsOne()
+        Dim baby As Guid = AddBaby()
+        Dim ev As Guid = Guid.NewGuid(), undated As Guid = Guid.NewGuid()
+        Scalar("insert into Event (id, baby_id, facility_id, event_status_code, stage_code, event_date, event_type, change_datetime) values (@p0, @p1, @p2, @p3, @p4, @p5, 'S', @p5)",
+               ev, baby, MainFacility, Complete, InpatientStage, DateTime.Now.AddDays(-1))
+        Scalar("insert into Test (ID, event_id, test_type, ear, result, test_invalid, change_datetime) values (@p0, @p1, @p2, 'L', @p3, 'N', @p4)",
+               undated, ev, TEOAE, Pass, DateTime.Now.AddDays(-1))
+        Dim dated As Guid = EnterScreening(baby, "R", TEOAE, Pass)(0)
+
+        Assert.Equal(1, CInt(Scalar("select count(*) from Test where ID = @p0 and event_id = @p1", undated, ev)))
+        Assert.Equal(1, CInt(Scalar("select count(*) from Test t join Event e on e.id = t.event_id where t.ID = @p0", dated)))
+    End Sub
+
     <Fact>
     Public Sub ReferInAutomatedPassProtocolIsOnlySuggested()
         Dim baby As Guid = AddBaby()
