@@ -133,6 +133,20 @@ Public Class DbLetterTests
     End Sub
 
     <Fact>
+    Public Sub LetterToARecipientWithAnAccentedNameKeepsTheName()
+        Dim last As String = Nothing
+        Dim baby As Guid = AddBabyWithMother(last)
+        Exec("update Person set first_name = @p0 where last_name = @p1 and first_name = 'Mary'", "Zoë", last)
+        Dim gen As LetterGenerator = NewGenerator()
+        gen.RequestLetters(baby, MainFacility, InpatientPassPC.ToString(), LetterGenerator.TransitionType.Manual)
+        gen.GenerateLetterTextForQueue(MainFacility, baby, New Hashtable)
+        Dim copy As Guid = CType(Pending(gen, baby).Single()("Letter_Copy_id"), Guid)
+
+        Dim format As Integer
+        Assert.Contains("Dear Zoë " & last & ",", CStr(gen.RetrieveArchivedLetterData(copy, format)))
+    End Sub
+
+    <Fact>
     Public Sub StateChangeRequestsTheLettersOfTheNewState()
         Dim last As String = Nothing
         Dim baby As Guid = AddBabyWithMother(last)
