@@ -1089,14 +1089,19 @@ BEGIN
 END$$
 
 -- funcTextToDate: a date as the program writes it into text calls (m/d/yyyy with or without a
--- time, or yyyy-mm-dd), NULL for NULL or empty text.
+-- time, yyyy-mm-dd, or yyyymmdd with or without a time), NULL for NULL or empty text. Each form is
+-- read by its own pattern: a STR_TO_DATE that fails raises an error here rather than giving NULL.
 DROP FUNCTION IF EXISTS funcTextToDate$$
 CREATE FUNCTION funcTextToDate(t VARCHAR(40)) RETURNS DATETIME
 DETERMINISTIC
 BEGIN
-    IF t IS NULL OR TRIM(t) = '' THEN RETURN NULL; END IF;
-    RETURN COALESCE(STR_TO_DATE(TRIM(t), '%m/%d/%Y %r'), STR_TO_DATE(TRIM(t), '%m/%d/%Y %T'),
-                    STR_TO_DATE(TRIM(t), '%m/%d/%Y'), STR_TO_DATE(TRIM(t), '%Y-%m-%d %T'), STR_TO_DATE(TRIM(t), '%Y-%m-%d'));
+    DECLARE s VARCHAR(40) DEFAULT TRIM(t);
+    IF s IS NULL OR s = '' THEN RETURN NULL; END IF;
+    IF s REGEXP '^[0-9]{8}( |$)' THEN SET s = CONCAT(LEFT(s, 4), '-', SUBSTRING(s, 5, 2), '-', SUBSTRING(s, 7)); END IF;
+    IF s REGEXP '^[0-9]{4}-' THEN RETURN CAST(s AS DATETIME); END IF;
+    IF s REGEXP '[AaPp][Mm]$' THEN RETURN STR_TO_DATE(s, '%m/%d/%Y %r'); END IF;
+    IF s REGEXP ':' THEN RETURN STR_TO_DATE(s, '%m/%d/%Y %T'); END IF;
+    RETURN STR_TO_DATE(s, '%m/%d/%Y');
 END$$
 
 -- ---------------------------------------------------------------------------------------------
