@@ -217,6 +217,22 @@ Public Class DbReportTests
         Assert.Equal("Notes", ds.Tables(3).TableName)
     End Sub
 
+    ' An action type chosen with "none" and a date from which the actions count: an action with no
+    ' type recommended before that date leaves its baby out.
+    <Fact>
+    Public Sub NeedDxReportKeepsTheDateBoundWithTheUntypedActions()
+        Dim fac As Guid = NewFacility()
+        Dim a As Guid = AddBaby(fac, "Alpha"), b As Guid = AddBaby(fac, "Bravo")
+        Exec("insert into Recommended_Action (id, baby_id, type, status, date_recommended) values (@p0, @p1, '00C0BBBB-FA1C-4398-9230-045D3CE59603', '0E00BBBB-FA1C-4398-9230-045D3CE59605', @p2)", Guid.NewGuid(), a, New DateTime(2026, 6, 1))
+        Exec("insert into Recommended_Action (id, baby_id, status, date_recommended) values (@p0, @p1, '0E00BBBB-FA1C-4398-9230-045D3CE59605', @p2)", Guid.NewGuid(), b, New DateTime(2025, 6, 1))
+        Dim rpt As New NeedDxReport(ConnectionString)
+
+        Dim ds As DataSet = rpt.winRun("", " WHERE 1=1 " & rpt.ActionDateWhereClause(New DateTime(2026, 1, 1), New DateTime(1900, 1, 1), "recommended_action.date_recommended") &
+                                       rpt.ActionWhereClause({New Guid("00C0BBBB-FA1C-4398-9230-045D3CE59603"), Guid.Empty}), "N", "Y", False, "", "F", "", Criteria(), Criteria(), True, fac)
+
+        Assert.Equal({a}, Ids(ds.Tables("BabyInfo")).ToArray())
+    End Sub
+
     <Fact>
     Public Sub RiskIndicatorReportListsTheBabiesAtRisk()
         Dim fac As Guid = NewFacility()
@@ -547,6 +563,25 @@ Public Class DbReportTests
         Dim loaded As DataSet = gen.LoadUDR(user, fac, gen.SaveUDR(user, fac, Guid.Empty, udr.GetXml(), "Girls"))
 
         Assert.Equal("Girls", FilterCondition.Deserialize(loaded.Tables("advCriteria").Rows(0)("Condition").ToString()).Name)
+    End Sub
+
+    ' A saved report whose title and condition are written with accented letters opens with them.
+    <Fact>
+    Public Sub UserDefinedReportKeepsItsAccentedTitleAndConditions()
+        Dim ninos As New FilterCondition
+        ninos.Name = "Niños de Müller"
+        Dim udr As New DSUserDefinedReport
+        udr.ReportOptions.AddReportOptionsRow("Title", "Niños de Müller")
+        Dim adv As DataTable = udr.Tables.Add("advCriteria")
+        adv.Columns.Add("Name") : adv.Columns.Add("Condition")
+        adv.Rows.Add(ninos.Name, ninos.Serialize())
+        Dim gen As New UserDefinedReportGenerator(ConnectionString)
+        Dim user As Guid = Guid.NewGuid(), fac As Guid = NewFacility()
+
+        Dim loaded As DSUserDefinedReport = gen.LoadUDR(user, fac, gen.SaveUDR(user, fac, Guid.Empty, udr.GetXml(), "Niños de Müller"))
+
+        Assert.Equal("Niños de Müller", loaded.ReportOptions.Rows(0)("option_value"))
+        Assert.Equal("Niños de Müller", FilterCondition.Deserialize(loaded.Tables("advCriteria").Rows(0)("Condition").ToString()).Name)
     End Sub
 
     <Fact>
