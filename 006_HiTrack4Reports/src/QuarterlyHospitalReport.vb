@@ -121,6 +121,7 @@ Public Class QuarterlyHospitalReport
 
         Catch ex As Exception
 
+            quarterlyReportMetaData = Nothing
             Throw New Exception("Cannot Get Meta Data: " & ex.Message)
         End Try
 
