@@ -230,4 +230,22 @@ Public Class DbMergeTogetherTests
 
         Assert.True(ng.DeleteNurseryGroup(group), ng.ErrorMessage)
     End Sub
+
+    ' A group obsoleted on a machine that writes dates day first keeps the day it was obsoleted.
+    <Fact>
+    Public Sub NurseryGroupObsoletedOnADayFirstMachineKeepsItsDate()
+        Dim ng As New NurseryGroup(ConnectionString)
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim group As Guid
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+            group = ng.CreateNurseryGroup("Group " & Guid.NewGuid().ToString("N").Substring(0, 8), New DateTime(2027, 4, 3))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+
+        Assert.True(group <> Guid.Empty, ng.ErrorMessage)
+        Assert.Equal(New DateTime(2027, 4, 3), CDate(Scalar("select date_obsoleted from Nursery_Group where id = @p0", group)))
+        Assert.True(ng.DeleteNurseryGroup(group), ng.ErrorMessage)
+    End Sub
 End Class
