@@ -36,11 +36,12 @@ Public Class ReportLauncherCDCReportData1
             End If
             dgCounts.DataSource = CType(ds, DataSet).Tables("procCDCDataForExport")
             dgCounts.DataBind()
-            Dim rpt As New CDCReportData
-            rpt.SetDataSource(ds)
-            rpt.Refresh()
             Dim file_name As String = Common.UniqueFilename(Date.Now, "pdf")
-            rpt.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, Common.AppendSlash(WebConfigurationManager.AppSettings("TmpReports")) & file_name)
+            Using rpt As New CDCReportData
+                rpt.SetDataSource(ds)
+                rpt.Refresh()
+                rpt.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, Common.AppendSlash(WebConfigurationManager.AppSettings("TmpReports")) & file_name)
+            End Using
             Common.PopupWindow(Response, Common.AppendSlash(WebConfigurationManager.AppSettings("URLTmpReports")) & file_name, String.Empty, String.Empty, True)
         Catch ex As Exception
             Common.PopupMessage(Response, "An unexpected error occurred when generating the report.\n\nDetails:\n" & ex.Message)

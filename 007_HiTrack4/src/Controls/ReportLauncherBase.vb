@@ -227,23 +227,27 @@ Public MustInherit Class ReportLauncherBase
     ''' contact_section (when named) is shown only when contacts are included.
     ''' </summary>
     Protected Sub ShowCrystal(ByVal rpt As ReportClass, ByVal ds As DataSet, ByVal contact_section As String, Optional ByVal explanation_section As String = "ExplanationSection", Optional ByVal made As IReport = Nothing)
-        Dim version As TextObject = TryCast(rpt.ReportDefinition.Sections(0).ReportObjects("HTVersionInfo"), TextObject)
-        If version IsNot Nothing Then version.Text = "HI*TRACK Web 4.5.2"
-        Dim explanation As System.Reflection.PropertyInfo = rpt.GetType.GetProperty(explanation_section)
-        If explanation IsNot Nothing AndAlso ReportGeneralCondition1.getMethodDesc Then
-            Dim section As Section = CType(explanation.GetValue(rpt, Nothing), Section)
-            If made Is Nothing Then made = Report
-            made.SetExplanationText(section)
-        End If
-        rpt.SetDataSource(ds)
-        rpt.Refresh()
-        If contact_section IsNot Nothing Then
-            Dim contact As System.Reflection.PropertyInfo = rpt.GetType.GetProperty(contact_section)
-            If contact IsNot Nothing Then CType(contact.GetValue(rpt, Nothing), Section).SectionFormat.EnableSuppress = ReportGeneralCondition1.getContactInfo <> "Y"
-        End If
-        Dim file_name As String = Common.UniqueFilename(Date.Now, "pdf")
-        rpt.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, Common.AppendSlash(WebConfigurationManager.AppSettings("TmpReports")) & file_name)
-        Common.PopupWindow(Response, Common.AppendSlash(WebConfigurationManager.AppSettings("URLTmpReports")) & file_name, String.Empty, String.Empty, True)
+        Try
+            Dim version As TextObject = TryCast(rpt.ReportDefinition.Sections(0).ReportObjects("HTVersionInfo"), TextObject)
+            If version IsNot Nothing Then version.Text = "HI*TRACK Web 4.5.2"
+            Dim explanation As System.Reflection.PropertyInfo = rpt.GetType.GetProperty(explanation_section)
+            If explanation IsNot Nothing AndAlso ReportGeneralCondition1.getMethodDesc Then
+                Dim section As Section = CType(explanation.GetValue(rpt, Nothing), Section)
+                If made Is Nothing Then made = Report
+                made.SetExplanationText(section)
+            End If
+            rpt.SetDataSource(ds)
+            rpt.Refresh()
+            If contact_section IsNot Nothing Then
+                Dim contact As System.Reflection.PropertyInfo = rpt.GetType.GetProperty(contact_section)
+                If contact IsNot Nothing Then CType(contact.GetValue(rpt, Nothing), Section).SectionFormat.EnableSuppress = ReportGeneralCondition1.getContactInfo <> "Y"
+            End If
+            Dim file_name As String = Common.UniqueFilename(Date.Now, "pdf")
+            rpt.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, Common.AppendSlash(WebConfigurationManager.AppSettings("TmpReports")) & file_name)
+            Common.PopupWindow(Response, Common.AppendSlash(WebConfigurationManager.AppSettings("URLTmpReports")) & file_name, String.Empty, String.Empty, True)
+        Finally
+            rpt.Dispose()
+        End Try
     End Sub
 
     ''' <summary>The report's own table in ds: the first that is not a criteria or header table; for a
