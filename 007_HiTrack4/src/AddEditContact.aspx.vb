@@ -61,7 +61,7 @@ Public Class AddEditContact
           Me.AddEditContact1.ContactIsFor = sessionContext.Baby.Id
           Me.AddEditContact1.RelationIsFor = HiTrack_4.Controls.AddEditContact.enumRelationIsFor.Baby
           Me.AddEditContact1.ShowSystemUseContacts = HiTrack_4.Controls.AddEditContact.enumShowSystemUseContacts.All
-          lblHeader.Text &= " " & IIf(sessionContext.Baby.Name = "", "", " for " & sessionContext.Baby.Name)
+          lblHeader.Text &= " " & IIf(sessionContext.Baby.Name = "", "", " for " & Server.HtmlEncode(sessionContext.Baby.Name))
         Case "F"
           Me.AddEditContact1.ContactIsFor = sessionContext.Facility.Id
           Me.AddEditContact1.RelationIsFor = HiTrack_4.Controls.AddEditContact.enumRelationIsFor.Facility

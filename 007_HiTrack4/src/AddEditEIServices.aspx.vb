@@ -62,10 +62,10 @@ Public Class AddEditEIServices
             ' btnSave_Click. Here and on save only "Y" means edit; any other value adds a new row.
             Session("EditMode") = Request.QueryString("EditMode")
             If Session("EditMode") = "Y" Then
-                TitleLbl.Text = "Edit EI Services Entry for " & sc.Baby.Name
+                TitleLbl.Text = "Edit EI Services Entry for " & Server.HtmlEncode(sc.Baby.Name)
                 BindControl()
             Else
-                TitleLbl.Text = "Add EI Services Entry for " & sc.Baby.Name
+                TitleLbl.Text = "Add EI Services Entry for " & Server.HtmlEncode(sc.Baby.Name)
             End If
         End If
 

@@ -89,7 +89,7 @@ Public Class BehavDetail
             Me.be1.ddlEar_SelectedValue = "R"
             Me.be2.ddlEar_SelectedValue = "L"
 
-            Me.lblTitle.Text = "New Behavioral Test" & IIf(sc.Baby.Name = "", " Entry", " for " & sc.Baby.Name)
+            Me.lblTitle.Text = "New Behavioral Test" & IIf(sc.Baby.Name = "", " Entry", " for " & Server.HtmlEncode(sc.Baby.Name))
 
             Me.lckFacility.SelectedValue = sc.Baby.ResponsibleFacility.Id
             Me.lckFacility.LockedText = sc.Baby.ResponsibleFacility.Name
@@ -104,7 +104,7 @@ Public Class BehavDetail
             Me.be1.Bind(dr)
             Me.calTestDate.CalendarDate = CDate(dr("test_date"))
 
-            Me.lblTitle.Text = "Edit Behavioral Test" & IIf(sc.Baby.Name = "", " Entry", " for " & sc.Baby.Name)
+            Me.lblTitle.Text = "Edit Behavioral Test" & IIf(sc.Baby.Name = "", " Entry", " for " & Server.HtmlEncode(sc.Baby.Name))
             Me.lckFacility.LockedText = CStr(dr("facility_name"))
             Me.lckFacility.SelectedValue = dr("facility_id")
 

@@ -107,7 +107,7 @@ Public Class DxABRDetail
             dx1.ddlEar_SelectedValue = "R"
             dx2.ddlEar_SelectedValue = "L"
 
-            lblTitle.Text = "New DxABR Test" & IIf(sc.Baby.Name = "", " Entry", " for " & sc.Baby.Name)
+            lblTitle.Text = "New DxABR Test" & IIf(sc.Baby.Name = "", " Entry", " for " & Server.HtmlEncode(sc.Baby.Name))
             lckFacility.SelectedValue = sc.Baby.ResponsibleFacility.Id
             lckFacility.LockedText = sc.Baby.ResponsibleFacility.Name
 
@@ -125,7 +125,7 @@ Public Class DxABRDetail
 
             calTestDate.CalendarDate = CType(dr.Item("test_date"), Date)
 
-            lblTitle.Text = "Edit DxABR Test" & IIf(sc.Baby.Name = "", " Entry", " for " & sc.Baby.Name)
+            lblTitle.Text = "Edit DxABR Test" & IIf(sc.Baby.Name = "", " Entry", " for " & Server.HtmlEncode(sc.Baby.Name))
             lckFacility.LockedText = CStr(dr.Item("facility_name"))
             lckFacility.SelectedValue = dr.Item("facility_id")
         End If
