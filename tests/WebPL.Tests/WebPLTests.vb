@@ -477,6 +477,26 @@ Public Class WebPLTests
         Assert.DoesNotContain("onclick", detail.NotesLink.ToLower)
     End Sub
 
+    ' Amplification → Add with the left ear filled in and the right one without its Type: nothing is
+    ' saved until the Type is chosen, then Add again saves each ear once.
+    <Fact>
+    Public Sub AddAmplification_EarWithoutTypeSavesNeitherEar()
+        Dim host As System.Web.UI.Page = SignedInPage(postBack:=True)
+        Dim sc As SessionContext = CType(host.Session("sessionContext"), SessionContext)
+        sc.Baby = New BabyContext With {.Id = Guid.NewGuid, .DOB = New Date(2026, 1, 5)}
+        Dim amp As New ShownAddAmplification(host)
+        Try
+            amp.Fill(True, "LeftCo") : amp.Fill(False, "RightCo", chooseType:=False)
+            amp.Add()
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM amplification WHERE baby_id = @p0", sc.Baby.Id)))
+            amp.Fill(False, "RightCo")
+            amp.Add()
+            Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM amplification WHERE baby_id = @p0", sc.Baby.Id)))
+        Finally
+            Scalar("DELETE FROM amplification WHERE baby_id = @p0", sc.Baby.Id)
+        End Try
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
@@ -529,6 +549,47 @@ Public Class WebPLTests
         Public Function Chart() As String
             Return Drawn(AudiogramImgBtn)
         End Function
+    End Class
+
+    ' The Amplification pop-up on a postback: both ears' boxes, the Type list holding Hearing Aid.
+    Private Class ShownAddAmplification
+        Inherits Controls.AddAmplification
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            lblBabyName = New Label : btnAdd = New Button
+            L_ddlType = TypeList() : L_ddlStyle = New ShownList : L_ddlProcessingType = New ShownList
+            R_ddlType = TypeList() : R_ddlStyle = New ShownList : R_ddlProcessingType = New ShownList
+            L_txtManufacturer = New TextBox : L_txtModelNumber = New TextBox : L_txtSerialNumber = New TextBox
+            R_txtManufacturer = New TextBox : R_txtModelNumber = New TextBox : R_txtSerialNumber = New TextBox
+            L_DateFitted = New ShownDateBox : L_DiscontinuedDate = New ShownDateBox : L_WarrantyDate = New ShownDateBox : L_PurchaseDate = New ShownDateBox
+            R_DateFitted = New ShownDateBox : R_DiscontinuedDate = New ShownDateBox : R_WarrantyDate = New ShownDateBox : R_PurchaseDate = New ShownDateBox
+            L_lckAudiologist = New ShownLockableDDL(New ListItem("", Guid.Empty.ToString)) With {.Page = host}
+            R_lckAudiologist = New ShownLockableDDL(New ListItem("", Guid.Empty.ToString)) With {.Page = host}
+            OnLoad(EventArgs.Empty)
+        End Sub
+        Private Shared Function TypeList() As DropDownList
+            Dim ddl As New ShownList
+            ddl.Items.Add(New ListItem("Hearing Aid", "714C7EE4-9745-51CA-870E-1BD7841B6564"))
+            Return ddl
+        End Function
+        Public Sub Fill(ByVal left As Boolean, ByVal manufacturer As String, Optional ByVal chooseType As Boolean = True)
+            If left Then
+                L_txtManufacturer.Text = manufacturer : L_ddlType.SelectedIndex = If(chooseType, 1, 0)
+            Else
+                R_txtManufacturer.Text = manufacturer : R_ddlType.SelectedIndex = If(chooseType, 1, 0)
+            End If
+        End Sub
+        Public Sub Add()
+            GetType(Controls.AddAmplification).GetMethod("btnAdd_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me, New Object() {btnAdd, EventArgs.Empty})
+        End Sub
+    End Class
+
+    ' A list as BindingDDL leaves it: the blank item first.
+    Private Class ShownList
+        Inherits DropDownList
+        Public Sub New()
+            Items.Add("")
+        End Sub
     End Class
 
     ' Add a baby's details as its first request loads them.
