@@ -497,6 +497,21 @@ Public Class WebPLTests
         End Try
     End Sub
 
+    ' A lockable list the page made read-only stays read-only when the page then chooses one of its
+    ' values.
+    <Fact>
+    Public Sub LockableList_DisabledStaysDisabledWhenAValueIsChosen()
+        Dim list As New ShownLockableDDL With {.Page = SignedInPage()}
+        Dim facilities As New DataTable
+        facilities.Columns.Add("id") : facilities.Columns.Add("party_name")
+        facilities.Rows.Add("F1", "First") : facilities.Rows.Add("F2", "Second")
+        list.SetParameters(facilities, "party_name", "id")
+        list.Enabled = False
+        list.SelectedValue = "F2"
+        Assert.Equal("F2", list.SelectedValue)
+        Assert.False(list.Enabled)
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
