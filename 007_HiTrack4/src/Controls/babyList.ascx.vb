@@ -101,6 +101,13 @@ Public Class babyList
         ShowList(Nothing)
     End Sub
 
+    ''' <summary>The name is stored text, shown as written rather than read as markup.</summary>
+    Private Sub dgBabies_ItemDataBound(ByVal sender As Object, ByVal e As DataGridItemEventArgs) Handles dgBabies.ItemDataBound
+        If e.Item.ItemType = ListItemType.Header OrElse e.Item.ItemType = ListItemType.Footer OrElse e.Item.ItemType = ListItemType.Pager Then Exit Sub
+        Dim name As LinkButton = CType(e.Item.Cells(0).Controls(0), LinkButton)
+        name.Text = Server.HtmlEncode(name.Text)
+    End Sub
+
     Private Sub dgBabies_ItemCommand(ByVal source As Object, ByVal e As DataGridCommandEventArgs) Handles dgBabies.ItemCommand
         If e.CommandName <> "Select" Then Exit Sub
         Dim id As String = dgBabies.DataKeys(e.Item.ItemIndex).ToString
