@@ -96,7 +96,7 @@ Public Class RecomActionDetail
 
         Dim babyhelp As String
         ' babyhelp is empty when the baby has no name, so titles end without " for ".
-        babyhelp = IIf(sc.Baby.Name = "", "", " for " & sc.Baby.Name)
+        babyhelp = IIf(sc.Baby.Name = "", "", " for " & Server.HtmlEncode(sc.Baby.Name))
 
         Dim sRecomId As String
         sRecomId = Request.QueryString("RecomId")
