@@ -101,19 +101,19 @@ namespace HiTrack_4_Win_PL.Controls
         }
 
         /// <summary>
-        /// When both boxes are empty this returns false without a message. The comparison ignores
-        /// leading and trailing spaces, so "abc " and "abc" count as equal.
+        /// When both boxes are empty or hold only spaces this returns false without a message. The
+        /// exact text is compared and saved, so "abc " and "abc" do not match.
         /// </summary>
         private bool ValidateChangePassword()
         {
-            if (txtNewPwd.Text.Trim() != txtConfirmPwd.Text.Trim())
+            if (txtNewPwd.Text != txtConfirmPwd.Text)
             {
                 MessageBox.Show("New and confirm passwords are different.\n\n" +
                     "Please make necessary changes.",
                     "Change Password", MessageBoxButtons.OK, MessageBoxIcon.Warning);
                 return false;
             }
-            else if (txtNewPwd.Text.Length == 0)
+            else if (txtNewPwd.Text.Trim().Length == 0)
                 return false;
 
             return true;
