@@ -180,6 +180,32 @@ Public Class WebPLTests
         Assert.Equal("(dbo.vwBabyFullForFacility.gender = 'F')", FilterCondition.Deserialize(saved.Rows(0)("Condition").ToString).SQL(Nothing))
     End Sub
 
+    ' Generate on a user defined report with one sort column chosen and the second and third left
+    ' blank: the report is not refused for a column named twice.
+    <Fact>
+    Public Sub UserDefinedReport_GeneratesWithOneSortColumn()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Dim columns As New DataTable
+        columns.Columns.Add("id", GetType(String))
+        columns.Columns.Add("description", GetType(String))
+        columns.Rows.Add("1", "Last Name")
+        columns.Rows.Add("2", "First Name")
+        Dim sorting As New ShownSorting
+        sorting.BindDDLs(columns)
+        sorting.Sort1Value = "2"
+        Record.Exception(Sub() Call New GeneratedUserDefinedReport(host, sorting).Generate())
+        Assert.DoesNotContain("more than once", host.Response.Output.ToString)
+    End Sub
+
+    ' Change Password with a new password that differs from its confirmation by a trailing space:
+    ' refused, so no password the user did not confirm is saved.
+    <Fact>
+    Public Sub ChangePassword_RefusesAConfirmationDifferingBySpaces()
+        Dim host As System.Web.UI.Page = SignedInPage()
+        Assert.False(New TypedPasswords(host, "abc1234 ", "abc1234").Valid)
+        Assert.Contains("New and confirm passwords are different.", host.Response.Output.ToString)
+    End Sub
+
     ' User Defined Report and Hearing Loss as first shown: the advanced conditions' Physician field
     ' offers the facility's physicians.
     <Fact>
@@ -647,6 +673,42 @@ Public Class WebPLTests
         End Sub
     End Class
 
+    ' The sort lists of a user defined report, before any columns are chosen.
+    Private Class ShownSorting
+        Inherits UserDefinedReportSorting
+        Public Sub New()
+            ddlSort1 = New DropDownList : ddlSort2 = New DropDownList : ddlSort3 = New DropDownList
+            cbxAscending1 = New CheckBox : cbxAscending2 = New CheckBox : cbxAscending3 = New CheckBox
+        End Sub
+    End Class
+    ' The user defined report's page with the given sort lists, its Generate clicked.
+    Private Class GeneratedUserDefinedReport
+        Inherits ReportLauncherUserDefinedReport
+        Public Sub New(ByVal host As System.Web.UI.Page, ByVal sorting As UserDefinedReportSorting)
+            reportSort = sorting
+            InRequest(Me, host)
+        End Sub
+        Public Sub Generate()
+            GetType(ReportLauncherUserDefinedReport).GetMethod("btnGenerate_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me, {Nothing, EventArgs.Empty})
+        End Sub
+    End Class
+    ' Gives a page built by a test the request of host, so its messages are written to host's response.
+    Private Shared Sub InRequest(ByVal page As System.Web.UI.Page, ByVal host As System.Web.UI.Page)
+        GetType(System.Web.UI.Page).GetField("_response", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(page, host.Response)
+    End Sub
+    ' The change password pop-up with a new password and its confirmation typed.
+    Private Class TypedPasswords
+        Inherits PopupChangePassword
+        Public Sub New(ByVal host As System.Web.UI.Page, ByVal newPassword As String, ByVal confirmation As String)
+            txtNewPwd = New TextBox With {.Text = newPassword} : txtConfirmPwd = New TextBox With {.Text = confirmation}
+            InRequest(Me, host)
+        End Sub
+        Public ReadOnly Property Valid As Boolean
+            Get
+                Return CBool(GetType(PopupChangePassword).GetMethod("ValidateChangePassword", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me, Nothing))
+            End Get
+        End Property
+    End Class
     ' The user defined report's page and the Hearing Loss launcher as their first request sets them up.
     Private Class ShownUserDefinedReport
         Inherits ReportLauncherUserDefinedReport
