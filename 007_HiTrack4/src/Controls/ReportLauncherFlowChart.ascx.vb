@@ -51,9 +51,9 @@ Public Class ReportLauncherFlowChart
             Case ReportGeneralCondition.SUMMARY_TYPE.MILESTONES_REPORT
                 Dim milestones As MilestonesSummary = CType(Prepared(New MilestonesSummary(Common.ConnectionString)), MilestonesSummary)
                 milestones.GroupBy = group_by
-                Dim m1, m2, m3 As Integer
-                sc.Facility.LoadMilestoneNumbers(m1, m2, m3, sc.User.Id)
-                ds = milestones.Run(sc.Facility.Id, name, where, CShort(m1), CShort(m2), CShort(m3), criteria(), advCriteria())
+                Dim screened_by_months, loss_id_by_months, enrolled_by_months As Integer
+                sc.Facility.LoadMilestoneNumbers(screened_by_months, loss_id_by_months, enrolled_by_months, sc.User.Id)
+                ds = milestones.Run(sc.Facility.Id, name, where, CShort(screened_by_months), CShort(loss_id_by_months), CShort(enrolled_by_months), criteria(), advCriteria())
                 results = milestones.ResultsPresentInReportData
             Case Else
                 Dim flow As FlowChartReport = CType(Report, FlowChartReport)

@@ -101,15 +101,15 @@ Public Class ReportLauncherHearing1
         report.SetUpCriteria(sc.Facility.Id, sc.User.Id, sc.Facility.FacilityDoctors)
 
         'TD 37632
-        Dim i, j, k As Integer
+        Dim screened_by_months, loss_id_by_months, enrolled_by_months As Integer
         Dim n As Int16
         n = Convert.ToInt16(Request.QueryString("ms"))
 
-        i = 0
-        j = 0
-        k = 0
-        sc.Facility.LoadMilestoneNumbers(i, j, k, sc.User.Id)
-        report.SetMileStones(i, j, k)
+        screened_by_months = 0
+        loss_id_by_months = 0
+        enrolled_by_months = 0
+        sc.Facility.LoadMilestoneNumbers(screened_by_months, loss_id_by_months, enrolled_by_months, sc.User.Id)
+        report.SetMileStones(screened_by_months, loss_id_by_months, enrolled_by_months)
         Session("Report") = report
     End Sub
     Private Sub btnReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReport.Click

@@ -34,9 +34,9 @@ namespace HiTrack_4_Win_PL.Forms
 
             HearingLossReport = new HiTrack_4_Reports.HearingLossReport(MainForm.Session.DataConnection.ConnectString);
             HearingLossReport.SetUpCriteria(MainForm.Session.Facility.Id, MainForm.Session.User.Id, MainForm.Session.Facility.FacilityDoctors);
-            int m1 = 0, m2 = 0, m3 = 0;
-            MainForm.Session.Facility.LoadMilestoneNumbers(ref m1, ref m2, ref m3, MainForm.Session.User.Id);
-            HearingLossReport.SetMileStones(m1, m2, m3);
+            int screenedByMonths = 0, lossIdByMonths = 0, enrolledByMonths = 0;
+            MainForm.Session.Facility.LoadMilestoneNumbers(ref screenedByMonths, ref lossIdByMonths, ref enrolledByMonths, MainForm.Session.User.Id);
+            HearingLossReport.SetMileStones(screenedByMonths, lossIdByMonths, enrolledByMonths);
 
             reportExtraConditionGrid1.SetParentForm(this);
             if (HiTrack_4_Win_PL.Controls.ReportCondition.ReportElement.m_Elements != null)

@@ -143,9 +143,9 @@ namespace HiTrack_4_Win_PL.Forms
                     case SUMMARY_TYPE.MILESTONES_REPORT:
                         MilestonesSummary milestones = (MilestonesSummary)summaryReport;
                         milestones.GroupBy = groupBy;
-                        int m1 = 0, m2 = 0, m3 = 0;
-                        MainForm.Session.Facility.LoadMilestoneNumbers(ref m1, ref m2, ref m3, MainForm.Session.User.Id);
-                        ds = milestones.Run(MainForm.Session.Facility.Id, facilityName, where, (short)m1, (short)m2, (short)m3, criteria(), advCriteria());
+                        int screenedByMonths = 0, lossIdByMonths = 0, enrolledByMonths = 0;
+                        MainForm.Session.Facility.LoadMilestoneNumbers(ref screenedByMonths, ref lossIdByMonths, ref enrolledByMonths, MainForm.Session.User.Id);
+                        ds = milestones.Run(MainForm.Session.Facility.Id, facilityName, where, (short)screenedByMonths, (short)lossIdByMonths, (short)enrolledByMonths, criteria(), advCriteria());
                         results = milestones.ResultsPresentInReportData;
                         break;
                     default:
