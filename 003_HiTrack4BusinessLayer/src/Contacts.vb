@@ -341,39 +341,39 @@ Public Class Contacts
 		End Try
 	End Sub
 	Public Sub RefreshRoles()
-		Dim int1 As Int16 = 1
-		Dim int2 As Int16 = 1
-		Dim int3 As Int16 = 0
+		Dim minRelationUsedFor As Int16 = 1
+		Dim groupNumber As Int16 = 1
+		Dim roleIndex As Int16 = 0
 
 		'Clear out the radio button selection list of role groups
-		For int2 = 1 To 4
-			mdsContacts.Tables("RoleGroup" & int2).Clear()
+		For groupNumber = 1 To 4
+			mdsContacts.Tables("RoleGroup" & groupNumber).Clear()
 		Next
 
 		'Grab the relation max number
 		Dim drows0() As DataRow = mdsContacts.Tables("Contact_Role_Types").Select(" relation_used_for >0 or relation_used_for <=0 ", _
 			"relation_used_for")
 		If drows0.Length > 0 Then
-			int1 = CType(drows0(0).Item("relation_used_for"), Int16)
+			minRelationUsedFor = CType(drows0(0).Item("relation_used_for"), Int16)
 		End If
 
 
 		' Group N takes the roles whose relation_used_for equals the minimum + N - 1. For example,
 		' a minimum of 2 fills groups 1 to 4 from values 2, 3, 4 and 5. With no typed rows, the
 		' minimum stays at 1.
-		For int2 = 1 To 4
+		For groupNumber = 1 To 4
 			' get the roles that are used once and set them as the items for the radio button arrays
-			Dim drows() As DataRow = mdsContacts.Tables("Contact_Role_Types").Select(" relation_used_for = " & CType(int1 + int2 - 1, Int16).ToString, " list_order")
+			Dim drows() As DataRow = mdsContacts.Tables("Contact_Role_Types").Select(" relation_used_for = " & CType(minRelationUsedFor + groupNumber - 1, Int16).ToString, " list_order")
 			If drows.Length > 0 Then
 				Dim drow As DataRow
-				For int3 = 0 To drows.Length - 1
-					drow = mdsContacts.Tables("RoleGroup" & int2).NewRow
+				For roleIndex = 0 To drows.Length - 1
+					drow = mdsContacts.Tables("RoleGroup" & groupNumber).NewRow
 					With drow
 						.Item("selected") = "N"
-						.Item("contact_role_type") = drows(int3).Item("code").ToString
-						.Item("description") = drows(int3).Item("description")
+						.Item("contact_role_type") = drows(roleIndex).Item("code").ToString
+						.Item("description") = drows(roleIndex).Item("description")
 					End With
-					mdsContacts.Tables("RoleGroup" & int2).Rows.Add(drow)
+					mdsContacts.Tables("RoleGroup" & groupNumber).Rows.Add(drow)
 				Next
 
 			End If

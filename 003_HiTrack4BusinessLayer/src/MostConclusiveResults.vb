@@ -272,8 +272,8 @@ Public Class MostConclusiveResults
         Dim cnct1 As New SqlClient.SqlConnection(mstrConnectString)
         Dim da1 As New System.Data.SqlClient.SqlDataAdapter
         Dim ret_val As Boolean = True
-        Dim X As Long
-        Dim Y As DataSet = New DataSet
+        Dim babyIndex As Long
+        Dim dsBabyIds As DataSet = New DataSet
 
         mgidBabyID = New Guid   ' Baby ID is not relevant when doing multi-select baby situation.   
         cnct1.Open()
@@ -283,15 +283,15 @@ Public Class MostConclusiveResults
                                " and dbo.vwPartyInFacilityOrGroup.g_or_f_id = '" & mgidFacilityID.ToString() & _
                                "' and " & strSQLBabyWhereCriteria
         da1.SelectCommand = cmd1
-        da1.Fill(Y)
+        da1.Fill(dsBabyIds)
 
-        For X = 0 To (Y.Tables(0).Rows.Count - 1) Step 1
+        For babyIndex = 0 To (dsBabyIds.Tables(0).Rows.Count - 1) Step 1
 
 
             Dim test As String = String.Empty
             'raising baby processed event 
-            RaiseEvent MultiBabyProcessedCount(X + 1, Y.Tables(0).Rows.Count)
-            If Me.GenerateMCRsForBaby(CType(Y.Tables(0).Rows(CType(X, Integer))(0), Guid), test) = False Then
+            RaiseEvent MultiBabyProcessedCount(babyIndex + 1, dsBabyIds.Tables(0).Rows.Count)
+            If Me.GenerateMCRsForBaby(CType(dsBabyIds.Tables(0).Rows(CType(babyIndex, Integer))(0), Guid), test) = False Then
 
                 If Me.mblnCaptureEvents Then
                     RaiseEvent BabyProcessed("Could not process baby:" & test)
@@ -305,7 +305,7 @@ Public Class MostConclusiveResults
 
                 b_ds.Clear()
                 ' updating committed contacts ...
-                b_concom_ds.UpdateContactComputedDataForBabyContacts(CType(Y.Tables(0).Rows(CType(X, Integer))(0), Guid), b_ds)
+                b_concom_ds.UpdateContactComputedDataForBabyContacts(CType(dsBabyIds.Tables(0).Rows(CType(babyIndex, Integer))(0), Guid), b_ds)
                 If Me.mblnCaptureEvents Then
                     RaiseEvent BabyProcessed(strMessage)
                 End If
