@@ -889,13 +889,11 @@ Public Module Common
     End Sub
 
     Public Function EndOfDayForDate(ByVal d As Date) As Date
-        Dim end_of_day_date As Date = New Date(d.Year, d.Month, d.Day, 23, 59, 59, 999)
-        Return end_of_day_date
+        Return New Date(d.Year, d.Month, d.Day, 23, 59, 59, 999)
     End Function
 
     Public Function StartOfDayForDate(ByVal d As Date) As Date
-        Dim start_of_day_date As Date = New Date(d.Year, d.Month, d.Day, 0, 0, 0, 0)
-        Return start_of_day_date
+        Return New Date(d.Year, d.Month, d.Day, 0, 0, 0, 0)
     End Function
 
     Private Function CleanFilePathName(ByVal file_name As String) As String
@@ -985,8 +983,7 @@ Public Module Common
     Public Function GetTransferEmailContactParameter(ByRef settings As Settings) As String
         Try
             Dim test As Boolean
-            Dim ans As String = settings.RequestSettingValue("DataTransfer_Email_Contact", Guid.Empty, Guid.Empty, Guid.Empty, Guid.Empty, test)
-            Return ans
+            Return settings.RequestSettingValue("DataTransfer_Email_Contact", Guid.Empty, Guid.Empty, Guid.Empty, Guid.Empty, test)
         Catch ex As Exception
             Throw New Exceptions.DataException("An error occurred when retrieving the DataTransfer_Email_Contact setting:" & ex.Message)
         End Try
@@ -995,8 +992,7 @@ Public Module Common
     Public Function GetBrokenAppointmentDaysParameter(ByRef settings As Settings) As String
         Try
             Dim test As Boolean
-            Dim ans As String = settings.RequestSettingValue("Broken_Appointment_Days", Guid.Empty, Guid.Empty, Guid.Empty, Guid.Empty, test)
-            Return ans
+            Return settings.RequestSettingValue("Broken_Appointment_Days", Guid.Empty, Guid.Empty, Guid.Empty, Guid.Empty, test)
         Catch ex As Exception
             Throw New Exceptions.DataException("An error occurred when retrieving the Broken_Appointment_Days setting:" & ex.Message)
         End Try

@@ -111,8 +111,7 @@ Public Class HTBabyInfoExporter
             story_count_cmd.Connection.Close()
 
             If Not count_result.Equals(DBNull.Value) Then
-                Dim pending_rows As Integer = CInt(count_result)
-                Return pending_rows
+                Return CInt(count_result)
             Else
                 Return 0
             End If
@@ -144,8 +143,7 @@ Public Class HTBabyInfoExporter
             story_count_cmd.Connection.Close()
 
             If Not count_result.Equals(DBNull.Value) Then
-                Dim pending_rows As Integer = CInt(count_result)
-                Return pending_rows
+                Return CInt(count_result)
             Else
                 Return 0
             End If

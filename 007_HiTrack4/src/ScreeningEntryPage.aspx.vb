@@ -302,8 +302,7 @@ Public Class ScreeningEntryPage
     End Sub
 
     Protected Overrides Function LoadPageStateFromPersistenceMedium() As Object
-        Dim somestring As Object = Session("ScreeningEntryPage.aspx")
-        Return somestring
+        Return Session("ScreeningEntryPage.aspx")
     End Function
 
 #Region "Screening Methods for MCR Override"

@@ -136,8 +136,7 @@ Public Class SettingStateManager
     ''' </summary>
     Private Function ByteArrayToStr(ByVal dBytes As Byte()) As String
         Dim ascii As New System.Text.ASCIIEncoding()
-        Dim dString As String = ascii.GetString(dBytes)
-        Return dString
+        Return ascii.GetString(dBytes)
     End Function
 End Class
 End Namespace
