@@ -977,7 +977,7 @@ Public Class EventTestFreq
         arrDDLs(2, 3) = "BBBBBBBB-FA1C-4398-9230-045D3CE59643"
 
         arrDDLs(3, 0) = "Outpatient_Left_Ear"
-        arrDDLs(3, 1) = left_Method_id_Out.ToString().ToString
+        arrDDLs(3, 1) = left_Method_id_Out.ToString
         arrDDLs(3, 2) = "L"
         arrDDLs(3, 3) = "BBBBBBBB-FA1C-4398-9230-045D3CE59652"
 

@@ -331,12 +331,12 @@ Namespace Controls
             ' Guid, and that value is passed to EditAmplification.
             Dim style_id As Guid
             If L_ddlStyle.SelectedItem.Value <> "" Then
-                style_id = New Guid(CStr(L_ddlStyle.SelectedItem.Value))
+                style_id = New Guid(L_ddlStyle.SelectedItem.Value)
             End If
 
             Dim amplification_type_id As Guid
             If L_ddlType.SelectedItem.Value <> "" Then
-                amplification_type_id = New Guid(CStr(L_ddlType.SelectedItem.Value))
+                amplification_type_id = New Guid(L_ddlType.SelectedItem.Value)
             End If
 
             manufacturer = L_txtManufacturer.Text
@@ -344,11 +344,11 @@ Namespace Controls
             serial_number = L_txtSerialNumber.Text
 
             If L_ddlProcessingType.SelectedItem.Value <> "" Then
-                processing_type_id = New Guid(CStr(L_ddlProcessingType.SelectedItem.Value))
+                processing_type_id = New Guid(L_ddlProcessingType.SelectedItem.Value)
             End If
 
             ' The fitter comes from the lockable audiologist list, not from Session("fitter_id").
-            person_id = New Guid(CStr(lckAudiologist.SelectedValue.ToString))
+            person_id = New Guid(lckAudiologist.SelectedValue.ToString)
             ' Session("ampid") names the record being edited. It is the same key bindValues loaded
             ' from.
             m_Amplification.EditAmplification(CType(Session("ampid"), Guid), baby_id, ear, style_id, _
