@@ -810,21 +810,21 @@ Public Class LetterGenerator
         dsLetterCopy.SetSessionVariables(m_Current_User_Name, m_DB_timeout)
         Dim new_letters_added_count As Integer = 0
         Dim manual_request As Boolean = False
-        Dim prrp_description As String = "N"
+        Dim manual_request_flag As String = "N"
         For i = 0 To letter_strings.Length - 1
             Dim notification_id As Guid = Guid.Empty
             Try
                 Select Case transition_type
                     Case TransitionType.AutoTransition, TransitionType.TrackingStatusChange
                         manual_request = dsLetterCopy.LetterExistsForBaby(BabyID, New Guid(letter_strings(i)), FacilityID)
-                        prrp_description = "N"
+                        manual_request_flag = "N"
                         ' Automatic and status-change transitions are refused. The throw is
                         ' caught below and rethrown as HiTrackException, so such a call never
                         ' adds a row.
                         Throw New Exception("Letter Should not get requested in this manner.")
                     Case Else
                         manual_request = False
-                        prrp_description = "Y"
+                        manual_request_flag = "Y"
                 End Select
 
                 If manual_request = False Then
@@ -838,7 +838,7 @@ Public Class LetterGenerator
                                 "Letter_Copy_archive_file", Me.filePath, _
                                 "Letter_Copy_generated_on", DBNull.Value, _
                                "facility_id", FacilityID, _
-                              "manual_request", prrp_description, _
+                              "manual_request", manual_request_flag, _
                               "Letter_Copy_change_user_id", m_Current_User_Name))
                     new_letters_added_count += 1
                 End If

@@ -31,7 +31,7 @@ Public Class MergerSilent
         Dim loginstate As Login.LoginStates
         Dim dsAccessRights As DataSet
         Dim dsFacilities As DataSet
-        Dim strmp As String = ""
+        Dim strInitError As String = ""
 
         Dim objLogin As New Login(connect)
         Dim errmsg As String = ""
@@ -109,16 +109,16 @@ Public Class MergerSilent
         Protocol, LOG_FOLDER + "Importer" & Today.Month.ToString & Today.Year.ToString & ".txt", _
         mergelevel, username)
 
-        If mmerger.InitDBObjects(strmp) = False Then
-            Throw New Exceptions.IllegalParameterException("Could not InitDBObjects:" & strmp)
+        If mmerger.InitDBObjects(strInitError) = False Then
+            Throw New Exceptions.IllegalParameterException("Could not InitDBObjects:" & strInitError)
         End If
         mmerger.SetFacility(FacilityID, PLFacilityID, Protocol, True, username)
-        ' strmp carries error text out of each call and is cleared before it is reused.
-        strmp = ""
+        ' strInitError carries error text out of each call and is cleared before it is reused.
+        strInitError = ""
         importer.SetSessionVariables(UserID, username, 100)
-        If importer.LoadTranslationRules(CType(model, Short), strategy, strmp) = False Then
+        If importer.LoadTranslationRules(CType(model, Short), strategy, strInitError) = False Then
             Throw New Exceptions.IllegalParameterException("Could not load T rules:" & _
-            strmp)
+            strInitError)
         End If
 
     End Sub
@@ -130,7 +130,7 @@ Public Class MergerSilent
         Dim import_alias As String = ""
         Dim importok As Boolean
         Dim errmsg As String = ""
-        Dim retjunk As Merger.BatchStatus
+        Dim batch_status As Merger.BatchStatus
         Dim mergelevel As Short
         Dim fullmergefilename As String = ""
         status_message = ""
@@ -217,9 +217,9 @@ Public Class MergerSilent
         If mBatchID.Equals(Guid.Empty) Then
             Return Merger.BatchStatus.NoRowsToMerge
         Else
-            retjunk = mmerger.ExecuteBatchMerge(mBatchID, False, True, mergelevel, errmsg)
+            batch_status = mmerger.ExecuteBatchMerge(mBatchID, False, True, mergelevel, errmsg)
             status_message = errmsg
-            Return retjunk
+            Return batch_status
         End If
 
     End Function

@@ -676,18 +676,18 @@ Public Class QuarterlyHospitalReport
     ''' </summary>
     Private Sub SetQuarterConditions(ByVal start_date As DateTime)
 
-        Dim dummy_date As DateTime = start_date
+        Dim quarter_start_date As DateTime = start_date
 
-        For month_counter As Integer = 1 To 4 Step 1
+        For quarter_counter As Integer = 1 To 4 Step 1
 
             Dim quarter_end_date As DateTime
 
-            quarter_end_date = dummy_date.AddMonths(3)
-            quarter_condition(month_counter - 1) = ComputeCondition(dummy_date, quarter_end_date)
+            quarter_end_date = quarter_start_date.AddMonths(3)
+            quarter_condition(quarter_counter - 1) = ComputeCondition(quarter_start_date, quarter_end_date)
 
-            dummy_date = quarter_end_date
+            quarter_start_date = quarter_end_date
 
-        Next month_counter
+        Next quarter_counter
     End Sub
 
     'Populates the quarter table

@@ -713,15 +713,15 @@ Public Class ManualMergeDetail
         dgdFieldValues.Visible = True
 
         ' If a dependant comes up, change it and hide check box
-        Dim choptxt As System.Web.UI.WebControls.DataGridItem
-        For Each choptxt In dgdFieldValues.Items
+        Dim fieldItem As System.Web.UI.WebControls.DataGridItem
+        For Each fieldItem In dgdFieldValues.Items
             ' Dependant header
-            If choptxt.Cells(4).Text = "~" Then
-                choptxt.BackColor = System.Drawing.Color.FromArgb(235, 208, 181)
-                choptxt.Cells(0).Controls(1).Visible = False
+            If fieldItem.Cells(4).Text = "~" Then
+                fieldItem.BackColor = System.Drawing.Color.FromArgb(235, 208, 181)
+                fieldItem.Cells(0).Controls(1).Visible = False
                 ' Dependant Field
-            ElseIf choptxt.Cells(4).Text = " " Then
-                choptxt.Cells(0).Controls(1).Visible = False
+            ElseIf fieldItem.Cells(4).Text = " " Then
+                fieldItem.Cells(0).Controls(1).Visible = False
             End If
         Next
     End Sub
