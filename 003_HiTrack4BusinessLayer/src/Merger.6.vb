@@ -120,7 +120,7 @@ Partial Public Class Merger
     Dim colDataParams As New Hashtable
     Dim deps() As DataAccess.DsMergeViews.Merge_View_DependencyRow
     Dim intDepIndex As Short, strFK As String
-    Dim strPKGuid As Guid, drMergeTableRows() As DataRow, intIndex As Long, strCriteria As String
+    Dim gidPK As Guid, drMergeTableRows() As DataRow, intIndex As Long, strCriteria As String
     Dim dtMergeTable As DataTable
     Dim mv_child As DataAccess.DsMergeViews.Merge_ViewRow, pk_child As Common.HTKeySet, pk_child_row As Common.HTKeySet
     Dim intResult As MergeRowStatus
@@ -135,10 +135,10 @@ Partial Public Class Merger
           '   comparing the child pk fields with the child keys
           pk_child = New Common.HTKeySet
           pk_child_row = New Common.HTKeySet(mv_child.primary_keys)
-          strPKGuid = CType(parent_pk.ItemByKeyName(deps(intDepIndex).prim_key), Guid)
+          gidPK = CType(parent_pk.ItemByKeyName(deps(intDepIndex).prim_key), Guid)
           strFK = deps(intDepIndex).for_key
           'add one key representing the mapping between the two views
-          pk_child.AddKeySet(strFK, strPKGuid)
+          pk_child.AddKeySet(strFK, gidPK)
           colDataParams.Add("facility_id", mstrFacilityID)
 
           colDataParams.Add("batch_id", mBatch.GetBatchID)
@@ -148,7 +148,7 @@ Partial Public Class Merger
           dtMergeTable = mdsMerge.Tables(GetBaseDataBaseTableName(mv_child, True))
           If deps(intDepIndex).view_id = MergeViews.Person _
               OrElse deps(intDepIndex).view_id = MergeViews.Party Then
-            strCriteria = "(" & strFK & " = " & Common.GetDelimitedStringData(strPKGuid) & ") or (" & strFK & " = '" & strPKGuid.ToString & "')"
+            strCriteria = "(" & strFK & " = " & Common.GetDelimitedStringData(gidPK) & ") or (" & strFK & " = '" & gidPK.ToString & "')"
           Else
             strCriteria = ""
           End If

@@ -243,7 +243,7 @@ Public Class BabyScreenForm
         ' Is.... not in edit mode, so, add new test to the collection
         lblErrors.Visible = False
         Dim guidEventID As Guid
-        Dim strTestName As Guid
+        Dim gidTestType As Guid
         ' In insert mode both ears share one event GUID taken once from GetNextGuid, so the two
         ' results form one screening event.
         If Not bEditMode Then
@@ -251,7 +251,7 @@ Public Class BabyScreenForm
                 ' only assign event make once for the pair: 
                 guidEventID = .GetNextGuid
                 ' Add Screening test in correct order
-                strTestName = New Guid("EE00BBBB-FA1C-4398-9230-045D3CE59604") ' Screening
+                gidTestType = New Guid("EE00BBBB-FA1C-4398-9230-045D3CE59604") ' Screening
                 ' New Guid with no arguments is Guid.Empty. Inserts pass it where updates pass
                 ' Session("CurrentTestID").
                 Dim guidM As New Guid
@@ -295,7 +295,7 @@ Public Class BabyScreenForm
         Else
             With BabyEventTests
                 ' Add Screening test in correct order
-                strTestName = New Guid("EE00BBBB-FA1C-4398-9230-045D3CE59604") ' Screening
+                gidTestType = New Guid("EE00BBBB-FA1C-4398-9230-045D3CE59604") ' Screening
 
                 ' Only one ear is updated, and the right ear wins if both are selected. This
                 ' matches EventTestSelected showing only the ear of the chosen row.

@@ -1268,7 +1268,7 @@ Namespace Controls
         Private Function checkBabyInfo(ByVal BabyID As Guid, ByVal add_save_mode As Boolean) As Boolean
             Dim errs As New System.Text.StringBuilder
             Dim tmpDOB As DateTime
-            Dim intHLogMin As String
+            Dim strMinimumDOB As String
 
             ' define for checking required fields
             Dim field_count As Integer = 43
@@ -1409,11 +1409,11 @@ Namespace Controls
             Dim reqsettings As Boolean = False
 
             ' Obtain Minimum Baby DOB from Facility Parameters
-            intHLogMin = sc.Facility.Settings.RequestSettingValue("Baby_Minimum_DOB", sc.Facility.Id, sc.Facility.Id, Guid.Empty, sc.User.Id, reqsettings)
+            strMinimumDOB = sc.Facility.Settings.RequestSettingValue("Baby_Minimum_DOB", sc.Facility.Id, sc.Facility.Id, Guid.Empty, sc.User.Id, reqsettings)
             ' The minimum-DOB setting is enforced only when adding a baby, so existing records
             ' with earlier dates can still be edited.
-            If add_save_mode AndAlso tmpDOB < Convert.ToDateTime(intHLogMin) Then
-                errs.Append("Baby's Date of Birth cannot be before " & intHLogMin)
+            If add_save_mode AndAlso tmpDOB < Convert.ToDateTime(strMinimumDOB) Then
+                errs.Append("Baby's Date of Birth cannot be before " & strMinimumDOB)
             End If
 
             '

@@ -45,9 +45,9 @@ Public Class FacilityLetterUsage
     End Sub
 
     Private Sub dgdFacilityLetterUsage_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgdFacilityLetterUsage.SelectedIndexChanged
-        Dim gidLetterId As String
+        Dim strLetterId As String
 
-        gidLetterId = dgdFacilityLetterUsage.DataKeys(dgdFacilityLetterUsage.SelectedIndex).ToString
+        strLetterId = dgdFacilityLetterUsage.DataKeys(dgdFacilityLetterUsage.SelectedIndex).ToString
 
     End Sub
     ''' <summary>
