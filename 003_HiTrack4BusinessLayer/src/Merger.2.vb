@@ -104,7 +104,7 @@ Partial Public Class Merger
       If blnProcessedNoMatch Then
         ProcessMergedBabies(MergeRowStatus.NoMatchFoundAdded, mBatch.GetBatchID)
         ' This purge runs only after the no-match pass has read its rows from the merge database.
-        If blnPurgeOkRows Then DeleteMergeData(mBatch.GetBatchID, 3)
+        If blnPurgeOkRows Then DeleteMergeData(mBatch.GetBatchID, MergeRowStatus.NoMatchFoundAdded)
         blnMatchedInPass2 = True
       End If
 
