@@ -540,17 +540,13 @@ Public Class Settings
     End Function
 
     Private Function GetParameterGuidFromCode_id(ByRef drwNP As DataAccess.DsSettings.NiceParametersRow) As Guid
-        Dim gidTemp As Guid
         ' No length check here, so a code_id shorter than 36 characters throws.
-        gidTemp = New Guid(drwNP.code_id.Substring(0, 36))
-        Return gidTemp
+        Return New Guid(drwNP.code_id.Substring(0, 36))
     End Function
     Private Function GetParameterGuidFromCode_id(ByVal combined_code_id_value As String) As Guid
         ' This method will work for value_id and code_id; mere concatenations of the original component fields
         If combined_code_id_value.Length < 36 Then Return System.Guid.Empty
-        Dim gidTemp As Guid
-        gidTemp = New Guid(combined_code_id_value.Substring(0, 36))
-        Return gidTemp
+        Return New Guid(combined_code_id_value.Substring(0, 36))
     End Function
 
     Public Function GetAllSettingsByParameterName(ByVal strParamName As String) As DataSet

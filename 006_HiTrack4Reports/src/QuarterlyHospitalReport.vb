@@ -696,12 +696,10 @@ Public Class QuarterlyHospitalReport
 
         Dim m As Integer
 
-        Dim dummy_date As DateTime = start_date
-
         Dim row As DataRow = quarter.NewRow()
 
         For m = 1 To 12 Step 1
-            row("month" & m) = dummy_date.AddMonths(m - 1).ToString("MMM, yyyy")
+            row("month" & m) = start_date.AddMonths(m - 1).ToString("MMM, yyyy")
         Next m
 
         quarter.Rows.Add(row)

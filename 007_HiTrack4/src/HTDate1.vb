@@ -77,9 +77,7 @@ Public Class HTDate1
 
     Public Function GetFullDate() As Date
         Try
-            Dim dteTemp As Date
-            dteTemp = DateSerial(mintYear, mintMonth, mintDay)
-            Return dteTemp
+            Return DateSerial(mintYear, mintMonth, mintDay)
         Catch ex As Exception
             Return New Date(1900, 1, 1)
         End Try

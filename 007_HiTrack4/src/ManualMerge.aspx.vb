@@ -439,10 +439,7 @@ Public Class ManualMerge
     ''' Copies the schema only, with no rows. It requires mdrwCurrentMergeRow to be set.
     ''' </summary>
     Private Function CloneCurrentMergeTable() As DataTable
-        Dim dtCopy As DataTable
-        dtCopy = mdrwCurrentMergeRow.Table.Clone()
-
-        Return dtCopy
+        Return mdrwCurrentMergeRow.Table.Clone()
     End Function
 
     ''' <summary>

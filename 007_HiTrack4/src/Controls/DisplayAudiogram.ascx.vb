@@ -544,9 +544,7 @@ Namespace Controls
         ''' The audiogram id stored in the session is also used as the event id.
         ''' </summary>
         Private Function getEventId() As Guid
-            Dim id As Guid
-            id = CType(Session("audiogram_id"), Guid)
-            Return id
+            Return CType(Session("audiogram_id"), Guid)
 
         End Function
 
