@@ -32,7 +32,7 @@ Partial Public Class DataTranslator
             ' before any parameter that reads BABYID or LASTNEWID in the same action.
             drfields = dsRules.Translation_Action_Parameter.Select("Action_ID = " & .ID.ToString, "precedence asc")
             'We're not using the sequence any longer. We are using merge keys which are established when you copy a field to the dest table. This requires a column sequence to be populated so we can sort the order of Merge keys by this 
-            'check to see if there is a column sequence for each record and use this order by to ensure that the merge keys are added in the proper order... Bug #2133
+            'check to see if there is a column sequence for each record and use this order by to ensure that the merge keys are added in the proper order...
             For fld = 0 To drfields.Length - 1
                 drField = Nothing
                 drField = drfields(fld)

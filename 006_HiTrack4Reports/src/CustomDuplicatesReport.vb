@@ -107,7 +107,7 @@ Public Class CustomDuplicatesReport
         AddFieldRow("responsible_facility_name", "Responsible Facility", fields_dt, New Guid("{9E190B88-E754-469F-A844-70DC1B136019}"))
         AddFieldRow("protocol_desc", "Protocol", fields_dt, New Guid("{9E190B88-E754-469F-A844-70DC1B136020}"))
         AddFieldRow("tstatus_desc", "Action Status", fields_dt, New Guid("{9E190B88-E754-469F-A844-70DC1B136021}"))
-        'New fields - deceased date - ticket 4698
+        'New fields - deceased date
         AddFieldRow("ht35_UniqueID", "HT35 ID", fields_dt, New Guid("{9E190B88-E754-469F-A844-70DC1B136022}"))
         AddFieldRow("deceased_date_dy", "Deceased Day", fields_dt, New Guid("{9E190B88-E754-469F-A844-70DC1B136023}"))
         AddFieldRow("deceased_date_mo", "Deceased Month", fields_dt, New Guid("{9E190B88-E754-469F-A844-70DC1B136024}"))

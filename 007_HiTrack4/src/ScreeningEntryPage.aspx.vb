@@ -104,7 +104,7 @@ Public Class ScreeningEntryPage
 
     Private Sub BabyScreenForm1_ScreeningResultsSaved() Handles BabyScreenForm1.ScreeningResultsSaved
 
-        'BUG 4005: Attempt to (re-)calculate MCRs any time screening results are saved.  MCR caluclation code
+        'Attempt to (re-)calculate MCRs any time screening results are saved.  MCR caluclation code
         'was formerly called when the page loaded in case MCR calculation results were missing, but called very
         'rarely, merely to refresh the display.  However, in some rare cases existing screening results can
         'somehow be saved to the database without having MCRs initially calculated, especially in this page

@@ -30,7 +30,7 @@ Public Class codeTableDetail
 
     Private Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' NOTE: The followingh additional properties should be set in the client's aspx page so they
-        ' don't affect the controls that would call this popup, bug #801
+        ' don't affect the controls that would call this popup
         txtDescription.Attributes.Add("OnKeyUp", "return LimitTextBoxEntry(event, " & 700 & ");")
         txtDescription.Attributes.Add("OnChange", "return LimitTextBoxEntry(event, " & 700 & ");")
         txtDescription.Attributes.Add("OnFocus", "return LimitTextBoxEntry(event, " & 700 & ");")

@@ -197,7 +197,7 @@ Public Class PrintQueue
 
 #Region " Process Letters after verify "
 
-    ' Updated for fix of Bug: #3333: Cannot add letters back to the History tab
+    ' Updated for fix of: Cannot add letters back to the History tab
     Private Sub btnProcessHistory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnProcessHistory.Click
         Dim sc As SessionContext = CType(Session("SessionContext"), SessionContext)
         Dim idx As Long

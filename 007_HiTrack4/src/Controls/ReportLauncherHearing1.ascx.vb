@@ -100,7 +100,6 @@ Public Class ReportLauncherHearing1
         report = New HearingLossReport(Common.ConnectionString)
         report.SetUpCriteria(sc.Facility.Id, sc.User.Id, sc.Facility.FacilityDoctors)
 
-        'TD 37632
         Dim screened_by_months, loss_id_by_months, enrolled_by_months As Integer
         Dim n As Int16
         n = Convert.ToInt16(Request.QueryString("ms"))
@@ -264,7 +263,7 @@ Public Class ReportLauncherHearing1
         _value = sc.Facility.Settings.RequestSettingValue("Include_IP_Babies_in_Reports", sc.Facility.Id, sc.Facility.Id, Guid.Empty, sc.User.Id, i)
         ' Inpatient babies are filtered out unless the facility setting is "Y". criteria() reads
         ' the same setting to print the "included" note, so the two must stay in step.
-        If _value <> "Y" Then  'TD #1936
+        If _value <> "Y" Then
             whereClause += HiTrack_4.BusinessLayer.Common.GenerateExcludeIPBabiesWhereClause("dbo.vwBabyFullForFacility", sc.Facility.Id)
         End If
     End Function
@@ -353,7 +352,7 @@ Public Class ReportLauncherHearing1
         Return rds
     End Function
     Private Sub btnConditionChange_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConditionChange.Click
-        'TD 23018 If 'new' in report condition page, just clean session data.
+        'If 'new' in report condition page, just clean session data.
         If Not Session("AdvRptCondition") Is Nothing Then
             ReportGeneralCondition1.HandleConditionChanged()
             ReportExtraConditionGrid1.HandleConditionChanged()
