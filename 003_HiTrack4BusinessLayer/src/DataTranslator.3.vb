@@ -22,7 +22,7 @@ Partial Public Class DataTranslator
         Dim drfields() As DsTranslation.Translation_Action_ParameterRow, fld As Short
         Dim drField As DsTranslation.Translation_Action_ParameterRow
         Dim status As Merger.MergeRowStatus = Merger.MergeRowStatus.Imported
-        Dim status2 As Merger.MergeRowStatus
+        Dim field_transform_status As Merger.MergeRowStatus
         Dim val As Object
         Dim objDOB As Object
         With action
@@ -47,7 +47,7 @@ Partial Public Class DataTranslator
                                     ' The transform receives the variable's current value as
                                     ' its target, or a new Object when the variable is unset.
                                     If val Is Nothing Then val = New Object()
-                                    status2 = TransformFunction(.Transform_Function, mdrwSourceRow(.Source_Field), val)
+                                    field_transform_status = TransformFunction(.Transform_Function, mdrwSourceRow(.Source_Field), val)
                                     SetTranslationVariable("", .Dest_Field, val)
                                 End If
                             Else
@@ -151,8 +151,8 @@ Partial Public Class DataTranslator
                                     If .IsTransform_FunctionNull Then
                                         drDestRow(.Dest_Field) = GetTranslationVariable("", strVarible)
                                     Else
-                                        status2 = TransformFunction(.Transform_Function, GetTranslationVariable("", strVarible), drDestRow(.Dest_Field))
-                                        status = CheckCurrentRowMergeStatus(status, status2)
+                                        field_transform_status = TransformFunction(.Transform_Function, GetTranslationVariable("", strVarible), drDestRow(.Dest_Field))
+                                        status = CheckCurrentRowMergeStatus(status, field_transform_status)
                                     End If
                                 ElseIf Not mdrwSourceRow.IsNull(.Source_Field) Then
                                     If .Dest_Field.ToString.ToUpper = "BIRTH_DATETIME" AndAlso .Dest_table.ToUpper = "BABY" Then
@@ -163,12 +163,12 @@ Partial Public Class DataTranslator
                                             ' status stores 1900 as BabyDOB and folds the status
                                             ' in.
                                             objDOB = #1/1/1900#
-                                            status2 = TransformFunction("String2Date", mdrwSourceRow(.Source_Field), objDOB)
+                                            field_transform_status = TransformFunction("String2Date", mdrwSourceRow(.Source_Field), objDOB)
                                             If CDate(objDOB).Year > 1900 Then
-                                                If status2 = Merger.MergeRowStatus.Imported Then
+                                                If field_transform_status = Merger.MergeRowStatus.Imported Then
                                                     SetTranslationVariable("", "BabyDOB", CDate(objDOB))
                                                 Else
-                                                    status = CheckCurrentRowMergeStatus(status, status2)
+                                                    status = CheckCurrentRowMergeStatus(status, field_transform_status)
                                                     SetTranslationVariable("", "BabyDOB", #1/1/1900#)
                                                 End If
                                             End If
@@ -185,8 +185,8 @@ Partial Public Class DataTranslator
                                     If .IsTransform_FunctionNull Then
                                         drDestRow(.Dest_Field) = mdrwSourceRow(.Source_Field)
                                     Else
-                                        status2 = TransformFunction(.Transform_Function, mdrwSourceRow(.Source_Field), drDestRow(.Dest_Field))
-                                        status = CheckCurrentRowMergeStatus(status, status2)
+                                        field_transform_status = TransformFunction(.Transform_Function, mdrwSourceRow(.Source_Field), drDestRow(.Dest_Field))
+                                        status = CheckCurrentRowMergeStatus(status, field_transform_status)
                                     End If
                                 End If
                             ElseIf Not .IsCopy_ValueNull Then

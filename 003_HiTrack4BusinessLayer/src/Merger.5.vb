@@ -143,7 +143,7 @@ Partial Public Class Merger
         End If
     End Function
     Private Function TranslateCodeValuesForKeysSet(ByRef ks As HTKeySet, ByVal intMergeViewID As Integer, ByVal blnResetMergeViewTranslations As Boolean) As MergeRowStatus
-        Dim mrs1 As MergeRowStatus = MergeRowStatus.Imported
+        Dim mrsField As MergeRowStatus = MergeRowStatus.Imported
         Dim blnFunctionSuccess As Boolean = False
         Dim intIndex As Int16
         Dim drwCVM As Code_Value_MappingRow
@@ -164,8 +164,8 @@ Partial Public Class Merger
             If ks.ContainsKeyName(drwCVM.Merge_Field) Then
 
                 'GET NICE VALUE returns code and nicee in one call
-                mrs1 = TranslateCodeValuesForField(drwCVM.Merge_Field, ks.ItemByKeyName(ucr.Merge_Field), strNiceValue, intMergeViewID, blnFunctionSuccess)
-                Select Case mrs1
+                mrsField = TranslateCodeValuesForField(drwCVM.Merge_Field, ks.ItemByKeyName(ucr.Merge_Field), strNiceValue, intMergeViewID, blnFunctionSuccess)
+                Select Case mrsField
                     Case MergeRowStatus.Imported, MergeRowStatus.Matched
                         If strNiceValue.Trim <> "" Then
                             ks.ItemByKeyName(ucr.Merge_Field) = strNiceValue

@@ -81,7 +81,7 @@ Namespace Controls
                 Session("BabyDetail_personHasRace_" & Me.ID) = Me.personHasRace
 
                 Call set_up_PCPProvider()
-                Call set_up_BabyDetail1()
+                Call set_up_BabyDetail()
                 Call set_up_WSContact()
                 Call set_up_WSFacility()
             Else
@@ -223,7 +223,7 @@ Namespace Controls
                 m_PrimaryCareProvider = CType(ViewState("m_PrimaryCareProvider"), Guid)
             End If
         End Sub
-        Private Sub set_up_BabyDetail1()
+        Private Sub set_up_BabyDetail()
 
             ' setup baby detail object
             BabyDetail1 = CType(Common.GetBLObject("BabyDetail", Session), HiTrack_4.BusinessLayer.babyDetail)
