@@ -297,7 +297,7 @@ Public Class babyList
 
         endIndexCurPage = m_babyListDataSet.Tables(tblNameBabyList).Rows.Count - 1
         If endIndexCurPage > (curPage * pageSize - 1) Then endIndexCurPage = CType(curPage * pageSize - 1, Short)
-        For j = CType((curPage - 1) * pageSize, Integer) To endIndexCurPage
+        For j = (curPage - 1) * pageSize To endIndexCurPage
 
             DsBabyTable.Rows.Add(m_babyListDataSet.Tables(tblNameBabyList).Rows(j).ItemArray)
 
@@ -335,9 +335,9 @@ Public Class babyList
             totalPages = CType(System.Math.Round(((totalBabyCount) - curPageIndex) / pageSize + 1), Short)
         End If
 
-        pageRow("totalBabyCount") = CType(totalBabyCount, Long)
-        pageRow("totalPages") = CType(totalPages, Short)
-        pageRow("curPage") = CType(curPage, Short)
+        pageRow("totalBabyCount") = totalBabyCount
+        pageRow("totalPages") = totalPages
+        pageRow("curPage") = curPage
 
         DsBabyListForCurPage.Tables("pageInfo").Rows.Add(pageRow)
 

@@ -549,7 +549,7 @@ Partial Public Class BabyTransitions
                 rowHistNew = Me.mBabyXnsDataSet.State_History.NewRow
                 With rowHistNew
                     .Item("id") = newStateHistGuid
-                    .Item("baby_id") = CType(Me.mguidForBabyid, Guid)
+                    .Item("baby_id") = Me.mguidForBabyid
                     .Item("entered_datetime") = Now()
                     .Item("transition_code") = xnsRow.code
                 End With

@@ -560,17 +560,17 @@ Public Class HTBabyInfoExporter
                     If NameFirstLast Then
                         testLen = _
                             (babyName & delimeter & babyLastName).Length
-                        MaicoBinWriter.Write(CType((babyName & delimeter & babyLastName).ToCharArray(), Char()))
+                        MaicoBinWriter.Write((babyName & delimeter & babyLastName).ToCharArray())
                     Else
                         testLen = _
                             (babyLastName & delimeter & babyName).Length
-                        MaicoBinWriter.Write(CType((babyLastName & delimeter & babyName).ToCharArray(), Char()))
+                        MaicoBinWriter.Write((babyLastName & delimeter & babyName).ToCharArray())
                     End If
                     ' 30 minus the joined name length. When the name fills 29 characters, this
                     ' writes one zero byte.
                     WriteNullCharactersToBinaryWriter(MaicoBinWriter, 30 - testLen)
 
-                    MaicoBinWriter.Write(CType(APMID.ToCharArray(), Char()))
+                    MaicoBinWriter.Write(APMID.ToCharArray())
                     WriteNullCharactersToBinaryWriter(MaicoBinWriter, 30 - APMID.Length)
 
                     testDate = Convert.ToDateTime(currTest("test_date").ToString)
@@ -585,7 +585,7 @@ Public Class HTBabyInfoExporter
 
                     ' Written unpadded, so a fixed record width depends on the ear value being
                     ' one character.
-                    MaicoBinWriter.Write(CType((currTest("ear").ToString.ToUpper.ToCharArray()), Char()))
+                    MaicoBinWriter.Write(currTest("ear").ToString.ToUpper.ToCharArray())
 
                     ' The result id is mapped to 1 or 2 for the two listed ids and to 3 for
                     ' any other result.

@@ -248,7 +248,7 @@ Public Class ImportBatch
         If dsIB.Tables.Count > 0 AndAlso dsIB.Tables.Contains(dsIB.Tables(0).TableName & "1") Then
             dt = dsIB.Tables(dsIB.Tables(0).TableName & "1")
             For s = 0 To dt.Rows.Count - 1 Step 1
-                dr = CType(dt.Rows(s), DataRow)
+                dr = dt.Rows(s)
 
                 ' Every batch of that facility receives the facility's name and protocol.
                 drFacility = dsIB.Import_Batch.Select("facility_id = '" & Convert.ToString(dr("facility_id")) & "'")

@@ -457,7 +457,7 @@ Public Class LetterGenerator
     Public Const TWIPS_PER_INCH As Short = 1440
 
     Public Shared PAGE_WIDTH As Integer = CType(8.5 * TWIPS_PER_INCH, Integer)
-    Public Shared PAGE_HEIGHT As Integer = CType(11 * TWIPS_PER_INCH, Integer)
+    Public Shared PAGE_HEIGHT As Integer = 11 * TWIPS_PER_INCH
 
     ''' <summary>
     ''' Passed to procGetLetterData in this order, after the ids.

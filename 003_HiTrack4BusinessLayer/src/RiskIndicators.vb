@@ -399,7 +399,7 @@ Public Class RiskIndicators
             retVal = CType(ds.Risk_Evaluations.Rows(0)("id"), Guid)
         End If
 
-        Return CType(retVal, Guid)
+        Return retVal
 
 
     End Function

@@ -424,7 +424,7 @@ Public Class FlowChartReport
         Dim total As Long
         'screened -- Reffered + Passed + Inconclusive
 
-        screened = CType(passed + inconclusive + refer, Integer)
+        screened = passed + inconclusive + refer
 
         ' Rows 1 to 3 form the InpScreened breakdown and their sum is the Screened count. Row 0
         ' counts only toward the infant total and goes to InpCount as its own row, under its

@@ -64,7 +64,7 @@ Public Class BehavDetail
         ' list holds just the facilities that view currently shows.
         tbl = sc.VisibleFacilityList.Table.Clone
         For i As Integer = 0 To sc.VisibleFacilityList.Count - 1
-            tbl.ImportRow(DirectCast(sc.VisibleFacilityList(i), DataRowView).Row)
+            tbl.ImportRow(sc.VisibleFacilityList(i).Row)
         Next
 
         lckFacility.SetParameters(tbl, "party_name", "id")
@@ -137,8 +137,8 @@ Public Class BehavDetail
         If Me.calTestDate.IsFullDate Then
             ' These messages replace errMsg instead of adding to it. Ear errors are appended after
             ' them.
-            If CDate(Me.calTestDate.CalendarDate).Date < sc.Baby.DOB.Date Then errMsg = "The date cannot be earlier than the baby's date of birth: " & sc.Baby.DOB.Date.ToShortDateString() & "! \n\n"
-            If CDate(Me.calTestDate.CalendarDate).Date > Date.Now.Date Then errMsg = "The date cannot be later than today's date! \n\n"
+            If Me.calTestDate.CalendarDate.Date < sc.Baby.DOB.Date Then errMsg = "The date cannot be earlier than the baby's date of birth: " & sc.Baby.DOB.Date.ToShortDateString() & "! \n\n"
+            If Me.calTestDate.CalendarDate.Date > Date.Now.Date Then errMsg = "The date cannot be later than today's date! \n\n"
         Else
             errMsg = "The Test Date is not a valid date! \n\n"
         End If

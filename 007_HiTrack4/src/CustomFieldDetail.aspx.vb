@@ -43,11 +43,11 @@ Public Class CustomFieldDetail
 
         ' Loaded on every request, not only the first, because btnSave_Click also uses it on
         ' postback.
-        BLObjectPropertyName = CType(Common.GetBLObject("ObjPropertyName", CType(Session, System.Web.SessionState.HttpSessionState), New Object() {}), ObjectPropertyName)
+        BLObjectPropertyName = CType(Common.GetBLObject("ObjPropertyName", Session, New Object() {}), ObjectPropertyName)
         Me.lblError.Visible = False
 
         If Not Page.IsPostBack Then
-            Dim mode As String = CType(Request.QueryString("mode"), String)
+            Dim mode As String = Request.QueryString("mode")
             If mode = "new" Then
                 Me.lblEditInfo.Text = "Add Custom Field"
                 Me.txtFieldName.Text = String.Empty
@@ -59,7 +59,7 @@ Public Class CustomFieldDetail
                 ' "dtCodeTableSource", not from a fresh query.
                 Dim codeTable As DataTable = CType(Session("dtCodeTableSource"), DataTable)
                 ' The Guid constructor throws if "code" is absent or not in Guid format.
-                Dim code As System.Guid = New System.Guid(CStr(Request.QueryString("code")))
+                Dim code As System.Guid = New System.Guid(Request.QueryString("code"))
                 ' The filter text comes from Guid.ToString(), so only hex digits and hyphens go
                 ' into the Select expression.
                 Dim rows() As DataRow = codeTable.Select("code='" & code.ToString() & "'")
@@ -82,7 +82,7 @@ Public Class CustomFieldDetail
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        Dim mode As String = CType(Request.QueryString("mode"), String)
+        Dim mode As String = Request.QueryString("mode")
         If mode = "new" Then
             ' An empty Guid from the add call signals failure, and ErrorMessages holds the
             ' details.
@@ -94,7 +94,7 @@ Public Class CustomFieldDetail
             End If
         Else
             ' A False result signals failure, and ErrorMessages holds the details.
-            If (Me.BLObjectPropertyName.ModifyObjectPropertyName(New Guid(CStr(Request.QueryString("code"))), txtFieldName.Text, #1/1/1900#, chkShow.Checked, -1, txtValues.Text, CStr(Session("sessionContext").User.Name), txtAltCode.Text.Trim) = False) Then
+            If (Me.BLObjectPropertyName.ModifyObjectPropertyName(New Guid(Request.QueryString("code")), txtFieldName.Text, #1/1/1900#, chkShow.Checked, -1, txtValues.Text, CStr(Session("sessionContext").User.Name), txtAltCode.Text.Trim) = False) Then
                 Common.PopupMessage(Response, "The entry could not be saved." & vbLf & vbLf & _
                                                      "Details: " + Me.BLObjectPropertyName.ErrorMessages)
                 Exit Sub

@@ -154,7 +154,7 @@ Public Class DxABRDetail
         ' The date messages replace strMessage, and the ear messages after them are appended. Any
         ' message stops the save.
         If calTestDate.IsFullDate Then
-            If CType(calTestDate.CalendarDate, Date).Date < CType(sc.Baby.DOB.Date, Date) Then
+            If calTestDate.CalendarDate.Date < sc.Baby.DOB.Date Then
                 strMessage = "The date cannot be earlier than the baby's date of birth: " & sc.Baby.DOB.Date.ToShortDateString & "! \n\n"
             End If
             If calTestDate.CalendarDate.Date > System.DateTime.Now.Date Then

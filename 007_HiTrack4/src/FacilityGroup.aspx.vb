@@ -315,7 +315,7 @@ Partial Public Class FacilityGroup
 
 	Private Function GetObsoletedDate() As DateTime
 		If chkObsoleted.Checked = True Then
-			Return CDate(Today().Date)
+			Return Today().Date
 		Else
 			' Unchecked saves this fixed 1900 date instead of DBNull.
 			Return Convert.ToDateTime(#1/1/1900#)

@@ -607,7 +607,7 @@ Public Class ManualMerge
 
         ' DataSetIndex is the item's position in the bound data source, which maps to the "OP" row
         ' order.
-        Session("mm_SelectedMOIndex") = CType(e.Item.DataSetIndex, Integer)
+        Session("mm_SelectedMOIndex") = e.Item.DataSetIndex
 
         SetCurrentMergeObjectFromGrid()
 

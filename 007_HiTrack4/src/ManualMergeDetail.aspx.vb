@@ -899,7 +899,7 @@ Public Class ManualMergeDetail
                 drValuesRows("field_name") = strDecodedValue.ToString.Replace("_", " ")
                 ' Before adding the value, search for the database for a code table.  If one exists, show the code
                 If Not merge_data_row.IsNull(strDecodedValue) Then
-                    If mDepLoader.TranslateCodeValuesForField(CStr(strDecodedValue), merge_data_row.Item(strDecodedValue), strData, merge_view_id, True, True) <> BusinessLayer.Merger.MergeRowStatus.Matched Then
+                    If mDepLoader.TranslateCodeValuesForField(strDecodedValue, merge_data_row.Item(strDecodedValue), strData, merge_view_id, True, True) <> BusinessLayer.Merger.MergeRowStatus.Matched Then
                         ' if this failed to find a code for the value, it leaves the original value alone.
                         strData = CStr(merge_data_row.Item(strDecodedValue))
                     End If
@@ -952,7 +952,7 @@ Public Class ManualMergeDetail
                             htk.AddEmptyKeys(drwMV.primary_keys)
                             htk.GetValuesFromRow(drMerge(CInt(x)))
                             drSingleRow = drMerge(CInt(x))
-                            AddDependantFieldsToFieldList(drwMV.view_name, CInt(drwMV.ID), drSingleRow)
+                            AddDependantFieldsToFieldList(drwMV.view_name, drwMV.ID, drSingleRow)
 
                             ' add dependents as well
                             If independant_view Then

@@ -64,7 +64,7 @@ Public Class SettingsList
             ItemY = i * ITEM_Y_SPACING
 
             '------ Setup an alternating background color ----
-            If CBool(i Mod 2 = 0) Then
+            If i Mod 2 = 0 Then
                 ' Even rows get color_1 and odd rows get color_2.
                 EntryBackgroundColor = color_1
             Else
@@ -422,7 +422,7 @@ Public Class SettingsList
                                 ' A value that is not among the items leaves SelectedIndex at -1,
                                 ' so the first item is chosen instead. The same happens if setting
                                 ' the value throws.
-                                If CInt((drpList.SelectedIndex)) = -1 Then drpList.SelectedIndex = 0
+                                If drpList.SelectedIndex = -1 Then drpList.SelectedIndex = 0
                             End If
                         Catch ex As Exception
                             drpList.SelectedIndex = 0

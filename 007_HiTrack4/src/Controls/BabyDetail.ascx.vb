@@ -274,7 +274,7 @@ Namespace Controls
         End Sub
 
         Private Sub set_up_BabyInfo()
-            Dim msgMode As String = CType(Request.QueryString("babyMode"), String)
+            Dim msgMode As String = Request.QueryString("babyMode")
             Dim false_ As Boolean
             Settings = sc.Facility.Settings
             Dim mySetting As String = ""

@@ -177,7 +177,7 @@ Namespace Controls
 						' Matching is by name, not Id, and the first facility with that name wins.
 						' Index i is also valid in the dropdown because both were filled from the
 						' same list in the same order.
-						If sessionContext.User.Facilities(i).Name = CType(sessionContext.Facility, FacilityContext).Name Then
+						If sessionContext.User.Facilities(i).Name = sessionContext.Facility.Name Then
 							foundMatch = True
 							Exit For
 						End If
@@ -187,7 +187,7 @@ Namespace Controls
 						ddlFacility.SelectedIndex = i
 					Else
 						' With no match, the dropdown stays on its first item.
-						PopupMessage(Response, "could not locate: " + CType(sessionContext.Facility, FacilityContext).Name)
+						PopupMessage(Response, "could not locate: " + sessionContext.Facility.Name)
 					End If
 				End If
 

@@ -77,7 +77,7 @@ Namespace Controls
 			If e.CommandName = "SEL" Then
 
 				' determine if previously selected or not
-				If dgCustomFields.SelectedIndex = CInt(e.Item.ItemIndex) Then
+				If dgCustomFields.SelectedIndex = e.Item.ItemIndex Then
 					' Clicking the row that is already selected clears the selection.
 					CType(e.Item.FindControl("ImageBtnSelect"), ImageButton).ImageUrl = "../../Images/Clipboard.gif"
 					' if the item was previously selected, remove selection

@@ -128,9 +128,9 @@ Namespace Controls
             With ddl
                 'bind the session to Codetable
                 .DataSource = ds
-                .DataMember = CType(DataMember, String)
-                .DataTextField = CType(DataTextField, String)
-                .DataValueField = CType(DataValueField, String)
+                .DataMember = DataMember
+                .DataTextField = DataTextField
+                .DataValueField = DataValueField
                 .DataBind()
                 'add an empty Item
                 .Items.Insert(0, "")
@@ -232,7 +232,7 @@ Namespace Controls
             'add the selected value of the drop down
             Me.ddlLeftEar.SelectedIndex = FindDropDownIndex(ddlLeftEar, ampDs.Tables("Amplification").Rows(i)("ear").ToString)
             'add the selected Value of the Audiologist dropdown
-            lckAudiologist.LockedText = CType(ampDs.Tables("Amplification").Rows(i)("FullName").ToString, String)
+            lckAudiologist.LockedText = ampDs.Tables("Amplification").Rows(i)("FullName").ToString
             ' With a null fitter, the audiologist list keeps the Guid.Empty selection that
             ' SetParameters gave it.
             If Not ampDs.Tables("Amplification").Rows(i).IsNull("fitter_id") Then

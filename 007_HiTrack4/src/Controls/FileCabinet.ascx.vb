@@ -122,7 +122,7 @@ Public Class FileCabinet
         Do While i < z
             stateRow = stateTable.Rows(i)
             ' Tabs stack 18px apart; the third tab (totalTabs 2) sits at 36px.
-            curTabPos = CType(totalTabs * folderHeight, Short) & "px"
+            curTabPos = totalTabs * folderHeight & "px"
             ' Deeper states get the right-cut image, a 55px indent and normal weight. Level 2
             ' states are bold.
             If stateRow.Item("UITreeDepth") > 2 Then
@@ -150,10 +150,10 @@ Public Class FileCabinet
 
         If drawer = "action" Then
             ' Drawer height is tabs × 18, e.g. 4 tabs give "72px".
-            actionHeight = CType(totalTabs * folderHeight, Short) & "px"
+            actionHeight = totalTabs * folderHeight & "px"
             actionHtml = html.ToString
         ElseIf drawer = "no_action" Then
-            noActionHeight = CType(totalTabs * folderHeight, Short) & "px"
+            noActionHeight = totalTabs * folderHeight & "px"
             noActionHtml = html.ToString
         End If
         ' Both cookies are written on each call. After the "action" call noActionHeight is still

@@ -24,8 +24,8 @@ Public Class HTDateBox
 
     Private DaysOfMonth() As Int16 = {31, 28, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
     Private LeapDaysOfMonth() As Int16 = {31, 29, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
-    Private HTDateBoxLimitStartRange As String = CDate(#1/1/1901#).ToShortDateString
-    Private HTDateBoxLimitEndRange As String = CDate(#12/12/2999#).ToShortDateString
+    Private HTDateBoxLimitStartRange As String = #1/1/1901#.ToShortDateString
+    Private HTDateBoxLimitEndRange As String = #12/12/2999#.ToShortDateString
 
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

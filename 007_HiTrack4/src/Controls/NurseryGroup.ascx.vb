@@ -196,9 +196,9 @@ Public Class NurseryGroup
     ''' </summary>
     Private Function GetObsoletedDate() As Date
         If Me.chkObsoleted.Checked Then
-            GetObsoletedDate = CDate(Today).Date
+            GetObsoletedDate = Today.Date
         Else
-            GetObsoletedDate = CDate(New Date(1900, 1, 1))
+            GetObsoletedDate = New Date(1900, 1, 1)
         End If
     End Function
 

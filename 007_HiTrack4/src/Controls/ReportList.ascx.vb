@@ -263,7 +263,7 @@ Partial Public Class ReportList
         End Select
 
         If sWebServiceLocation = String.Empty = False Then
-            sWebServiceLocation = CType(System.Web.Configuration.WebConfigurationManager.AppSettings.Get("WebServiceLocation"), String) + sWebServiceLocation
+            sWebServiceLocation = System.Web.Configuration.WebConfigurationManager.AppSettings.Get("WebServiceLocation") + sWebServiceLocation
             Session("ReportWebService") = sWebServiceLocation
         End If
 

@@ -20,7 +20,7 @@ Public Class babyList
             Dim code As String = Request.QueryString("ListStateCode")
             If code IsNot Nothing AndAlso code <> String.Empty AndAlso code <> sc.BabyList.StateCode Then
                 sc.BabyList.StateCode = code
-                sc.BabyList.StateName = CStr(Request.QueryString("ListStateName"))
+                sc.BabyList.StateName = Request.QueryString("ListStateName")
                 sc.BabyList.ReloadBabyList = True
             End If
             If sc.BabyList.StateCode = String.Empty Then
