@@ -669,7 +669,7 @@ namespace HiTrack_4_Win_PL.Forms
             // draw filter criteria
             rectTitle.X = rectCriteriaList.X + 5;
             rectTitle.Y = rectCriteriaList.Y + 5;
-            rectTitle.Height = (float)(TitleHeaderFont.SizeInPoints * 2);
+            rectTitle.Height = TitleHeaderFont.SizeInPoints * 2;
 
             CellFormat.Alignment = StringAlignment.Near;
             CellFormat.Trimming = StringTrimming.EllipsisCharacter; // trimming with "..." if beyond rect bounds
