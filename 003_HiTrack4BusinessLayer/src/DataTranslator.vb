@@ -247,7 +247,6 @@ Partial Public Class DataTranslator
       ' related rule tables.
       dsRules.EnforceConstraints = False
       dsRules.Fill(htFilterValues)
-      ' case 185 
       If intImportDataModel > 0 AndAlso dsRules.Import_Data_Model.Rows.Count = 0 Then
          strMessage = strMessage & " Undefined Import Data Model"
          Return False
@@ -332,7 +331,6 @@ Partial Public Class DataTranslator
             'Connect to Data source and create new dataset
             cnnSource = New OleDb.OleDbConnection
 
-            ' case 2689
             If InStr(strSourcePath.ToUpper, ".MDB", CompareMethod.Text) > 0 OrElse InStr(strSourceFileName.ToUpper, ".MDB", CompareMethod.Text) > 0 Then 'code so that '.mdb' appended always in folder name (so older MS SQL HT35 databses with no ext can be converted    
                Try
                   cnnSource.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;" & _
@@ -530,7 +528,6 @@ Partial Public Class DataTranslator
       ' would be nulled instead.
       SqlCleanup(6) = "update baby set birthtime = null where birthtime is not null and isdate(birthtime)=0"
 
-      'to fix #1057
       SqlCleanup(7) = " delete from letterhistory where type is null "
       SqlCleanup(8) = " delete from letterhistory where type in (37,38) "
 
@@ -573,7 +570,6 @@ Partial Public Class DataTranslator
       Catch ex As Exception
       End Try
 
-      'TFS #576
       Try
          If cmdErrorMessage IsNot Nothing Then
             If cmdErrorMessage.Connection.State <> ConnectionState.Closed Then cmdErrorMessage.Connection.Close()
@@ -613,7 +609,6 @@ Partial Public Class DataTranslator
          Return False
       End If
 
-      'Added TFS # 363 
       If dsRules Is Nothing Then
          strMessage = strMessage & " Translation Rules not loaded!"
          Return False

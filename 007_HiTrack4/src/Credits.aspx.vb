@@ -22,7 +22,6 @@ Public Class Credits
 #End Region
 
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        'SOS 856
         lblHeader.Text = "HI*TRACK Web Companion"
         lblVersion.Text = "Version 4.5.2"
         lblCopyright.Text = "(C) Copyright 2004 - 2010 HI*TRACK, Example Institute"
@@ -32,7 +31,6 @@ Public Class Credits
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         CloseWindow(System.Web.HttpContext.Current.Response)
     End Sub
-    'SOS#666
     Public Function GetDebugInfo() As String
         If (Not (Session Is Nothing)) Then
             Dim oSessionContext As SessionContext = Session("sessionContext")

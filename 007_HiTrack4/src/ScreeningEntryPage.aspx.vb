@@ -341,7 +341,7 @@ Public Class ScreeningEntryPage
             ' matched against current test rows rather than a copy from when the panel opened.
             Session.Add("MCROverrideDDLs", Freqs.getMCROverrideDDLs(CType(Session("sessionContext").baby.id, Guid), MCResults1.MCRBLObject))
             Dim Messages As String = String.Empty
-            '#116 : Readjusting loops to work only with checkboxes if 'override' is selcted.
+            'Readjusting loops to work only with checkboxes if 'override' is selcted.
 
             If chkOverrideIP.Checked Then
                 ' VB's Or does not short-circuit, so all three dropdowns are saved even when one

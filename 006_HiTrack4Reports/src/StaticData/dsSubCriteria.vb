@@ -30,7 +30,6 @@ Namespace StaticData
                 Public Const pc_name As String = "Primary Contact Last Name"
                 Public Const cdc_initial_dx As String = "CDC Initial Dx is Different"
         End Class
-        'Defect Fix #365
         Public Class EHDIStage
                 Public Const Inpatient As String = "BBBBBBBB-FA1C-4398-9230-045D3CE59643"
                 Public Const Outpatient As String = "BBBBBBBB-FA1C-4398-9230-045D3CE59652"
@@ -60,7 +59,7 @@ Namespace StaticData
                 Public Const Transferred_Out_beforeduring_Inpatient_Screening As String = "A1D54BAB-E500-0000-0000-00000000003D"
                 Public Const No_Inpatient_Information As String = "A1D54BAB-E500-0000-0000-00000000003E"
                 Public Const Deceased_beforeduring_Inpatient_Screening As String = "A1D54BAB-E500-0000-0000-000000000040"
-                'Diagnostic only #571
+                'Diagnostic only
                 ' HT_Classification.NoOutpToDx
                 Public Const NoOutpToDx As String = "A1D54BAB-E500-0000-0000-00000000006A"
                 Public Const NoOutpInfo As String = "A1D54BAB-E500-0000-0000-000000000069"
