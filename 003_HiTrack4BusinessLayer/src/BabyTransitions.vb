@@ -1015,12 +1015,12 @@ Partial Public Class BabyTransitions
         'use the Meta tablto get the Classfs linked to this stage, and the protocol passed in
         Dim dtmC As Data.DataTable = Me.m_ClassificationMetaData.Tables("ClassificationsByProtocol")
         Dim drarrC() As Data.DataRow = dtmC.Select("stage_code = '" & stage_code.ToString() & "' and protocol_id = '" & protocol_id.ToString() & "'")
-        Dim shrt1, shrt2 As Short
-        shrt1 = 0
-        shrt2 = 0
-        shrt1 = CType(drarrC.Length, Short)
-        For shrt2 = 0 To shrt1 - 1 Step 1
-            DeleteExistingClassf(bc, CType(drarrC(shrt2)("classf_code"), Guid))
+        Dim classfCount, classfIndex As Short
+        classfCount = 0
+        classfIndex = 0
+        classfCount = CType(drarrC.Length, Short)
+        For classfIndex = 0 To classfCount - 1 Step 1
+            DeleteExistingClassf(bc, CType(drarrC(classfIndex)("classf_code"), Guid))
         Next
 
     End Sub
@@ -1029,27 +1029,27 @@ Partial Public Class BabyTransitions
         'when a screen carries a date, update/change the classf date(if not same as before)
         Dim ra() As ClassificationDataSet.Baby_ClassificationRow = _
             CType(bc.Baby_Classification.Select("classf_code = '" & ClassfCode.ToString() & "'", "", Data.DataViewRowState.CurrentRows), ClassificationDataSet.Baby_ClassificationRow())
-        Dim sh1, sh2 As Short
-        sh1 = 0
-        sh2 = CType(ra.Length - 1, Short)
+        Dim rowIndex, lastRowIndex As Short
+        rowIndex = 0
+        lastRowIndex = CType(ra.Length - 1, Short)
 
-        For sh1 = 0 To sh2 Step 1
-            If ra(sh1).Isoutcome_dateNull OrElse _
-            (Not ra(sh1).Isoutcome_dateNull AndAlso ra(sh1).outcome_date.Equals(OutComeDate) = False) Then
-                ra(sh1).outcome_date = OutComeDate
-                ra(sh1).change_datetime = DateTime.Now
+        For rowIndex = 0 To lastRowIndex Step 1
+            If ra(rowIndex).Isoutcome_dateNull OrElse _
+            (Not ra(rowIndex).Isoutcome_dateNull AndAlso ra(rowIndex).outcome_date.Equals(OutComeDate) = False) Then
+                ra(rowIndex).outcome_date = OutComeDate
+                ra(rowIndex).change_datetime = DateTime.Now
             End If
         Next
     End Sub
 
     Private Function DeleteExistingClassf(ByRef bc As ClassificationDataSet, ByVal ClassfCode As Guid) As Boolean
         Dim ra() As Data.DataRow = GetExistingClassf(bc, ClassfCode)
-        Dim sh1, sh2 As Short
-        sh1 = 0
-        sh2 = CType(ra.Length - 1, Short)
+        Dim rowIndex, lastRowIndex As Short
+        rowIndex = 0
+        lastRowIndex = CType(ra.Length - 1, Short)
 
-        For sh1 = 0 To sh2 Step 1
-            ra(sh1).Delete()
+        For rowIndex = 0 To lastRowIndex Step 1
+            ra(rowIndex).Delete()
         Next
 
         Return True
