@@ -1196,7 +1196,6 @@ Public Class LetterGenerator
 
         'assuming a txt if these values are missing
         If d.Tables(0).Rows(0).IsNull("data_format") OrElse d.Tables(0).Rows(0)("data_format") = 1 Then
-            Dim ASCIIencoding As New System.Text.ASCIIEncoding() 'creates an encoding object 
             data_format = 1
             Return System.Text.Encoding.Default.GetString(bytReturnData)
         Else
@@ -1207,7 +1206,6 @@ Public Class LetterGenerator
                 Return letter_data_doc
             Else
                 data_format = 1
-                Dim ASCIIencoding As New System.Text.ASCIIEncoding() 'creates an encoding object 
                 Return System.Text.Encoding.Default.GetString(bytReturnData)
             End If
         End If
