@@ -416,11 +416,7 @@ Partial Public Class Merger
           For intColIndex = 0 To .Columns.Count - 1
             If Not .Columns.Item(intColIndex).ColumnName.ToUpper = "CHANGE_DATETIME" _
                And Not .Columns.Item(intColIndex).ColumnName.ToUpper = "ID" Then
-              If drwMerge.Item(.Columns.Item(intColIndex).ColumnName).GetType.ToString = "System.String" Then
-                drFound(0).Item(.Columns.Item(intColIndex).ColumnName) = drwMerge.Item(.Columns.Item(intColIndex).ColumnName)
-              Else
-                drFound(0).Item(.Columns.Item(intColIndex).ColumnName) = drwMerge.Item(.Columns.Item(intColIndex).ColumnName)
-              End If
+              drFound(0).Item(.Columns.Item(intColIndex).ColumnName) = drwMerge.Item(.Columns.Item(intColIndex).ColumnName)
             End If
           Next
           ' update  status so that row is waiting to be merged again
