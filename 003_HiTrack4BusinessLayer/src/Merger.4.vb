@@ -98,9 +98,10 @@ Partial Public Class Merger
 
            Try
                Dim strCascadeKeyValue As String = CascadingKeyValueForView(drwMV.ID, ksM)
-               mdsMerge.CascadeUpMergeStatusForView(drwMV.ID, mgidMergingFacility, MergeRowStatus.WaitingForDependants, strCascadeKeyValue, (CInt(HTOperations.HTDetailsOperationCode) & " ," & _
-                                                   CInt(HTOperations.HTChangeLogOperationCode) & "," & CInt(HTOperations.HTHistoryOperationCode) & "," & _
-                                                    CInt(HTOperations.MergeViewErrorsOperationCode) & "," & CInt(HTOperations.ImportErrorsOperationCode)), _
+               ' the parent statuses the cascade may change: still imported, matched, added, waiting on its dependants or held by unknown codes
+               mdsMerge.CascadeUpMergeStatusForView(drwMV.ID, mgidMergingFacility, MergeRowStatus.WaitingForDependants, strCascadeKeyValue, (CInt(MergeRowStatus.Imported) & " ," & _
+                                                   CInt(MergeRowStatus.Matched) & "," & CInt(MergeRowStatus.NoMatchFoundAdded) & "," & _
+                                                    CInt(MergeRowStatus.WaitingForDependants) & "," & CInt(MergeRowStatus.UnknownCodes)), _
                                                      mBatch.GetBatchID)
                Return True
 
@@ -114,7 +115,8 @@ Partial Public Class Merger
 
        Private Function CascadingKeyValueForView(ByVal intViewID As Short, ByRef ksValues As Common.HTKeySet) As String
            Select Case intViewID
-               Case HTViews.IdentifiersViewCode, HTViews.HouseHoldViewCode, MergeViews.Baby_Medical_ID
+               ' views whose rows hang off their parent through their second key column
+               Case MergeViews.Person_Medical_ID, MergeViews.Contact_Role, MergeViews.Baby_Medical_ID
                    Return ksValues(1).ToString
                Case Else
                    Return ksValues(0).ToString
@@ -133,7 +135,7 @@ Partial Public Class Merger
                End If
                mdsMerge.CascadeUpMergeStatusForView(drwMV.ID, mgidMergingFacility, _
                                                    intReadyState, strCascadeKeyValue, _
-                                                    CInt(HTOperations.MergeViewErrorsOperationCode), _
+                                                    CInt(MergeRowStatus.WaitingForDependants), _
                                                     mBatch.GetBatchID)
                Return True
 
