@@ -945,7 +945,7 @@ Public Class EventTestFreq
 
         Dim rows() As DataRow
         Dim arrDDLs(,) As String
-        Dim dt1 As New DataTable
+        Dim dtTestList As New DataTable
         Dim ib_stageId As Guid = New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643")
         Dim ob_stageId As Guid = New Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59652")
         Dim row As DataRow
@@ -990,36 +990,36 @@ Public Class EventTestFreq
         arrDDLs(5, 1) = head_Method_id_Out.ToString
         arrDDLs(5, 2) = "B"
         arrDDLs(5, 3) = "BBBBBBBB-FA1C-4398-9230-045D3CE59652"
-        Dim i1 As Short
-        For i1 = 0 To arrDDLs.GetUpperBound(0)
-            dt1 = New DataTable
-            dt1.Columns.Add("test_id")
-            dt1.Columns.Add("description")
-            dt1.Columns.Add("method_id")
-            dt1.Columns.Add("ear")
-            dt1.Columns.Add("stage_id")
-            dt1.Columns.Add("result")
-            dt1.TableName = arrDDLs(i1, 0)
-            dsDDLs.Tables.Add(dt1)
+        Dim intTable As Short
+        For intTable = 0 To arrDDLs.GetUpperBound(0)
+            dtTestList = New DataTable
+            dtTestList.Columns.Add("test_id")
+            dtTestList.Columns.Add("description")
+            dtTestList.Columns.Add("method_id")
+            dtTestList.Columns.Add("ear")
+            dtTestList.Columns.Add("stage_id")
+            dtTestList.Columns.Add("result")
+            dtTestList.TableName = arrDDLs(intTable, 0)
+            dsDDLs.Tables.Add(dtTestList)
             ' The "B" rows list every test in the stage, whatever the ear.
-            If arrDDLs(i1, 2) = "B" Then ' if ear for a result is both then there should not be an ear stipulation on the select of event tests
-                rows = dsEvents.Tables("procTestListForBaby").Select("stage_code = '" & arrDDLs(i1, 3) & "'")
+            If arrDDLs(intTable, 2) = "B" Then ' if ear for a result is both then there should not be an ear stipulation on the select of event tests
+                rows = dsEvents.Tables("procTestListForBaby").Select("stage_code = '" & arrDDLs(intTable, 3) & "'")
             Else
-                rows = dsEvents.Tables("procTestListForBaby").Select("stage_code = '" & arrDDLs(i1, 3) & "' and ear = '" & arrDDLs(i1, 2) & "'")
+                rows = dsEvents.Tables("procTestListForBaby").Select("stage_code = '" & arrDDLs(intTable, 3) & "' and ear = '" & arrDDLs(intTable, 2) & "'")
             End If
 
             Dim i As Short = 0
             For i = 0 To rows.Length - 1
-                row = dsDDLs.Tables(arrDDLs(i1, 0)).NewRow
+                row = dsDDLs.Tables(arrDDLs(intTable, 0)).NewRow
                 row.Item("test_id") = rows(i).Item("test_id")
                 ' The text shown is the short date, test type, ear and result joined with
                 ' spaces, e.g. "1/2/2020 OAE Left Pass".
                 row.Item("description") = If(rows(i).IsNull("test_date"), "", CDate(rows(i).Item("test_date")).ToShortDateString) & " " & rows(i).Item("test_type_desc") & " " & rows(i).Item("ear_desc") & " " & rows(i).Item("Test_Result_desc")
-                row.Item("method_id") = arrDDLs(i1, 1)
+                row.Item("method_id") = arrDDLs(intTable, 1)
                 row.Item("ear") = rows(i).Item("ear")
                 row.Item("stage_id") = rows(i).Item("stage_code")
                 row.Item("result") = rows(i).Item("result")
-                dsDDLs.Tables(arrDDLs(i1, 0)).Rows.Add(row)
+                dsDDLs.Tables(arrDDLs(intTable, 0)).Rows.Add(row)
             Next
         Next
 

@@ -101,7 +101,7 @@ Public Class MedicalPersons
         Dim dependant_views() As HiTrack_4.BusinessLayer.dataaccess.dsmergeviews.Merge_View_DependencyRow = meta_data.GetDependantViews(subject_view_id, True)
 
         Dim sql As String = ""
-        Dim DateCriteria As String = ""
+        Dim ExtraCriteria As String = ""
 
         strUsageInfo = ""
 
@@ -111,40 +111,40 @@ Public Class MedicalPersons
         Try
         ' The Short counter limits this loop to 32767 dependant views.
         For i As Short = 0 To dependant_views.Length - 1
-            DateCriteria = ""
-            Dim x As HiTrack_4.BusinessLayer.dataaccess.dsmergeviews.Merge_View_DependencyRow = dependant_views(i)
-            Dim v As HiTrack_4.BusinessLayer.dataaccess.dsmergeviews.Merge_ViewRow = meta_data.Merge_ViewDataRow(x.view_id)
-            sql = " select " & v.primary_keys & " from " & meta_data.GetBaseDataBaseTableName(v, False) & " with (nolock) where " & x.for_key & "='" & subject_id.ToString() & "'"
+            ExtraCriteria = ""
+            Dim dependency As HiTrack_4.BusinessLayer.dataaccess.dsmergeviews.Merge_View_DependencyRow = dependant_views(i)
+            Dim dependant_view As HiTrack_4.BusinessLayer.dataaccess.dsmergeviews.Merge_ViewRow = meta_data.Merge_ViewDataRow(dependency.view_id)
+            sql = " select " & dependant_view.primary_keys & " from " & meta_data.GetBaseDataBaseTableName(dependant_view, False) & " with (nolock) where " & dependency.for_key & "='" & subject_id.ToString() & "'"
             ' Extra criteria per dependant view: views 2 and 3 count only rows with deleted='N'.
             ' Views 20 and 40 count only rows whose person is not deleted. View 13 skips one
             ' contact role type.
-            If x.view_id = Merger.MergeViews.Baby OrElse x.view_id = Merger.MergeViews.Person Then
-                DateCriteria = " and deleted='N' "
-            ElseIf x.view_id = Merger.MergeViews.Baby_Medical_ID Then
-                DateCriteria = " and person_id in (select b2.id from baby b2 where b2.deleted='N') "
-            ElseIf x.view_id = Merger.MergeViews.Person_Medical_ID Then
-                DateCriteria = " and person_id in (select p2.id from person p2 where p2.deleted='N') "
-            ElseIf x.view_id = Merger.MergeViews.Contact_Role Then
-                DateCriteria = " and contact_role_type !='CAAABBBB-FA1C-4398-9230-045D3CE59655'"
+            If dependency.view_id = Merger.MergeViews.Baby OrElse dependency.view_id = Merger.MergeViews.Person Then
+                ExtraCriteria = " and deleted='N' "
+            ElseIf dependency.view_id = Merger.MergeViews.Baby_Medical_ID Then
+                ExtraCriteria = " and person_id in (select b2.id from baby b2 where b2.deleted='N') "
+            ElseIf dependency.view_id = Merger.MergeViews.Person_Medical_ID Then
+                ExtraCriteria = " and person_id in (select p2.id from person p2 where p2.deleted='N') "
+            ElseIf dependency.view_id = Merger.MergeViews.Contact_Role Then
+                ExtraCriteria = " and contact_role_type !='CAAABBBB-FA1C-4398-9230-045D3CE59655'"
             End If
 
             ' Wrapping the query in EXISTS returns 1 or 0 without fetching rows.
-            cmdCheckDependants.CommandText = "select case when exists (" & sql & DateCriteria & ") then 1 else 0 end as outcome"
-            Dim iO As Object = cmdCheckDependants.ExecuteScalar
-            If Not iO.Equals(DBNull.Value) Then
-                If iO = 1 Then
-                    strUsageInfo &= v.view_name.Replace("_", " ") & " '" & x.for_key.Replace("_", " ") & "'"
+            cmdCheckDependants.CommandText = "select case when exists (" & sql & ExtraCriteria & ") then 1 else 0 end as outcome"
+            Dim outcome As Object = cmdCheckDependants.ExecuteScalar
+            If Not outcome.Equals(DBNull.Value) Then
+                If outcome = 1 Then
+                    strUsageInfo &= dependant_view.view_name.Replace("_", " ") & " '" & dependency.for_key.Replace("_", " ") & "'"
                     retVal = True
                     ' Details are fetched only while the message is under 1000 characters. This
                     ' keeps strUsageInfo bounded when many dependants match.
                     If strUsageInfo.Length < 1000 Then
-                        cmdCheckDependants.CommandText = " select top 1 " & SQLUsageColumnsForView(v.ID) & " from " & meta_data.GetBaseDataBaseTableName(v, False) & " with (nolock) where " & x.for_key & "='" & subject_id.ToString() & "' " & DateCriteria
+                        cmdCheckDependants.CommandText = " select top 1 " & SQLUsageColumnsForView(dependant_view.ID) & " from " & meta_data.GetBaseDataBaseTableName(dependant_view, False) & " with (nolock) where " & dependency.for_key & "='" & subject_id.ToString() & "' " & ExtraCriteria
                         ' A failing detail query is ignored. The item is still reported as used,
                         ' just without the detail text.
                         Try
-                            Dim dtmO As Object = cmdCheckDependants.ExecuteScalar()
-                            If Not dtmO.Equals(DBNull.Value) Then
-                                strUsageInfo &= ": " & Convert.ToString(dtmO)
+                            Dim usage_detail As Object = cmdCheckDependants.ExecuteScalar()
+                            If Not usage_detail.Equals(DBNull.Value) Then
+                                strUsageInfo &= ": " & Convert.ToString(usage_detail)
                             End If
                         Catch ex As Exception
 

@@ -17,25 +17,25 @@ Public Class MergeMatcherDataSet
     Public Overloads Sub Fill(ByVal Params As Hashtable, ByVal ParamArray TableNames() As String)
         m_DacMV.Fill(Me, Params, TableNames)
     End Sub
-    Dim m_nextfrc As Integer = 0
+    Dim m_filterRowCountCalls As Integer = 0
     Dim mFRC As DataTable
     Public Sub RecordRowCountForFilterMatchFound(ByVal filter_id As Integer, ByVal rowcount As Long)
         ' The counter rises on every call, even past the cap, so only the first 1000 calls are
         ' stored and later ones are dropped. ClearFilterCountStats empties the rows and resets
         ' this counter.
-        m_nextfrc = m_nextfrc + 1
-        If m_nextfrc > 1000 Then
+        m_filterRowCountCalls = m_filterRowCountCalls + 1
+        If m_filterRowCountCalls > 1000 Then
             Exit Sub
         End If
         Dim drFRC As DataRow = mFRC.NewRow
-        drFRC("id") = m_nextfrc
+        drFRC("id") = m_filterRowCountCalls
         drFRC("filter_id") = filter_id
         drFRC("count") = rowcount
         mFRC.Rows.Add(drFRC)
     End Sub
     Public Sub ClearFilterCountStats()
         mFRC.Clear()
-        m_nextfrc = 0
+        m_filterRowCountCalls = 0
     End Sub
     Public Sub AverageRowCountForFilter(ByVal filter_id As Integer, ByRef avg As Single, ByRef tot As Long)
         tot = 0

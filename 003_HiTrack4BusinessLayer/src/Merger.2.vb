@@ -324,7 +324,7 @@ Partial Public Class Merger
     Dim DS As System.Data.DataSet
     Dim Conn As System.Data.SqlClient.SqlConnection
     Dim Comm As System.Data.SqlClient.SqlCommand
-    Dim gblnhas As Boolean
+    Dim blnBabyFound As Boolean
 
     ' This reads the baby from the merge database. The Item indexes 1 to 4 below follow this
     ' column order.
@@ -339,10 +339,10 @@ Partial Public Class Merger
     Comm.CommandText = strSQl
     DA.SelectCommand = Comm
     DA.Fill(DS)
-    gblnhas = False
+    blnBabyFound = False
     ' If no row or more than one row comes back, the baby is not processed.
     If DS.Tables.Count = 1 AndAlso DS.Tables(0).Rows.Count = 1 Then
-      gblnhas = True
+      blnBabyFound = True
       gidBabyProtocolState = DS.Tables(0).Rows(0).Item(1)
       gidBabyTrackingStatus = DS.Tables(0).Rows(0).Item(2)
       gidResponsibleFacility = DS.Tables(0).Rows(0).Item(3)
@@ -358,7 +358,7 @@ Partial Public Class Merger
     End Try
     Conn = Nothing
 
-    If gblnhas Then
+    If blnBabyFound Then
       Call InitBLPostProcessingObjects()
       Call ProcessMergedBaby(gidBabyID, gidBabyProtocolState, gidBabyTrackingStatus, gidResponsibleFacility, gidBabyProtocol)
     End If
