@@ -100,15 +100,15 @@ Public Class HTBabyInfoExporter
                 mergedb = "HiTrack_Merge"
             End If
             pending_conn = New SqlConnection(connectionStr)
-            Dim story_count_cmd As New SqlCommand("select count(*) as v from " & mergedb & "..import_batch with (nolock) where facility_id = '" & facility_id.ToString() & "' and batch_status!=0", pending_conn)
-            story_count_cmd.CommandType = Data.CommandType.Text
-            story_count_cmd.CommandTimeout = 10
-            story_count_cmd.Connection.Open()
+            Dim count_cmd As New SqlCommand("select count(*) as v from " & mergedb & "..import_batch with (nolock) where facility_id = '" & facility_id.ToString() & "' and batch_status!=0", pending_conn)
+            count_cmd.CommandType = Data.CommandType.Text
+            count_cmd.CommandTimeout = 10
+            count_cmd.Connection.Open()
 
-            Dim story_count_da As New SqlDataAdapter(story_count_cmd)
+            Dim count_da As New SqlDataAdapter(count_cmd)
             Dim count_result As Object
-            count_result = story_count_cmd.ExecuteScalar()
-            story_count_cmd.Connection.Close()
+            count_result = count_cmd.ExecuteScalar()
+            count_cmd.Connection.Close()
 
             If Not count_result.Equals(DBNull.Value) Then
                 Return CInt(count_result)
@@ -132,15 +132,15 @@ Public Class HTBabyInfoExporter
 
             Dim last_transfer_datetime As DateTime = history_manager.GetLastTransferDateForFacilityFromDatabase()
             ip_conn = New SqlConnection(connectionStr)
-            Dim story_count_cmd As New SqlCommand("select count(*) as v from vwBabyFullForFacility with (nolock) inner join Baby_computed_data with (nolock) on Baby_computed_data.baby_id  = [vwBabyFullForFacility].baby_id where facility_id = '" & facility_id.ToString() & "' and Baby_computed_data.record_change_datetime>='" & SQLDateTimeString(last_transfer_datetime) & "'" & GenereateIncludeIPBabiesWhereClause("vwBabyFullForFacility", facility_id), ip_conn)
-            story_count_cmd.CommandType = Data.CommandType.Text
-            story_count_cmd.CommandTimeout = 10
-            story_count_cmd.Connection.Open()
+            Dim count_cmd As New SqlCommand("select count(*) as v from vwBabyFullForFacility with (nolock) inner join Baby_computed_data with (nolock) on Baby_computed_data.baby_id  = [vwBabyFullForFacility].baby_id where facility_id = '" & facility_id.ToString() & "' and Baby_computed_data.record_change_datetime>='" & SQLDateTimeString(last_transfer_datetime) & "'" & GenereateIncludeIPBabiesWhereClause("vwBabyFullForFacility", facility_id), ip_conn)
+            count_cmd.CommandType = Data.CommandType.Text
+            count_cmd.CommandTimeout = 10
+            count_cmd.Connection.Open()
 
-            Dim story_count_da As New SqlDataAdapter(story_count_cmd)
+            Dim count_da As New SqlDataAdapter(count_cmd)
             Dim count_result As Object
-            count_result = story_count_cmd.ExecuteScalar()
-            story_count_cmd.Connection.Close()
+            count_result = count_cmd.ExecuteScalar()
+            count_cmd.Connection.Close()
 
             If Not count_result.Equals(DBNull.Value) Then
                 Return CInt(count_result)

@@ -439,8 +439,8 @@ Public Class MedicalPersons
     ''' Facility ignores sut and matches Facility rows with a null or one fixed system use type. One
     ''' type also matches a second type. Guid.Empty applies no filter at all.
     ''' </summary>
-    Function SystemUseTypeFilter(ByVal sut As System.Guid, ByVal v As Short) As String
-        If v = Merger.MergeViews.Facility Then
+    Function SystemUseTypeFilter(ByVal sut As System.Guid, ByVal view_id As Short) As String
+        If view_id = Merger.MergeViews.Facility Then
             Return " ((system_use_type is null or system_use_type='CCCCCCCC-FA1C-4398-9230-045D3CE59649') and TableName='Facility') "
         End If
         If sut.Equals(New Guid(StaticData.SystemUseType.Screener)) Then

@@ -137,19 +137,19 @@ Partial Public Class EditHearingDisposition
             ' should only happen once per page
             Dim ds As DataSet = Session("Hearing_Disposition_History_dataset")
             ' The id goes in as a quoted string literal, and only the first matching row is used.
-            Dim dsHD As DataRow() = ds.Tables("Hearing_Disposition").Select("id = '" & m_HDID.ToString & "'")
-            If dsHD Is Nothing OrElse dsHD.Length = 0 Then
+            Dim drHD As DataRow() = ds.Tables("Hearing_Disposition").Select("id = '" & m_HDID.ToString & "'")
+            If drHD Is Nothing OrElse drHD.Length = 0 Then
                 btnSave.Enabled = False
                 Common.PopupMessage(Response, "The hearing disposition record could not be loaded.")
                 Exit Sub
             End If
 
             'here is a test to see if when we change a Typeofloss, we can save the changed datetime
-            Session("m_changedatetime") = dsHD(0).Item("change_datetime")
+            Session("m_changedatetime") = drHD(0).Item("change_datetime")
 
             ' Degree must be selected first, because the check below reads it back to decide on
             ' the type-of-loss filter.
-            Common.SetDDLIndexForValue(TempCtl.ddHDDegree, dsHD(0).Item("degree_of_loss"), -1)
+            Common.SetDDLIndexForValue(TempCtl.ddHDDegree, drHD(0).Item("degree_of_loss"), -1)
 
             'have to check if the current tol is not and invasive loss, if so then
             ' must setup filter for the tol lockable ddl
@@ -159,26 +159,26 @@ Partial Public Class EditHearingDisposition
                 ' is chosen from the filtered list.
                 TempCtl.SetRowFilterForTypeOfLoss()
             End If
-            TempCtl.lckTypeOfLoss.LockedText = dsHD(0).Item("Disposition_Type_description")
-            TempCtl.lckTypeOfLoss.SelectedValue = dsHD(0).Item("disposition_type")
+            TempCtl.lckTypeOfLoss.LockedText = drHD(0).Item("Disposition_Type_description")
+            TempCtl.lckTypeOfLoss.SelectedValue = drHD(0).Item("disposition_type")
 
             ' A DBNull configuration becomes an empty string here and maps to Guid.Empty, the
             ' "[blank]" entry.
-            If dsHD(0).Item("configuration_of_loss").ToString = String.Empty Then
+            If drHD(0).Item("configuration_of_loss").ToString = String.Empty Then
                 TempCtl.lckConfigurationOfLoss.SelectedValue = Guid.Empty
             Else
-                TempCtl.lckConfigurationOfLoss.LockedText = dsHD(0).Item("Configuration_of_Loss_description")
-                TempCtl.lckConfigurationOfLoss.SelectedValue = dsHD(0).Item("configuration_of_loss")
+                TempCtl.lckConfigurationOfLoss.LockedText = drHD(0).Item("Configuration_of_Loss_description")
+                TempCtl.lckConfigurationOfLoss.SelectedValue = drHD(0).Item("configuration_of_loss")
             End If
 
-            TempCtl.lckAudiologist.LockedText = dsHD(0).Item("confirmed_by_person_FullName")
-            TempCtl.lckAudiologist.SelectedValue = dsHD(0).Item("confirmed_by_person_id")
+            TempCtl.lckAudiologist.LockedText = drHD(0).Item("confirmed_by_person_FullName")
+            TempCtl.lckAudiologist.SelectedValue = drHD(0).Item("confirmed_by_person_id")
 
             ' The ear comes from the record, not from which control is used, and Save writes
             ' TempCtl.Ear back.
-            TempCtl.Ear = dsHD(0).Item("ear")
+            TempCtl.Ear = drHD(0).Item("ear")
             TempCtl.lblEar.Text = TempCtl.Ear
-            If dsHD(0).Item("confirmed") = "Yes" Then
+            If drHD(0).Item("confirmed") = "Yes" Then
                 TempCtl.cbConfirmed.Checked = True
             Else
                 TempCtl.cbConfirmed.Checked = False
@@ -186,15 +186,15 @@ Partial Public Class EditHearingDisposition
 
             ' Both checks have to pass. Otherwise the date control keeps whatever value it already
             ' had.
-            If Not dsHD(0).Item("date_confirmed") Is DBNull.Value Then
-                If Not Common.IsNullDate(dsHD(0).Item("date_confirmed")) Then
-                    TempCtl.DateConfirmed.CalendarDate = dsHD(0).Item("date_confirmed")
+            If Not drHD(0).Item("date_confirmed") Is DBNull.Value Then
+                If Not Common.IsNullDate(drHD(0).Item("date_confirmed")) Then
+                    TempCtl.DateConfirmed.CalendarDate = drHD(0).Item("date_confirmed")
                 End If
             End If
 
-            If Not dsHD(0).Item("date_evaluated") Is DBNull.Value Then
-                If Not Common.IsNullDate(dsHD(0).Item("date_evaluated")) Then
-                    TempCtl.DateEvaluated.CalendarDate = dsHD(0).Item("date_evaluated")
+            If Not drHD(0).Item("date_evaluated") Is DBNull.Value Then
+                If Not Common.IsNullDate(drHD(0).Item("date_evaluated")) Then
+                    TempCtl.DateEvaluated.CalendarDate = drHD(0).Item("date_evaluated")
                 End If
             End If
 
