@@ -1194,7 +1194,7 @@ Public Class MostConclusiveResults
         If ears = "L" OrElse ears = "R" OrElse ears = "B" Then
             Dim drMethods As HiTrack_4.BusinessLayer.DataAccess.DsMCRs.Result_Computation_MethodRow() = CType(mdsMCRs.Result_Computation_Method.Select("ears_to_consider='" & ears & "' and stage_code ='" & stage.ToString & "'"), DataAccess.DsMCRs.Result_Computation_MethodRow())
             Dim drMethod As HiTrack_4.BusinessLayer.DataAccess.DsMCRs.Result_Computation_MethodRow = Nothing
-            If drMethods.Length > 0 Then drMethod = CType(drMethods(0), DataAccess.DsMCRs.Result_Computation_MethodRow)
+            If drMethods.Length > 0 Then drMethod = drMethods(0)
             If Not drMethod Is Nothing Then
                 Return (drMethod.id)
             Else
