@@ -426,8 +426,7 @@ Public Class UserDefinedReportGenerator
     Private Function ByteArrayToStr(ByVal dBytes As Byte()) As String
 
         Dim encoding As New UTF8Encoding
-        Dim str As String = encoding.GetString(dBytes)
-        Return str
+        Return encoding.GetString(dBytes)
 
     End Function
 
