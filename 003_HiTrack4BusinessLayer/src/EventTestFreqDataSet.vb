@@ -20,13 +20,7 @@ Public Class EventTestFreqDataSet
 	Public Sub Update(ByVal ParamArray TableNames() As String)
 		' A missing-row error or a concurrency clash during Update is passed on here. The
 		' caller is told that the save did not fully apply.
-		Try
-			m_DacEventTestFreq.Update(Me, TableNames)
-		Catch dbEx As Exceptions.DBNonExistantRowException
-			Throw
-		Catch cEx As DBConcurrencyException
-			Throw
-		End Try
+		m_DacEventTestFreq.Update(Me, TableNames)
 	End Sub
 
 	Public Sub SetSessionVariables(ByVal current_user_name As String, ByVal database_timeout As Short)

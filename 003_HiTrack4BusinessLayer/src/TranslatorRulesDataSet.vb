@@ -61,13 +61,9 @@ Public Class TranslatorRulesDataSet
         ' Any exception, including a DBNull scalar that fails the cast, is passed on to the
         ' caller. A scalar of Nothing still converts to 0. Callers cannot tell that case from
         ' a real strategy of 0.
-        Try
-            intStrategy = CType(Me.m_DacTR.ExecuteScalar("procStrategySelectForModel", _
-                                                         htParams), _
-                                Integer)
-        Catch ex As Exception
-            Throw
-        End Try
+        intStrategy = CType(Me.m_DacTR.ExecuteScalar("procStrategySelectForModel", _
+                                                     htParams), _
+                            Integer)
 
         Return intStrategy
     End Function

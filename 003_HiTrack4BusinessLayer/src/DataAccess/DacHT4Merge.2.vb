@@ -82,8 +82,6 @@ Partial Public Class DacHT4Merge
             End If
             cmdShareEquip.ExecuteNonQuery()
             Me.SqlConnection1.Close()
-        Catch ex As Exception
-            Throw
         Finally
             If Not Me.SqlConnection1 Is Nothing AndAlso Me.SqlConnection1.State = ConnectionState.Open Then
                 Me.SqlConnection1.Close()

@@ -39,9 +39,6 @@ Public Class SettingStateManager
             cmd.CommandType = CommandType.StoredProcedure
             cmd.ExecuteNonQuery()
 
-        Catch ex As Exception
-            'ArgumentException – value does not fall within the expected range
-            Throw
         Finally
             s.Close()
         End Try
