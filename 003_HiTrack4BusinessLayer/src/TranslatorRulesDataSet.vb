@@ -45,7 +45,6 @@ Public Class TranslatorRulesDataSet
 
     Public Function GetStrategyForDataModel(ByVal intDataModel As Integer, _
                                             ByVal intPrecedence As Integer) As Integer
-        Dim intStrategy As Integer
         Dim htParams As Hashtable
 
         htParams = New Hashtable
@@ -61,11 +60,9 @@ Public Class TranslatorRulesDataSet
         ' Any exception, including a DBNull scalar that fails the cast, is passed on to the
         ' caller. A scalar of Nothing still converts to 0. Callers cannot tell that case from
         ' a real strategy of 0.
-        intStrategy = CType(Me.m_DacTR.ExecuteScalar("procStrategySelectForModel", _
-                                                     htParams), _
-                            Integer)
-
-        Return intStrategy
+        Return CType(Me.m_DacTR.ExecuteScalar("procStrategySelectForModel", _
+                                              htParams), _
+                     Integer)
     End Function
 
     ''' <summary>
