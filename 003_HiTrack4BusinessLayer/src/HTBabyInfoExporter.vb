@@ -105,7 +105,6 @@ Public Class HTBabyInfoExporter
             count_cmd.CommandTimeout = 10
             count_cmd.Connection.Open()
 
-            Dim count_da As New SqlDataAdapter(count_cmd)
             Dim count_result As Object
             count_result = count_cmd.ExecuteScalar()
             count_cmd.Connection.Close()
@@ -137,7 +136,6 @@ Public Class HTBabyInfoExporter
             count_cmd.CommandTimeout = 10
             count_cmd.Connection.Open()
 
-            Dim count_da As New SqlDataAdapter(count_cmd)
             Dim count_result As Object
             count_result = count_cmd.ExecuteScalar()
             count_cmd.Connection.Close()
