@@ -293,11 +293,14 @@ Public Class BehavDetail
 
         End If
 
-        ' If saving fails, the error popup is shown, but the parent still refreshes and this
-        ' window still closes.
+        ' If saving fails, the error popup is shown and this window stays open, so the entry can be
+        ' corrected.
         If Session("HTBLEventTestFreq" & Me.ClientID).SaveData() = False Then
             Dim err As String = Session("HTBLEventTestFreq" & Me.ClientID).GetErrorMessages
             PopupMessage(Response, "The following error occured when saving data to the database:\n\n" & err & ".")
+            ' The unsaved rows are dropped, so a corrected save adds or changes the test only once.
+            Session("HTBLEventTestFreq" & Me.ClientID).getCurrentEventTestFreqDataSet().RejectChanges()
+            Exit Sub
         End If
 
         ' Selects tab 3 of the parent page after the refresh.

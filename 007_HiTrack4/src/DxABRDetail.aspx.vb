@@ -300,11 +300,13 @@ Public Class DxABRDetail
             Next
         End If
 
-        ' On failure the errors are shown, and the window still refreshes the parent and closes
-        ' below.
+        ' On failure the errors are shown and the window stays open, so the entry can be corrected.
         If Session("HTBLEventTestFreq" & Me.ClientID).SaveData = False Then
             Dim strErrorMessage As String = Session("HTBLEventTestFreq" & Me.ClientID).GetErrorMessages
             Common.PopupMessage(Response, "The following error occured when saving data to the database:\n\n" & strErrorMessage & ".")
+            ' The unsaved rows are dropped, so a corrected save adds or changes the test only once.
+            Session("HTBLEventTestFreq" & Me.ClientID).getCurrentEventTestFreqDataSet().RejectChanges()
+            Exit Sub
         End If
         'Reset Session Variable to the default Tab Index
         Session("Diagnostics_TabIndex") = 0

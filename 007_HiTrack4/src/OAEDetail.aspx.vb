@@ -284,11 +284,14 @@ Partial Public Class OAEDetail
               sc.User.Name())
         End If
 
-        ' SaveData commits the queued insert or update. A failure only adds an error popup, and
-        ' the refresh and close below still run.
+        ' SaveData commits the queued insert or update. A failure shows its errors and keeps the
+        ' window open, so the entry can be corrected.
         If Me.Session("HTBLEventTestFreq" & Me.ClientID).SaveData = False Then
             Dim strError As String = Session("HTBLEventTestFreq" & Me.ClientID).GetErrorMessages()
             Common.PopupMessage(Me.Response, "The following error occured when saving data to the database:\n\n" & strError & ".")
+            ' The unsaved rows are dropped, so a corrected save adds or changes the test only once.
+            Session("HTBLEventTestFreq" & Me.ClientID).getCurrentEventTestFreqDataSet().RejectChanges()
+            Exit Sub
         End If
 
         Me.Session("Diagnostics_TabIndex") = 1
