@@ -45,6 +45,7 @@ Public Class BabyLetters
             If Not Common.authorized(.User, "Letters") Then
                 Common.PopupMessage(Response, "You do not have access to Baby Letters.")
                 Common.browserBack(Response)
+                Response.End()
             End If
         End With
 

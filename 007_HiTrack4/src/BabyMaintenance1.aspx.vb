@@ -39,6 +39,7 @@ Public Class TrackingHstory
         If Not Common.authorized(sc.User, "Baby") Then
             Common.PopupMessage(Response, "You do not have access to Baby Tracking Options.")
             Common.browserBack(Response)
+            Response.End()
         End If
         If Not IsPostBack Then
             'set this for the states page for performance: If we do not, the page requires cant load baby data code

@@ -47,6 +47,7 @@ Public Class BabySummary
             If Not Common.authorized(.User, "Baby") Then
                 Common.PopupMessage(Response, "You do not have access to Record Overview.")
                 Common.browserBack(Response)
+                Response.End()
             End If
         End With
 

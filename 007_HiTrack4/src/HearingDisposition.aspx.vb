@@ -33,6 +33,7 @@ Public Class HearingDisposition
         If Not authorized(sessionContext.User, "Diagnostics") Then
             PopupMessage(Response, "You do not have access to Disposition (Diagnostics).")
             browserBack(Response)
+            Response.End()
         End If
 
     End Sub

@@ -40,6 +40,7 @@ Public Class LetterPrint
         If Not Common.authorized(ctx.User, "Letters") Then
             Common.PopupMessage(Response, "You do not have access to Facility Letters.")
             Common.browserBack(Response)
+            Response.End()
         End If
 
         ' This is set on every request, postbacks included.

@@ -34,6 +34,7 @@ Partial Public Class ManualTransition
         If Not Common.authorized(sc.User, New String() {"Baby"}) Then
             Common.PopupMessage(Response, "You do not have access to Baby Tracking Options.")
             Common.browserBack(Response)
+            Response.End()
         End If
     End Sub
 

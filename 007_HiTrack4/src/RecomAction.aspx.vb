@@ -41,6 +41,7 @@ Public Class RecomAction
         If Not Common.authorized(ctx.User, "Baby") Then
             Common.PopupMessage(Response, "You do not have access to Recommended Actions (Baby).")
             Common.browserBack(Response)
+            Response.End()
         End If
 
     End Sub

@@ -35,6 +35,7 @@ Public Class ReportExtraCondition
         If Not Common.authorized(ctx.User, "Reports") Then
             Common.PopupMessage(Response, "You do not have access to Reports.")
             Common.browserBack(Response)
+            Response.End()
         End If
     End Sub
 

@@ -43,6 +43,7 @@ Public Class ReportLauncher
         If Not Common.authorized(ctx.User, "Reports") Then
             Common.PopupMessage(Response, "You do not have access to Reports.")
             Common.browserBack(Response)
+            Response.End()
         End If
 
 

@@ -46,6 +46,7 @@ Public Class ReportLauncherAmplification
         If Not Common.authorized(ctx.User, "Reports") Then
             Common.PopupMessage(Response, "You do not have access to Reports.")
             Common.browserBack(Response)
+            Response.End()
         End If
     End Sub
 

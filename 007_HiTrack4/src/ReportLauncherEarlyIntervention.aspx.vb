@@ -54,6 +54,7 @@ Public Class ReportLauncherEarlyIntervention
         If Not Common.authorized(userSession.User, "Reports") Then
             Common.PopupMessage(Me.Response, "You do not have access to Reports.")
             Common.browserBack(Me.Response)
+            Response.End()
         End If
 
     End Sub

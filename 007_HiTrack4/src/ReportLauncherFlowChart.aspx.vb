@@ -53,6 +53,7 @@ Public Class ReportLauncherFlowChart
         If Not Common.authorized(userSession.User, "Reports") Then
             Common.PopupMessage(Me.Response, "You do not have access to Reports.")
             Common.browserBack(Me.Response)
+            Response.End()
         End If
 
     End Sub

@@ -41,6 +41,7 @@ Public Class ReportLauncherInp
             ' receive the current Response, and the message call comes first.
             PopupMessage(Response, "You do not have access to Reports.")
             browserBack(Response)
+            Response.End()
     End If
 
     End Sub

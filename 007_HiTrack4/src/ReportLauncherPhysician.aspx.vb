@@ -48,6 +48,7 @@ Public Class ReportLauncherPhysician
             ' Both calls receive the current Response, and the message call comes first.
             PopupMessage(Response, "You do not have access to Reports.")
             browserBack(Response)
+            Response.End()
         End If
 
     End Sub

@@ -43,6 +43,7 @@ Public Class ReportLauncherUserDefinedReport
         If Not authorized(uc.User, "Reports") Then
             PopupMessage(Response, "You do not have access to User Defined Reports")
             browserBack(Response)
+            Response.End()
         End If
 
         If Not IsPostBack Then

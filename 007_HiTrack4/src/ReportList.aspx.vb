@@ -44,6 +44,7 @@ Public Class ReportList
         If Not Common.authorized(sessionContext.User, "Reports") Then
             Common.PopupMessage(Response, "You do not have access to Reports.")
             Common.browserBack(Response)
+            Response.End()
         End If
 
         ' Only on first load: mark Reports as the current module and clear the session's working

@@ -42,6 +42,7 @@ Public Class RiskIndicators
         If Not Common.authorized(sessionContext.User, "Baby") Then
             Common.PopupMessage(Response, "You do not have access to Risk Indicators.")
             Common.browserBack(Response)
+            Response.End()
         End If
     End Sub
 

@@ -50,6 +50,7 @@ Public Class ScreeningEntryPage
         If Not authorized(sc.User, New String() {"Screening"}) Then
             popupMessage(Response, "You do not have access to Screening.")
             browserBack(Response)
+            Response.End()
         End If
 
         If Not IsPostBack Then

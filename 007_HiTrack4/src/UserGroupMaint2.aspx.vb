@@ -36,6 +36,7 @@ Public Class UGM2
         If Not Common.authorized(sc.User, "Administration") Then
             Common.PopupMessage(Response, "You do not have access to User Groups.")
             Common.browserBack(Response)
+            Response.End()
         End If
         ' Clears the selected child and its protocol state. Guid.Empty and "" mean no child is
         ' selected. This must stay after the login checks, since sc is Nothing before them.

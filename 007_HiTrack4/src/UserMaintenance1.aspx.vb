@@ -38,6 +38,7 @@ Public Class UMaint
         If Not Common.authorized(sc.User, "Administration") Then
             Common.PopupMessage(Response, "You do not have access to Users.")
             Common.browserBack(Response)
+            Response.End()
         End If
         ' Resets the child selection so no baby stays selected while users are edited. This is
         ' safe here only because the checks above have ended any request without a context.

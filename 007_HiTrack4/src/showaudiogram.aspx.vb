@@ -32,6 +32,7 @@ Public Class ShowAudiogram
         If Not Authorized(sc.User, "Diagnostics") Then
             PopupMessage(Response, "You do not have access to Audiograms (Diagnostics).")
             browserBack(Response)
+            Response.End()
         End If
 
     End Sub

@@ -43,6 +43,7 @@ Public Class Tools
         If Not Authorized(sc.User, "Tools") Then
             PopupMessage(Response, "You do not have access to Tools.")
             browserBack(Response)
+            Response.End()
         End If
 
 
