@@ -760,11 +760,12 @@ Public Module Common
         adv_criteria.Tables.Add("advCriteria")
         HiTrack_4_Reports.ReportCommon.winGenerateReportHeader(ds, "Individual Diagnostic Report", facility_name, "", criteria, adv_criteria)
 
-        Dim report As New HiTrack_4_Reports.IndividualDx
-        report.SetDataSource(ds)
-        report.Refresh()
         Dim file_name As String = UniqueFilename(Date.Now, "pdf")
-        report.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, AppendSlash(WebConfigurationManager.AppSettings("TmpReports")) & file_name)
+        Using report As New HiTrack_4_Reports.IndividualDx
+            report.SetDataSource(ds)
+            report.Refresh()
+            report.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, AppendSlash(WebConfigurationManager.AppSettings("TmpReports")) & file_name)
+        End Using
         PopupWindow(response, AppendSlash(WebConfigurationManager.AppSettings("URLTmpReports")) & file_name, "", "", True)
     End Sub
 
