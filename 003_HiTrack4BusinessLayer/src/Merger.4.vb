@@ -98,7 +98,8 @@ Partial Public Class Merger
 
            Try
                Dim strCascadeKeyValue As String = CascadingKeyValueForView(drwMV.ID, ksM)
-               ' the parent statuses the cascade may change: still imported, matched, added, waiting on its dependants or held by unknown codes
+               ' The parent statuses the cascade may change: still imported, matched, added, waiting on
+               ' its dependants or held by unknown codes.
                mdsMerge.CascadeUpMergeStatusForView(drwMV.ID, mgidMergingFacility, MergeRowStatus.WaitingForDependants, strCascadeKeyValue, (CInt(MergeRowStatus.Imported) & " ," & _
                                                    CInt(MergeRowStatus.Matched) & "," & CInt(MergeRowStatus.NoMatchFoundAdded) & "," & _
                                                     CInt(MergeRowStatus.WaitingForDependants) & "," & CInt(MergeRowStatus.UnknownCodes)), _
@@ -115,7 +116,7 @@ Partial Public Class Merger
 
        Private Function CascadingKeyValueForView(ByVal intViewID As Short, ByRef ksValues As Common.HTKeySet) As String
            Select Case intViewID
-               ' views whose rows hang off their parent through their second key column
+               ' Views whose rows hang off their parent through their second key column.
                Case MergeViews.Person_Medical_ID, MergeViews.Contact_Role, MergeViews.Baby_Medical_ID
                    Return ksValues(1).ToString
                Case Else
