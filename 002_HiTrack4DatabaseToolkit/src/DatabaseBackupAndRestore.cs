@@ -171,11 +171,14 @@ namespace HiTrack_4_Database_Toolkit
 
             #region Detach any existing HI*TRACK databases
             bool blHasOldVersionBeenDropped = false;
+            StringCollection detachedDatabases = new StringCollection();
+            StringCollection keptFiles = new StringCollection();
 
             if ( Common.AreHiTrackDatabasesPresentOnServer(ref dcMasterConnection, false, ref blHasOldVersionBeenDropped) )
             {
                 foreach ( string strDBName in Common.DatabaseNames )
-                    dad.DetachDatabase(strDBName);
+                    if ( dad.DetachDatabase(strDBName) )
+                        detachedDatabases.Add(strDBName);
             } 
             #endregion
 
@@ -196,6 +199,8 @@ namespace HiTrack_4_Database_Toolkit
                         GenerateError("An error occurred when querying the database backup file - Backup file is empty.  DATABASE: " + Common.DatabaseNames[i] +
                                       "  FILENAME: " + fullLocalRestoreFilename + "  COMMAND: " + sqlCommand, string.Empty);
 
+                        PutBackOriginalDatabases(dad, detachedDatabases, keptFiles);
+
                         // Set database to MULTI_USR mode
                         sqlCommand = "ALTER DATABASE " + Common.DatabaseNames[i] + " SET MULTI_USER";
                         dcMasterConnection.ExecuteNonQuery(sqlCommand);
@@ -211,12 +216,18 @@ namespace HiTrack_4_Database_Toolkit
                         sqlCommand += ",MOVE '" + EscapeQuotes(dr["LogicalName"].ToString()) + "' TO '" + EscapeQuotes(m_DataFolderPath + "\\" + dbFileName) + "'";
                         try
                         {
+                            // The existing file is kept aside until the restore has succeeded
                             if ( File.Exists( m_DataFolderPath + "\\" + dbFileName ) )
-                                File.Delete( m_DataFolderPath + "\\" + dbFileName );
+                            {
+                                File.Delete( m_DataFolderPath + "\\" + dbFileName + ".old" );
+                                File.Move( m_DataFolderPath + "\\" + dbFileName, m_DataFolderPath + "\\" + dbFileName + ".old" );
+                                keptFiles.Add( m_DataFolderPath + "\\" + dbFileName );
+                            }
                         }
                         catch ( Exception ex )
                         {
                             GenerateError("An error occurred when deleting the existing database files. Try deleting them manually and then try the restore operation again.", ex.Message);
+                            PutBackOriginalDatabases(dad, detachedDatabases, keptFiles);
 
                             return false;
                         }
@@ -226,6 +237,7 @@ namespace HiTrack_4_Database_Toolkit
                 {
                     GenerateError("An error occurred when querying the database backup file.  DATABASE: " + Common.DatabaseNames[i] +
                                   "  FILENAME: " + fullLocalRestoreFilename + "  COMMAND: " + sqlCommand, ex.Message);
+                    PutBackOriginalDatabases(dad, detachedDatabases, keptFiles);
 
                     try
                     {
@@ -248,6 +260,7 @@ namespace HiTrack_4_Database_Toolkit
                 {
                     GenerateError("An error occurred when restoring a database.\n\nDATABASE: " + Common.DatabaseNames[i] +
                                   "\n\nFILENAME: " + fullLocalRestoreFilename + "\n\nCOMMAND: " + sqlCommand, ex.Message );
+                    PutBackOriginalDatabases(dad, detachedDatabases, keptFiles);
 
                     try
                     {
@@ -264,6 +277,9 @@ namespace HiTrack_4_Database_Toolkit
 
                 File.Delete( fullLocalRestoreFilename );
             } 
+
+            foreach ( string keptFile in keptFiles )
+                File.Delete( keptFile + ".old" );
             #endregion
 
             #region Save to history table
@@ -347,6 +363,38 @@ namespace HiTrack_4_Database_Toolkit
         private static string EscapeQuotes(string Value)
         {
             return Value == null ? Value : Value.Replace("'", "''");
+        }
+
+        /// <summary>
+        /// Puts the databases that a failed restore detached back on the server, from their kept files.
+        /// </summary>
+        private void PutBackOriginalDatabases(DatabaseAttachAndDetach dad, StringCollection DetachedDatabases, StringCollection KeptFiles)
+        {
+            try
+            {
+                foreach ( string strDBName in DetachedDatabases )
+                {
+                    try
+                    {
+                        dcMasterConnection.ExecuteNonQuery("DROP DATABASE [" + strDBName + "]");
+                    }
+                    catch
+                    {
+                    }
+                }
+
+                foreach ( string keptFile in KeptFiles )
+                    File.Move( keptFile + ".old", keptFile );
+
+                foreach ( string strDBName in DetachedDatabases )
+                    dad.AttachFile( m_DataFolderPath + "\\" + Common.GetDatabaseFileName(strDBName), strDBName );
+            }
+            catch
+            {
+            }
+
+            DetachedDatabases.Clear();
+            KeptFiles.Clear();
         }
 
         private void GenerateError(string ErrorMessage, string Details)

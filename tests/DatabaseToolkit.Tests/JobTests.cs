@@ -72,6 +72,33 @@ namespace DatabaseToolkit.Tests
             Assert.True(Common.AreUsersInHiTrackDatabases(ref dc));
         }
 
+        // A backup whose HiTrack_4 file breaks off in its first table, restored into the folder where the
+        // server keeps the database files: the restore fails and the databases it was to replace are back
+        [Fact]
+        public void Restore_OfADamagedBackupPutsTheDatabasesItReplacedBack()
+        {
+            string data = Path.GetDirectoryName(Common.GetFilePathOfDatabase(ref dc, "HITRACK_4"));
+            string zip = Backup("Secret-1");
+            string unzipped = Path.Combine(folder, "Unzipped"), damaged = Path.Combine(folder, "Damaged.zip"), message = string.Empty;
+            Directory.CreateDirectory(unzipped);
+            Assert.True(Common.UnZip(unzipped, zip, "Secret-1", ref message), message);
+            string bak = Path.Combine(unzipped, "HITRACK_4.bak"), text = File.ReadAllText(bak);
+            File.WriteAllText(bak, text.Substring(0, text.IndexOf("CREATE TABLE") + 20));
+            Assert.True(Common.Zip(new[] { bak, Path.Combine(unzipped, "HT4MERGE.bak") }, damaged, "Secret-1", ref message), message);
+            DatabaseBackupAndRestore stack = new DatabaseBackupAndRestore(ref dc, data, Path.Combine(folder, "Temp"));
+            try
+            {
+                Assert.False(stack.Restore(damaged, "Secret-1"));
+                Assert.True(DatabasesPresent());
+                Assert.True(Common.AreUsersInHiTrackDatabases(ref dc));
+            }
+            finally
+            {
+                if (!DatabasesPresent())
+                    new DatabaseBackupAndRestore(ref dc, data, Path.Combine(folder, "Temp")).Restore(zip, "Secret-1");
+            }
+        }
+
         private bool Present(string database)
         {
             System.Data.DataSet ds = new System.Data.DataSet();
