@@ -72,9 +72,10 @@ Public Class babyDetail
                                               "baby_ehdi_stage", ehdi_stage, _
                                               "tracking_status", tracking_Status)
         ' An optional field is left out of the row when it holds its "not given" marker. The
-        ' markers are an empty string, Guid.Empty, -1 for counts and "U" for gender. These string
-        ' checks call Equals, so first_name, middle_names, IDNumber, current_location and brn must
-        ' not be Nothing.
+        ' markers are an empty string, Guid.Empty, -1 for counts, "U" for gender and Nothing for
+        ' the tracking date and time (the procedure then stores the time of the insert). These
+        ' string checks call Equals, so first_name, middle_names, IDNumber, current_location and
+        ' brn must not be Nothing.
         If Not first_name.Equals("") Then
             params.Add("first_name", first_name)
         End If
@@ -126,6 +127,9 @@ Public Class babyDetail
         End If
         If Not deceased_date_yr = String.Empty Then
             params.Add("deceased_date_yr", deceased_date_yr)
+        End If
+        If Not tracking_datetime = Nothing Then
+            params.Add("tstatus_change_datetime", tracking_datetime)
         End If
         ' AddRow only stages the row. Update sends it to the database.
         m_babyDetailDataSet.AddRow("procBabyDetailSelect", params)

@@ -71,6 +71,24 @@ Public Class DbBabyTests
         Exec("delete from Party where id = @p0", id)
     End Sub
 
+    ' The tracking status's date and time given with a new baby is the one stored for it.
+    <Fact>
+    Public Sub AddedBabyKeepsTheTrackingTimeGiven()
+        Dim bd As New babyDetail(ConnectionString, "admin", 60)
+        Dim id As Guid = bd.GetNextGuid()
+        Dim fresh As String = Guid.NewGuid().ToString("N")
+        Dim tracked As New DateTime(2026, 3, 5, 9, 30, 0)
+        bd.BabyDetailInsert(id, "T" & fresh.Substring(0, 10), "Ann", "", "M" & fresh.Substring(10, 10), InpatientState, MainFacility, Guid.Empty, -1, "", "N"c, "N"c, 38, "",
+                            3200, "N"c, -1, MainFacility, New DateTime(2026, 3, 4, 10, 0, 0), "N"c, "", "", "", "F"c, "admin",
+                            Default2Stage, InpatientStage, InProgress, tracked)
+        Try
+            Dim row As DataRow = New babyDetail(ConnectionString, "admin", 60).getBabyDetail(id, MainFacility).Tables("procBabyDetailSelect").Rows(0)
+            Assert.Equal(tracked, row("tstatus_change_datetime"))
+        Finally
+            DeleteBaby(id)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub AddBabyWithContactAndAddress()
         Dim last As String = Nothing, medId As String = Nothing
