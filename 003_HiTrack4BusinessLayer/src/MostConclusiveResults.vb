@@ -795,8 +795,10 @@ Public Class MostConclusiveResults
             End If
 
             If Not b_updates_present Then
-                ' removing mc rows not adding or updating any mc row to save time on save, to only to update the computed mcrs
-                Return (True)
+                ' no id was passed: the manual mc rows of all three are removed and the computed dispositions unset, with nothing to save
+                blnSaved = RemoveMCR(id_left) And RemoveMCR(id_right) And RemoveMCR(id_sf_id)
+                If blnSaved Then mdsMCRs.UpdateComputedHearingDisposition(mgidBabyID, hd_left_id, hd_right_id, hd_sf_id, left_first, right_first)
+                Return blnSaved
             End If
 
             ' errors when adding or updating manual mcrs would have been affixed to strMessage

@@ -287,6 +287,28 @@ Public Class DbScreeningTests
         Assert.Equal(id, Scalar("select hd_left_id from Baby_Computed_Data where baby_id = @p0", baby))
     End Sub
 
+    ' Once the selected disposition is deleted, saving with no disposition for any ear clears the
+    ' selection.
+    <Fact>
+    Public Sub HearingDispositionSelectionIsClearedWhenNoEarHasOne()
+        Dim baby As Guid = AddBaby()
+        Dim hd As New HearingDisposition(ConnectionString, "admin", 60)
+        Dim id As Guid = hd.CreateHearingDisposition("baby_id", baby, "confirmed", "Y", "ear", "L", "disposition_type", New Guid("0DD0BBBB-FA1C-4398-9230-045D3CE59605"),
+                                                     "degree_of_loss", New Guid("00DABBBB-FA1C-4398-9230-045D3CE59602"), "configuration_of_loss", Guid.Empty,
+                                                     "date_confirmed", DateTime.Today, "date_evaluated", DateTime.Today)
+        Dim mc As MostConclusiveResults = NewMCRs()
+        Assert.True(mc.SetCurrentBaby(baby))
+        Assert.True(mc.UpdateSelectedHearingDisposition(baby, id, Guid.Empty, Guid.Empty, Guid.Empty, Guid.Empty))
+        Assert.Equal(id, mc.SelectedDispositionLeftID)
+        Assert.True(hd.RemoveHearingDisposition(id, mc), hd.Messages)
+
+        Assert.True(mc.UpdateSelectedHearingDisposition(baby, Guid.Empty, Guid.Empty, Guid.Empty, Guid.Empty, Guid.Empty))
+        Dim again As MostConclusiveResults = NewMCRs()
+        Assert.True(again.SetCurrentBaby(baby))
+        Assert.Equal(Guid.Empty, again.SelectedDispositionLeftID)
+        Assert.Equal(DBNull.Value, Scalar("select hd_left_id from Baby_Computed_Data where baby_id = @p0", baby))
+    End Sub
+
     <Fact>
     Public Sub RecommendedActionIsAddedAndCompleted()
         Dim baby As Guid = AddBaby()
