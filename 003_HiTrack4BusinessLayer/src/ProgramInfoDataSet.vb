@@ -17,6 +17,6 @@ Public Class ProgramInfoDataSet
         m_DacHTProgramInfoExport.Fill(intMaxRows, Me, Params, TableNames)
     End Sub
     Public Sub FillExcludeTables(ByVal Params As Hashtable, ByVal ParamArray TableNames() As String)
-        m_DacHTProgramInfoExport.Fill(Me, Params, TableNames)
+        m_DacHTProgramInfoExport.FillExcludeTables(Me, Params, TableNames)
     End Sub
 End Class

@@ -534,6 +534,15 @@ Public Class DbMergeTests
         Assert.Single(info.Tables("Test_Type").Select("description = 'TEOAE'"))
     End Sub
 
+    ' Leaving out the program info's one export table fills none of its tables.
+    <Fact>
+    Public Sub AProgramInfoFilledWithoutItsExportTableStaysEmpty()
+        Dim info As New ProgramInfoDataSet(Main)
+        info.FillExcludeTables(Common.Hash("g_or_f_id", MainFacility, "ht_user_id", AdminId, "visible_only", "Y"), "Program_Info_Export")
+        Assert.Equal(0, info.Tables("Facility").Rows.Count)
+        Assert.Equal(0, info.Tables("Test_Type").Rows.Count)
+    End Sub
+
     ' Tools → Export Program Info writes the text files, a physician's with its address, phone and
     ' e-mail, before the dBase step (Jet OLE DB, which this machine lacks) stops it.
     <Fact>
