@@ -1,6 +1,9 @@
 using System;
+using System.Data;
 using System.IO;
+using System.Linq;
 using System.Reflection;
+using System.Windows.Forms;
 using HiTrack_4_MergeCompanion;
 using Xunit;
 
@@ -20,6 +23,34 @@ namespace MergeCompanion.Tests
             MethodInfo m = typeof(MainForm).Assembly.GetType("HiTrack_4_MergeCompanion.Common.CommonFunctions").GetMethod("RenameAndTimeStamp");
             try { m.Invoke(null, new object[] { path }); }
             catch (TargetInvocationException e) { throw e.InnerException; }
+        }
+
+        // The data set overload of SetupDropDownList, with "[blank]" as its first entry
+        private static void SetupDropDownList(ComboBox ddl, DataSet ds)
+        {
+            MethodInfo m = typeof(MainForm).Assembly.GetType("HiTrack_4_MergeCompanion.Common.CommonFunctions").GetMethod("SetupDropDownList",
+                new Type[] { typeof(ComboBox).MakeByRefType(), typeof(DataSet).MakeByRefType(), typeof(string), typeof(string), typeof(string), typeof(string), typeof(string) });
+            try { m.Invoke(null, new object[] { ddl, ds, "Facility", "party_name", "id", "", "[blank]" }); }
+            catch (TargetInvocationException e) { throw e.InnerException; }
+        }
+
+        [Fact]
+        public void SetupDropDownList_SameDataSetTwice_ListsOneBlankAndLeavesTheTable()
+        {
+            Display.Ensure();
+            DataSet ds = new DataSet();
+            DataTable facilities = ds.Tables.Add("Facility");
+            facilities.Columns.Add("id", typeof(Guid));
+            facilities.Columns.Add("party_name", typeof(string));
+            facilities.Rows.Add(Guid.NewGuid(), "Main Facility");
+            using (ComboBox ddl = new ComboBox())
+            {
+                ddl.BindingContext = new BindingContext();
+                SetupDropDownList(ddl, ds);
+                SetupDropDownList(ddl, ds);
+                Assert.Equal(2, ddl.Items.Count);
+            }
+            Assert.Equal("Main Facility", Assert.Single(facilities.Rows.Cast<DataRow>())["party_name"]);
         }
 
         [Fact]

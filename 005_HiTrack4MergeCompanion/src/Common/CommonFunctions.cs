@@ -875,12 +875,15 @@ namespace HiTrack_4_MergeCompanion.Common
 		/// <param name="strBlankEntry">name of the 'blank' row in value_field that is inserted as a first item to the ddl.  Should be null or empty ("") to reference an empty row in value_field</param>
 		public static void SetupDropDownList(ref ComboBox ddl, ref DataSet ds, string data_member, string text_field, string value_field, string defaultID, string strBlankEntry)
 		{
+			//Copy the data member before we modify it
+			DataTable modified_source = ds.Tables[data_member].Copy();
+
 			// Create and add a blank row to the beginning of the collection if one is specified
 			// Note that since we are getting an empty entry, the DDL will contain the number of rows specified in the dataset +1
 			if(strBlankEntry != null && strBlankEntry != "") {
-				// This inserts the blank row into the caller's own table, so each call adds
-				// another one. No visibility value is set, and the view has no filter or sort.
-				DataRow dr						=	ds.Tables[data_member].NewRow();
+				// The copy keeps the blank row out of the caller's table, so each call shows one.
+				// No visibility value is set, and the view has no filter or sort.
+				DataRow dr						=	modified_source.NewRow();
 				dr[text_field] = strBlankEntry;
 				
 				if(value_field != null && value_field != "")
@@ -892,10 +895,10 @@ namespace HiTrack_4_MergeCompanion.Common
 						dr[value_field] = System.DBNull.Value;
 				}
 
-				ds.Tables[data_member].Rows.InsertAt(dr, 0);
+				modified_source.Rows.InsertAt(dr, 0);
 			}
 
-			DataView new_dv = new DataView(ds.Tables[data_member]);
+			DataView new_dv = new DataView(modified_source);
 			ddl.DataSource					=	new_dv;
 			ddl.DisplayMember				=	text_field;
 			
