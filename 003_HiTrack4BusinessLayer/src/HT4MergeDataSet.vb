@@ -66,11 +66,9 @@ Public Class HT4MergeDataSet
     End Sub
     Public Shadows Sub FillExcludeTables(ByVal Params As Hashtable, ByVal ParamArray TableNames() As String)
         If m_state = State.Merge Then
-            ' In Export state there is no table exclusion. The plain Fill is used with the same
-            ' table names.
             m_DacHTMerge.FillExcludeTables(Me, Params, TableNames)
         Else
-            m_DacHTExport.Fill(Me, Params, TableNames)
+            m_DacHTExport.FillExcludeTables(Me, Params, TableNames)
         End If
     End Sub
 

@@ -543,6 +543,24 @@ Public Class DbMergeTests
         Assert.Equal(0, info.Tables("Test_Type").Rows.Count)
     End Sub
 
+    ' An export set of the babies born on a day, filled without its one export table, holds none
+    ' of them.
+    <Fact>
+    Public Sub AnExportSetFilledWithoutItsExportTableStaysEmpty()
+        Dim bd As New babyDetail(Main, "admin", 60)
+        Dim baby As Guid = bd.GetNextGuid()
+        AddBaby(bd, baby, UniqueName(), New DateTime(2026, 3, 4, 10, 0, 0))
+        Try
+            Dim export As New HT4MergeDataSet(Main, HT4MergeDataSet.State.EXPORT, 60)
+            export.EnforceConstraints = False
+            export.FillExcludeTables(Common.Hash("facility_id", MainFacility, "start_date", New DateTime(2026, 3, 4), "end_date", New DateTime(2026, 3, 5),
+                                                 "retrieval_criteria", 1, "where_clause", ""), "HT_Baby_Export")
+            Assert.Equal(0, export.Tables("Baby").Rows.Count)
+        Finally
+            Call New babyList(Main, "admin", 60).babyDelete(baby)
+        End Try
+    End Sub
+
     ' Tools → Export Program Info writes the text files, a physician's with its address, phone and
     ' e-mail, before the dBase step (Jet OLE DB, which this machine lacks) stops it.
     <Fact>
