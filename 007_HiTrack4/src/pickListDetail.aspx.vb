@@ -139,8 +139,9 @@ Public Class codeTableDetail
             Dim mode As String = ""
             Dim codeId As Guid
             Try
-                ' "Save" is set only on a first load in "new" mode and persists across postbacks,
-                ' so every other mode takes the update branch with the id from the query string.
+                ' "Save" and "Delete" are set only on a first load in "new" and "delete" mode and
+                ' persist across postbacks; "edit" mode takes the update branch with the id from the
+                ' query string.
                 If btnChange.Text = "Save" Then
                     codeId = CodeTable1.GetNextGuid
                     CodeTable1.codeTableInsert(codeId, _
@@ -149,6 +150,8 @@ Public Class codeTableDetail
                       #1/1/1900#, _
                        CShort(IIf(chkShowed.Checked, 1, 0)), _
                        CStr(Session("codeTableName_" & Request.QueryString("clientid"))))
+                ElseIf btnChange.Text = "Delete" Then
+                    CodeTable1.codeTableDelete(New Guid(Request.QueryString("id")), CStr(Session("codeTableName_" & Request.QueryString("clientid"))))
                 Else
                     codeId = New Guid(Request.QueryString("id"))
                     CodeTable1.codeTableUpdate(codeId, _

@@ -538,6 +538,20 @@ Public Class WebPLTests
         Assert.False(list.Enabled)
     End Sub
 
+    ' Setup → Pick Lists: the entry's pop-up opened in delete mode, Delete pressed: the entry is
+    ' deleted, not saved again unchanged.
+    <Fact>
+    Public Sub PickListDetail_DeleteModeDeletesTheEntry()
+        Dim code As Guid = Guid.NewGuid
+        Call New BusinessLayer.CodeTable(TestDb.ConnectionString, "admin", 60).codeTableInsert(code, "", "Gone " & code.ToString("N").Substring(0, 8), New Date(1900, 1, 1), 1, "Service_Type")
+        Try
+            Call New ShownPickListDetail(SignedInPage(query:="mode=delete&id=" & code.ToString & "&clientid=c"), "Service_Type").Press()
+            Assert.Equal(0, CInt(Scalar("select count(*) from service_type where code = @p0", code)))
+        Finally
+            Scalar("delete from service_type where code = @p0", code)
+        End Try
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
@@ -1054,6 +1068,26 @@ Public Class WebPLTests
         Public Sub New(ByVal ParamArray items() As ListItem)
             ddlList = New DropDownList : imgLocked = New System.Web.UI.WebControls.ImageButton
             ddlList.Items.AddRange(items)
+        End Sub
+    End Class
+
+    ' A pick list entry's pop-up as its first request shows it, opened from Setup → Pick Lists on
+    ' the given list by an administrator; Press clicks its button (Save, Change or Delete).
+    Private Class ShownPickListDetail
+        Inherits codeTableDetail
+        Public Sub New(ByVal host As System.Web.UI.Page, ByVal table As String)
+            GetType(System.Web.UI.Page).GetField("_request", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Me, host.Request)
+            InRequest(Me, host)
+            Dim sc As SessionContext = CType(Session("sessionContext"), SessionContext)
+            sc.User.Id = New Guid("B7CC33E8-1D38-53AB-8357-F456BE15A8C6") : sc.User.AccessRights.Add(New AccessRight(Guid.Empty, "Administration"))
+            Session("codeTableName_c") = table
+            Session("DScodeTable_c") = CType(Common.GetBLObject("CodeTable", Session), BusinessLayer.CodeTable).getFullCodeTableList(table)
+            lblEditInfo = New Label : lblTableInfo = New Label : lblError = New Label : txtDescription = New TextBox : chkShowed = New CheckBox
+            txtAltCode = New TextBox : btnChange = New ClickedButton : btnCancel = New Button
+            OnLoad(EventArgs.Empty)
+        End Sub
+        Public Sub Press()
+            CType(btnChange, ClickedButton).Click()
         End Sub
     End Class
 
