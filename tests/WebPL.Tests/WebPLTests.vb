@@ -552,6 +552,16 @@ Public Class WebPLTests
         End Try
     End Sub
 
+    ' Transitions → Edit on a history entry, Save Note when the entry is no longer loaded (the edit's
+    ' session key gone): the editor stays open with the note and says it was not saved.
+    <Fact>
+    Public Sub TransitionsSaveNote_NotSavedKeepsTheEditorOpen()
+        Dim notes As New ShownTransitions(SignedInPage(postBack:=True))
+        notes.SaveNote("Called the family")
+        Assert.True(notes.EditorOpen)
+        Assert.Equal("The note could not be saved.", notes.Errors)
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
@@ -1069,6 +1079,32 @@ Public Class WebPLTests
             ddlList = New DropDownList : imgLocked = New System.Web.UI.WebControls.ImageButton
             ddlList.Items.AddRange(items)
         End Sub
+    End Class
+
+    ' The Transitions control on a postback with its note editor open, over a protocol engine that
+    ' holds no history; SaveNote types the note and clicks Save Note.
+    Private Class ShownTransitions
+        Inherits Controls.Transitions
+        Public Sub New(ByVal host As System.Web.UI.Page)
+            Page = host
+            txtErrors = New TextBox : lblTitle = New Label : lblXnHistory = New Label : lblNoHistory = New Label : chkFilterActions = New CheckBox
+            dgdXnHistory = New DataGrid : dgdXns = New DataGrid : txtEditNote = New TextBox : btnSaveNote = New ClickedButton : btnCancelNote = New Button
+            myProtEngine = New BusinessLayer.BabyTransitions(TestDb.ConnectionString, "admin", 60)
+        End Sub
+        Public Sub SaveNote(ByVal note As String)
+            txtEditNote.Text = note
+            CType(btnSaveNote, ClickedButton).Click()
+        End Sub
+        Public ReadOnly Property EditorOpen As Boolean
+            Get
+                Return btnSaveNote.Visible AndAlso txtEditNote.Visible
+            End Get
+        End Property
+        Public ReadOnly Property Errors As String
+            Get
+                Return If(txtErrors.Visible, txtErrors.Text, "")
+            End Get
+        End Property
     End Class
 
     ' A pick list entry's pop-up as its first request shows it, opened from Setup → Pick Lists on

@@ -300,13 +300,21 @@ Namespace Controls
 
         Private Sub btnSaveNote_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveNote.Click
             Dim guidEdited As Guid
+            Dim blnSaved As Boolean
             Try
                 guidEdited = Session.Item(Me.ClientID + "EditSHRNoteID")
-                myProtEngine.ModifyHistoryReasonNote(guidEdited, txtEditNote.Text)
+                blnSaved = myProtEngine.ModifyHistoryReasonNote(guidEdited, txtEditNote.Text)
                 RefreshControl(False)
             Catch ex As Exception
             End Try
-            ' The editor closes whether or not the save succeeded.
+            ' A note not saved (a database error, or its entry no longer loaded) keeps the editor
+            ' open with the note typed, to save again or cancel. The message leaves out the
+            ' exception's text, which this box would post back with markup in it.
+            txtErrors.Visible = Not blnSaved
+            If Not blnSaved Then
+                txtErrors.Text = "The note could not be saved."
+                Exit Sub
+            End If
             ShowNoteEdit(False)
         End Sub
 
