@@ -276,6 +276,9 @@ Public Class BabyScreenForm
                     End If
                 End If
                 If BabyScreeningResultsEntry1.LeftResultIsSelected Then
+                    ' The right ear's test, if added above; taken out again when the left ear fails,
+                    ' so the user's retry adds the pair once.
+                    Dim guidRight As Guid = guidM
                     If Not .insertEventTest( _
                     guidEventID, BabyScreeningResultsEntry1.FacilityID, BabyScreeningResultsEntry1.FacilityName, _
                     BabyScreeningResultsEntry1.EHDIStage, BabyScreeningResultsEntry1.EHDIStageDesc, Guid.Empty, _
@@ -288,6 +291,7 @@ Public Class BabyScreenForm
                         lblErrorsDesc.Visible = True
                         txtErrors.Visible = True
                         txtErrors.Text &= .GetErrorMessages
+                        If BabyScreeningResultsEntry1.RightResultIsSelected Then .deleteTest(guidRight)
                         Exit Sub
                     End If
                 End If

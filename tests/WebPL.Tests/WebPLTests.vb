@@ -562,6 +562,20 @@ Public Class WebPLTests
         Assert.Equal("The note could not be saved.", notes.Errors)
     End Sub
 
+    ' Screening → both ears entered, Add: the right ear is added and the business layer refuses the
+    ' left one (a "None" test with CMV Detected). No right ear is left added, so Add again once the
+    ' left ear is corrected adds the pair once, not the right ear twice.
+    <Fact>
+    Public Sub ScreeningAdd_LeftEarRefusedLeavesNoRightEarAdded()
+        Dim host As System.Web.UI.Page = SignedInPage(withSettings:=True)
+        Dim sc As SessionContext = CType(host.Session("sessionContext"), SessionContext)
+        sc.Baby = New BabyContext With {.Id = Guid.NewGuid, .DOB = Today.AddDays(-5), .ResponsibleFacility = sc.Facility}
+        Dim form As New ShownBabyScreenForm(host, "DAF0BBBB-FA1C-4398-9230-045D3CE5969E", "FAD0BBBB-FA1C-4398-9230-045D3CE59617", "FAD0BBBB-FA1C-4398-9230-045D3CE59615")
+        form.Add()
+        Assert.Contains("Invalid Lab Test Outcome Selection", form.Errors)
+        Assert.Equal(0, form.TestsAdded)
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
@@ -1045,6 +1059,11 @@ Public Class WebPLTests
         Public Sub New()
             field = New TextBox
         End Sub
+        Public WriteOnly Property Typed As String
+            Set(ByVal value As String)
+                field.Text = value
+            End Set
+        End Property
     End Class
 
     ' The Tympanometry pop-up as its first request shows a test chosen in the list and Edit clicked.
@@ -1078,6 +1097,51 @@ Public Class WebPLTests
         Public Sub New(ByVal ParamArray items() As ListItem)
             ddlList = New DropDownList : imgLocked = New System.Web.UI.WebControls.ImageButton
             ddlList.Items.AddRange(items)
+        End Sub
+    End Class
+
+    ' The Screening tab's form in add mode for the session's baby, yesterday's test of the given type
+    ' entered for both ears with the given results and the facility's screener; Add as clicked.
+    Private Class ShownBabyScreenForm
+        Inherits BabyScreenForm
+        Public Sub New(ByVal host As System.Web.UI.Page, ByVal type As String, ByVal right As String, ByVal left As String)
+            Page = host
+            Dim sc As SessionContext = CType(Session("sessionContext"), SessionContext)
+            GetType(BabyScreenForm).GetField("sc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Me, sc)
+            BabyEventTests = CType(Common.GetBLObject("EventTestFreq", Session), BusinessLayer.EventTestFreq)
+            BabyEventTests.getFreshEventTestFreqDataSet(sc.Baby.Id, "S")
+            lblErrors = New Label : lblErrorsDesc = New Label : txtErrors = New TextBox : btnAdd = New ClickedButton
+            BabyScreeningResultsEntry1 = New ShownScreeningEntry(host, type, right, left)
+        End Sub
+        Public Sub Add()
+            CType(btnAdd, ClickedButton).Click()
+        End Sub
+        Public ReadOnly Property Errors As String
+            Get
+                Return txtErrors.Text
+            End Get
+        End Property
+        Public ReadOnly Property TestsAdded As Integer
+            Get
+                Return BabyEventTests.getCurrentEventTestFreqDataSet().Tables("procTestListForBaby").Select("", "", DataViewRowState.Added).Length
+            End Get
+        End Property
+    End Class
+
+    Private Class ShownScreeningEntry
+        Inherits BabyScreeningResultsEntry
+        Public Sub New(ByVal host As System.Web.UI.Page, ByVal type As String, ByVal right As String, ByVal left As String)
+            Page = host
+            Dim screener As New ListItem("Audiologist, Staff", "F066E1A3-4091-4F04-A595-E4346D0BCF17")
+            HTDateBox1 = New ShownDateBox With {.Page = host, .Typed = Today.AddDays(-1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)}
+            ddlStage = New DropDownList : ddlStage.Items.Add(New ListItem("Inpatient", "BBBBBBBB-FA1C-4398-9230-045D3CE59643"))
+            ddlHours = New DropDownList : ddlHours.Items.Add("00") : ddlMinutes = New DropDownList : ddlMinutes.Items.Add("00")
+            ddlTestResultsR = New DropDownList : ddlTestResultsR.Items.Add(New ListItem("Result", right))
+            ddlTestResultsL = New DropDownList : ddlTestResultsL.Items.Add(New ListItem("Result", left))
+            txtRightID = New TextBox : txtLeftID = New TextBox : ddlSource = New DropDownList
+            lckFacility = New ShownLockableDDL(New ListItem("Main Facility", "115A570F-AA48-547A-B5AE-B920032BB189")) With {.Page = host}
+            lckRScreener = New ShownLockableDDL(screener) With {.Page = host} : lckLScreener = New ShownLockableDDL(screener) With {.Page = host}
+            lckType = New ShownLockableDDL(New ListItem("Test", type)) With {.Page = host}
         End Sub
     End Class
 
