@@ -612,8 +612,11 @@ Public Class MergeData
             ' File.Exists checks stop finding it. The parts are not zero-padded. For example,
             ' DATA.ETF at 9:05:07 becomes DATA957.sov.
             Rename(mstrBaseDir & Session("MergeFileName"), mstrBaseDir & Replace(UCase(Session("MergeFileName")), UCase(strExt), Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & ".sov"))
+            ' The files beside it under the same name (DATA.* for DATA.ETF) are deleted.
             If strExt.ToUpper = ".ETF" Then
-                System.IO.File.Delete(Replace(UCase(Session("MergeFileName")), UCase(strExt), ".*"))
+                For Each strCompanion As String In System.IO.Directory.GetFiles(mstrBaseDir, Replace(UCase(Session("MergeFileName")), UCase(strExt), ".*"))
+                    System.IO.File.Delete(strCompanion)
+                Next
             End If
         Catch exc As Exception
             lblImportMessage.Text = exc.Message

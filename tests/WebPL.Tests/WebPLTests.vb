@@ -576,6 +576,27 @@ Public Class WebPLTests
         Assert.Equal(0, form.TestsAdded)
     End Sub
 
+    ' Merge → Restart Upload for an ETF equipment's file: the upload is set aside and the files
+    ' beside it under its name are deleted, with no error shown.
+    <Fact>
+    Public Sub MergeRestartUpload_DeletesTheEtfFilesCompanions()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "restart" & Guid.NewGuid.ToString("N")) & "/"
+        IO.Directory.CreateDirectory(folder)
+        Try
+            For Each name As String In New String() {"DATA.ETF", "DATA.ET1", "OTHER.ET1"}
+                IO.File.WriteAllText(folder & name, "x")
+            Next
+            Dim merge As New ShownMergeData(SignedInPage(), folder, "DATA.ETF")
+            merge.RestartUpload()
+            Assert.Equal("", merge.Message)
+            Assert.False(IO.File.Exists(folder & "DATA.ETF"))
+            Assert.False(IO.File.Exists(folder & "DATA.ET1"))
+            Assert.True(IO.File.Exists(folder & "OTHER.ET1"))
+        Finally
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
@@ -1098,6 +1119,26 @@ Public Class WebPLTests
             ddlList = New DropDownList : imgLocked = New System.Web.UI.WebControls.ImageButton
             ddlList.Items.AddRange(items)
         End Sub
+    End Class
+
+    ' Import and Merge Data with an uploaded file waiting in the facility's merge folder; Restart
+    ' Upload as clicked.
+    Private Class ShownMergeData
+        Inherits MergeData
+        Public Sub New(ByVal host As System.Web.UI.Page, ByVal folder As String, ByVal uploaded As String)
+            mstrBaseDir = folder
+            Session("MergeFileName") = uploaded
+            lblImportMessage = New Label : btnStartMerge = New Button : btnStartOver = New ClickedButton : ddlMergeEquipment = New DropDownList
+            upload_file_panel = New Panel : lblExistingFileInfo = New Label : btnUploadFile = New Button : btnStartImport = New Button
+        End Sub
+        Public Sub RestartUpload()
+            CType(btnStartOver, ClickedButton).Click()
+        End Sub
+        Public ReadOnly Property Message As String
+            Get
+                Return lblImportMessage.Text
+            End Get
+        End Property
     End Class
 
     ' The Screening tab's form in add mode for the session's baby, yesterday's test of the given type
