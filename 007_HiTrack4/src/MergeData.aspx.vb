@@ -384,6 +384,7 @@ Public Class MergeData
                         strResultMessage = "Successfully Merged!"
                     Case BatchStatus.FacilityAlreadyMerging
                         ShowFacilityAlreadyMergingMessage(True, Session("MergeResultMsg"))
+                        strResultMessage = lblImportMessage.Text
                 End Select
                 ' The rename reminder is added for every merge level except conversion into a
                 ' blank database.
@@ -402,6 +403,7 @@ Public Class MergeData
                         strResultMessage = "There are unknown codes in this row!"
                     Case MergeRowStatus.RowSkipped
                         ShowFacilityAlreadyMergingMessage(True, Session("MergeResultMsg"))
+                        strResultMessage = lblImportMessage.Text
                 End Select
             End If
             If MergeAddedPlaceHolders Then strResultMessage &= " Warning! Placeholders created."

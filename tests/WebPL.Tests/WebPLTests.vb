@@ -597,6 +597,16 @@ Public Class WebPLTests
         End Try
     End Sub
 
+    ' Merge → a merge of the batch, or of one row, started while another merge of the facility runs:
+    ' the page comes back saying so.
+    <Fact>
+    Public Sub MergeResult_ShowsTheFacilityIsAlreadyMerging()
+        Dim merge As New ShownMergeData(SignedInPage(), "", "")
+        Dim running As String = "A merge for your facility (started on 12/17/2026 08:00:00) is already in progress.  Please try again later.  "
+        Assert.Contains(running, merge.ResultShown(BusinessLayer.Merger.BatchStatus.FacilityAlreadyMerging, running, False))
+        Assert.Contains(running, merge.ResultShown(BusinessLayer.Merger.MergeRowStatus.RowSkipped, running, True))
+    End Sub
+
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New System.Data.SqlClient.SqlConnection(TestDb.ConnectionString), cmd As New System.Data.SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
@@ -1134,6 +1144,16 @@ Public Class WebPLTests
         Public Sub RestartUpload()
             CType(btnStartOver, ClickedButton).Click()
         End Sub
+        ' The page's message when it comes back from a merge with the given result (of one row with
+        ' rowLevel) and message.
+        Public Function ResultShown(ByVal result As Object, ByVal message As String, ByVal rowLevel As Boolean) As String
+            sc = CType(Session("sessionContext"), SessionContext)
+            dgdMergeReport = New DataGrid : btnClearAndGo = New Button
+            Session("MergeResultsDataSet") = New DataSet : Session("MergeResult") = result : Session("MergeResultMsg") = message
+            If rowLevel Then Session("MergeResultIsStatus") = 0 Else Session.Remove("MergeResultIsStatus")
+            GetType(MergeData).GetMethod("ShowMergeResults", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me, Nothing)
+            Return lblImportMessage.Text
+        End Function
         Public ReadOnly Property Message As String
             Get
                 Return lblImportMessage.Text
