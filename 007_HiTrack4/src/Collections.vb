@@ -177,9 +177,9 @@ Public Class GroupCollection
         Remove(List.IndexOf(key))
     End Sub
 
-    Default Public ReadOnly Property Item(ByVal index As Integer) As AccessRight
+    Default Public ReadOnly Property Item(ByVal index As Integer) As Group
         Get
-            Return CType(List(index), AccessRight)
+            Return CType(List(index), Group)
         End Get
     End Property
 
