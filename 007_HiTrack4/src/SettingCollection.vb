@@ -25,7 +25,10 @@ Public Class SettingCollection
     End Property
 
     Public Function IndexOf(ByVal key As String) As Integer
-        Return List.IndexOf(key)
+        For i As Integer = 0 To List.Count - 1
+            If CType(List(i), Setting).Name = key Then Return i
+        Next
+        Return -1
     End Function
 
 
