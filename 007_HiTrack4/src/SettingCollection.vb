@@ -14,7 +14,7 @@ Public Class SettingCollection
     End Sub
 
     Public Sub Remove(ByVal key As String)
-        Remove(List.IndexOf(key))
+        Remove(IndexOf(key))
     End Sub
 
 
