@@ -14,9 +14,9 @@ Public Class FacilityCollection
     End Sub
 
     Public Sub Remove(ByVal key As String)
-        ' List.IndexOf compares the key with the stored items using Equals. A key that is not
-        ' found gives -1, and RemoveAt then throws ArgumentOutOfRangeException.
-        Remove(List.IndexOf(key))
+        ' IndexOf compares the key with the stored facilities' names. A key that is not found
+        ' gives -1, and RemoveAt then throws ArgumentOutOfRangeException.
+        Remove(IndexOf(key))
     End Sub
 
     Default Public ReadOnly Property Item(ByVal index As Integer) As BusinessLayer.Context.FacilityContext
@@ -33,7 +33,10 @@ Public Class FacilityCollection
     End Property
 
     Public Function IndexOf(ByVal key As String) As Integer
-        Return List.IndexOf(key)
+        For i As Integer = 0 To List.Count - 1
+            If CType(List(i), BusinessLayer.Context.FacilityContext).Name = key Then Return i
+        Next
+        Return -1
     End Function
 End Class
 
@@ -49,7 +52,7 @@ Public Class SiteCollection
     End Sub
 
     Public Sub Remove(ByVal key As String)
-        Remove(List.IndexOf(key))
+        Remove(IndexOf(key))
     End Sub
 
     Default Public ReadOnly Property Item(ByVal index As Integer) As SiteContext
@@ -61,7 +64,10 @@ Public Class SiteCollection
     End Property
 
     Public Function IndexOf(ByVal key As String) As Integer
-        Return List.IndexOf(key)
+        For i As Integer = 0 To List.Count - 1
+            If CType(List(i), SiteContext).Name = key Then Return i
+        Next
+        Return -1
     End Function
 End Class
 
@@ -128,7 +134,10 @@ Public Class AccessRightCollection
     End Property
 
     Public Function IndexOf(ByVal key As String) As Integer
-        Return List.IndexOf(key)
+        For i As Integer = 0 To List.Count - 1
+            If CType(List(i), AccessRight).Name = key Then Return i
+        Next
+        Return -1
     End Function
 
     ''' <summary>
@@ -174,7 +183,7 @@ Public Class GroupCollection
     End Sub
 
     Public Sub Remove(ByVal key As String)
-        Remove(List.IndexOf(key))
+        Remove(IndexOf(key))
     End Sub
 
     Default Public ReadOnly Property Item(ByVal index As Integer) As Group
@@ -184,6 +193,9 @@ Public Class GroupCollection
     End Property
 
     Public Function IndexOf(ByVal key As String) As Integer
-        Return List.IndexOf(key)
+        For i As Integer = 0 To List.Count - 1
+            If CType(List(i), Group).Name = key Then Return i
+        Next
+        Return -1
     End Function
 End Class
