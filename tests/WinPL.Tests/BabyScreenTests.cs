@@ -249,6 +249,74 @@ namespace WinPL.Tests
             }
         }
 
+        // Diagnostics, Behavioral, two tests of a baby: the second in the list opened with Edit,
+        // saved with a level that is no number (refused, OK), then saved with a good level: the
+        // second test takes it and the first keeps its own.
+        [Fact]
+        public void ARetriedBehavioralEditSavesTheTestThatWasOpened()
+        {
+            OpenBaby();
+            Guid facility = MainForm.Session.Facility.Id, needInpatient = new Guid("BBBBBBBB-FA1C-4398-9230-045D3CE59643");
+            MainForm.Session.Baby.ResponsibleFacility.Id = facility;
+            MainForm.Session.Baby.ProtocolUsed.Id = new Guid("ABABABAB-FA1C-4398-9230-045D31321600");
+            MainForm.Session.Baby.ProtocolState.StateId = needInpatient;
+            MainForm.Session.Baby.DOB = new DateTime(2026, 3, 4);
+            DataTable facilities = new DataTable();
+            facilities.Columns.Add("id", typeof(Guid));
+            facilities.Columns.Add("party_name");
+            facilities.Columns.Add("visibility", typeof(int));
+            facilities.Rows.Add(facility, "Main Facility", 1);
+            MainForm.Session.FacilityList = facilities;
+            babyDetail bd = new babyDetail(TestDb.ConnectionString, "admin", 60);
+            Guid baby = MainForm.Session.Baby.Id = bd.GetNextGuid();
+            bd.BabyDetailInsert(baby, "Behav", "Ann", "", "B" + baby.ToString("N").Substring(0, 10), needInpatient, facility, Guid.Empty, -1, "", 'N', 'N', 38, "", 3200, 'N', -1, facility,
+                MainForm.Session.Baby.DOB, 'N', "", "", "", 'F', "admin", MainForm.Session.Baby.ProtocolUsed.Id, needInpatient, new Guid("AD105D1A-B10F-ACE0-0000-000000000001"), DateTime.Now);
+            Timer ok = new Timer { Interval = 200 };
+            ok.Tick += delegate { foreach (Form open in Application.OpenForms) if (open.Modal) { open.DialogResult = DialogResult.OK; return; } };
+            try
+            {
+                ok.Start();
+                using (Form form = new Form { Size = new System.Drawing.Size(1000, 800) })
+                {
+                    BehavCtl page = new BehavCtl { Dock = DockStyle.Fill };
+                    form.Controls.Add(page);
+                    form.Show();
+                    Application.DoEvents();
+                    foreach (string level in new string[] { "20", "40" })
+                    {
+                        Call(page, "btnAdd_Click");
+                        BehavEntryCtl[] entries = (BehavEntryCtl[])Field(page, "BehavEntryArray");
+                        entries[1].ddlEar.SelectedValue = "Blank";
+                        entries[0].ddlType.SelectedIndex = entries[0].ddlStage.SelectedIndex = entries[0].ddlConduction.SelectedIndex = 1;
+                        entries[0].lckAudiologist.SelectedIndex = 1;
+                        entries[0].FrequencyArray[0].txtDbnhl.Text = level;
+                        entries[0].FrequencyArray[0].ddlResponse.SelectedIndex = 1;
+                        Assert.True(page.SaveChanges());
+                    }
+                    DataGrid grid = (DataGrid)Field(page, "dgMainGrid");
+                    grid.CurrentCell = new DataGridCell(1, 0);
+                    Application.DoEvents();
+                    string opened = ((DataRowView)Field(page, "vwCurrentSelectedRow"))["test_id"].ToString();
+                    Call(page, "btnEdit_Click");
+                    TextBox level0 = ((BehavEntryCtl[])Field(page, "BehavEntryArray"))[0].FrequencyArray[0].txtDbnhl;
+                    string kept = level0.Text == "20" ? "40" : "20";
+                    level0.Text = "x";
+                    page.btnSave_Click(null, EventArgs.Empty);
+                    level0.Text = "60";
+                    page.btnSave_Click(null, EventArgs.Empty);
+
+                    DataTable saved = ((DataTable)grid.DataSource);
+                    Assert.Equal("60", saved.Select("test_id = '" + opened + "'")[0]["0.5KHz_db_level"].ToString());
+                    Assert.Equal(kept, saved.Select("test_id <> '" + opened + "'")[0]["0.5KHz_db_level"].ToString());
+                }
+            }
+            finally
+            {
+                ok.Stop();
+                new babyList(TestDb.ConnectionString, "admin", 60).babyDelete(baby);
+            }
+        }
+
         // Baby list, quick add screening of a baby in Need Inpatient Screening, AABR Refer in both
         // ears, Add: the list is asked to reload, so it shows the baby's results and folder as saved.
         [Fact]

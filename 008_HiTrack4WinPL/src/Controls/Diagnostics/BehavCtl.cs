@@ -819,8 +819,14 @@ namespace HiTrack_4_Win_PL.Controls.Diagnostics
 
 		public void btnSave_Click(object sender, System.EventArgs e)
 		{
-			this.SaveChanges();
-			this.RefreshDataGrid();
+			// A saved entry has reloaded the grid already. After a refused save the reload drops
+			// what was queued, and the row being edited stays the one a retry saves.
+			System.Data.DataRowView vwEditedRow = this.vwCurrentSelectedRow;
+			if(!this.SaveChanges())
+			{
+				this.RefreshDataGrid();
+				this.vwCurrentSelectedRow = vwEditedRow;
+			}
 		}
 
 		public bool SaveChanges()
