@@ -390,6 +390,51 @@ namespace WinPL.Tests
             }
         }
 
+        // Settings, the facility's Other page, Baby Minimum DOB a month ahead, Save: refused, and
+        // the stored minimum stays as it was.
+        [Fact]
+        public void AFutureMinimumBirthDateIsNotStored()
+        {
+            BabyScreenTests.OpenBaby();
+            Guid facility = MainForm.Session.Facility.Id;
+            // a new setting's id is taken on a connection made from the settings' string
+            Settings settings = MainForm.Session.Facility.Settings = new Settings(TestDb.ConnectionString + ";Persist Security Info=True", "admin", 60);
+            settings.LoadData();
+            DataTable all = settings.GetSettingsDataSet(facility, "F").Tables["NiceParameters"];
+            HiTrack_4_Win_PL.Controls.Settings.GenericSettingsListDisplay page = new HiTrack_4_Win_PL.Controls.Settings.GenericSettingsListDisplay("Other");
+            page.LoadData(settings.FilterExistingNiceParametersDataTable(ref all, "Advanced Settings|Baby Demographics|Baby List", "P"), "F");
+            bool none = false;
+            string stored = settings.RequestSettingValue("Baby_Minimum_DOB", Guid.Empty, facility, Guid.Empty, Guid.Empty, ref none);
+            Timer ok = new Timer { Interval = 200 };
+            ok.Tick += delegate { foreach (Form open in Application.OpenForms) if (open.Modal) { open.DialogResult = DialogResult.OK; return; } };
+            try
+            {
+                ok.Start();
+                object list = Field(page, "settingsList1");
+                foreach (Control entry in (Array)Field(list, "AllSettingsEntries"))
+                    if ((string)entry.GetType().GetProperty("ShortDescription").GetValue(entry) == "Baby Minimum DOB")
+                        ((DateTimePicker)Field(entry, "EntryControl")).Value = DateTime.Today.AddMonths(1);
+                Call(page, "btnSave_Click");
+
+                Settings reread = new Settings(TestDb.ConnectionString, "admin", 60);
+                reread.LoadData();
+                Assert.Equal(stored, reread.RequestSettingValue("Baby_Minimum_DOB", Guid.Empty, facility, Guid.Empty, Guid.Empty, ref none));
+            }
+            finally
+            {
+                ok.Stop();
+                // a minimum stored by the page is taken out again
+                using (SqlConnection cn = new SqlConnection(TestDb.ConnectionString))
+                using (SqlCommand cmd = new SqlCommand("DELETE FROM Setting WHERE parameter_code = 'C8A0DAF6-E375-5868-AF6E-9A217164C6DA' AND obj_id = @facility AND obj_type = 'F' AND value = @future", cn))
+                {
+                    cmd.Parameters.AddWithValue("@facility", facility);
+                    cmd.Parameters.AddWithValue("@future", DateTime.Today.AddMonths(1).ToShortDateString());
+                    cn.Open();
+                    cmd.ExecuteNonQuery();
+                }
+            }
+        }
+
         // Settings, Letters: Main Facility uses every letter, so the first box is drawn ticked
         // as the second is.
         [Fact]

@@ -98,6 +98,20 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 
         internal bool Save()
         {
+            bool return_null = false;
+            // The date entered on this page is checked before the list writes anything; a page
+            // that does not show it checks the stored value.
+            System.DateTime babyMinDOB = System.Convert.ToDateTime(settingsList1.EnteredValue("Baby Minimum DOB") ?? Forms.MainForm.Session.Facility.Settings.RequestSettingValue("Baby_Minimum_DOB", Forms.MainForm.Session.Site.Id, Forms.MainForm.Session.Facility.Id, Guid.Empty, Forms.MainForm.Session.User.Id, ref return_null));
+            // Both sides are cut to the start of the day, so a minimum date of today passes and
+            // only a later day fails.
+            if (HiTrack_4.BusinessLayer.Common.StartOfDayForDate(babyMinDOB).CompareTo(HiTrack_4.BusinessLayer.Common.StartOfDayForDate(DateTime.Now)) > 0)
+            {
+                Common.CommonUtilityMethods.DisplayMessageOnError("Baby Minimum DOB cannot be later than Today's Date");
+                // Returning here leaves the in-memory snapshot untouched, so the pending change is
+                // still reported.
+                return false; //Do not allow the settings to be saved!
+            }
+
             //
             //  Save all changes
             //
@@ -108,20 +122,6 @@ namespace HiTrack_4_Win_PL.Controls.Settings
                 //
                 System.Windows.Forms.MessageBox.Show(settingsList1.ErrorMessages);
                 return false;
-            }
-
-            bool return_null = false;
-            // The value is read back only after the list has saved, so a future date is rejected
-            // once it is already stored and before the cache and session are refreshed.
-            System.DateTime babyMinDOB = System.Convert.ToDateTime(Forms.MainForm.Session.Facility.Settings.RequestSettingValue("Baby_Minimum_DOB", Forms.MainForm.Session.Site.Id, Forms.MainForm.Session.Facility.Id, Guid.Empty, Forms.MainForm.Session.User.Id, ref return_null));
-            // Both sides are cut to the start of the day, so a minimum date of today passes and
-            // only a later day fails.
-            if (HiTrack_4.BusinessLayer.Common.StartOfDayForDate(babyMinDOB).CompareTo(HiTrack_4.BusinessLayer.Common.StartOfDayForDate(DateTime.Now)) > 0)
-            {
-                Common.CommonUtilityMethods.DisplayMessageOnError("Baby Minimum DOB cannot be later than Today's Date");
-                // Returning here leaves the in-memory snapshot untouched, so the pending change is
-                // still reported.
-                return false; //Do not allow the settings to be saved!
             }
             //
             // Save current settings to the cached settings

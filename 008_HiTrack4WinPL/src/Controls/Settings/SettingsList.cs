@@ -168,6 +168,17 @@ namespace HiTrack_4_Win_PL.Controls.Settings
 
 
 		/// <summary>
+		/// The value entered for the setting of that display name, or null when the list does not
+		/// show it.
+		/// </summary>
+		public string EnteredValue(string NiceParamName)
+		{
+			foreach (SettingsEntry entry in AllSettingsEntries)
+				if (entry.ShortDescription == NiceParamName) return entry.Value;
+			return null;
+		}
+
+		/// <summary>
 		/// Messages are joined with "\n" so ErrorMessages can be shown as one multi-line text. Once
 		/// set, the flag stays true until ClearErrors runs.
 		/// </summary>
