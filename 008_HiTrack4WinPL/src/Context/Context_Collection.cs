@@ -382,9 +382,9 @@ namespace HiTrack_4_Win_PL.Context {
             Remove(List.IndexOf(key));
         }
 
-        public AccessRight this[int index] {
+        public Group this[int index] {
             get {
-                return (AccessRight)List[index];
+                return (Group)List[index];
             }
         }
 
