@@ -243,9 +243,9 @@ namespace HiTrack_4_Win_PL.Common
 		public static string getWSUrl( string wsName )
 		{
             string webServiceLocationServer = "";
-            webServiceLocationServer = "WebServiceLocation";
-			// The name itself is used as the URL. Without "http" it gets the literal
-			// "WebServiceLocation" prefix with no separator.
+            webServiceLocationServer = System.Configuration.ConfigurationManager.AppSettings["WebServiceLocation"];
+			// The name itself is used as the URL. Without "http" it gets the WebServiceLocation
+			// setting's address in front, which ends in a slash.
 			string wsURL = wsName;
 
 			if( wsURL == null )
