@@ -37,7 +37,7 @@ namespace MergeCompanion.Tests
         [Fact]
         public void SetupDropDownList_SameDataSetTwice_ListsOneBlankAndLeavesTheTable()
         {
-            Display.Ensure();
+            WinPL.Tests.Display.Ensure();
             DataSet ds = new DataSet();
             DataTable facilities = ds.Tables.Add("Facility");
             facilities.Columns.Add("id", typeof(Guid));
