@@ -49,7 +49,7 @@ Public Class ProtocolCollection
     End Sub
 
     Public Sub Remove(ByVal key As String)
-        Remove(List.IndexOf(key))
+        Remove(IndexOf(key))
     End Sub
 
 
@@ -60,7 +60,10 @@ Public Class ProtocolCollection
     End Property
 
     Public Function IndexOf(ByVal key As String) As Integer
-        Return List.IndexOf(key)
+        For i As Integer = 0 To List.Count - 1
+            If CType(List(i), BusinessLayer.Context.ProtocolContext).Name = key Then Return i
+        Next
+        Return -1
     End Function
 
 

@@ -50,7 +50,7 @@ namespace HiTrack_4_Win_PL.Context {
         }
 
         public void Remove(string key) {
-            Remove(List.IndexOf(key));
+            Remove(IndexOf(key));
         }
 
         public ProtocolContext this[int index] {
@@ -60,7 +60,11 @@ namespace HiTrack_4_Win_PL.Context {
         }
 
         public int IndexOf(string key) {
-            return List.IndexOf(key);
+            for (int i = 0; i < List.Count; i++) {
+                if (((ProtocolContext)List[i]).Name == key)
+                    return i;
+            }
+            return -1;
         }
         /// <summary>
         /// Only code in this assembly can create the collection.
@@ -82,7 +86,7 @@ namespace HiTrack_4_Win_PL.Context {
         }
 
         public void Remove(string key) {
-            Remove(List.IndexOf(key));
+            Remove(IndexOf(key));
         }
 
         public Setting this[int index] {
@@ -92,7 +96,11 @@ namespace HiTrack_4_Win_PL.Context {
         }
 
         public int IndexOf(string key) {
-            return List.IndexOf(key);
+            for (int i = 0; i < List.Count; i++) {
+                if (((Setting)List[i]).Name == key)
+                    return i;
+            }
+            return -1;
         }
 
     }
@@ -107,7 +115,7 @@ namespace HiTrack_4_Win_PL.Context {
         }
 
         public void Remove(string key) {
-            Remove(List.IndexOf(key));
+            Remove(IndexOf(key));
         }
 
         public FacilityContext this[int index] {
@@ -117,7 +125,11 @@ namespace HiTrack_4_Win_PL.Context {
         }
 
         public int IndexOf(string key) {
-            return List.IndexOf(key);
+            for (int i = 0; i < List.Count; i++) {
+                if (((FacilityContext)List[i]).Name == key)
+                    return i;
+            }
+            return -1;
         }
     }
 
@@ -131,7 +143,7 @@ namespace HiTrack_4_Win_PL.Context {
         }
 
         public void Remove(string key) {
-            Remove(List.IndexOf(key));
+            Remove(IndexOf(key));
         }
 
         public SiteContext this[int index] {
@@ -141,7 +153,11 @@ namespace HiTrack_4_Win_PL.Context {
         }
 
         public int IndexOf(string key) {
-            return List.IndexOf(key);
+            for (int i = 0; i < List.Count; i++) {
+                if (((SiteContext)List[i]).Name == key)
+                    return i;
+            }
+            return -1;
         }
     }
 
@@ -331,7 +347,11 @@ namespace HiTrack_4_Win_PL.Context {
         }
 
         public int IndexOf(string key) {
-            return List.IndexOf(key);
+            for (int i = 0; i < List.Count; i++) {
+                if (((AccessRight)List[i]).Name == key)
+                    return i;
+            }
+            return -1;
         }
         
         /// <summary>
@@ -379,7 +399,7 @@ namespace HiTrack_4_Win_PL.Context {
         }
 
         public void Remove(string key) {
-            Remove(List.IndexOf(key));
+            Remove(IndexOf(key));
         }
 
         public Group this[int index] {
@@ -389,7 +409,11 @@ namespace HiTrack_4_Win_PL.Context {
         }
 
         public int IndexOf(string key) {
-            return List.IndexOf(key);
+            for (int i = 0; i < List.Count; i++) {
+                if (((Group)List[i]).Name == key)
+                    return i;
+            }
+            return -1;
         }
 
     }
